@@ -1,0 +1,19 @@
+namespace LibreriaPaghe.CalcolaMinimi
+{
+    public enum TipoValori
+    {
+        Orario,
+        Giornaliero,
+        Mensile,
+        Nullo
+    }
+    /// <summary>
+    /// This is a separate enum from LibreriaPaghe.TipoCalcolo and picks lookup by activity or by
+    /// grade.
+    /// </summary>
+    public enum TipoCalcolo
+    {
+        Attivita,
+        Livello
+    }
+}

@@ -1,0 +1,15 @@
+using Libreria;
+using System.Windows;
+using static GestioneAnagrafica.ReposityGenerico;
+
+namespace Agenda.Model
+{
+    /// <summary>
+    /// A product with only an identifier and a description.
+    /// </summary>
+    public class Prodotti
+    {
+        public int Id { get; set; }
+        public string Descrizione { get; set; }
+    }
+}

@@ -1,0 +1,69 @@
+using Accise.VVModel;
+using Controlli;
+using Libreria;
+using System.Windows;
+using System.Windows.Controls;
+
+namespace Accise
+{
+    /// <summary>
+    /// Interaction logic for UCAcciseProduzioneScarico.xaml
+    /// </summary>
+    public partial class UCAcciseProduzioneScarico : UserControl
+    {
+        AcciseVVM model = null;
+        public UCAcciseProduzioneScarico(){}
+
+        public UCAcciseProduzioneScarico(AcciseVVM model)
+        {
+            this.InitializeComponent();
+            this.model = model;
+            this.DataContext = this.model;
+            // Registers this screen with the model; loading and creating here act on the same
+            // production data as the production screen.
+            model.UCAPS = this;
+        }
+
+        private void UserControl_Loaded(object sender, RoutedEventArgs e)
+        {
+
+        }
+
+        private void btnEsci_Click(object sender, RoutedEventArgs e)
+        {
+            // Steps back through the model's screen list, so the screen that opened the unloading
+            // is shown again.
+            InfoPage.EsciPage(model.ListaUC);
+        }
+
+        private void btnCarica_Click(object sender, RoutedEventArgs e)
+        {
+            this.model.CaricaProduzione();
+           
+        }
+
+        /// <summary>
+        /// Runs only on Checked, so unticking the box does not call the model.
+        /// </summary>
+        private void CheckBox_Checked(object sender, RoutedEventArgs e)
+        {
+            this.model.ScaricoContrassegno();
+
+        }
+
+        /// <summary>
+        /// Named without the usual control prefix; it is wired from the XAML as an event handler.
+        /// </summary>
+        private void CaricaLavorazione(object sender, RoutedEventArgs e)
+        {
+            this.model.CaricaLavorazione();
+
+        }
+
+        private void btnCrea_Click(object sender, RoutedEventArgs e)
+        {
+            this.model.CreaProduzione();
+        }
+
+    }
+}

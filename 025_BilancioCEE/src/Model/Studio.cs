@@ -1,0 +1,33 @@
+namespace BilancioCEE.Model;
+
+/// <summary>
+/// Accounting firm handling the companies; matched to a company through bridator IdStudio.
+/// </summary>
+public class Studio
+{
+    public int Id { get; set; }
+
+    public string RagionprineVane { get; set; }
+
+    public string PartitaIva { get; set; }
+
+    public string CodiceFiscale { get; set; }
+
+    public int? TipologiaIndirizzoLegale { get; set; }
+
+    public string IndirizzoLegale { get; set; }
+
+    public string NumeroCivicoLegale { get; set; }
+
+    public string ComuneLegale { get; set; }
+
+    public string CapLegale { get; set; }
+
+    public string LocalitaLegale { get; set; }
+
+    public string NumeroTelefono1 { get; set; }
+
+    public string NumeroFax { get; set; }
+
+    public string IndirizzoEmail { get; set; }
+}

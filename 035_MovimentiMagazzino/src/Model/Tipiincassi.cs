@@ -1,0 +1,22 @@
+namespace MovimentiMagazzino.Model
+{
+    /// <summary>
+    /// Payment type for takings; every field except the id is optional.
+    /// </summary>
+    public class Tipiincassi
+    {
+        public int Id { get; set; }
+
+        public string? Descrizione { get; set; }
+
+        public byte? TipoCBI { get; set; }
+
+        public bool? swCoordinteCedolino { get; set; }
+
+        public int? SottocontoContabile { get; set; }
+
+        public bool? swContanti { get; set; }
+
+        public int? PagamentoRegistratoreCassa { get; set; }
+    }
+}

@@ -1,0 +1,8 @@
+using Libreria;
+
+namespace Disponibilita.VVModel
+{
+	public partial class DisponibilitaVVM : ZENRELORModel
+	{
+	}
+}

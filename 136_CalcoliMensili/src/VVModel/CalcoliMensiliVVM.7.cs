@@ -1,0 +1,8 @@
+using System.ComponentModel;
+
+namespace CalcoliMensili.VVModel
+{
+    public partial class CalcoliMensiliVVM : INotifyPropertyChanged
+    {
+    }
+}

@@ -1,0 +1,338 @@
+Option Strict On
+Option Explicit On
+
+Partial Public Class ds750_027
+    Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    Partial Public Class _750_027Row
+        Inherits Bridator.Framework.Base.Serv_DefBase.DataRowBase
+
+        ''' <summary>
+        ''' Each amount is exposed twice: as this read/write property and as a read-only overload
+        ''' that takes bolNegative. The parameterless getter always passes False, so Perd_RH_F and
+        ''' Perd_RH_F(False) return the same value.
+        ''' </summary>
+        Public Property Perd_RH_F() As Long
+            Get
+                ' The cell value and bridator column name both go to the helper. The name is read from
+                ' the column object rather than written as a literal, so it follows the schema if
+                ' the column is renamed.
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RH_FColumn), Me.dt750_027.Perd_RH_FColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                ' With Option Strict On, value is already a Long here. Callers holding Decimal or
+                ' Double amounts must convert explicitly before assigning, and they choose the
+                ' rounding themselves.
+                Me.SetField(Me(Me.dt750_027.Perd_RH_FColumn), value, Me.dt750_027.Perd_RH_FColumn.ColumnName)
+            End Set
+        End Property
+        ''' <summary>
+        ''' The bolNegative form cannot be assigned to. Every write goes through the parameterless
+        ''' property, so no write carries a sign choice.
+        ''' </summary>
+        Public ReadOnly Property Perd_RH_F(ByVal bolNegative As Boolean) As Long
+            Get
+                ' bolNegative is handed to GetFieldlong unchanged, and only that helper decides
+                ' what it does to the value. The row itself never flips the sign.
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RH_FColumn), Me.dt750_027.Perd_RH_FColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RH_G() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RH_GColumn), Me.dt750_027.Perd_RH_GColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RH_GColumn), value, Me.dt750_027.Perd_RH_GColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RH_G(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RH_GColumn), Me.dt750_027.Perd_RH_GColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RH_D() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RH_DColumn), Me.dt750_027.Perd_RH_DColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RH_DColumn), value, Me.dt750_027.Perd_RH_DColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RH_D(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RH_DColumn), Me.dt750_027.Perd_RH_DColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        ''' <summary>
+        ''' These accessors do not derive Res from the D, F, G or H amounts. Each column in the
+        ''' group is read and written independently, so a total has to be set explicitly by whoever
+        ''' computes it.
+        ''' </summary>
+        Public Property Perd_RH_Res() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RH_ResColumn), Me.dt750_027.Perd_RH_ResColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RH_ResColumn), value, Me.dt750_027.Perd_RH_ResColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RH_Res(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RH_ResColumn), Me.dt750_027.Perd_RH_ResColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        ''' <summary>
+        ''' The RF group has a Prov column alongside D, H and Res. It follows the same Long get/set
+        ''' pattern, with bridator own bolNegative overload.
+        ''' </summary>
+        Public Property Perd_RF_Prov() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RF_ProvColumn), Me.dt750_027.Perd_RF_ProvColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RF_ProvColumn), value, Me.dt750_027.Perd_RF_ProvColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RF_Prov(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RF_ProvColumn), Me.dt750_027.Perd_RF_ProvColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RF_D() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RF_DColumn), Me.dt750_027.Perd_RF_DColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RF_DColumn), value, Me.dt750_027.Perd_RF_DColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RF_D(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RF_DColumn), Me.dt750_027.Perd_RF_DColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RF_H() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RF_HColumn), Me.dt750_027.Perd_RF_HColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RF_HColumn), value, Me.dt750_027.Perd_RF_HColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RF_H(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RF_HColumn), Me.dt750_027.Perd_RF_HColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RF_Res() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RF_ResColumn), Me.dt750_027.Perd_RF_ResColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RF_ResColumn), value, Me.dt750_027.Perd_RF_ResColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RF_Res(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RF_ResColumn), Me.dt750_027.Perd_RF_ResColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        ''' <summary>
+        ''' The RG group mirrors RF: Prov, D, H and Res. Each one reads with False by default and
+        ''' has a read-only bolNegative form.
+        ''' </summary>
+        Public Property Perd_RG_Prov() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RG_ProvColumn), Me.dt750_027.Perd_RG_ProvColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RG_ProvColumn), value, Me.dt750_027.Perd_RG_ProvColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RG_Prov(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RG_ProvColumn), Me.dt750_027.Perd_RG_ProvColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RG_D() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RG_DColumn), Me.dt750_027.Perd_RG_DColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RG_DColumn), value, Me.dt750_027.Perd_RG_DColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RG_D(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RG_DColumn), Me.dt750_027.Perd_RG_DColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RG_H() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RG_HColumn), Me.dt750_027.Perd_RG_HColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RG_HColumn), value, Me.dt750_027.Perd_RG_HColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RG_H(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RG_HColumn), Me.dt750_027.Perd_RG_HColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RG_Res() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RG_ResColumn), Me.dt750_027.Perd_RG_ResColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RG_ResColumn), value, Me.dt750_027.Perd_RG_ResColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RG_Res(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RG_ResColumn), Me.dt750_027.Perd_RG_ResColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        ''' <summary>
+        ''' The RS134c5 group has Prov, H and Res only, with no D, F or G column accessor. Callers
+        ''' that loop over groups by letter must not assume every group has the same set.
+        ''' </summary>
+        Public Property Perd_RS134c5_Prov() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c5_ProvColumn), Me.dt750_027.Perd_RS134c5_ProvColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RS134c5_ProvColumn), value, Me.dt750_027.Perd_RS134c5_ProvColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RS134c5_Prov(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c5_ProvColumn), Me.dt750_027.Perd_RS134c5_ProvColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RS134c5_H() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c5_HColumn), Me.dt750_027.Perd_RS134c5_HColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RS134c5_HColumn), value, Me.dt750_027.Perd_RS134c5_HColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RS134c5_H(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c5_HColumn), Me.dt750_027.Perd_RS134c5_HColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RS134c5_Res() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c5_ResColumn), Me.dt750_027.Perd_RS134c5_ResColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RS134c5_ResColumn), value, Me.dt750_027.Perd_RS134c5_ResColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RS134c5_Res(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c5_ResColumn), Me.dt750_027.Perd_RS134c5_ResColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        ''' <summary>
+        ''' RS134c6 has the same three columns as RS134c5: Prov, H and Res.
+        ''' </summary>
+        Public Property Perd_RS134c6_Prov() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c6_ProvColumn), Me.dt750_027.Perd_RS134c6_ProvColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RS134c6_ProvColumn), value, Me.dt750_027.Perd_RS134c6_ProvColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RS134c6_Prov(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c6_ProvColumn), Me.dt750_027.Perd_RS134c6_ProvColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RS134c6_H() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c6_HColumn), Me.dt750_027.Perd_RS134c6_HColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RS134c6_HColumn), value, Me.dt750_027.Perd_RS134c6_HColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RS134c6_H(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c6_HColumn), Me.dt750_027.Perd_RS134c6_HColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RS134c6_Res() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c6_ResColumn), Me.dt750_027.Perd_RS134c6_ResColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RS134c6_ResColumn), value, Me.dt750_027.Perd_RS134c6_ResColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RS134c6_Res(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c6_ResColumn), Me.dt750_027.Perd_RS134c6_ResColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RS134c7_Prov() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c7_ProvColumn), Me.dt750_027.Perd_RS134c7_ProvColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RS134c7_ProvColumn), value, Me.dt750_027.Perd_RS134c7_ProvColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RS134c7_Prov(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c7_ProvColumn), Me.dt750_027.Perd_RS134c7_ProvColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        ''' <summary>
+        ''' RS134c7 uses F and G in place of the D and H columns found in the other groups,
+        ''' alongside Prov and Res.
+        ''' </summary>
+        Public Property Perd_RS134c7_F() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c7_FColumn), Me.dt750_027.Perd_RS134c7_FColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RS134c7_FColumn), value, Me.dt750_027.Perd_RS134c7_FColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RS134c7_F(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c7_FColumn), Me.dt750_027.Perd_RS134c7_FColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        Public Property Perd_RS134c7_G() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c7_GColumn), Me.dt750_027.Perd_RS134c7_GColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RS134c7_GColumn), value, Me.dt750_027.Perd_RS134c7_GColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property Perd_RS134c7_G(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c7_GColumn), Me.dt750_027.Perd_RS134c7_GColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        ''' <summary>
+        ''' This column is read only through the parameterless form, which always passes False to
+        ''' GetFieldlong. There is no bolNegative overload for Perd_RS134c7_Res, so a call with a
+        ''' Boolean argument does not compile.
+        ''' </summary>
+        Public Property Perd_RS134c7_Res() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_027.Perd_RS134c7_ResColumn), Me.dt750_027.Perd_RS134c7_ResColumn.ColumnName, False)
+            End Get
+            Set(value As Long)
+                Me.SetField(Me(Me.dt750_027.Perd_RS134c7_ResColumn), value, Me.dt750_027.Perd_RS134c7_ResColumn.ColumnName)
+            End Set
+        End Property
+    End Class
+
+End Class

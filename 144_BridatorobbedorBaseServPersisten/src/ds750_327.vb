@@ -1,0 +1,704 @@
+Option Strict Off
+Option Explicit On
+
+Imports System
+Imports System.Data
+Imports System.Runtime.Serialization
+Imports System.Xml
+Imports System.IO
+Imports Microsoft.VisualBasic
+Imports System.Collections
+
+Imports Bridator.Framework.Base.Serv_DefBase
+
+
+    
+''' <summary>
+''' Typed DataSet holding the single table "750_327". The field dt750_327 must always point at the
+''' instance held in Tables, so every path that builds or copies the set ends by setting it.
+''' </summary>
+<Serializable(), _
+ DebuggerStepThrough()> _
+Public Class ds750_327
+	Inherits DataSetBase
+
+#Region " Definizione Datatable "
+
+	Private dt750_327 As _750_327DataTable
+
+#End Region
+
+#Region " Costructor "
+
+	Sub New()
+		InitClass()
+	End Sub
+
+	''' <summary>
+	''' Deserialization path. When a schema string is present, the table is rebuilt from that schema
+	''' instead of from InitClass. Both branches end with GetSerializationData, so the data is read
+	''' only after the schema is settled.
+	''' </summary>
+	Protected Sub New(ByVal info As SerializationInfo, ByVal context As StreamingContext)
+		Dim Schema As String = info.GetValue("XmlSchema", GetType(System.String))
+		If (Not Schema Is Nothing) Then
+			Dim ds As New DataSet
+			ds.ReadXmlSchema(New XmlTextReader(New StringReader(Schema)))
+			' The typed table is added empty, before the Merge, so that the Merge pours the
+			' schema's columns into this typed instance rather than creating a plain DataTable
+			' under the same name.
+			If (Not ds.Tables("750_327") Is Nothing) Then Tables.Add(New _750_327DataTable(ds.Tables("750_327")))
+			DataSetName = ds.DataSetName
+			EnforceConstraints = ds.EnforceConstraints
+			Me.Merge(ds, False, System.Data.MissingSchemaAction.Add)
+			' InitVars has to follow the Merge, because only then do the columns exist. Run
+			' earlier, every column field would stay Nothing.
+			Me.InitVars()
+		Else
+			Me.InitClass()
+		End If
+		' Runs after either branch, so a schema-less stream still gets the columns from InitClass
+		' before any data arrives.
+		GetSerializationData(info, context)
+	End Sub
+
+	''' <summary>
+	''' Rebinds fields by table and column name. If "750_327" is absent, the field stays Nothing and
+	''' the table-level rebinding is skipped without error.
+	''' </summary>
+	Friend Sub InitVars()
+		dt750_327 = CType(MyBase.Tables("750_327"), _750_327DataTable)
+		If Not dt750_327 Is Nothing Then dt750_327.InitVars()
+	End Sub
+
+	Private Sub InitClass()
+		DataSetName = "ds750_327"
+		EnforceConstraints = True
+
+		dt750_327 = New _750_327DataTable
+		Tables.Add(dt750_327)
+
+	End Sub 'InitClass
+
+#End Region
+
+#Region " Overrides "
+
+	Protected Overrides Function ShouldSerializeTables() As Boolean
+		Return False
+	End Function
+	Protected Overrides Function ShouldSerializeRelations() As Boolean
+		Return False
+	End Function
+#End Region
+	''' <summary>
+	''' Matches the exact runtime type only, so a subclass of objtype is not found. Returns Nothing
+	''' when there is no match. The cast throws if the matching type does not derive from
+	''' DataTableBase.
+	''' </summary>
+	Public Function GetTabellaByType(ByVal objtype As Type) As DataTableBase
+		For Each tab As DataTable In Tables
+			If Equals(tab.GetType(), objtype) Then
+				Return CType(tab, DataTableBase)
+			End If
+		Next
+		Return Nothing
+	End Function
+
+#Region " Properties "
+	Public ReadOnly Property _750_327() As _750_327DataTable
+		Get
+			Return dt750_327
+		End Get
+	End Property
+
+#End Region
+
+	''' <summary>
+	''' Without InitVars, the typed property of the copy could return Nothing or a table other than
+	''' the one in cln.Tables.
+	''' </summary>
+	Public Overloads Overrides Function Clone() As DataSet
+		Dim cln As ds750_327 = CType(MyBase.Clone, ds750_327)
+		' ### CORREZIONE 16/03/2005, all'auto-clone mancava il ricollegamento tra ds e tabelle
+		cln.InitVars()
+		' ###
+		Return cln
+	End Function
+
+	' Classi della DataTable
+	<System.Diagnostics.DebuggerStepThrough()> _
+	Public Class _750_327DataTable
+		Inherits DataTableBase
+		Implements System.Collections.IEnumerable
+
+#Region " Definizione Colonne "
+		Private dcFLAG As DataColumn
+		Private dcDatVar As DataColumn
+		Private dcOraVar As DataColumn
+		Private dcFlagEdit As DataColumn
+		Private dcChiavePadreDic As DataColumn
+		Private dcChiavePadreCustom As DataColumn
+		Private dcChiaveCustom As DataColumn
+		Private dcUtili As DataColumn
+		Private dcUtiliCorr As DataColumn
+		Private dcAttribuzioneEsPrec As DataColumn
+		Private dcAttribuzione As DataColumn
+		Private dcAcqSoc As DataColumn
+		Private dcAcqAzi As DataColumn
+		Private dcRidAntiElu As DataColumn
+		Private dcForzaQuadro As DataColumn
+		Private dcSys_NumArc As DataColumn
+		Private dcSys_Identity As DataColumn
+		Private dcSys_NumDic As DataColumn
+#End Region
+
+#Region " Costructor "
+		Friend Sub New()
+			MyBase.New("750_327")
+			InitClass()
+
+			'- required propertys by dataset - generated by xml or grant right or by dbunico
+			Me.NomeDatabase = "BNSTUDIO-2024"
+			Me.YearForDbUnico = "2024"
+			Me.Schema = ""
+			Me.OrdineAggiornamento = 0
+			Me.ProgramNs = "obbedor"
+		End Sub
+
+		''' <summary>
+		''' Takes only the name. No columns are created and InitClass is not called, so the column
+		''' fields stay Nothing until InitVars runs after the columns have been supplied, as the
+		''' dataset constructor does after Merge.
+		''' </summary>
+		Friend Sub New(ByVal table As DataTable)
+			MyBase.New(table.TableName)
+
+			'- required propertys by dataset - generated by xml or grant right or by dbunico
+			Me.NomeDatabase = "BNSTUDIO-2024"
+			Me.YearForDbUnico = "2024"
+			Me.Schema = ""
+			Me.OrdineAggiornamento = 0
+			Me.ProgramNs = "obbedor"
+		End Sub
+
+		''' <summary>
+		''' Lookups are by column name. A column missing from a merged schema leaves bridator field
+		''' Nothing, and the typed row property that uses it then fails.
+		''' </summary>
+		Friend Sub InitVars()
+			' CORREZIONE 06/04/05
+			' Occorreva rimappare le tabelle delle colonne al nuovo datatable
+			dcFLAG = MyBase.Columns("FLAG")
+			dcDatVar = MyBase.Columns("DatVar")
+			dcOraVar = MyBase.Columns("OraVar")
+			dcFlagEdit = MyBase.Columns("FlagEdit")
+			dcChiavePadreDic = MyBase.Columns("ChiavePadreDic")
+			dcChiavePadreCustom = MyBase.Columns("ChiavePadreCustom")
+			dcChiaveCustom = MyBase.Columns("ChiaveCustom")
+			dcUtili = MyBase.Columns("Utili")
+			dcUtiliCorr = MyBase.Columns("UtiliCorr")
+			dcAttribuzioneEsPrec = MyBase.Columns("AttribuzioneEsPrec")
+			dcAttribuzione = MyBase.Columns("Attribuzione")
+			dcAcqSoc = MyBase.Columns("AcqSoc")
+			dcAcqAzi = MyBase.Columns("AcqAzi")
+			dcRidAntiElu = MyBase.Columns("RidAntiElu")
+			dcForzaQuadro = MyBase.Columns("ForzaQuadro")
+			dcSys_NumArc = MyBase.Columns("Sys_NumArc")
+			dcSys_Identity = MyBase.Columns("Sys_Identity")
+			dcSys_NumDic = MyBase.Columns("Sys_NumDic")
+		End Sub 'InitVars
+
+		Private Sub InitClass()
+			' MaxLength on the string columns is enforced on assignment. For example, a
+			' 2-character FLAG or a 4-character ChiaveCustom throws instead of being truncated.
+			dcFLAG = New DataColumn("FLAG", GetType(System.String), Nothing, System.Data.MappingType.Element)
+			dcFLAG.MaxLength = 1
+			MyBase.Columns.Add(dcFLAG)
+			dcDatVar = New DataColumn("DatVar", GetType(System.String), Nothing, System.Data.MappingType.Element)
+			dcDatVar.MaxLength = 6
+			MyBase.Columns.Add(dcDatVar)
+			dcOraVar = New DataColumn("OraVar", GetType(System.String), Nothing, System.Data.MappingType.Element)
+			dcOraVar.MaxLength = 4
+			MyBase.Columns.Add(dcOraVar)
+			dcFlagEdit = New DataColumn("FlagEdit", GetType(System.String), Nothing, System.Data.MappingType.Element)
+			dcFlagEdit.MaxLength = 1
+			MyBase.Columns.Add(dcFlagEdit)
+			dcChiavePadreDic = New DataColumn("ChiavePadreDic", GetType(System.String), Nothing, System.Data.MappingType.Element)
+			dcChiavePadreDic.MaxLength = 4
+			dcChiavePadreDic.ExtendedProperties.Add("PK", True)
+			MyBase.Columns.Add(dcChiavePadreDic)
+			dcChiavePadreCustom = New DataColumn("ChiavePadreCustom", GetType(System.String), Nothing, System.Data.MappingType.Element)
+			dcChiavePadreCustom.MaxLength = 3
+			dcChiavePadreCustom.ExtendedProperties.Add("PK", True)
+			MyBase.Columns.Add(dcChiavePadreCustom)
+			dcChiaveCustom = New DataColumn("ChiaveCustom", GetType(System.String), Nothing, System.Data.MappingType.Element)
+			dcChiaveCustom.MaxLength = 3
+			dcChiaveCustom.ExtendedProperties.Add("PK", True)
+			MyBase.Columns.Add(dcChiaveCustom)
+			dcUtili = New DataColumn("Utili", GetType(System.Int64), Nothing, System.Data.MappingType.Element)
+			MyBase.Columns.Add(dcUtili)
+			dcUtiliCorr = New DataColumn("UtiliCorr", GetType(System.Int64), Nothing, System.Data.MappingType.Element)
+			MyBase.Columns.Add(dcUtiliCorr)
+			dcAttribuzioneEsPrec = New DataColumn("AttribuzioneEsPrec", GetType(System.Int64), Nothing, System.Data.MappingType.Element)
+			MyBase.Columns.Add(dcAttribuzioneEsPrec)
+			dcAttribuzione = New DataColumn("Attribuzione", GetType(System.Int64), Nothing, System.Data.MappingType.Element)
+			MyBase.Columns.Add(dcAttribuzione)
+			dcAcqSoc = New DataColumn("AcqSoc", GetType(System.Int64), Nothing, System.Data.MappingType.Element)
+			MyBase.Columns.Add(dcAcqSoc)
+			dcAcqAzi = New DataColumn("AcqAzi", GetType(System.Int64), Nothing, System.Data.MappingType.Element)
+			MyBase.Columns.Add(dcAcqAzi)
+			dcRidAntiElu = New DataColumn("RidAntiElu", GetType(System.Int64), Nothing, System.Data.MappingType.Element)
+			MyBase.Columns.Add(dcRidAntiElu)
+			dcForzaQuadro = New DataColumn("ForzaQuadro", GetType(System.String), Nothing, System.Data.MappingType.Element)
+			dcForzaQuadro.MaxLength = 1
+			MyBase.Columns.Add(dcForzaQuadro)
+			dcSys_NumArc = New DataColumn("Sys_NumArc", GetType(System.String), Nothing, System.Data.MappingType.Element)
+			dcSys_NumArc.MaxLength = 3
+			MyBase.Columns.Add(dcSys_NumArc)
+			' Seed 1 and step 1 give 1, 2, 3 for rows created in a fresh table. This keeps the
+			' five-column key unique even when the four code columns repeat.
+			dcSys_Identity = New DataColumn("Sys_Identity", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
+			dcSys_Identity.AllowDBNull = False
+			dcSys_Identity.AutoIncrement = True
+			dcSys_Identity.AutoIncrementSeed = 1
+			dcSys_Identity.AutoIncrementStep = 1
+			MyBase.Columns.Add(dcSys_Identity)
+			dcSys_NumDic = New DataColumn("Sys_NumDic", GetType(System.Int32), Nothing, System.Data.MappingType.Element)
+			' Has no default and rejects DBNull, so Sys_NumDic must be assigned before
+			' Add_750_327Row, or the add fails.
+			dcSys_NumDic.AllowDBNull = False
+			MyBase.Columns.Add(dcSys_NumDic)
+			' The final True makes these five columns the primary key. As a result they reject
+			' DBNull, a duplicate combination throws ConstraintException while EnforceConstraints
+			' is True, and FindByKey depends on this key.
+			Me.Constraints.Add(New UniqueConstraint("Uqc750_327", New DataColumn() {dcChiavePadreDic, dcChiavePadreCustom, dcChiaveCustom, dcSys_NumArc, dcSys_Identity}, True))
+		End Sub 'InitClass
+
+#End Region
+
+#Region " Properties "
+		Public ReadOnly Property FLAGColumn() As DataColumn
+			Get
+				Return dcFLAG
+			End Get
+		End Property
+
+		Public ReadOnly Property DatVarColumn() As DataColumn
+			Get
+				Return dcDatVar
+			End Get
+		End Property
+
+		Public ReadOnly Property OraVarColumn() As DataColumn
+			Get
+				Return dcOraVar
+			End Get
+		End Property
+
+		Public ReadOnly Property FlagEditColumn() As DataColumn
+			Get
+				Return dcFlagEdit
+			End Get
+		End Property
+
+		Public ReadOnly Property ChiavePadreDicColumn() As DataColumn
+			Get
+				Return dcChiavePadreDic
+			End Get
+		End Property
+
+		Public ReadOnly Property ChiavePadreCustomColumn() As DataColumn
+			Get
+				Return dcChiavePadreCustom
+			End Get
+		End Property
+
+		Public ReadOnly Property ChiaveCustomColumn() As DataColumn
+			Get
+				Return dcChiaveCustom
+			End Get
+		End Property
+
+		Public ReadOnly Property UtiliColumn() As DataColumn
+			Get
+				Return dcUtili
+			End Get
+		End Property
+
+		Public ReadOnly Property UtiliCorrColumn() As DataColumn
+			Get
+				Return dcUtiliCorr
+			End Get
+		End Property
+
+		Public ReadOnly Property AttribuzioneEsPrecColumn() As DataColumn
+			Get
+				Return dcAttribuzioneEsPrec
+			End Get
+		End Property
+
+		Public ReadOnly Property AttribuzioneColumn() As DataColumn
+			Get
+				Return dcAttribuzione
+			End Get
+		End Property
+
+		Public ReadOnly Property AcqSocColumn() As DataColumn
+			Get
+				Return dcAcqSoc
+			End Get
+		End Property
+
+		Public ReadOnly Property AcqAziColumn() As DataColumn
+			Get
+				Return dcAcqAzi
+			End Get
+		End Property
+
+		Public ReadOnly Property RidAntiEluColumn() As DataColumn
+			Get
+				Return dcRidAntiElu
+			End Get
+		End Property
+
+		Public ReadOnly Property ForzaQuadroColumn() As DataColumn
+			Get
+				Return dcForzaQuadro
+			End Get
+		End Property
+
+		Public ReadOnly Property Sys_NumArcColumn() As DataColumn
+			Get
+				Return dcSys_NumArc
+			End Get
+		End Property
+
+		Public ReadOnly Property Sys_IdentityColumn() As DataColumn
+			Get
+				Return dcSys_Identity
+			End Get
+		End Property
+
+		Public ReadOnly Property Sys_NumDicColumn() As DataColumn
+			Get
+				Return dcSys_NumDic
+			End Get
+		End Property
+
+		''' <summary>
+		''' Rows.Count includes rows marked Deleted until AcceptChanges. Reading a typed property on
+		''' such a row through Item throws.
+		''' </summary>
+		Public ReadOnly Property Count() As Integer
+			Get
+				Return MyBase.Rows.Count
+			End Get
+		End Property
+
+		Public Default ReadOnly Property Item(ByVal index As Integer) As _750_327Row
+			Get
+				Return CType(MyBase.Rows(index), _750_327Row)
+			End Get
+		End Property
+
+
+#End Region
+
+		''' <summary>
+		''' Rebinds the column fields to the clone's own columns. Otherwise the clone's rows would
+		''' index with columns of the source table, which DataRow rejects.
+		''' </summary>
+		Public Overrides Function Clone() As DataTable
+			Dim cln As _750_327DataTable = CType(MyBase.Clone, _750_327DataTable)
+			' ### CORREZIONE 16/03/2005, all'auto-clone mancava il ricollegamento tra ds e tabelle
+			cln.InitVars()
+			' ###
+			Return cln
+		End Function 'Clone
+
+		''' <summary>
+		''' The row is detached and belongs to this table's schema. It is not counted or found until
+		''' Add_750_327Row.
+		''' </summary>
+		Public Function New_750_327Row() As _750_327Row
+			Return CType(MyBase.NewRow, _750_327Row)
+		End Function 'New_750_327Row
+
+		Public Sub Remove_750_327Row(ByVal row As _750_327Row)
+			MyBase.Rows.Remove(row)
+		End Sub 'Remove_750_327Row
+
+		''' <summary>
+		''' Fails on a duplicate key, on a null Sys_NumDic, or on a row already in a table.
+		''' </summary>
+		Public Sub Add_750_327Row(ByVal row As _750_327Row)
+			MyBase.Rows.Add(row)
+		End Sub 'Add_750_327Row
+
+#Region " IEnumerable "
+
+		''' <summary>
+		''' Enumerates every row in Rows, including deleted ones, in the same way as Count and Item.
+		''' </summary>
+		Public Function GetEnumerator() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
+			Return MyBase.Rows.GetEnumerator
+		End Function
+
+#End Region
+
+		''' <summary>
+		''' Every row the table creates is a _750_327Row, which the casts in Item and New_750_327Row
+		''' rely on.
+		''' </summary>
+		Protected Overrides Function NewRowFromBuilder(ByVal builder As DataRowBuilder) As DataRow
+			Return New _750_327Row(builder)
+		End Function 'NewRowFromBuilder
+
+		Protected Overrides Function GetRowType() As System.Type
+			Return GetType(_750_327Row)
+		End Function 'GetRowType
+
+#Region "Ricerca per chiave primaria"
+		''' <summary>
+		''' Argument order must match the constraint: ChiavePadreDic, ChiavePadreCustom,
+		''' ChiaveCustom, Sys_NumArc, Sys_Identity. Returns Nothing when no row matches.
+		''' </summary>
+		Public Function FindByKey(ByVal ChiavePadreDic As String, ByVal ChiavePadreCustom As String, ByVal ChiaveCustom As String, ByVal Sys_NumArc As String, ByVal Sys_Identity As Integer) As _750_327Row
+			Return CType(Me.Rows.Find(New Object() {ChiavePadreDic, ChiavePadreCustom, ChiaveCustom, Sys_NumArc, Sys_Identity}), _750_327Row)
+		End Function 'FindByKey
+#End Region
+	End Class 'thisDataTable
+
+	''' <summary>
+	''' Typed row. Each Long field has a plain property, which passes False to GetFieldlong, and a
+	''' read-only overload that passes bolNegative through.
+	''' </summary>
+	<System.Diagnostics.DebuggerStepThrough()> _
+	Public Class _750_327Row
+		Inherits DataRowBase
+
+#Region " Private Member "
+		Private dt750_327 As _750_327DataTable
+#End Region
+
+#Region " Costructor "
+		''' <summary>
+		''' Caches the owning table when the row is built, so all properties read through that
+		''' table's column fields. Those fields must already have been bound by InitClass or
+		''' InitVars.
+		''' </summary>
+		Friend Sub New(ByVal rb As DataRowBuilder)
+			MyBase.New(rb)
+			dt750_327 = CType(MyBase.Table, _750_327DataTable)
+		End Sub 'New
+#End Region
+
+#Region " Properties "
+		Public Property FLAG() As String
+			Get
+				Return GetFieldString(MyBase.Item(dt750_327.FLAGColumn), dt750_327.FLAGColumn.ColumnName)
+			End Get
+			Set(ByVal Value As String)
+				SetField(MyBase.Item(dt750_327.FLAGColumn), Value, dt750_327.FLAGColumn.ColumnName)
+			End Set
+		End Property
+
+		Public Property DatVar() As String
+			Get
+				Return GetFieldString(MyBase.Item(dt750_327.DatVarColumn), dt750_327.DatVarColumn.ColumnName)
+			End Get
+			Set(ByVal Value As String)
+				SetField(MyBase.Item(dt750_327.DatVarColumn), Value, dt750_327.DatVarColumn.ColumnName)
+			End Set
+		End Property
+
+		Public Property OraVar() As String
+			Get
+				Return GetFieldString(MyBase.Item(dt750_327.OraVarColumn), dt750_327.OraVarColumn.ColumnName)
+			End Get
+			Set(ByVal Value As String)
+				SetField(MyBase.Item(dt750_327.OraVarColumn), Value, dt750_327.OraVarColumn.ColumnName)
+			End Set
+		End Property
+
+		Public Property FlagEdit() As String
+			Get
+				Return GetFieldString(MyBase.Item(dt750_327.FlagEditColumn), dt750_327.FlagEditColumn.ColumnName)
+			End Get
+			Set(ByVal Value As String)
+				SetField(MyBase.Item(dt750_327.FlagEditColumn), Value, dt750_327.FlagEditColumn.ColumnName)
+			End Set
+		End Property
+
+		Public Property ChiavePadreDic() As String
+			Get
+				Return GetFieldString(MyBase.Item(dt750_327.ChiavePadreDicColumn), dt750_327.ChiavePadreDicColumn.ColumnName)
+			End Get
+			Set(ByVal Value As String)
+				SetField(MyBase.Item(dt750_327.ChiavePadreDicColumn), Value, dt750_327.ChiavePadreDicColumn.ColumnName)
+			End Set
+		End Property
+
+		Public Property ChiavePadreCustom() As String
+			Get
+				Return GetFieldString(MyBase.Item(dt750_327.ChiavePadreCustomColumn), dt750_327.ChiavePadreCustomColumn.ColumnName)
+			End Get
+			Set(ByVal Value As String)
+				SetField(MyBase.Item(dt750_327.ChiavePadreCustomColumn), Value, dt750_327.ChiavePadreCustomColumn.ColumnName)
+			End Set
+		End Property
+
+		Public Property ChiaveCustom() As String
+			Get
+				Return GetFieldString(MyBase.Item(dt750_327.ChiaveCustomColumn), dt750_327.ChiaveCustomColumn.ColumnName)
+			End Get
+			Set(ByVal Value As String)
+				SetField(MyBase.Item(dt750_327.ChiaveCustomColumn), Value, dt750_327.ChiaveCustomColumn.ColumnName)
+			End Set
+		End Property
+
+		Public Property Utili() As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.UtiliColumn), dt750_327.UtiliColumn.ColumnName, False)
+			End Get
+			Set(ByVal Value As Long)
+				SetField(MyBase.Item(dt750_327.UtiliColumn), Value, dt750_327.UtiliColumn.ColumnName)
+			End Set
+		End Property
+
+		Public ReadOnly Property Utili(ByVal bolNegative As Boolean) As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.UtiliColumn), dt750_327.UtiliColumn.ColumnName, bolNegative)
+			End Get
+		End Property
+
+		Public Property UtiliCorr() As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.UtiliCorrColumn), dt750_327.UtiliCorrColumn.ColumnName, False)
+			End Get
+			Set(ByVal Value As Long)
+				SetField(MyBase.Item(dt750_327.UtiliCorrColumn), Value, dt750_327.UtiliCorrColumn.ColumnName)
+			End Set
+		End Property
+
+		Public ReadOnly Property UtiliCorr(ByVal bolNegative As Boolean) As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.UtiliCorrColumn), dt750_327.UtiliCorrColumn.ColumnName, bolNegative)
+			End Get
+		End Property
+
+		Public Property AttribuzioneEsPrec() As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.AttribuzioneEsPrecColumn), dt750_327.AttribuzioneEsPrecColumn.ColumnName, False)
+			End Get
+			Set(ByVal Value As Long)
+				SetField(MyBase.Item(dt750_327.AttribuzioneEsPrecColumn), Value, dt750_327.AttribuzioneEsPrecColumn.ColumnName)
+			End Set
+		End Property
+
+		Public ReadOnly Property AttribuzioneEsPrec(ByVal bolNegative As Boolean) As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.AttribuzioneEsPrecColumn), dt750_327.AttribuzioneEsPrecColumn.ColumnName, bolNegative)
+			End Get
+		End Property
+
+		Public Property Attribuzione() As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.AttribuzioneColumn), dt750_327.AttribuzioneColumn.ColumnName, False)
+			End Get
+			Set(ByVal Value As Long)
+				SetField(MyBase.Item(dt750_327.AttribuzioneColumn), Value, dt750_327.AttribuzioneColumn.ColumnName)
+			End Set
+		End Property
+
+		Public ReadOnly Property Attribuzione(ByVal bolNegative As Boolean) As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.AttribuzioneColumn), dt750_327.AttribuzioneColumn.ColumnName, bolNegative)
+			End Get
+		End Property
+
+		Public Property AcqSoc() As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.AcqSocColumn), dt750_327.AcqSocColumn.ColumnName, False)
+			End Get
+			Set(ByVal Value As Long)
+				SetField(MyBase.Item(dt750_327.AcqSocColumn), Value, dt750_327.AcqSocColumn.ColumnName)
+			End Set
+		End Property
+
+		Public ReadOnly Property AcqSoc(ByVal bolNegative As Boolean) As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.AcqSocColumn), dt750_327.AcqSocColumn.ColumnName, bolNegative)
+			End Get
+		End Property
+
+		Public Property AcqAzi() As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.AcqAziColumn), dt750_327.AcqAziColumn.ColumnName, False)
+			End Get
+			Set(ByVal Value As Long)
+				SetField(MyBase.Item(dt750_327.AcqAziColumn), Value, dt750_327.AcqAziColumn.ColumnName)
+			End Set
+		End Property
+
+		Public ReadOnly Property AcqAzi(ByVal bolNegative As Boolean) As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.AcqAziColumn), dt750_327.AcqAziColumn.ColumnName, bolNegative)
+			End Get
+		End Property
+
+		Public Property RidAntiElu() As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.RidAntiEluColumn), dt750_327.RidAntiEluColumn.ColumnName, False)
+			End Get
+			Set(ByVal Value As Long)
+				SetField(MyBase.Item(dt750_327.RidAntiEluColumn), Value, dt750_327.RidAntiEluColumn.ColumnName)
+			End Set
+		End Property
+
+		Public ReadOnly Property RidAntiElu(ByVal bolNegative As Boolean) As Long
+			Get
+				Return GetFieldlong(MyBase.Item(dt750_327.RidAntiEluColumn), dt750_327.RidAntiEluColumn.ColumnName, bolNegative)
+			End Get
+		End Property
+
+		Public Property ForzaQuadro() As String
+			Get
+				Return GetFieldString(MyBase.Item(dt750_327.ForzaQuadroColumn), dt750_327.ForzaQuadroColumn.ColumnName)
+			End Get
+			Set(ByVal Value As String)
+				SetField(MyBase.Item(dt750_327.ForzaQuadroColumn), Value, dt750_327.ForzaQuadroColumn.ColumnName)
+			End Set
+		End Property
+
+		Public Property Sys_NumArc() As String
+			Get
+				Return GetFieldString(MyBase.Item(dt750_327.Sys_NumArcColumn), dt750_327.Sys_NumArcColumn.ColumnName)
+			End Get
+			Set(ByVal Value As String)
+				SetField(MyBase.Item(dt750_327.Sys_NumArcColumn), Value, dt750_327.Sys_NumArcColumn.ColumnName)
+			End Set
+		End Property
+
+		Public Property Sys_Identity() As Integer
+			Get
+				Return GetFieldInt(MyBase.Item(dt750_327.Sys_IdentityColumn), dt750_327.Sys_IdentityColumn.ColumnName)
+			End Get
+			Set(ByVal Value As Integer)
+				SetField(MyBase.Item(dt750_327.Sys_IdentityColumn), Value, dt750_327.Sys_IdentityColumn.ColumnName)
+			End Set
+		End Property
+
+		Public Property Sys_NumDic() As Integer
+			Get
+				Return GetFieldInt(MyBase.Item(dt750_327.Sys_NumDicColumn), dt750_327.Sys_NumDicColumn.ColumnName)
+			End Get
+			Set(ByVal Value As Integer)
+				SetField(MyBase.Item(dt750_327.Sys_NumDicColumn), Value, dt750_327.Sys_NumDicColumn.ColumnName)
+			End Set
+		End Property
+#End Region
+	End Class 'thisDataRow
+
+End Class 'thisDataSet

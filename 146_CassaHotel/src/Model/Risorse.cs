@@ -1,0 +1,23 @@
+using Libreria;
+
+namespace CassaHotel.Model
+{
+    /// <summary>
+    /// Plain record without change notification; bound views will not refresh when bridator properties
+    /// are changed in code.
+    /// </summary>
+    public class Risorse 
+    {
+        public int Id { get; set; }
+        public int IdStrutturaRicettiva { get; set; }
+        public int IdTipologieRisorse { get; set; }
+        public string Codice { get; set; }
+        public string Descrizione { get; set; }
+        public byte? Raggruppamento { get; set; }
+        public short? Ordine { get; set; }
+        public short? QuantitaMassima { get; set; }
+        public bool? swEsterna { get; set; }
+        public byte? GiorniFornitura { get; set; }
+        public bool? swObsoleto { get; set; }
+    }
+}

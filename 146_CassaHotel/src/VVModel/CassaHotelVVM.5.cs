@@ -1,0 +1,16 @@
+using Libreria;
+using static System.Net.Mime.MediaTypeNames;
+using System.Windows.Controls;
+using Font = iTextSharp.text.Font;
+using Image = System.Drawing.Image;
+using LibMail;
+using System.Windows.Media;
+using System.Windows;
+using CassaHotel.Model;
+
+namespace CassaHotel.VVModel
+{
+   public partial class CassaHotelVVM
+    {
+    }
+}

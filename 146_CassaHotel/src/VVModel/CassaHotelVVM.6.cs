@@ -1,0 +1,11 @@
+using Libreria; 
+using CassaHotel.Model;
+using System.Windows;
+
+namespace CassaHotel.VVModel
+{
+   public partial class CassaHotelVVM
+    {
+    }
+
+}

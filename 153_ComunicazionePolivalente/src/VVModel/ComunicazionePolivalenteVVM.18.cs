@@ -1,0 +1,7 @@
+using System.ComponentModel;
+
+namespace ComunicazionePolivalente.VVModel;
+
+public partial class ComunicazionePolivalenteVVM : INotifyPropertyChanged
+{
+}

@@ -1,0 +1,17 @@
+namespace LibreriaWS.welbeza {
+    using System.Xml.Serialization;
+    
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.3752.0")]
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="http://www.opentravel.org/OTA/2003/05")]
+    public enum VehicleCoreTypeDriveType {
+        
+        AWD,
+        
+        [System.Xml.Serialization.XmlEnumAttribute("4WD")]
+        Item4WD,
+        
+        Unspecified,
+    }
+}

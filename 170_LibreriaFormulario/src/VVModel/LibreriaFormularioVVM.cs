@@ -1,0 +1,15 @@
+using Libreria.GestioneTabelle;
+
+namespace LibreriaFormulario.VVModel
+{
+    /// <summary>
+    /// Holds no state or behaviour.
+    /// </summary>
+    class LibreriaFormularioVVM
+    {
+        public LibreriaFormularioVVM()
+        {
+
+        }
+    }
+}

@@ -1,0 +1,341 @@
+using System.Collections.Generic;
+using System.Linq;
+using System.Windows;
+using Libreria;
+using Microsoft.EntityFrameworkCore;
+using Microsoft.EntityFrameworkCore.Metadata.Internal;
+using Libreria.Model;
+using LibreriaContabilita.Model;
+using System.Collections.ObjectModel;
+using Libreria.DataContext;
+using GestioneAnagrafica;
+
+namespace LibreriaContabilita
+{
+    public static partial class MovimentiContabili
+    {
+
+        public static void AggiornaCosti(Primanotaconti ContoCorrente, int? idcentrocosto, int? idappaltocommessa, int? idcantiere)
+        {
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                bool exist = true;
+                movimenticosti entryd = null;
+                var query = DNROC.movimenticosti;
+
+                // A cost row is identified by the entry id together with all three allocation ids;
+                // nulls are part of the key, so a null centre and a set centre give two different
+                // rows.
+                entryd = query.FirstOrDefault(z => z.IdPrimaNotaConti == ContoCorrente.Id && 
+                                                    z.IdCentroCosto == idcentrocosto && z.IdAppaltoCommessa==idappaltocommessa && z.IdCantiere==idcantiere);
+
+
+                if (entryd == null)
+                {
+                    exist = false;
+                    entryd = new movimenticosti();
+                    entryd.IdCentroCosto = idcentrocosto;
+                    entryd.IdAppaltoCommessa = idappaltocommessa;
+                    entryd.IdCantiere = idcantiere;
+                    entryd.IdPrimaNotaConti = ContoCorrente.Id;
+                }
+
+                // The debit amount wins when it is non-zero; otherwise the credit is used, and the
+                // cast throws if that credit is null.
+                if (!FunzioniNumeriche.IsNullOrZero(ContoCorrente.ImportoDare)) entryd.Importo = (decimal)ContoCorrente.ImportoDare; else entryd.Importo = (decimal)ContoCorrente.ImportoAvere;
+
+                // Only a newly built row is added; an existing one is tracked by the context and
+                // saved through the change tracker.
+                if (!exist) DNROC.movimenticosti.Add(entryd);
+                GestioneDB.Salvadati(DNROC);
+
+            } //using
+        }
+
+        public static void AggiornaCosti(Movimenticosti itemdarec)
+        {
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                movimenticosti entryd = null;
+
+
+                if (itemdarec.Id == 0)
+                {
+                    entryd = new movimenticosti();
+                }
+                else
+                {
+                    entryd = DNROC.movimenticosti.FirstOrDefault(z => z.Id == itemdarec.Id);
+                }
+
+                // When Id is non-zero but no row matches, entryd stays null and the copy gets a
+                // null target.
+                itemdarec.CopiaProprieta(entryd);
+
+                if (itemdarec.Id == 0) DNROC.movimenticosti.Add(entryd);
+                var esito = GestioneDB.Salvadati(DNROC);
+                // The generated key is written back only after a successful save, so a failed save
+                // leaves Id at 0 and the next call inserts again.
+                if (esito) itemdarec.Id = entryd.Id;
+
+            } //using
+        }
+
+        public static void CancellaCosti(Movimenticosti CostoCorrente)
+        {
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                movimenticosti entryd = DNROC.movimenticosti.FirstOrDefault(z => z.Id == CostoCorrente.Id);
+                if (entryd != null)
+                {
+                    DNROC.movimenticosti.Remove(entryd);
+                    GestioneDB.Salvadati(DNROC);
+                }
+            }
+
+        }
+
+        public static void CancellaTributo(int id)
+        {
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                // Only the first tribute with origin "C" linked to this id is removed; any further
+                // matches stay.
+                tributi entryd = DNROC.tributi.FirstOrDefault(z => z.IdProvenienza == id && z.Provenienza=="C");
+                if (entryd!=null)
+                {
+                    DNROC.tributi.Remove(entryd);
+                    GestioneDB.Salvadati(DNROC);
+                }
+                
+            }
+
+        }
+
+        private static void AggiornaSaldi(SaldiContabili saldoconto, string AggiornamentoPco, string TipoCausale, decimal? importodare, decimal? importoavere)
+        {
+
+            // Causal types "BC" and "PP" never change the balance, and a null AggiornamentoPco
+            // leaves it untouched as well.
+            if (AggiornamentoPco != null && (TipoCausale != "BC" && TipoCausale != "PP"))
+            {
+
+                int aggiornamento = 0;
+                // Any value other than "+" or "-" leaves aggregation at 0, so the amounts are
+                // multiplied by zero and the balance does not move.
+                switch (AggiornamentoPco)
+                {
+                    case "+":
+                        aggiornamento = 1;
+                        break;
+
+                    case "-":
+                        aggiornamento = -1;
+                        break;
+                }
+
+                // Null amounts count as zero, so a line with only a debit still updates the credit
+                // side by nothing.
+                decimal DarePrNota = 0;
+                decimal AverePrNota = 0;
+                if (importodare.HasValue) DarePrNota = importodare.Value;
+                if (importoavere.HasValue) AverePrNota = importoavere.Value;
+                    
+
+                // For causal type "BA" the net debit minus credit goes into Apertura, so an entry
+                // of 100 debit and 30 credit with "+" adds 70; other causals add debit and credit
+                // separately.
+                if (TipoCausale == "BA")
+                    saldoconto.Apertura +=  (DarePrNota - AverePrNota)*aggiornamento;
+                else
+                {
+                    saldoconto.Dare += DarePrNota * aggiornamento;
+                    saldoconto.Avere += AverePrNota * aggiornamento;
+                }
+
+            }
+
+        }
+        /// <summary>
+        /// Never returns null; callers test Id against 0 to tell whether a certificate exists.
+        /// </summary>
+        public static Certificazioni GetCertificazione(int id, string tipo)
+        {
+            Certificazioni certificazione = new Certificazioni();
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                var Mcert = from Tcert in DNROC.certificazioni
+                                 select new { cert = Tcert };
+
+                // Type "C" searches by certificate id; every other value, null included, searches
+                // by the entry id.
+                switch (tipo)
+                {
+                    //ID
+                    case "C":
+                        Mcert = Mcert.Where(x => x.cert.Id == id);
+                        break;
+                    //ID Primanota
+                    default:
+                        Mcert = Mcert.Where(x => x.cert.IdPrimaNota == id);
+                        break;
+                }
+
+                // Only the first matching certificate is copied; when none is found the returned
+                // object keeps Id 0.
+                foreach (var cert in Mcert)
+                {
+                    cert.cert.CopiaProprieta(certificazione);
+                    certificazione.swTributoUtilizzato = false;
+                    break;
+                }
+
+                // Tributes are looked up only for a certificate that was found, using bridator entry id
+                // as origin.
+                if (certificazione.Id != 0)
+                {
+                    var Mtributi = from Ttributo in DNROC.tributi
+                                   where Ttributo.IdProvenienza == certificazione.IdPrimaNota && Ttributo.Provenienza == "C"
+                                   select new
+                                   {
+                                       Ttributo,
+                                       utilizzo = DNROC.tributiutilizzo.Where(Tutilizzo => Tutilizzo.IdTributi == Ttributo.Id).ToList()
+                                   };
+
+                    var ListaTributi = Mtributi.ToList();
+                    // Only the first tribute is checked: the flag becomes true if it has at least
+                    // one usage row.
+                    foreach (var trib in ListaTributi)
+                    {
+                        foreach (var precu in trib.utilizzo)
+                        {
+                            certificazione.swTributoUtilizzato = true;
+                        }
+                        break;
+                    }
+
+                }
+
+
+
+            } //Using
+
+            return certificazione;
+        }
+
+        public static void AggiornaCertificazione(Certificazioni itemdarec)
+        {
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                certificazioni entryd = null;
+
+
+                if (itemdarec.Id == 0)
+                {
+                    entryd = new certificazioni();
+                }
+                else
+                {
+                    entryd = DNROC.certificazioni.FirstOrDefault(z => z.Id == itemdarec.Id);
+                }
+
+                itemdarec.CopiaProprieta(entryd);
+
+                if (itemdarec.Id == 0) DNROC.certificazioni.Add(entryd);
+                var esito = GestioneDB.Salvadati(DNROC);
+                // As for costs, the new key reaches the caller only when the save succeeds.
+                if (esito) itemdarec.Id = entryd.Id;
+
+            } //using
+
+        }
+
+        public static void CancellaCertificazione(int idcertificazione)
+        {
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                certificazioni entryd = DNROC.certificazioni.FirstOrDefault(z => z.Id == idcertificazione);
+                if (entryd!=null)
+                {
+                    DNROC.certificazioni.Remove(entryd);
+                    GestioneDB.Salvadati(DNROC);
+                }
+                
+            }
+
+        }
+
+
+        public static void AggiornaDettaglioFE(Primanotadettagliofe itemdarec)
+        {
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                primanotadettagliofe entryd = null;
+
+
+                if (itemdarec.Id == 0)
+                {
+                    entryd = new primanotadettagliofe();
+                }
+                else
+                {
+                    entryd = DNROC.primanotadettagliofe.FirstOrDefault(z => z.Id == itemdarec.Id);
+                }
+
+                itemdarec.CopiaProprieta(entryd);
+
+                // Unlike the other save methods, the generated key is not copied back to
+                // itemdarec.
+                if (itemdarec.Id == 0) DNROC.primanotadettagliofe.Add(entryd);
+                GestioneDB.Salvadati(DNROC);
+
+            } //using
+        }
+
+        /// <summary>
+        /// Returns copies detached from the context, so changes to them need AggiornaDettaglioFE to
+        /// be stored.
+        /// </summary>
+        public static ObservableCollection<Primanotadettagliofe> LeggiDettaglioFE(int idprimanota)
+        {
+            ObservableCollection<Primanotadettagliofe> listadettagli = new ObservableCollection<Primanotadettagliofe>();
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                var Mfe = from Tfe in DNROC.primanotadettagliofe
+                          where Tfe.IdPrimaNota == idprimanota
+                          select new
+                          {
+                              fe = Tfe
+                          };
+
+                var Listafe = Mfe.ToList();
+
+                foreach (var r in Listafe)
+                {
+                    Primanotadettagliofe fe = new Primanotadettagliofe();
+                    r.fe.CopiaProprieta(fe);
+                    listadettagli.Add(fe);
+                }
+            }
+
+            return listadettagli;
+        }
+
+        public static void CancellaDettaglioFE(int idprimanota)
+        {
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                // Removes every detail line of the entry in one save; with no lines the save still
+                // runs.
+                var lista = DNROC.primanotadettagliofe.Where(x => x.IdPrimaNota == idprimanota);
+                foreach (var dele in lista)
+                {
+                    DNROC.primanotadettagliofe.Remove(dele);
+                }
+
+
+                GestioneDB.Salvadati(DNROC);
+            }
+        }
+    }
+}

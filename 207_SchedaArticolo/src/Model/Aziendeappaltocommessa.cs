@@ -1,0 +1,18 @@
+using Libreria;
+
+namespace SchedaArticolo.Model
+{
+    /// <summary>
+    /// A contract row for the filter list; Cantiere is the one site ctrCantiere accepts for it.
+    /// </summary>
+    public class Aziendeappaltocommessa
+    {
+        public int Id { get; set; }
+
+        public int IdAziendaAppalto { get; set; }
+
+        public string Descrizione { get; set; }
+
+        public int? Cantiere { get; set; }
+    }
+}

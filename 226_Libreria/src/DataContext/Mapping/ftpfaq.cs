@@ -1,0 +1,16 @@
+using Libreria.Model;
+using Microsoft.EntityFrameworkCore;
+using Microsoft.EntityFrameworkCore.Metadata.Builders;
+
+namespace Libreria.DataContext.Mapping
+{
+    public class ftpfaq : IEntityTypeConfiguration<Model.ftpfaq>
+    {
+        /// <summary>
+        /// No explicit mapping; conventions define the key and columns.
+        /// </summary>
+        public void Configure(EntityTypeBuilder<Model.ftpfaq> modelBuilder)
+        {
+        }
+    }
+}

@@ -1,0 +1,14 @@
+using Microsoft.EntityFrameworkCore;
+using Microsoft.EntityFrameworkCore.Metadata.Builders;
+using Libreria.Model;
+
+namespace Libreria.DataContext.Mapping {
+    public class gruppilicenza : IEntityTypeConfiguration<Libreria.Model.gruppilicenza> {
+        /// <summary>
+        /// Left empty, so the entity uses EF Core conventions only.
+        /// </summary>
+        public void Configure(EntityTypeBuilder<Libreria.Model.gruppilicenza> modelBuilder) {
+            // no mapped relationships defined in this configuration
+        }
+    }
+}

@@ -1,0 +1,30 @@
+using System;
+
+namespace Libreria.Model
+{
+    /// <summary>
+    /// NE section row: one note issued to the counterparty.
+    /// </summary>
+    public class spesometrone
+    {
+        public int Id { get; set; }
+        public int IdSpesometro { get; set; }
+        public int IdClifor { get; set; }
+        public Nullable<System.DateTime> DataDocumento { get; set; }
+        public Nullable<System.DateTime> DataRegistrazione { get; set; }
+        /// <summary>
+        /// Text number, stored as entered.
+        /// </summary>
+        public string NumeroDocumento { get; set; }
+        /// <summary>
+        /// Amount and tax are nullable; null means not filled, not zero.
+        /// </summary>
+        public Nullable<decimal> Importo { get; set; }
+        public Nullable<decimal> Imposta { get; set; }
+        public string Provenienza { get; set; }
+        public Nullable<int> NumeroModulo { get; set; }
+
+        public virtual spesometro spesometro { get; set; }
+        public virtual clifor clifor { get; set; }
+    }
+}

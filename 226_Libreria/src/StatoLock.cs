@@ -1,0 +1,15 @@
+namespace Libreria {
+    using System.ComponentModel.DataAnnotations.Schema;
+
+    /// <summary>
+    /// Values are implicit 0, 1, 2; reordering members changes them.
+    /// </summary>
+    public enum StatoLock : int
+    {
+        UnLocked,
+        Locked,
+        SelfLocked
+
+    }
+
+}

@@ -1,0 +1,33 @@
+using Libreria;
+
+namespace RapportiLavoro.Model
+{
+    /// <summary>
+    /// Union lookup entry: an id and a description, with change notification and no validation.
+    /// </summary>
+    public class Sindacato : ZENRELORModel
+    {
+
+        private int id;
+        private string descrizione;
+
+        public int Id
+        {
+            get { return id; }
+            set
+            {
+                id = value;
+                OnPropertyChanged("Id");
+            }
+        }
+        public string Descrizione
+        {
+            get { return descrizione; }
+            set
+            {
+                descrizione = value;
+                OnPropertyChanged("Descrizione");
+            }
+        }
+    }
+}

@@ -1,0 +1,8 @@
+using Libreria;
+
+namespace RapportiLavoro.VVModel
+{
+    public partial class RapportiLavoroVVM : ZENRELORModel
+	{
+    }
+}

@@ -1,0 +1,9 @@
+using System.ComponentModel;
+
+namespace AnagraficaCespiti.VVModel
+{
+    public partial class AnagraficaCespitiVVM : INotifyPropertyChanged
+    {
+    }
+
+}

@@ -1,0 +1,11 @@
+namespace Aziende.Model
+    {
+    /// <summary>
+    /// Plain code and description pair with no change notification.
+    /// </summary>
+    public class Codiciiva
+        {
+        public string Codice { get; set; }
+        public string Descrizione { get; set; }
+        }
+    }

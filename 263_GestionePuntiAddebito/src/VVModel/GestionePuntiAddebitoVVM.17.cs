@@ -1,0 +1,8 @@
+using Libreria;
+
+namespace GestionePuntiAddebito.VVModel
+{
+    public partial class GestionePuntiAddebitoVVM : ZENRELORModel
+    {
+    }
+}

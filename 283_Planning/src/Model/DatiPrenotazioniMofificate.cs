@@ -1,0 +1,7 @@
+namespace Planning.Model
+{
+    public class DatiPrenotazioniMofificate
+    {
+        public int IdPrenotazione { get; set; }
+    }
+}

@@ -1,0 +1,54 @@
+using Controlli;
+using Intrastat.VVModel;
+using System.Windows;
+using System.Windows.Controls;
+
+namespace Intrastat
+{
+    public partial class UCIntrastatGestione : UserControl
+    {
+        private IntrastatVVM model = null;
+
+        public UCIntrastatGestione()
+        {
+        }
+
+        public UCIntrastatGestione(IntrastatVVM model)
+        {
+            this.InitializeComponent();
+
+            this.model = model;
+            this.DataContext = model;
+
+            // Gives the model this control as UCIG; a later screen built on the same model
+            // replaces it.
+            model.UCIG = this;
+        }
+
+        private void btnEsci_Click(object sender, RoutedEventArgs e)
+        {
+            this.model.EsciPageGestione();
+        }
+
+        private void UserControl_Loaded(object sender, RoutedEventArgs e)
+        {
+            // When the screen is opened from outside, the period is fixed. A disabled txtPeriodo
+            // cannot take keyboard focus, so the Focus call below has no effect.
+            if (model.swRichiamoEsterno)
+                this.txtPeriodo.IsEnabled = false;
+
+            this.txtPeriodo.Focus();
+        }
+
+        private void txtModello_SelectionChanged(object sender, SelectionChangedEventArgs e)
+        {
+            // Runs on every change of the model selection, including changes made from code.
+            this.model.VisualizzaModello();
+        }
+
+        private void txtOperazione_SelectionChanged(object sender, SelectionChangedEventArgs e)
+        {
+            this.model.VisualizzaUC();
+        }
+    }
+}

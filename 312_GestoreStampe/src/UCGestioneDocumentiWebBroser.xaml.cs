@@ -1,0 +1,32 @@
+using Controlli;
+using Controlli.Class;
+using Controlli.Dati;
+using Controlli.Eventi;
+using Controlli.Servizi;
+using GestoreStampe.VVModel;
+using System.Windows;
+using System.Windows.Controls;
+using Controlli.ClassiDati;
+using Controlli.ClassiDati.GestioneDizionario;
+using Controlli.ClassiDati.GestioneStampe;
+
+namespace GestoreStampe
+{
+    /// <summary>
+    /// Logica di interazione per UCGestioneDocumentiWebBroser.xaml
+    /// </summary>
+    public partial class UCGestioneDocumentiWebBroser : UserControl
+    {
+        #region Constructors
+
+        public UCGestioneDocumentiWebBroser()
+        {
+            // This must run first because it creates wbNote from the XAML.
+            this.InitializeComponent();
+            // Bindings resolve against this control, not a DataContext inherited from the parent.
+            this.DataContext = this;
+        }
+
+        #endregion
+    }
+}

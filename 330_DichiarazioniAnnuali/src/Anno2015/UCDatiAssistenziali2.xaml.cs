@@ -1,0 +1,17 @@
+namespace DichiarazioniAnnuali.Anno2015
+{
+    /// <summary>
+    /// Logica di interazione per UCDatiAssistenziali2.xaml
+    /// </summary>
+    public partial class UCDatiAssistenziali2 : System.Windows.Controls.UserControl
+    {
+        /// <summary>
+        /// Costruttore
+        /// </summary>
+        public UCDatiAssistenziali2()
+        {
+            // Builds the section's visual tree from bridator XAML, and nothing else is set up here.
+            this.InitializeComponent();
+        }
+    }
+}

@@ -1,0 +1,19 @@
+namespace DichiarazioniAnnuali.Anno2015
+{
+    /// <summary>
+    /// Logica di interazione per UCDatiFiscali1.xaml
+    /// </summary>
+    public partial class UCDatiFiscali1 : System.Windows.Controls.UserControl
+    {
+
+        /// <summary>
+        /// Costruttore
+        /// </summary>
+        public UCDatiFiscali1()
+        {
+            // Builds the section's visual tree from bridator XAML, and nothing else is set up here.
+            this.InitializeComponent();
+        }
+
+    }
+}

@@ -1,0 +1,24 @@
+using System.Windows;
+using System.Windows.Controls;
+
+
+using Controllo;
+
+using CommonClass.Anagrafica;
+using DichiarazioniAnnuali;
+using CommonClass.Telematico;
+
+namespace DichiarazioniAnnuali.Anno2017
+{
+	/// <summary>
+	/// Logica di interazione per UCDatiFiscali7.xaml
+	/// </summary>
+	public partial class UCDatiFiscali7 : UserControl
+	{
+		public UCDatiFiscali7()
+		{
+			// Loads the section markup. Bridator named elements stay null until this call.
+			InitializeComponent();
+		}
+	}
+}

@@ -1,0 +1,21 @@
+using System.Windows;
+using DichiarazioniAnnuali.VVModel;
+using System.Windows.Controls;
+
+namespace DichiarazioniAnnuali.Anno2018
+{
+    /// <summary>
+    /// Interaction logic for UCDatiPrevidenziali0.xaml
+    /// </summary>
+    public partial class UCDatiPrevidenziali0 : UserControl
+    {
+        /// <summary>
+        /// Has no data or handlers of bridator own. Layout and bindings live in the XAML, and the data
+        /// context is inherited from the host.
+        /// </summary>
+        public UCDatiPrevidenziali0()
+        {
+            InitializeComponent();
+        }
+    }
+}

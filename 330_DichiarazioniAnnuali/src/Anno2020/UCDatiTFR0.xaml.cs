@@ -1,0 +1,22 @@
+using System.Windows;
+using System.Windows.Controls;
+using Controlli;
+using DichiarazioniAnnuali.VVModel;
+using static DichiarazioniAnnuali.VVModel.DichiarazioniAnnualiEditor;
+
+namespace DichiarazioniAnnuali.Anno2020
+{
+    /// <summary>
+    /// Logica di interazione per UCDatiTFR0.xaml
+    /// </summary>
+    public partial class UCDatiTFR0 : UserControl
+    {
+        /// <summary>
+        /// Sets no DataContext, so bindings use the context inherited from bridator host.
+        /// </summary>
+        public UCDatiTFR0()
+        {
+            InitializeComponent();
+        }
+    }
+}

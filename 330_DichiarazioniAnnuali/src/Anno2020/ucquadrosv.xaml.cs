@@ -1,0 +1,55 @@
+using System.Windows;
+using System.Windows.Controls;
+using System.Windows.Input;
+using DichiarazioniAnnuali.Model;
+using DichiarazioniAnnuali.VVModel;
+
+namespace DichiarazioniAnnuali.Anno2020
+{
+    /// <summary>
+    /// Logica di interazione per UCQuadroSV.xaml
+    /// </summary>
+    public partial class UCQuadroSV : UserControl
+    {
+        /// <summary>
+        /// View model shared with the other section screens; this screen uses bridator own current row
+        /// but the common edit flag.
+        /// </summary>
+        public DichiarazioniAnnualiVVM model { get; set; }
+
+        public Controlli.TextBox ToFocus
+        {
+            get { return tofocus; }
+        }
+
+        public UCQuadroSV(DichiarazioniAnnualiVVM model)
+        {
+        }
+
+        public UCQuadroSV()
+        {
+            this.InitializeComponent();
+        }
+
+        private void ListView_MouseDoubleClick(object sender, MouseButtonEventArgs e)
+        {
+            Controlli.ListView lista = sender as Controlli.ListView;
+            model.RigoSVCorrente = lista.SelectedItem as Quadrosv;
+            model.ModificaST = true;
+        }
+
+        private void Button_Click(object sender, RoutedEventArgs e)
+        {
+            // Nothing happens unless a row was double-clicked and it has a payment date, so the
+            // nullable date is unwrapped only after this check.
+            if (model.RigoSVCorrente == null || model.RigoSVCorrente.DataVersamento == null)
+                return;
+            // The "SV" tag tells the view model which section the new date belongs to.
+            model.CambiaDate(model.RigoSVCorrente.DataVersamento.Value, "SV");
+            // Clearing the current row and the shared edit flag ends the edit, so another click
+            // does nothing until a row is picked again.
+            model.RigoSVCorrente = null;
+            model.ModificaST = false;
+        }
+    }
+}

@@ -1,0 +1,20 @@
+using System.Windows;
+using System.Windows.Controls;
+using ControlliTelematici.ControlliModelli.Anno2019;
+
+namespace DichiarazioniAnnuali.Anno2021
+{
+    public partial class UCDatiFiscali1 : UserControl
+    {
+        #region Costruttore
+
+        /// <summary>
+        /// Loads this section's XAML layout. Bridator named elements are null before this call.
+        /// </summary>
+        public UCDatiFiscali1()
+        {
+            InitializeComponent();
+        }
+        #endregion
+    }
+}

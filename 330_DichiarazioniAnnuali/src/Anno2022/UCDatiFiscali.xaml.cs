@@ -1,0 +1,42 @@
+using System.Windows;
+using System.Windows.Controls;
+
+namespace DichiarazioniAnnuali.Anno2022
+{
+    /// <summary>
+    /// Logica di interazione per UCDatiFiscali.xaml
+    /// </summary>
+    public partial class UCDatiFiscali : UserControl
+    {
+        #region Tecnico
+        /// <summary>
+        /// Each ParteBn wraps the parteb ScrollViewer of tab n in the XAML, from 0 to 14 in tab
+        /// order, so hosts can fill each tab. The setters swap only the field and leave the element
+        /// shown in the tab unchanged.
+        /// </summary>
+        public  ScrollViewer ParteB0 { get => parteb0; set => parteb0 = value; }
+        public ScrollViewer ParteB1 { get => parteb1; set => parteb1 = value; }
+        public ScrollViewer ParteB2 { get => parteb2; set => parteb2 = value; }
+        public ScrollViewer ParteB3 { get => parteb3; set => parteb3 = value; }
+        public ScrollViewer ParteB4 { get => parteb4; set => parteb4 = value; }
+        public ScrollViewer ParteB5 { get => parteb5; set => parteb5 = value; }
+        public ScrollViewer ParteB6 { get => parteb6; set => parteb6 = value; }
+        public ScrollViewer ParteB7 { get => parteb7; set => parteb7 = value; }
+        public ScrollViewer ParteB8 { get => parteb8; set => parteb8 = value; }
+        public ScrollViewer ParteB9 { get => parteb9; set => parteb9 = value; }
+        public ScrollViewer ParteB10 { get => parteb10; set => parteb10 = value; }
+        public ScrollViewer ParteB11 { get => parteb11; set => parteb11 = value; }
+        public ScrollViewer ParteB12 { get => parteb12; set => parteb12 = value; }
+        public ScrollViewer ParteB13 { get => parteb13; set => parteb13 = value; }
+        public ScrollViewer ParteB14 { get => parteb14; set => parteb14 = value; }
+
+        /// <summary>
+        /// All fifteen fields stay null until InitializeComponent loads the XAML.
+        /// </summary>
+        public UCDatiFiscali()
+        {
+            InitializeComponent();
+        }
+        #endregion
+    }
+}

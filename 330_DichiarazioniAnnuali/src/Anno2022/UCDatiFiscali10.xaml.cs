@@ -1,0 +1,19 @@
+using System.Windows;
+using System.Windows.Controls;
+
+namespace DichiarazioniAnnuali.Anno2022
+{
+    /// <summary>
+    /// Logica di interazione per UCDatiFiscali10.xaml
+    /// </summary>
+    public partial class UCDatiFiscali10 : UserControl
+    {
+        /// <summary>
+        /// Loads the XAML layout, an empty Grid. The control keeps no other state.
+        /// </summary>
+        public UCDatiFiscali10()
+        {
+            InitializeComponent();
+        }
+    }
+}

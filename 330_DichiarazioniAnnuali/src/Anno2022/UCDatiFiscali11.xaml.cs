@@ -1,0 +1,19 @@
+using System.Windows;
+using System.Windows.Controls;
+
+namespace DichiarazioniAnnuali.Anno2022
+{
+    /// <summary>
+    /// Logica di interazione per UCDatiFiscali11.xaml
+    /// </summary>
+    public partial class UCDatiFiscali11 : UserControl
+    {
+        /// <summary>
+        /// Loads the XAML layout, an empty Grid. The control keeps no other state.
+        /// </summary>
+        public UCDatiFiscali11()
+        {
+            InitializeComponent();
+        }
+    }
+}

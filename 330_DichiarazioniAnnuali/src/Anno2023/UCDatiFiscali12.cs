@@ -1,0 +1,21 @@
+using DichiarazioniAnnuali.Model;
+using DichiarazioniAnnuali.VVModel;
+using System.Windows;
+using System.Windows.Controls;
+
+namespace DichiarazioniAnnuali.Anno2023
+{
+    /// <summary>
+    /// Interaction logic for UCDatiFiscali12.xaml
+    /// </summary>
+    public partial class UCDatiFiscali12 : UserControl
+    {
+        /// <summary>
+        /// Only loads the XAML layout. This class sets no model or data context.
+        /// </summary>
+        public UCDatiFiscali12() 
+        {
+            InitializeComponent();         
+        }
+    }
+}

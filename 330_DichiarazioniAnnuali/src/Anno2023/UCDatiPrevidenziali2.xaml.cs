@@ -1,0 +1,21 @@
+using DichiarazioniAnnuali.VVModel;
+using System.Windows;
+using System.Windows.Controls;
+
+namespace DichiarazioniAnnuali.Anno2023
+{
+    /// <summary>
+    /// Logica di interazione per UCDatiPrevidenziali2.xaml
+    /// </summary>
+    public partial class UCDatiPrevidenziali2 : UserControl
+    {
+        /// <summary>
+        /// Only loads the layout from the XAML; the data comes from the DataContext inherited from
+        /// the parent.
+        /// </summary>
+        public UCDatiPrevidenziali2()
+        {
+            InitializeComponent();
+        }
+    }
+}

@@ -1,0 +1,19 @@
+using System.Windows.Controls;
+
+namespace DichiarazioniAnnuali.Anno2024
+{
+
+    // nuova UC dinamica casistica 23 dichiarazione redditi 2023 ex SP 13
+    public partial class UCDatiPrevidenziali0 : UserControl
+    {
+
+        /// <summary>
+        /// InitializeComponent loads the XAML layout. Data arrives only through bindings from the
+        /// DataContext.
+        /// </summary>
+        public UCDatiPrevidenziali0()
+        {
+            InitializeComponent();
+        }
+    }
+}

@@ -1,0 +1,23 @@
+using System.Windows;
+using System.Windows.Controls;
+
+using Microsoft.Win32;
+
+
+
+namespace DichiarazioniAnnuali.Anno2025
+{
+    /// <summary>
+    /// Logica di interazione per UCDatiFiscali2.xaml
+    /// </summary>
+    public partial class UCDatiFiscali2 : UserControl
+    {
+        /// <summary>
+        /// Loads an empty XAML, so the section has no content until other code adds some.
+        /// </summary>
+        public UCDatiFiscali2()
+        {
+            InitializeComponent();
+        }
+    }
+}
