@@ -1,3 +1,6 @@
+Option Explicit On
+Option Strict Off
+
 Partial Public Class ds750_015
     Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
 
@@ -362,4 +365,692 @@ Partial Public Class ds750_015
 
     End Class
 
+End Class
+
+Partial Public Class ds750_015
+    Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    
+    Partial Public Class _750_015Row
+        Inherits Bridator.Framework.Base.Serv_DefBase.DataRowBase
+        
+        Public Property Annota6() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_015.Annota6Column), Me.dt750_015.Annota6Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.Annota6Column), value, Me.dt750_015.Annota6Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_GGPeriodo_18() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_015.C_GGPeriodo_18Column), Me.dt750_015.C_GGPeriodo_18Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_GGPeriodo_18Column), value, Me.dt750_015.C_GGPeriodo_18Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_GGAnnoSol_18() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_015.C_GGAnnoSol_18Column), Me.dt750_015.C_GGAnnoSol_18Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_GGAnnoSol_18Column), value, Me.dt750_015.C_GGAnnoSol_18Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_GGPeriodo_19() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_015.C_GGPeriodo_19Column), Me.dt750_015.C_GGPeriodo_19Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_GGPeriodo_19Column), value, Me.dt750_015.C_GGPeriodo_19Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_GGAnnoSol_19() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_015.C_GGAnnoSol_19Column), Me.dt750_015.C_GGAnnoSol_19Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_GGAnnoSol_19Column), value, Me.dt750_015.C_GGAnnoSol_19Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_GGPeriodo_20() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_015.C_GGPeriodo_20Column), Me.dt750_015.C_GGPeriodo_20Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_GGPeriodo_20Column), value, Me.dt750_015.C_GGPeriodo_20Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_GGAnnoSol_20() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_015.C_GGAnnoSol_20Column), Me.dt750_015.C_GGAnnoSol_20Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_GGAnnoSol_20Column), value, Me.dt750_015.C_GGAnnoSol_20Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_GGPeriodo_21() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_015.C_GGPeriodo_21Column), Me.dt750_015.C_GGPeriodo_21Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_GGPeriodo_21Column), value, Me.dt750_015.C_GGPeriodo_21Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_GGAnnoSol_21() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_015.C_GGAnnoSol_21Column), Me.dt750_015.C_GGAnnoSol_21Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_GGAnnoSol_21Column), value, Me.dt750_015.C_GGAnnoSol_21Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_GGPeriodo_22() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_015.C_GGPeriodo_22Column), Me.dt750_015.C_GGPeriodo_22Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_GGPeriodo_22Column), value, Me.dt750_015.C_GGPeriodo_22Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_GGAnnoSol_22() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_015.C_GGAnnoSol_22Column), Me.dt750_015.C_GGAnnoSol_22Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_GGAnnoSol_22Column), value, Me.dt750_015.C_GGAnnoSol_22Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_GGPeriodo_23() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_015.C_GGPeriodo_23Column), Me.dt750_015.C_GGPeriodo_23Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_GGPeriodo_23Column), value, Me.dt750_015.C_GGPeriodo_23Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_GGAnnoSol_23() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_015.C_GGAnnoSol_23Column), Me.dt750_015.C_GGAnnoSol_23Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_GGAnnoSol_23Column), value, Me.dt750_015.C_GGAnnoSol_23Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_Cos5_18() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Cos5_18Column), Me.dt750_015.C_Cos5_18Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Cos5_18Column), value, Me.dt750_015.C_Cos5_18Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Cos5_18(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Cos5_18Column), Me.dt750_015.C_Cos5_18Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Spe5_18() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Spe5_18Column), Me.dt750_015.C_Spe5_18Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Spe5_18Column), value, Me.dt750_015.C_Spe5_18Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Spe5_18(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Spe5_18Column), Me.dt750_015.C_Spe5_18Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Ded5_18() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Ded5_18Column), Me.dt750_015.C_Ded5_18Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Ded5_18Column), value, Me.dt750_015.C_Ded5_18Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Ded5_18(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Ded5_18Column), Me.dt750_015.C_Ded5_18Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Res5_18() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Res5_18Column), Me.dt750_015.C_Res5_18Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Res5_18Column), value, Me.dt750_015.C_Res5_18Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Res5_18(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Res5_18Column), Me.dt750_015.C_Res5_18Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Cos5_19() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Cos5_19Column), Me.dt750_015.C_Cos5_19Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Cos5_19Column), value, Me.dt750_015.C_Cos5_19Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Cos5_19(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Cos5_19Column), Me.dt750_015.C_Cos5_19Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Spe5_19() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Spe5_19Column), Me.dt750_015.C_Spe5_19Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Spe5_19Column), value, Me.dt750_015.C_Spe5_19Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Spe5_19(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Spe5_19Column), Me.dt750_015.C_Spe5_19Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Ded5_19() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Ded5_19Column), Me.dt750_015.C_Ded5_19Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Ded5_19Column), value, Me.dt750_015.C_Ded5_19Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Ded5_19(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Ded5_19Column), Me.dt750_015.C_Ded5_19Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Res5_19() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Res5_19Column), Me.dt750_015.C_Res5_19Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Res5_19Column), value, Me.dt750_015.C_Res5_19Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Res5_19(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Res5_19Column), Me.dt750_015.C_Res5_19Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Cos5_20() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Cos5_20Column), Me.dt750_015.C_Cos5_20Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Cos5_20Column), value, Me.dt750_015.C_Cos5_20Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Cos5_20(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Cos5_20Column), Me.dt750_015.C_Cos5_20Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Spe5_20() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Spe5_20Column), Me.dt750_015.C_Spe5_20Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Spe5_20Column), value, Me.dt750_015.C_Spe5_20Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Spe5_20(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Spe5_20Column), Me.dt750_015.C_Spe5_20Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Ded5_20() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Ded5_20Column), Me.dt750_015.C_Ded5_20Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Ded5_20Column), value, Me.dt750_015.C_Ded5_20Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Ded5_20(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Ded5_20Column), Me.dt750_015.C_Ded5_20Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Res5_20() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Res5_20Column), Me.dt750_015.C_Res5_20Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Res5_20Column), value, Me.dt750_015.C_Res5_20Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Res5_20(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Res5_20Column), Me.dt750_015.C_Res5_20Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Cos5_21() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Cos5_21Column), Me.dt750_015.C_Cos5_21Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Cos5_21Column), value, Me.dt750_015.C_Cos5_21Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Cos5_21(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Cos5_21Column), Me.dt750_015.C_Cos5_21Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Spe5_21() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Spe5_21Column), Me.dt750_015.C_Spe5_21Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Spe5_21Column), value, Me.dt750_015.C_Spe5_21Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property C_Spe5_21(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Spe5_21Column), Me.dt750_015.C_Spe5_21Column.ColumnName, bolNegative)
+            End Get
+        End Property
+    End Class
+    
+End Class
+
+Partial Public Class ds750_015
+    Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    
+    Partial Public Class _750_015Row
+        Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataRowBase
+        
+        Public Overloads Property C_22_24() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_22_24Column), Me.dt750_015.C_22_24Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_22_24Column), value, Me.dt750_015.C_22_24Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_22_24(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_22_24Column), Me.dt750_015.C_22_24Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_22_25() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_22_25Column), Me.dt750_015.C_22_25Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_22_25Column), value, Me.dt750_015.C_22_25Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_22_25(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_22_25Column), Me.dt750_015.C_22_25Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_22_26() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_22_26Column), Me.dt750_015.C_22_26Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_22_26Column), value, Me.dt750_015.C_22_26Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_22_26(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_22_26Column), Me.dt750_015.C_22_26Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_23_23() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_23_23Column), Me.dt750_015.C_23_23Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_23_23Column), value, Me.dt750_015.C_23_23Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_23_23(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_23_23Column), Me.dt750_015.C_23_23Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_23_24() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_23_24Column), Me.dt750_015.C_23_24Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_23_24Column), value, Me.dt750_015.C_23_24Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_23_24(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_23_24Column), Me.dt750_015.C_23_24Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_23_25() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_23_25Column), Me.dt750_015.C_23_25Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_23_25Column), value, Me.dt750_015.C_23_25Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_23_25(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_23_25Column), Me.dt750_015.C_23_25Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_23_26() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_23_26Column), Me.dt750_015.C_23_26Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_23_26Column), value, Me.dt750_015.C_23_26Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_23_26(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_23_26Column), Me.dt750_015.C_23_26Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_23_27() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_23_27Column), Me.dt750_015.C_23_27Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_23_27Column), value, Me.dt750_015.C_23_27Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_23_27(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_23_27Column), Me.dt750_015.C_23_27Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_24_24() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_24_24Column), Me.dt750_015.C_24_24Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_24_24Column), value, Me.dt750_015.C_24_24Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_24_24(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_24_24Column), Me.dt750_015.C_24_24Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_24_25() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_24_25Column), Me.dt750_015.C_24_25Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_24_25Column), value, Me.dt750_015.C_24_25Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_24_25(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_24_25Column), Me.dt750_015.C_24_25Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_24_26() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_24_26Column), Me.dt750_015.C_24_26Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_24_26Column), value, Me.dt750_015.C_24_26Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_24_26(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_24_26Column), Me.dt750_015.C_24_26Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_24_27() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_24_27Column), Me.dt750_015.C_24_27Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_24_27Column), value, Me.dt750_015.C_24_27Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_24_27(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_24_27Column), Me.dt750_015.C_24_27Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_24_28() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_24_28Column), Me.dt750_015.C_24_28Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_24_28Column), value, Me.dt750_015.C_24_28Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_24_28(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_24_28Column), Me.dt750_015.C_24_28Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_Tot_23() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Tot_23Column), Me.dt750_015.C_Tot_23Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Tot_23Column), value, Me.dt750_015.C_Tot_23Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_Tot_23(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Tot_23Column), Me.dt750_015.C_Tot_23Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_Tot_24() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Tot_24Column), Me.dt750_015.C_Tot_24Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Tot_24Column), value, Me.dt750_015.C_Tot_24Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_Tot_24(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Tot_24Column), Me.dt750_015.C_Tot_24Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_Tot_25() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Tot_25Column), Me.dt750_015.C_Tot_25Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Tot_25Column), value, Me.dt750_015.C_Tot_25Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_Tot_25(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Tot_25Column), Me.dt750_015.C_Tot_25Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_Tot_26() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Tot_26Column), Me.dt750_015.C_Tot_26Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Tot_26Column), value, Me.dt750_015.C_Tot_26Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_Tot_26(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Tot_26Column), Me.dt750_015.C_Tot_26Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_Tot_27() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Tot_27Column), Me.dt750_015.C_Tot_27Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Tot_27Column), value, Me.dt750_015.C_Tot_27Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_Tot_27(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Tot_27Column), Me.dt750_015.C_Tot_27Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Overloads Property C_Tot_28() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Tot_28Column), Me.dt750_015.C_Tot_28Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Tot_28Column), value, Me.dt750_015.C_Tot_28Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property C_Tot_28(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_015.C_Tot_28Column), Me.dt750_015.C_Tot_28Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property C_Annota1() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_015.C_Annota1Column), Me.dt750_015.C_Annota1Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Annota1Column), value, Me.dt750_015.C_Annota1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property C_Annota2() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_015.C_Annota2Column), Me.dt750_015.C_Annota2Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.C_Annota2Column), value, Me.dt750_015.C_Annota2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads Property H_ValBeniStr() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_015.H_ValBeniStrColumn), Me.dt750_015.H_ValBeniStrColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.H_ValBeniStrColumn), value, Me.dt750_015.H_ValBeniStrColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property H_ValBeniStr(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_015.H_ValBeniStrColumn), Me.dt750_015.H_ValBeniStrColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property EsenteIva() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_015.EsenteIvaColumn), Me.dt750_015.EsenteIvaColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.EsenteIvaColumn), value, Me.dt750_015.EsenteIvaColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads Property VolAff() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_015.VolAffColumn), Me.dt750_015.VolAffColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_015.VolAffColumn), value, Me.dt750_015.VolAffColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Overloads ReadOnly Property VolAff(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_015.VolAffColumn), Me.dt750_015.VolAffColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+    End Class
+    
 End Class

@@ -1,3 +1,6 @@
+Option Explicit On
+Option Strict Off
+
 Partial Public Class ds750_040
     Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataSetBase
     
@@ -483,6 +486,1408 @@ Partial Public Class ds750_040
             Me.dcSys_Identity = MyBase.Columns("Sys_Identity")
             Me.dcSys_NumDic = MyBase.Columns("Sys_NumDic")
         End Sub
+        
+    End Class
+    
+End Class
+
+Partial Public Class ds750_040
+    Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    
+    Partial Public Class _750_040Row
+        Inherits Bridator.Framework.Base.Serv_DefBase.DataRowBase
+        
+        Private dt750_040 As _750_040DataTable
+        
+        Public Property TotCostiTrasIRAP2() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.TotCostiTrasIRAP2Column), Me.dt750_040.TotCostiTrasIRAP2Column.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.TotCostiTrasIRAP2Column), value, Me.dt750_040.TotCostiTrasIRAP2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property TotCostiTrasIRAP2(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.TotCostiTrasIRAP2Column), Me.dt750_040.TotCostiTrasIRAP2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property TotCostiTrasIRAP3() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.TotCostiTrasIRAP3Column), Me.dt750_040.TotCostiTrasIRAP3Column.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.TotCostiTrasIRAP3Column), value, Me.dt750_040.TotCostiTrasIRAP3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property TotCostiTrasIRAP3(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.TotCostiTrasIRAP3Column), Me.dt750_040.TotCostiTrasIRAP3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property DedTrasferteIRAP1() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.DedTrasferteIRAP1Column), Me.dt750_040.DedTrasferteIRAP1Column.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.DedTrasferteIRAP1Column), value, Me.dt750_040.DedTrasferteIRAP1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property DedTrasferteIRAP1(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.DedTrasferteIRAP1Column), Me.dt750_040.DedTrasferteIRAP1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property DedTrasferteIRAP2() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.DedTrasferteIRAP2Column), Me.dt750_040.DedTrasferteIRAP2Column.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.DedTrasferteIRAP2Column), value, Me.dt750_040.DedTrasferteIRAP2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property DedTrasferteIRAP2(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.DedTrasferteIRAP2Column), Me.dt750_040.DedTrasferteIRAP2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property DedTrasferteIRAP3() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.DedTrasferteIRAP3Column), Me.dt750_040.DedTrasferteIRAP3Column.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.DedTrasferteIRAP3Column), value, Me.dt750_040.DedTrasferteIRAP3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property DedTrasferteIRAP3(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.DedTrasferteIRAP3Column), Me.dt750_040.DedTrasferteIRAP3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property CostiServIRAP() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.CostiServIRAPColumn), Me.dt750_040.CostiServIRAPColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.CostiServIRAPColumn), value, Me.dt750_040.CostiServIRAPColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property CostiServIRAP(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.CostiServIRAPColumn), Me.dt750_040.CostiServIRAPColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property AmmStruMatIRAP() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.AmmStruMatIRAPColumn), Me.dt750_040.AmmStruMatIRAPColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.AmmStruMatIRAPColumn), value, Me.dt750_040.AmmStruMatIRAPColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property AmmStruMatIRAP(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.AmmStruMatIRAPColumn), Me.dt750_040.AmmStruMatIRAPColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property AmmStruImmIRAP() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.AmmStruImmIRAPColumn), Me.dt750_040.AmmStruImmIRAPColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.AmmStruImmIRAPColumn), value, Me.dt750_040.AmmStruImmIRAPColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property AmmStruImmIRAP(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.AmmStruImmIRAPColumn), Me.dt750_040.AmmStruImmIRAPColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property CanLocBeniStruIRAP() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.CanLocBeniStruIRAPColumn), Me.dt750_040.CanLocBeniStruIRAPColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.CanLocBeniStruIRAPColumn), value, Me.dt750_040.CanLocBeniStruIRAPColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property CanLocBeniStruIRAP(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.CanLocBeniStruIRAPColumn), Me.dt750_040.CanLocBeniStruIRAPColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property DetasSism() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.DetasSismColumn), Me.dt750_040.DetasSismColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.DetasSismColumn), value, Me.dt750_040.DetasSismColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property DetasSism(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.DetasSismColumn), Me.dt750_040.DetasSismColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property DetasCOVID() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.DetasCOVIDColumn), Me.dt750_040.DetasCOVIDColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.DetasCOVIDColumn), value, Me.dt750_040.DetasCOVIDColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property DetasCOVID(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.DetasCOVIDColumn), Me.dt750_040.DetasCOVIDColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property TotCompNegIRAP() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.TotCompNegIRAPColumn), Me.dt750_040.TotCompNegIRAPColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.TotCompNegIRAPColumn), value, Me.dt750_040.TotCompNegIRAPColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property TotCompNegIRAP(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.TotCompNegIRAPColumn), Me.dt750_040.TotCompNegIRAPColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuoValProdAgri() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.QuoValProdAgriColumn), Me.dt750_040.QuoValProdAgriColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.QuoValProdAgriColumn), value, Me.dt750_040.QuoValProdAgriColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuoValProdAgri(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.QuoValProdAgriColumn), Me.dt750_040.QuoValProdAgriColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Valoreprod() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.ValoreprodColumn), Me.dt750_040.ValoreprodColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.ValoreprodColumn), value, Me.dt750_040.ValoreprodColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Valoreprod(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.ValoreprodColumn), Me.dt750_040.ValoreprodColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property DisattivaRip() As String
+            Get
+                Return GetFieldString(Me(Me.dt750_040.DisattivaRipColumn), Me.dt750_040.DisattivaRipColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of String)(Me(Me.dt750_040.DisattivaRipColumn), value, Me.dt750_040.DisattivaRipColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property FlagNoRe() As String
+            Get
+                Return GetFieldString(Me(Me.dt750_040.FlagNoReColumn), Me.dt750_040.FlagNoReColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of String)(Me(Me.dt750_040.FlagNoReColumn), value, Me.dt750_040.FlagNoReColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property NoPresenta() As String
+            Get
+                Return GetFieldString(Me(Me.dt750_040.NoPresentaColumn), Me.dt750_040.NoPresentaColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of String)(Me(Me.dt750_040.NoPresentaColumn), value, Me.dt750_040.NoPresentaColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property SoggAgrDedNoMagg() As String
+            Get
+                Return GetFieldString(Me(Me.dt750_040.SoggAgrDedNoMaggColumn), Me.dt750_040.SoggAgrDedNoMaggColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of String)(Me(Me.dt750_040.SoggAgrDedNoMaggColumn), value, Me.dt750_040.SoggAgrDedNoMaggColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property DirittoCam() As String
+            Get
+                Return GetFieldString(Me(Me.dt750_040.DirittoCamColumn), Me.dt750_040.DirittoCamColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of String)(Me(Me.dt750_040.DirittoCamColumn), value, Me.dt750_040.DirittoCamColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property IrapPerIres() As String
+            Get
+                Return GetFieldString(Me(Me.dt750_040.IrapPerIresColumn), Me.dt750_040.IrapPerIresColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of String)(Me(Me.dt750_040.IrapPerIresColumn), value, Me.dt750_040.IrapPerIresColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property RinnIrapBil() As String
+            Get
+                Return GetFieldString(Me(Me.dt750_040.RinnIrapBilColumn), Me.dt750_040.RinnIrapBilColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of String)(Me(Me.dt750_040.RinnIrapBilColumn), value, Me.dt750_040.RinnIrapBilColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property AnnoOpzArt5bis() As Short
+            Get
+                Return GetFieldShort(Me(Me.dt750_040.AnnoOpzArt5bisColumn), Me.dt750_040.AnnoOpzArt5bisColumn.ColumnName)
+            End Get
+            Set
+                If "0|1|2|3".Contains(value.ToString) = False Then
+                    MsgBox($"Il valore {value.ToString} non e' un valore ammesso nel combo associato alla colonna AnnoOpzArt5bis della tabella 750_040")
+                Else
+                    SetField(Of Short)(Me(Me.dt750_040.AnnoOpzArt5bisColumn), value, Me.dt750_040.AnnoOpzArt5bisColumn.ColumnName)
+                End If
+            End Set
+        End Property
+        
+        Public Property RicvprestIRAP() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.RicvprestIRAPColumn), Me.dt750_040.RicvprestIRAPColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.RicvprestIRAPColumn), value, Me.dt750_040.RicvprestIRAPColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property RicvprestIRAP(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.RicvprestIRAPColumn), Me.dt750_040.RicvprestIRAPColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property VarRimLavIRAP() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.VarRimLavIRAPColumn), Me.dt750_040.VarRimLavIRAPColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.VarRimLavIRAPColumn), value, Me.dt750_040.VarRimLavIRAPColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property VarRimLavIRAP(ByVal bolNegative as Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.VarRimLavIRAPColumn), Me.dt750_040.VarRimLavIRAPColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property VarCorsoLavIRAP() As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_040.VarCorsoLavIRAPColumn), Me.dt750_040.VarCorsoLavIRAPColumn.ColumnName)
+            End Get
+            Set
+                SetField(Of Long)(Me(Me.dt750_040.VarCorsoLavIRAPColumn), value, Me.dt750_040.VarCorsoLavIRAPColumn.ColumnName)
+            End Set
+        End Property
+        
+    End Class
+    
+End Class
+
+Partial Public Class ds750_040
+    Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataSetBase
+
+    Partial Public Class _750_040Row
+        Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataRowBase
+
+        Public Property NumGGItaVarAum1() As Short
+            Get
+                Return MyBase.GetFieldShort(MyBase.Item(Me.dt750_040.NumGGItaVarAum1Column), Me.dt750_040.NumGGItaVarAum1Column.ColumnName)
+            End Get
+            Set(ByVal value As Short)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.NumGGItaVarAum1Column), value, Me.dt750_040.NumGGItaVarAum1Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property NumGGItaVarAum2() As Short
+            Get
+                Return MyBase.GetFieldShort(MyBase.Item(Me.dt750_040.NumGGItaVarAum2Column), Me.dt750_040.NumGGItaVarAum2Column.ColumnName)
+            End Get
+            Set(ByVal value As Short)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.NumGGItaVarAum2Column), value, Me.dt750_040.NumGGItaVarAum2Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property NumGGItaVarAum3() As Short
+            Get
+                Return MyBase.GetFieldShort(MyBase.Item(Me.dt750_040.NumGGItaVarAum3Column), Me.dt750_040.NumGGItaVarAum3Column.ColumnName)
+            End Get
+            Set(ByVal value As Short)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.NumGGItaVarAum3Column), value, Me.dt750_040.NumGGItaVarAum3Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property NumGGEstVarAum1() As Short
+            Get
+                Return MyBase.GetFieldShort(MyBase.Item(Me.dt750_040.NumGGEstVarAum1Column), Me.dt750_040.NumGGEstVarAum1Column.ColumnName)
+            End Get
+            Set(ByVal value As Short)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.NumGGEstVarAum1Column), value, Me.dt750_040.NumGGEstVarAum1Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property NumGGEstVarAum2() As Short
+            Get
+                Return MyBase.GetFieldShort(MyBase.Item(Me.dt750_040.NumGGEstVarAum2Column), Me.dt750_040.NumGGEstVarAum2Column.ColumnName)
+            End Get
+            Set(ByVal value As Short)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.NumGGEstVarAum2Column), value, Me.dt750_040.NumGGEstVarAum2Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property NumGGEstVarAum3() As Short
+            Get
+                Return MyBase.GetFieldShort(MyBase.Item(Me.dt750_040.NumGGEstVarAum3Column), Me.dt750_040.NumGGEstVarAum3Column.ColumnName)
+            End Get
+            Set(ByVal value As Short)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.NumGGEstVarAum3Column), value, Me.dt750_040.NumGGEstVarAum3Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property SpeTrasCorrVarAum1() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.SpeTrasCorrVarAum1Column), Me.dt750_040.SpeTrasCorrVarAum1Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.SpeTrasCorrVarAum1Column), value, Me.dt750_040.SpeTrasCorrVarAum1Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property SpeTrasCorrVarAum1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.SpeTrasCorrVarAum1Column), Me.dt750_040.SpeTrasCorrVarAum1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property SpeTrasCorrVarAum2() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.SpeTrasCorrVarAum2Column), Me.dt750_040.SpeTrasCorrVarAum2Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.SpeTrasCorrVarAum2Column), value, Me.dt750_040.SpeTrasCorrVarAum2Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property SpeTrasCorrVarAum2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.SpeTrasCorrVarAum2Column), Me.dt750_040.SpeTrasCorrVarAum2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property SpeTrasCorrVarAum3() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.SpeTrasCorrVarAum3Column), Me.dt750_040.SpeTrasCorrVarAum3Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.SpeTrasCorrVarAum3Column), value, Me.dt750_040.SpeTrasCorrVarAum3Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property SpeTrasCorrVarAum3(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.SpeTrasCorrVarAum3Column), Me.dt750_040.SpeTrasCorrVarAum3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property TotCostiTrasVarAum1() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.TotCostiTrasVarAum1Column), Me.dt750_040.TotCostiTrasVarAum1Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.TotCostiTrasVarAum1Column), value, Me.dt750_040.TotCostiTrasVarAum1Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property TotCostiTrasVarAum1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.TotCostiTrasVarAum1Column), Me.dt750_040.TotCostiTrasVarAum1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property TotCostiTrasVarAum2() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.TotCostiTrasVarAum2Column), Me.dt750_040.TotCostiTrasVarAum2Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.TotCostiTrasVarAum2Column), value, Me.dt750_040.TotCostiTrasVarAum2Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property TotCostiTrasVarAum2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.TotCostiTrasVarAum2Column), Me.dt750_040.TotCostiTrasVarAum2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property TotCostiTrasVarAum3() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.TotCostiTrasVarAum3Column), Me.dt750_040.TotCostiTrasVarAum3Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.TotCostiTrasVarAum3Column), value, Me.dt750_040.TotCostiTrasVarAum3Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property TotCostiTrasVarAum3(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.TotCostiTrasVarAum3Column), Me.dt750_040.TotCostiTrasVarAum3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property DedTrasferteVarAum1() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.DedTrasferteVarAum1Column), Me.dt750_040.DedTrasferteVarAum1Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.DedTrasferteVarAum1Column), value, Me.dt750_040.DedTrasferteVarAum1Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property DedTrasferteVarAum1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.DedTrasferteVarAum1Column), Me.dt750_040.DedTrasferteVarAum1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property DedTrasferteVarAum2() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.DedTrasferteVarAum2Column), Me.dt750_040.DedTrasferteVarAum2Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.DedTrasferteVarAum2Column), value, Me.dt750_040.DedTrasferteVarAum2Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property DedTrasferteVarAum2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.DedTrasferteVarAum2Column), Me.dt750_040.DedTrasferteVarAum2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property DedTrasferteVarAum3() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.DedTrasferteVarAum3Column), Me.dt750_040.DedTrasferteVarAum3Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.DedTrasferteVarAum3Column), value, Me.dt750_040.DedTrasferteVarAum3Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property DedTrasferteVarAum3(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.DedTrasferteVarAum3Column), Me.dt750_040.DedTrasferteVarAum3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Ded99AumAutot() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.Ded99AumAutotColumn), Me.dt750_040.Ded99AumAutotColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.Ded99AumAutotColumn), value, Me.dt750_040.Ded99AumAutotColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property Ded99AumAutot(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.Ded99AumAutotColumn), Me.dt750_040.Ded99AumAutotColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Ded99AumDiv() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.Ded99AumDivColumn), Me.dt750_040.Ded99AumDivColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.Ded99AumDivColumn), value, Me.dt750_040.Ded99AumDivColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property Ded99AumDiv(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.Ded99AumDivColumn), Me.dt750_040.Ded99AumDivColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Cod1AltVarAum() As String
+            Get
+                Return MyBase.GetFieldString(MyBase.Item(Me.dt750_040.Cod1AltVarAumColumn), Me.dt750_040.Cod1AltVarAumColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.Cod1AltVarAumColumn), value, Me.dt750_040.Cod1AltVarAumColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property Imp1AltVarAum() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.Imp1AltVarAumColumn), Me.dt750_040.Imp1AltVarAumColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.Imp1AltVarAumColumn), value, Me.dt750_040.Imp1AltVarAumColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property Imp1AltVarAum(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.Imp1AltVarAumColumn), Me.dt750_040.Imp1AltVarAumColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Cod2AltVarAum() As String
+            Get
+                Return MyBase.GetFieldString(MyBase.Item(Me.dt750_040.Cod2AltVarAumColumn), Me.dt750_040.Cod2AltVarAumColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.Cod2AltVarAumColumn), value, Me.dt750_040.Cod2AltVarAumColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property AltVarAumISA() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.AltVarAumISAColumn), Me.dt750_040.AltVarAumISAColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.AltVarAumISAColumn), value, Me.dt750_040.AltVarAumISAColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property AltVarAumISA(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.AltVarAumISAColumn), Me.dt750_040.AltVarAumISAColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Cod3AltVarAum() As String
+            Get
+                Return MyBase.GetFieldString(MyBase.Item(Me.dt750_040.Cod3AltVarAumColumn), Me.dt750_040.Cod3AltVarAumColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.Cod3AltVarAumColumn), value, Me.dt750_040.Cod3AltVarAumColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property AltVarAumAdStudi() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.AltVarAumAdStudiColumn), Me.dt750_040.AltVarAumAdStudiColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.AltVarAumAdStudiColumn), value, Me.dt750_040.AltVarAumAdStudiColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property AltVarAumAdStudi(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.AltVarAumAdStudiColumn), Me.dt750_040.AltVarAumAdStudiColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Cod4AltVarAum() As String
+            Get
+                Return MyBase.GetFieldString(MyBase.Item(Me.dt750_040.Cod4AltVarAumColumn), Me.dt750_040.Cod4AltVarAumColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.Cod4AltVarAumColumn), value, Me.dt750_040.Cod4AltVarAumColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property Imp4AltVarAum() As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.Imp4AltVarAumColumn), Me.dt750_040.Imp4AltVarAumColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                MyBase.SetField(MyBase.Item(Me.dt750_040.Imp4AltVarAumColumn), value, Me.dt750_040.Imp4AltVarAumColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property Imp4AltVarAum(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldLong(MyBase.Item(Me.dt750_040.Imp4AltVarAumColumn), Me.dt750_040.Imp4AltVarAumColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+    End Class
+
+End Class
+
+Partial Public Class ds750_040
+    Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    
+    Partial Public Class _750_040Row
+        Inherits Bridator.Framework.Base.Serv_DefBase.DataRowBase
+        
+        Public Property Imp12AltVarDim() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.Imp12AltVarDimColumn), Me.dt750_040.Imp12AltVarDimColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.Imp12AltVarDimColumn), value, Me.dt750_040.Imp12AltVarDimColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property Imp12AltVarDim(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.Imp12AltVarDimColumn), Me.dt750_040.Imp12AltVarDimColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Cod13AltVarDim() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_040.Cod13AltVarDimColumn), Me.dt750_040.Cod13AltVarDimColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.Cod13AltVarDimColumn), value, Me.dt750_040.Cod13AltVarDimColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property Imp13AltVarDim() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.Imp13AltVarDimColumn), Me.dt750_040.Imp13AltVarDimColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.Imp13AltVarDimColumn), value, Me.dt750_040.Imp13AltVarDimColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property Imp13AltVarDim(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.Imp13AltVarDimColumn), Me.dt750_040.Imp13AltVarDimColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Cod15AltVarDim() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_040.Cod15AltVarDimColumn), Me.dt750_040.Cod15AltVarDimColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.Cod15AltVarDimColumn), value, Me.dt750_040.Cod15AltVarDimColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property Imp15AltVarDim() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.Imp15AltVarDimColumn), Me.dt750_040.Imp15AltVarDimColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.Imp15AltVarDimColumn), value, Me.dt750_040.Imp15AltVarDimColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property Imp15AltVarDim(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.Imp15AltVarDimColumn), Me.dt750_040.Imp15AltVarDimColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Cod16AltVarDim() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_040.Cod16AltVarDimColumn), Me.dt750_040.Cod16AltVarDimColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.Cod16AltVarDimColumn), value, Me.dt750_040.Cod16AltVarDimColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property Imp16AltVarDim() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.Imp16AltVarDimColumn), Me.dt750_040.Imp16AltVarDimColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.Imp16AltVarDimColumn), value, Me.dt750_040.Imp16AltVarDimColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property Imp16AltVarDim(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.Imp16AltVarDimColumn), Me.dt750_040.Imp16AltVarDimColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Cod19AltVarDim() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_040.Cod19AltVarDimColumn), Me.dt750_040.Cod19AltVarDimColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.Cod19AltVarDimColumn), value, Me.dt750_040.Cod19AltVarDimColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property Imp19AltVarDim() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.Imp19AltVarDimColumn), Me.dt750_040.Imp19AltVarDimColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.Imp19AltVarDimColumn), value, Me.dt750_040.Imp19AltVarDimColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property Imp19AltVarDim(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.Imp19AltVarDimColumn), Me.dt750_040.Imp19AltVarDimColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Cod99AltVarDim() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_040.Cod99AltVarDimColumn), Me.dt750_040.Cod99AltVarDimColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.Cod99AltVarDimColumn), value, Me.dt750_040.Cod99AltVarDimColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property VarDivSucc() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.VarDivSuccColumn), Me.dt750_040.VarDivSuccColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.VarDivSuccColumn), value, Me.dt750_040.VarDivSuccColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property VarDivSucc(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.VarDivSuccColumn), Me.dt750_040.VarDivSuccColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property AltVarDim() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.AltVarDimColumn), Me.dt750_040.AltVarDimColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.AltVarDimColumn), value, Me.dt750_040.AltVarDimColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property AltVarDim(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.AltVarDimColumn), Me.dt750_040.AltVarDimColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property TotVarDim() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.TotVarDimColumn), Me.dt750_040.TotVarDimColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.TotVarDimColumn), value, Me.dt750_040.TotVarDimColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property TotVarDim(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.TotVarDimColumn), Me.dt750_040.TotVarDimColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ValprodVar() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.ValprodVarColumn), Me.dt750_040.ValprodVarColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.ValprodVarColumn), value, Me.dt750_040.ValprodVarColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property ValprodVar(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.ValprodVarColumn), Me.dt750_040.ValprodVarColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ReddimpDetforf() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.ReddimpDetforfColumn), Me.dt750_040.ReddimpDetforfColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.ReddimpDetforfColumn), value, Me.dt750_040.ReddimpDetforfColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property ReddimpDetforf(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.ReddimpDetforfColumn), Me.dt750_040.ReddimpDetforfColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property RetCompAltSomme() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.RetCompAltSommeColumn), Me.dt750_040.RetCompAltSommeColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.RetCompAltSommeColumn), value, Me.dt750_040.RetCompAltSommeColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property RetCompAltSomme(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.RetCompAltSommeColumn), Me.dt750_040.RetCompAltSommeColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property IntPassivi() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.IntPassiviColumn), Me.dt750_040.IntPassiviColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.IntPassiviColumn), value, Me.dt750_040.IntPassiviColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property IntPassivi(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.IntPassiviColumn), Me.dt750_040.IntPassiviColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ValprodForf() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.ValprodForfColumn), Me.dt750_040.ValprodForfColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.ValprodForfColumn), value, Me.dt750_040.ValprodForfColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property ValprodForf(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.ValprodForfColumn), Me.dt750_040.ValprodForfColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property CorrAgrM1() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.CorrAgrM1Column), Me.dt750_040.CorrAgrM1Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.CorrAgrM1Column), value, Me.dt750_040.CorrAgrM1Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property CorrAgrM1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.CorrAgrM1Column), Me.dt750_040.CorrAgrM1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property AcqxProdM1() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.AcqxProdM1Column), Me.dt750_040.AcqxProdM1Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.AcqxProdM1Column), value, Me.dt750_040.AcqxProdM1Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property AcqxProdM1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.AcqxProdM1Column), Me.dt750_040.AcqxProdM1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ValProdAgrM1() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.ValProdAgrM1Column), Me.dt750_040.ValProdAgrM1Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.ValProdAgrM1Column), value, Me.dt750_040.ValProdAgrM1Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property ValProdAgrM1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.ValProdAgrM1Column), Me.dt750_040.ValProdAgrM1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property CorrAgrM2() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.CorrAgrM2Column), Me.dt750_040.CorrAgrM2Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.CorrAgrM2Column), value, Me.dt750_040.CorrAgrM2Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property CorrAgrM2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.CorrAgrM2Column), Me.dt750_040.CorrAgrM2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property AcqxProdM2() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.AcqxProdM2Column), Me.dt750_040.AcqxProdM2Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.AcqxProdM2Column), value, Me.dt750_040.AcqxProdM2Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property AcqxProdM2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.AcqxProdM2Column), Me.dt750_040.AcqxProdM2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ValProdAgrM2() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.ValProdAgrM2Column), Me.dt750_040.ValProdAgrM2Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_040.ValProdAgrM2Column), value, Me.dt750_040.ValProdAgrM2Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Versione della property confrontabile con stringa vuota nel where statament
+        ''' </summary>
+        Public ReadOnly Property ValProdAgrM2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_040.ValProdAgrM2Column), Me.dt750_040.ValProdAgrM2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+    End Class
+    
+End Class
+
+Partial Public Class ds750_040
+    Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    
+    Partial Public Class _750_040Row
+        Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataRowBase
+        
+        Public Property CredUtilCompCre190() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_040.CredUtilCompCre190Column), dt750_040.CredUtilCompCre190Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.CredUtilCompCre190Column), value, dt750_040.CredUtilCompCre190Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property CredUtilCompCre190(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_040.CredUtilCompCre190Column), dt750_040.CredUtilCompCre190Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property CreConsCre190() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_040.CreConsCre190Column), dt750_040.CreConsCre190Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.CreConsCre190Column), value, dt750_040.CreConsCre190Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property CreConsCre190(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_040.CreConsCre190Column), dt750_040.CreConsCre190Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ErroriContInte() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_040.ErroriContInteColumn), dt750_040.ErroriContInteColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.ErroriContInteColumn), value, dt750_040.ErroriContInteColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ErroriContInte(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_040.ErroriContInteColumn), dt750_040.ErroriContInteColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property MaggiorCredito() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_040.MaggiorCreditoColumn), dt750_040.MaggiorCreditoColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.MaggiorCreditoColumn), value, dt750_040.MaggiorCreditoColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property MaggiorCredito(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_040.MaggiorCreditoColumn), dt750_040.MaggiorCreditoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property TipoAiuto() As Short
+            Get
+                Return MyBase.GetFieldShort(Me(Me.dt750_040.TipoAiutoColumn), dt750_040.TipoAiutoColumn.ColumnName)
+            End Get
+            Set
+                If ("0|1|2|3|4|5|6".Contains(value.ToString) = False) Then
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna TipoAiuto della tabella 750_040", value.ToString))
+                Else
+                    MyBase.SetField(Me(Me.dt750_040.TipoAiutoColumn), value, dt750_040.TipoAiutoColumn.ColumnName)
+                End If
+            End Set
+        End Property
+        
+        Public Property Quadro() As Short
+            Get
+                Return MyBase.GetFieldShort(Me(Me.dt750_040.QuadroColumn), dt750_040.QuadroColumn.ColumnName)
+            End Get
+            Set
+                If ("0|1|2|3".Contains(value.ToString) = False) Then
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna Quadro della tabella 750_040", value.ToString))
+                Else
+                    MyBase.SetField(Me(Me.dt750_040.QuadroColumn), value, dt750_040.QuadroColumn.ColumnName)
+                End If
+            End Set
+        End Property
+        
+        Public Property TipoNorma() As Short
+            Get
+                Return MyBase.GetFieldShort(Me(Me.dt750_040.TipoNormaColumn), dt750_040.TipoNormaColumn.ColumnName)
+            End Get
+            Set
+                If ("0|1|2|3|4|5".Contains(value.ToString) = False) Then
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna TipoNorma della tabella 750_040", value.ToString))
+                Else
+                    MyBase.SetField(Me(Me.dt750_040.TipoNormaColumn), value, dt750_040.TipoNormaColumn.ColumnName)
+                End If
+            End Set
+        End Property
+        
+        Public Property Anno() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dt750_040.AnnoColumn), dt750_040.AnnoColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.AnnoColumn), value, dt750_040.AnnoColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CodRegBase() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dt750_040.CodRegBaseColumn), dt750_040.CodRegBaseColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.CodRegBaseColumn), value, dt750_040.CodRegBaseColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property Numero() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dt750_040.NumeroColumn), dt750_040.NumeroColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.NumeroColumn), value, dt750_040.NumeroColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property Articolo() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dt750_040.ArticoloColumn), dt750_040.ArticoloColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.ArticoloColumn), value, dt750_040.ArticoloColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property Estensione() As Short
+            Get
+                Return MyBase.GetFieldShort(Me(Me.dt750_040.EstensioneColumn), dt750_040.EstensioneColumn.ColumnName)
+            End Get
+            Set
+                If ("0|1|2|3|4|5|6|7|8|9|10|11|12|13|14|15|16|17|18|19|20|21|22|23|24|25|26|27|28|29|30|31".Contains(value.ToString) = False) Then
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna Estensione della tabella 750_040", value.ToString))
+                Else
+                    MyBase.SetField(Me(Me.dt750_040.EstensioneColumn), value, dt750_040.EstensioneColumn.ColumnName)
+                End If
+            End Set
+        End Property
+        
+        Public Property Comma_Num() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dt750_040.Comma_NumColumn), dt750_040.Comma_NumColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.Comma_NumColumn), value, dt750_040.Comma_NumColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property Comma_Est() As Short
+            Get
+                Return MyBase.GetFieldShort(Me(Me.dt750_040.Comma_EstColumn), dt750_040.Comma_EstColumn.ColumnName)
+            End Get
+            Set
+                If ("0|1|2|3|4|5|6|7|8|9|10|11|12|13|14|15|16|17|18|19|20|21|22|23|24|25|26|27|28|29|30|31".Contains(value.ToString) = False) Then
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna Comma_Est della tabella 750_040", value.ToString))
+                Else
+                    MyBase.SetField(Me(Me.dt750_040.Comma_EstColumn), value, dt750_040.Comma_EstColumn.ColumnName)
+                End If
+            End Set
+        End Property
+        
+        Public Property Comma_Let() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dt750_040.Comma_LetColumn), dt750_040.Comma_LetColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.Comma_LetColumn), value, dt750_040.Comma_LetColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CodCar() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dt750_040.CodCarColumn), dt750_040.CodCarColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.CodCarColumn), value, dt750_040.CodCarColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CodForGiu() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dt750_040.CodForGiuColumn), dt750_040.CodForGiuColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.CodForGiuColumn), value, dt750_040.CodForGiuColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property DimImpresa() As Short
+            Get
+                Return MyBase.GetFieldShort(Me(Me.dt750_040.DimImpresaColumn), dt750_040.DimImpresaColumn.ColumnName)
+            End Get
+            Set
+                If ("0|1|2|3|4|5".Contains(value.ToString) = False) Then
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna DimImpresa della tabella 750_040", value.ToString))
+                Else
+                    MyBase.SetField(Me(Me.dt750_040.DimImpresaColumn), value, dt750_040.DimImpresaColumn.ColumnName)
+                End If
+            End Set
+        End Property
+        
+        Public Property CodAtt() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dt750_040.CodAttColumn), dt750_040.CodAttColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.CodAttColumn), value, dt750_040.CodAttColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property Settore() As Short
+            Get
+                Return MyBase.GetFieldShort(Me(Me.dt750_040.SettoreColumn), dt750_040.SettoreColumn.ColumnName)
+            End Get
+            Set
+                If ("0|1|2|3|4|5".Contains(value.ToString) = False) Then
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna Settore della tabella 750_040", value.ToString))
+                Else
+                    MyBase.SetField(Me(Me.dt750_040.SettoreColumn), value, dt750_040.SettoreColumn.ColumnName)
+                End If
+            End Set
+        End Property
+        
+        Public Property TipoSIEG() As Short
+            Get
+                Return MyBase.GetFieldShort(Me(Me.dt750_040.TipoSIEGColumn), dt750_040.TipoSIEGColumn.ColumnName)
+            End Get
+            Set
+                If ("0|1|2|3|4|5|6|7|8|9|10|11|12|13".Contains(value.ToString) = False) Then
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna TipoSIEG della tabella 750_040", value.ToString))
+                Else
+                    MyBase.SetField(Me(Me.dt750_040.TipoSIEGColumn), value, dt750_040.TipoSIEGColumn.ColumnName)
+                End If
+            End Set
+        End Property
+        
+        Public Property Importo() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_040.ImportoColumn), dt750_040.ImportoColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.ImportoColumn), value, dt750_040.ImportoColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Importo(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_040.ImportoColumn), dt750_040.ImportoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property NumModIS201() As Short
+            Get
+                Return MyBase.GetFieldShort(Me(Me.dt750_040.NumModIS201Column), dt750_040.NumModIS201Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.NumModIS201Column), value, dt750_040.NumModIS201Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property DataIni() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dt750_040.DataIniColumn), dt750_040.DataIniColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.DataIniColumn), value, dt750_040.DataIniColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property DataFin() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dt750_040.DataFinColumn), dt750_040.DataFinColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.DataFinColumn), value, dt750_040.DataFinColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CodRegProg() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dt750_040.CodRegProgColumn), dt750_040.CodRegProgColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.CodRegProgColumn), value, dt750_040.CodRegProgColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CodCom() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dt750_040.CodComColumn), dt750_040.CodComColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.CodComColumn), value, dt750_040.CodComColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property TipologiaCosti() As Short
+            Get
+                Return MyBase.GetFieldShort(Me(Me.dt750_040.TipologiaCostiColumn), dt750_040.TipologiaCostiColumn.ColumnName)
+            End Get
+            Set
+                If ("0|1|2|3|4|5|6|7|8|9|10|11|12|13|14|15|16|17|18|19|20|31".Contains(value.ToString) = False) Then
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna TipologiaCosti della tabella 750_040", value.ToString))
+                Else
+                    MyBase.SetField(Me(Me.dt750_040.TipologiaCostiColumn), value, dt750_040.TipologiaCostiColumn.ColumnName)
+                End If
+            End Set
+        End Property
+        
+        Public Property CostiAgev() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_040.CostiAgevColumn), dt750_040.CostiAgevColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_040.CostiAgevColumn), value, dt750_040.CostiAgevColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property CostiAgev(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_040.CostiAgevColumn), dt750_040.CostiAgevColumn.ColumnName, bolNegative)
+            End Get
+        End Property
         
     End Class
     

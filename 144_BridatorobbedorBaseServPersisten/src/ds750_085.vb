@@ -1,3 +1,9 @@
+Option Explicit On
+Option Strict Off
+Imports Bridator.Framework.Base.Serv_DefBase
+Imports System.Data
+Imports System.Data.SqlTypes
+
 Partial Public Class ds750_085
     Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
 
@@ -753,5 +759,1709 @@ Partial Public Class ds750_085
         End Property
 
     End Class
+
+End Class
+
+Partial Public Class ds750_085
+    Inherits DataSetBase
+
+    Partial Public Class _750_085DataTable
+        Inherits DataTableBase
+        Implements System.Collections.IEnumerable
+
+        '------------------------------------------------------------------------------
+        '   COLONNE STATICHE
+        '------------------------------------------------------------------------------
+        Public ReadOnly Property V34c1Column() As DataColumn
+            Get
+                ' Each column property returns this table instance's own column object. On a copy
+                ' made with Clone they are valid only after InitVars has run there.
+                Return dcV34c1
+            End Get
+        End Property
+
+        Public ReadOnly Property V34c2Column() As DataColumn
+            Get
+                Return dcV34c2
+            End Get
+        End Property
+
+        Public ReadOnly Property V34c3Column() As DataColumn
+            Get
+                Return dcV34c3
+            End Get
+        End Property
+
+        Public ReadOnly Property V35c2Column() As DataColumn
+            Get
+                Return dcV35c2
+            End Get
+        End Property
+
+        Public ReadOnly Property V35c3Column() As DataColumn
+            Get
+                Return dcV35c3
+            End Get
+        End Property
+
+        Public ReadOnly Property V36c1Column() As DataColumn
+            Get
+                Return dcV36c1
+            End Get
+        End Property
+
+        Public ReadOnly Property V36c2Column() As DataColumn
+            Get
+                Return dcV36c2
+            End Get
+        End Property
+
+        Public ReadOnly Property V36c3Column() As DataColumn
+            Get
+                Return dcV36c3
+            End Get
+        End Property
+
+        Public ReadOnly Property V37c1Column() As DataColumn
+            Get
+                Return dcV37c1
+            End Get
+        End Property
+
+        Public ReadOnly Property V37c2Column() As DataColumn
+            Get
+                Return dcV37c2
+            End Get
+        End Property
+
+        Public ReadOnly Property V37c3Column() As DataColumn
+            Get
+                Return dcV37c3
+            End Get
+        End Property
+
+        Public ReadOnly Property V38c1Column() As DataColumn
+            Get
+                Return dcV38c1
+            End Get
+        End Property
+
+        Public ReadOnly Property V38c2Column() As DataColumn
+            Get
+                Return dcV38c2
+            End Get
+        End Property
+
+        Public ReadOnly Property V38c3Column() As DataColumn
+            Get
+                Return dcV38c3
+            End Get
+        End Property
+
+        Public ReadOnly Property V39c1Column() As DataColumn
+            Get
+                Return dcV39c1
+            End Get
+        End Property
+
+        Public ReadOnly Property V39c2Column() As DataColumn
+            Get
+                Return dcV39c2
+            End Get
+        End Property
+
+        Public ReadOnly Property V39c3Column() As DataColumn
+            Get
+                Return dcV39c3
+            End Get
+        End Property
+
+        Public ReadOnly Property V40Column() As DataColumn
+            Get
+                Return dcV40
+            End Get
+        End Property
+
+        Public ReadOnly Property V41Column() As DataColumn
+            Get
+                Return dcV41
+            End Get
+        End Property
+
+        Public ReadOnly Property V42Column() As DataColumn
+            Get
+                Return dcV42
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V43Column() As DataColumn
+            Get
+                Return dcV43
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V44Column() As DataColumn
+            Get
+                Return dcV44
+            End Get
+        End Property
+
+        Public ReadOnly Property V45Column() As DataColumn
+            Get
+                Return dcV45
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V46c1Column() As DataColumn
+            Get
+                Return dcV46c1
+            End Get
+        End Property
+
+        Public ReadOnly Property V46c2Column() As DataColumn
+            Get
+                Return dcV46c2
+            End Get
+        End Property
+
+        Public ReadOnly Property V47c1Column() As DataColumn
+            Get
+                Return dcV47c1
+            End Get
+        End Property
+
+        Public ReadOnly Property V47c2Column() As DataColumn
+            Get
+                Return dcV47c2
+            End Get
+        End Property
+
+        Public ReadOnly Property V48c1Column() As DataColumn
+            Get
+                Return dcV48c1
+            End Get
+        End Property
+
+        Public ReadOnly Property V48c2Column() As DataColumn
+            Get
+                Return dcV48c2
+            End Get
+        End Property
+
+        Public ReadOnly Property V49c1Column() As DataColumn
+            Get
+                Return dcV49c1
+            End Get
+        End Property
+
+        Public ReadOnly Property V49c2Column() As DataColumn
+            Get
+                Return dcV49c2
+            End Get
+        End Property
+
+        Public ReadOnly Property V50c1Column() As DataColumn
+            Get
+                Return dcV50c1
+            End Get
+        End Property
+
+        Public ReadOnly Property V50c2Column() As DataColumn
+            Get
+                Return dcV50c2
+            End Get
+        End Property
+
+        Public ReadOnly Property V51c1Column() As DataColumn
+            Get
+                Return dcV51c1
+            End Get
+        End Property
+
+        Public ReadOnly Property V51c2Column() As DataColumn
+            Get
+                Return dcV51c2
+            End Get
+        End Property
+
+        Public ReadOnly Property V51c3Column() As DataColumn
+            Get
+                Return dcV51c3
+            End Get
+        End Property
+
+        Public ReadOnly Property V51c4Column() As DataColumn
+            Get
+                Return dcV51c4
+            End Get
+        End Property
+
+        Public ReadOnly Property V51c5Column() As DataColumn
+            Get
+                Return dcV51c5
+            End Get
+        End Property
+
+        Public ReadOnly Property V51c6Column() As DataColumn
+            Get
+                Return dcV51c6
+            End Get
+        End Property
+
+        Public ReadOnly Property V51c1_2Column() As DataColumn
+            Get
+                Return dcV51c1_2
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V51c2_2Column() As DataColumn
+            Get
+                Return dcV51c2_2
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V51c3_2Column() As DataColumn
+            Get
+                Return dcV51c3_2
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V51c4_2Column() As DataColumn
+            Get
+                Return dcV51c4_2
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V51c5_2Column() As DataColumn
+            Get
+                Return dcV51c5_2
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V51c6_2Column() As DataColumn
+            Get
+                Return dcV51c6_2
+            End Get
+        End Property
+
+        Public ReadOnly Property V52c1Column() As DataColumn
+            Get
+                Return dcV52c1
+            End Get
+        End Property
+
+        Public ReadOnly Property V52c2Column() As DataColumn
+            Get
+                Return dcV52c2
+            End Get
+        End Property
+
+        Public ReadOnly Property V52c3Column() As DataColumn
+            Get
+                Return dcV52c3
+            End Get
+        End Property
+
+        Public ReadOnly Property V52c4Column() As DataColumn
+            Get
+                Return dcV52c4
+            End Get
+        End Property
+
+        Public ReadOnly Property V52c5Column() As DataColumn
+            Get
+                Return dcV52c5
+            End Get
+        End Property
+
+        Public ReadOnly Property V52c6Column() As DataColumn
+            Get
+                Return dcV52c6
+            End Get
+        End Property
+
+        Public ReadOnly Property V52c1_2Column() As DataColumn
+            Get
+                Return dcV52c1_2
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V52c2_2Column() As DataColumn
+            Get
+                Return dcV52c2_2
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V52c3_2Column() As DataColumn
+            Get
+                Return dcV52c3_2
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V52c4_2Column() As DataColumn
+            Get
+                Return dcV52c4_2
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V52c5_2Column() As DataColumn
+            Get
+                Return dcV52c5_2
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V52c6_2Column() As DataColumn
+            Get
+                Return dcV52c6_2
+            End Get
+        End Property
+
+        Public ReadOnly Property V53c1Column() As DataColumn
+            Get
+                Return dcV53c1
+            End Get
+        End Property
+
+        Public ReadOnly Property V53c2Column() As DataColumn
+            Get
+                Return dcV53c2
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V54_CodFisColumn() As DataColumn
+            Get
+                Return dcV54_CodFis
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V54_DenomColumn() As DataColumn
+            Get
+                Return dcV54_Denom
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V55_CodifColumn() As DataColumn
+            Get
+                Return dcV55_Codif
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V55_DescrColumn() As DataColumn
+            Get
+                Return dcV55_Descr
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V55_ModColumn() As DataColumn
+            Get
+                Return dcV55_Mod
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V55_AnnoColumn() As DataColumn
+            Get
+                Return dcV55_Anno
+            End Get
+        End Property
+
+
+        Public ReadOnly Property V55_DataColumn() As DataColumn
+            Get
+                Return dcV55_Data
+            End Get
+        End Property
+
+        Public ReadOnly Property V56Column() As DataColumn
+
+            Get
+                Return dcV56
+
+            End Get
+
+        End Property
+
+        Public ReadOnly Property ProvenienzaColumn() As DataColumn
+            Get
+                Return dcProvenienza
+            End Get
+        End Property
+
+        Public ReadOnly Property ProCodFisColumn() As DataColumn
+            Get
+                Return dcProCodFis
+            End Get
+        End Property
+
+
+        Public ReadOnly Property ProStatoColumn() As DataColumn
+            Get
+                Return dcProStato
+            End Get
+        End Property
+
+        Public ReadOnly Property V22Column() As DataColumn
+            Get
+                Return dcV22
+            End Get
+        End Property
+
+
+        Public ReadOnly Property Sys_NumArcColumn() As DataColumn
+            Get
+                Return dcSys_NumArc
+            End Get
+        End Property
+
+        Public ReadOnly Property Sys_IdentityColumn() As DataColumn
+            Get
+                Return dcSys_Identity
+            End Get
+        End Property
+
+        Public ReadOnly Property Sys_NumDicColumn() As DataColumn
+            Get
+                Return dcSys_NumDic
+            End Get
+        End Property
+
+        Public ReadOnly Property Count() As Integer
+            Get
+                ' Same value as Rows.Count. Rows added with Rows.Add are counted too, not only
+                ' those added through Add_750_085Row.
+                Return Rows.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As _750_085Row
+            Get
+                ' The index is zero-based and must be below Count, or the row collection throws.
+                ' The cast cannot fail because every row comes from NewRowFromBuilder.
+                Return DirectCast(Rows(index), _750_085Row)
+            End Get
+        End Property
+
+        Public Overloads Overrides Function Clone() As DataTable
+            Dim t As _750_085DataTable = DirectCast(MyBase.Clone(), _750_085DataTable)
+            ' DataTable.Clone copies the schema into a new instance, but it does not copy this
+            ' class's own column fields. InitVars runs on the copy so that bridator column properties
+            ' belong to the new table rather than being unset.
+            t.InitVars()
+            Return t
+        End Function
+
+        Public Function New_750_085Row() As _750_085Row
+            ' The new row is detached: it is not counted or found until Add_750_085Row is called.
+            Return DirectCast(NewRow(), _750_085Row)
+        End Function
+
+        Public Sub Remove_750_085Row(ByVal row As _750_085Row)
+            ' Rows.Remove takes the row out of the table entirely. Unlike calling Delete on the
+            ' row, it leaves no row in the Deleted state for a later update to act on.
+            Rows.Remove(row)
+        End Sub
+
+
+        Public Sub Add_750_085Row(ByVal row As _750_085Row)
+            ' The row must come from New_750_085Row on this table and must not be attached yet. A
+            ' row whose key duplicates an existing one is rejected with a constraint exception.
+            Rows.Add(row)
+        End Sub
+
+        ''' <summary>
+        ''' The enumerator yields the rows as Object. Each one is a _750_085Row, so a typed For Each
+        ''' over this table casts safely.
+        ''' </summary>
+        Public Function GetEnumerator() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
+            Return Rows.GetEnumerator()
+        End Function
+
+        ''' <summary>
+        ''' Every row this table creates, whether through NewRow or while loading data, is built
+        ''' here as a _750_085Row. The DirectCast calls in Item and New_750_085Row depend on this.
+        ''' </summary>
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As DataRowBuilder) As DataRow
+            Return New _750_085Row(builder)
+        End Function
+
+        ''' <summary>
+        ''' Tells the DataTable which row type it holds, so that typed arrays of rows are created as
+        ''' _750_085Row.
+        ''' </summary>
+        Protected Overrides Function GetRowType() As System.Type
+            Return GetType(_750_085Row)
+        End Function
+
+        Public Function FindByKey(ByVal ChiavePadre As String, ByVal ChiaveCustom As String, ByVal Sys_NumArc As String, ByVal Sys_Identity As Integer) As _750_085Row
+
+            ' Rows.Find needs a primary key of exactly these four columns, in this order. If no
+            ' primary key is set it throws MissingPrimaryKeyException. When no row matches it
+            ' returns Nothing, and the cast passes Nothing through.
+            Return DirectCast(Rows.Find(New Object() {ChiavePadre, ChiaveCustom, Sys_NumArc, Sys_Identity}), _750_085Row)
+        End Function
+
+    End Class
+
+
+    ''' <summary>
+    '''Represents strongly named DataRow class.
+    ''' </summary>
+    <DebuggerStepThrough()> _
+    Partial Public Class _750_085Row
+        Inherits DataRowBase
+
+        Friend Sub New(ByVal rb As DataRowBuilder)
+            MyBase.New(rb)
+            ' The typed table is cached once so each accessor can reach bridator columns without
+            ' casting Table again. The constructor is Friend, so rows are only created by the
+            ' table through NewRowFromBuilder.
+            dt750_085 = DirectCast(Table, _750_085DataTable)
+        End Sub
+
+        Public Property FLAG() As String
+            Get
+                ' Me(column) passes the current stored value together with the column name to the
+                ' base class helper, and every accessor in this row follows the same pattern.
+                Return GetFieldString(Me(dt750_085.FLAGColumn), dt750_085.FLAGColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.FLAGColumn), value, dt750_085.FLAGColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property DatVar() As String
+            Get
+                Return GetFieldString(Me(dt750_085.DatVarColumn), dt750_085.DatVarColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.DatVarColumn), value, dt750_085.DatVarColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property OraVar() As String
+            Get
+                Return GetFieldString(Me(dt750_085.OraVarColumn), dt750_085.OraVarColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.OraVarColumn), value, dt750_085.OraVarColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property FlagEdit() As String
+            Get
+                Return GetFieldString(Me(dt750_085.FlagEditColumn), dt750_085.FlagEditColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.FlagEditColumn), value, dt750_085.FlagEditColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property ChiavePadre() As String
+            Get
+                Return GetFieldString(Me(dt750_085.ChiavePadreColumn), dt750_085.ChiavePadreColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.ChiavePadreColumn), value, dt750_085.ChiavePadreColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property ChiaveCustom() As String
+            Get
+                Return GetFieldString(Me(dt750_085.ChiaveCustomColumn), dt750_085.ChiaveCustomColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.ChiaveCustomColumn), value, dt750_085.ChiaveCustomColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property Calcolo() As Short
+            Get
+                Return GetFieldShort(Me(dt750_085.CalcoloColumn), dt750_085.CalcoloColumn.ColumnName)
+            End Get
+            Set(ByVal value As Short)
+                ' The check is a substring test on the text "0|1", not a list lookup.
+                ' Short.ToString only ever yields digits and an optional minus sign, and no two
+                ' digits sit next to each other in the pattern. So only a single digit that
+                ' appears in it can match: 0 and 1 pass, while 10 or -1 fail.
+                If Not "0|1".Contains(value.ToString) Then
+                    ' A rejected value only shows a modal message box and then returns. No
+                    ' exception is raised and the column keeps whatever it held before, so the
+                    ' caller cannot tell the write was dropped.
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna Calcolo della tabella 750_085", value.ToString))
+                Else
+                    SetField(Me(dt750_085.CalcoloColumn), value, dt750_085.CalcoloColumn.ColumnName)
+                End If
+            End Set
+        End Property
+
+        Public Property V10_Utilizzo() As Short
+            Get
+                Return GetFieldShort(Me(dt750_085.V10_UtilizzoColumn), dt750_085.V10_UtilizzoColumn.ColumnName)
+            End Get
+            Set(ByVal value As Short)
+                ' Same substring test as Calcolo, against "0|1|2": only 0, 1 and 2 are stored. A
+                ' value such as 12 fails because no two digits are adjacent in the pattern.
+                If Not "0|1|2".Contains(value.ToString) Then
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna V10_Utilizzo della tabella 750_085", value.ToString))
+                Else
+                    SetField(Me(dt750_085.V10_UtilizzoColumn), value, dt750_085.V10_UtilizzoColumn.ColumnName)
+                End If
+            End Set
+        End Property
+
+
+        Public Property V10_CodFis() As String
+            Get
+                Return GetFieldString(Me(dt750_085.V10_CodFisColumn), dt750_085.V10_CodFisColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.V10_CodFisColumn), value, dt750_085.V10_CodFisColumn.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V10_Denom() As String
+            Get
+                Return GetFieldString(Me(dt750_085.V10_DenomColumn), dt750_085.V10_DenomColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.V10_DenomColumn), value, dt750_085.V10_DenomColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property V12_Codif() As String
+            Get
+                Return GetFieldString(Me(dt750_085.V12_CodifColumn), dt750_085.V12_CodifColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.V12_CodifColumn), value, dt750_085.V12_CodifColumn.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V12_Descr() As String
+            Get
+                Return GetFieldString(Me(dt750_085.V12_DescrColumn), dt750_085.V12_DescrColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.V12_DescrColumn), value, dt750_085.V12_DescrColumn.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V12_Mod() As String
+            Get
+                Return GetFieldString(Me(dt750_085.V12_ModColumn), dt750_085.V12_ModColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.V12_ModColumn), value, dt750_085.V12_ModColumn.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V12_Anno() As String
+            Get
+                Return GetFieldString(Me(dt750_085.V12_AnnoColumn), dt750_085.V12_AnnoColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                ' The year is held as text, and this setter applies no format or range check.
+                SetField(Me(dt750_085.V12_AnnoColumn), value, dt750_085.V12_AnnoColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property V13_TipoOp() As Short
+            Get
+                Return GetFieldShort(Me(dt750_085.V13_TipoOpColumn), dt750_085.V13_TipoOpColumn.ColumnName)
+            End Get
+            Set(ByVal value As Short)
+                ' Only 0, 1 or 2 are stored. Any other value shows the message below and leaves
+                ' the column unchanged.
+                If Not "0|1|2".Contains(value.ToString) Then
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna V13_TipoOp della tabella 750_085", value.ToString))
+                Else
+                    SetField(Me(dt750_085.V13_TipoOpColumn), value, dt750_085.V13_TipoOpColumn.ColumnName)
+                End If
+            End Set
+        End Property
+
+        Public Property V13_NumSogg() As Short
+            Get
+                Return GetFieldShort(Me(dt750_085.V13_NumSoggColumn), dt750_085.V13_NumSoggColumn.ColumnName)
+            End Get
+            Set(ByVal value As Short)
+                ' Unlike the coded columns, any Short value is stored here with no allowed-value
+                ' check.
+                SetField(Me(dt750_085.V13_NumSoggColumn), value, dt750_085.V13_NumSoggColumn.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V13_Data() As String
+            Get
+                Return GetFieldString(Me(dt750_085.V13_DataColumn), dt750_085.V13_DataColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                ' The date is held as text, and this setter applies no format check before storing
+                ' it.
+                SetField(Me(dt750_085.V13_DataColumn), value, dt750_085.V13_DataColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property V14() As Decimal
+
+            Get
+                ' Always passes False for the negative flag; use V14(True) to read with the other
+                ' setting.
+                Return GetFieldDec(Me(dt750_085.V14Column), dt750_085.V14Column.ColumnName, False)
+
+            End Get
+
+            Set(ByVal value As Decimal)
+
+                ' Any Decimal is stored as given, including negative values.
+                SetField(Me(dt750_085.V14Column), value, dt750_085.V14Column.ColumnName)
+
+            End Set
+
+        End Property
+
+
+        ''' <summary>
+        ''' Reads the same column as the parameterless V14, but passes the caller's flag to
+        ''' GetFieldDec instead of False. It is read-only, so values are written through the
+        ''' parameterless form.
+        ''' </summary>
+        Public ReadOnly Property V14(ByVal bolNegative As Boolean) As Decimal
+
+            Get
+
+                Return GetFieldDec(Me(dt750_085.V14Column), dt750_085.V14Column.ColumnName, bolNegative)
+
+            End Get
+
+        End Property
+
+
+        Public Property V15() As Decimal
+
+            Get
+                Return GetFieldDec(Me(dt750_085.V15Column), dt750_085.V15Column.ColumnName, False)
+
+            End Get
+            Set(ByVal value As Decimal)
+
+                SetField(Me(dt750_085.V15Column), value, dt750_085.V15Column.ColumnName)
+
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same column as V15, read with the caller's flag in place of the fixed False. Writes go
+        ''' through the parameterless V15.
+        ''' </summary>
+        Public ReadOnly Property V15(ByVal bolNegative As Boolean) As Decimal
+
+            Get
+
+                Return GetFieldDec(Me(dt750_085.V15Column), dt750_085.V15Column.ColumnName, bolNegative)
+
+            End Get
+
+        End Property
+
+        Public Property V16_c1() As String
+            Get
+                Return GetFieldString(Me(dt750_085.V16_c1Column), dt750_085.V16_c1Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.V16_c1Column), value, dt750_085.V16_c1Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V16_c2() As String
+            Get
+                Return GetFieldString(Me(dt750_085.V16_c2Column), dt750_085.V16_c2Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.V16_c2Column), value, dt750_085.V16_c2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V16_c3() As String
+            Get
+                Return GetFieldString(Me(dt750_085.V16_c3Column), dt750_085.V16_c3Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                SetField(Me(dt750_085.V16_c3Column), value, dt750_085.V16_c3Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property V17_Partec() As Short
+            Get
+                Return GetFieldShort(Me(dt750_085.V17_PartecColumn), dt750_085.V17_PartecColumn.ColumnName)
+            End Get
+            Set(ByVal value As Short)
+                ' Only 0, 1 or 2 are stored. Any other value shows the message below and leaves
+                ' the column unchanged.
+                If Not "0|1|2".Contains(value.ToString) Then
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna V17_Partec della tabella 750_085", value.ToString))
+                Else
+                    SetField(Me(dt750_085.V17_PartecColumn), value, dt750_085.V17_PartecColumn.ColumnName)
+                End If
+            End Set
+        End Property
+
+
+    End Class
+
+End Class
+
+Partial Public Class ds750_085
+    Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
+
+    Partial Public Class _750_085Row
+        Inherits Bridator.Framework.Base.Serv_DefBase.DataRowBase
+
+
+#Region "properties"
+        ''' <summary>
+        ''' The read passes the current cell value and the column name to GetFieldlong with
+        ''' bolNegative always False. Callers that need the other behaviour must use V44(True).
+        ''' </summary>
+        Public _
+         Property V44() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V44Column), Me.dt750_085.V44Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                ' The setter reads Me.Item first and then hands SetField the current cell value,
+                ' the new value and the column name. It does not assign Me.Item directly, so every
+                ' write goes through the base helper. Because of that first read, setting a value
+                ' on a deleted row throws DeletedRowInaccessibleException before SetField runs.
+                Me.SetField(Me.Item(Me.dt750_085.V44Column), Value, Me.dt750_085.V44Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' This overload lets the caller choose the bolNegative flag passed to GetFieldlong. The
+        ''' parameterless V44 getter is the same read with the flag fixed at False. It is ReadOnly,
+        ''' so writes still go through the parameterless V44. Both share the name because VB
+        ''' resolves overloaded properties by parameter list.
+        ''' </summary>
+        Public ReadOnly Property V44(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V44Column), Me.dt750_085.V44Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V45() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V45Column), Me.dt750_085.V45Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V45Column), Value, Me.dt750_085.V45Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V45(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V45Column), Me.dt750_085.V45Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        ''' <summary>
+        ''' V46c1 and V47c1 are the only Decimal columns here and are read with GetFieldDec. All
+        ''' other numeric columns go through GetFieldlong, so if a column's property type changes,
+        ''' bridator Get helper must change with it.
+        ''' </summary>
+        Public Property V46c1() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_085.V46c1Column), Me.dt750_085.V46c1Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                Me.SetField(Me.Item(Me.dt750_085.V46c1Column), Value, Me.dt750_085.V46c1Column.ColumnName)
+            End Set
+        End Property
+
+
+        ''' <summary>
+        ''' This is the Decimal version of the bolNegative overload. The default V46c1 getter is
+        ''' this read with False.
+        ''' </summary>
+        Public ReadOnly Property V46c1(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_085.V46c1Column), Me.dt750_085.V46c1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V46c2() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V46c2Column), Me.dt750_085.V46c2Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V46c2Column), Value, Me.dt750_085.V46c2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V46c2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V46c2Column), Me.dt750_085.V46c2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        ''' <summary>
+        ''' V47c1 is Decimal while bridator pair V47c2 is Long. Copying accessors between the c1 and c2
+        ''' columns would change the type read back.
+        ''' </summary>
+        Public Property V47c1() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_085.V47c1Column), Me.dt750_085.V47c1Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                Me.SetField(Me.Item(Me.dt750_085.V47c1Column), Value, Me.dt750_085.V47c1Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V47c1(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_085.V47c1Column), Me.dt750_085.V47c1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V47c2() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V47c2Column), Me.dt750_085.V47c2Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V47c2Column), Value, Me.dt750_085.V47c2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V47c2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V47c2Column), Me.dt750_085.V47c2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V48c1() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V48c1Column), Me.dt750_085.V48c1Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V48c1Column), Value, Me.dt750_085.V48c1Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V48c1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V48c1Column), Me.dt750_085.V48c1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V48c2() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V48c2Column), Me.dt750_085.V48c2Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V48c2Column), Value, Me.dt750_085.V48c2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V48c2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V48c2Column), Me.dt750_085.V48c2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V49c1() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V49c1Column), Me.dt750_085.V49c1Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V49c1Column), Value, Me.dt750_085.V49c1Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V49c1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V49c1Column), Me.dt750_085.V49c1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V49c2() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V49c2Column), Me.dt750_085.V49c2Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V49c2Column), Value, Me.dt750_085.V49c2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V49c2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V49c2Column), Me.dt750_085.V49c2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V50c1() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V50c1Column), Me.dt750_085.V50c1Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V50c1Column), Value, Me.dt750_085.V50c1Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V50c1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V50c1Column), Me.dt750_085.V50c1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V50c2() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V50c2Column), Me.dt750_085.V50c2Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V50c2Column), Value, Me.dt750_085.V50c2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V50c2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V50c2Column), Me.dt750_085.V50c2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        ''' <summary>
+        ''' Text columns are read with GetFieldString, which takes no bolNegative flag, so they have
+        ''' no parameterised read overload. Only the Long and Decimal columns have one.
+        ''' </summary>
+        Public Property V51c1() As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_085.V51c1Column), Me.dt750_085.V51c1Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me.Item(Me.dt750_085.V51c1Column), Value, Me.dt750_085.V51c1Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V51c2() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V51c2Column), Me.dt750_085.V51c2Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V51c2Column), Value, Me.dt750_085.V51c2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V51c2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V51c2Column), Me.dt750_085.V51c2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V51c3() As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_085.V51c3Column), Me.dt750_085.V51c3Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me.Item(Me.dt750_085.V51c3Column), Value, Me.dt750_085.V51c3Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V51c4() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V51c4Column), Me.dt750_085.V51c4Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V51c4Column), Value, Me.dt750_085.V51c4Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V51c4(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V51c4Column), Me.dt750_085.V51c4Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V51c5() As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_085.V51c5Column), Me.dt750_085.V51c5Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me.Item(Me.dt750_085.V51c5Column), Value, Me.dt750_085.V51c5Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V51c6() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V51c6Column), Me.dt750_085.V51c6Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V51c6Column), Value, Me.dt750_085.V51c6Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V51c6(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V51c6Column), Me.dt750_085.V51c6Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        ''' <summary>
+        ''' The _2 columns repeat the V51c1..V51c6 layout. Odd suffixes are text, even suffixes are
+        ''' Long, and each Long also has a bolNegative overload. Keep both groups in step when
+        ''' adding or retyping a column.
+        ''' </summary>
+        Public Property V51c1_2() As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_085.V51c1_2Column), Me.dt750_085.V51c1_2Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me.Item(Me.dt750_085.V51c1_2Column), Value, Me.dt750_085.V51c1_2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V51c2_2() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V51c2_2Column), Me.dt750_085.V51c2_2Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V51c2_2Column), Value, Me.dt750_085.V51c2_2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V51c2_2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V51c2_2Column), Me.dt750_085.V51c2_2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V51c3_2() As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_085.V51c3_2Column), Me.dt750_085.V51c3_2Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me.Item(Me.dt750_085.V51c3_2Column), Value, Me.dt750_085.V51c3_2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V51c4_2() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V51c4_2Column), Me.dt750_085.V51c4_2Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V51c4_2Column), Value, Me.dt750_085.V51c4_2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V51c4_2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V51c4_2Column), Me.dt750_085.V51c4_2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V51c5_2() As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_085.V51c5_2Column), Me.dt750_085.V51c5_2Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me.Item(Me.dt750_085.V51c5_2Column), Value, Me.dt750_085.V51c5_2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V51c6_2() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V51c6_2Column), Me.dt750_085.V51c6_2Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V51c6_2Column), Value, Me.dt750_085.V51c6_2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V51c6_2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V51c6_2Column), Me.dt750_085.V51c6_2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        ''' <summary>
+        ''' V52c1 is text like the V51 odd columns and has no flag overload. V52c2, which follows
+        ''' it, is Long and has one.
+        ''' </summary>
+        Public Property V52c1() As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_085.V52c1Column), Me.dt750_085.V52c1Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me.Item(Me.dt750_085.V52c1Column), Value, Me.dt750_085.V52c1Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V52c2() As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V52c2Column), Me.dt750_085.V52c2Column.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                Me.SetField(Me.Item(Me.dt750_085.V52c2Column), Value, Me.dt750_085.V52c2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public ReadOnly Property V52c2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_085.V52c2Column), Me.dt750_085.V52c2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+#End Region
+
+    End Class
+
+End Class
+
+Partial Public Class ds750_085
+    Inherits DataSetBase
+
+
+    Partial Public Class _750_085Row
+        Inherits DataRowBase
+
+#Region "Colonne di tabella"
+
+
+        ''' <summary>
+        ''' Each accessor passes the column's name to the base helpers together with the cell.
+        ''' Renaming a column on the table changes what these calls receive.
+        ''' </summary>
+        Public Property V52c3() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.V52c3Column), Me.dt750_085.V52c3Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.V52c3Column), value, Me.dt750_085.V52c3Column.ColumnName)
+            End Set
+        End Property
+
+
+        ''' <summary>
+        ''' The plain getter is the same read as the overload below with bolNegative set to False.
+        ''' </summary>
+        Public Property V52c4() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V52c4Column), Me.dt750_085.V52c4Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_085.V52c4Column), value, Me.dt750_085.V52c4Column.ColumnName)
+            End Set
+        End Property
+        ''' <summary>
+        ''' Read-only overload that forwards bolNegative to GetFieldlong. It has no setter, so
+        ''' writes always go through the plain property.
+        ''' </summary>
+        Public ReadOnly Property V52c4(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V52c4Column), Me.dt750_085.V52c4Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V52c5() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.V52c5Column), Me.dt750_085.V52c5Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.V52c5Column), value, Me.dt750_085.V52c5Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V52c6() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V52c6Column), Me.dt750_085.V52c6Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_085.V52c6Column), value, Me.dt750_085.V52c6Column.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property V52c6(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V52c6Column), Me.dt750_085.V52c6Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        ''' <summary>
+        ''' The _2 fields mirror V52c1 to V52c6 and use the same String and Long types as their
+        ''' counterparts.
+        ''' </summary>
+        Public Property V52c1_2() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.V52c1_2Column), Me.dt750_085.V52c1_2Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.V52c1_2Column), value, Me.dt750_085.V52c1_2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V52c2_2() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V52c2_2Column), Me.dt750_085.V52c2_2Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_085.V52c2_2Column), value, Me.dt750_085.V52c2_2Column.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property V52c2_2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V52c2_2Column), Me.dt750_085.V52c2_2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V52c3_2() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.V52c3_2Column), Me.dt750_085.V52c3_2Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.V52c3_2Column), value, Me.dt750_085.V52c3_2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V52c4_2() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V52c4_2Column), Me.dt750_085.V52c4_2Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_085.V52c4_2Column), value, Me.dt750_085.V52c4_2Column.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property V52c4_2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V52c4_2Column), Me.dt750_085.V52c4_2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V52c5_2() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.V52c5_2Column), Me.dt750_085.V52c5_2Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.V52c5_2Column), value, Me.dt750_085.V52c5_2Column.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V52c6_2() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V52c6_2Column), Me.dt750_085.V52c6_2Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_085.V52c6_2Column), value, Me.dt750_085.V52c6_2Column.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property V52c6_2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V52c6_2Column), Me.dt750_085.V52c6_2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V53c1() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V53c1Column), Me.dt750_085.V53c1Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_085.V53c1Column), value, Me.dt750_085.V53c1Column.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property V53c1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V53c1Column), Me.dt750_085.V53c1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V53c2() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V53c2Column), Me.dt750_085.V53c2Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_085.V53c2Column), value, Me.dt750_085.V53c2Column.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property V53c2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_085.V53c2Column), Me.dt750_085.V53c2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property V54_CodFis() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.V54_CodFisColumn), Me.dt750_085.V54_CodFisColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.V54_CodFisColumn), value, Me.dt750_085.V54_CodFisColumn.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V54_Denom() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.V54_DenomColumn), Me.dt750_085.V54_DenomColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.V54_DenomColumn), value, Me.dt750_085.V54_DenomColumn.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V55_Codif() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.V55_CodifColumn), Me.dt750_085.V55_CodifColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.V55_CodifColumn), value, Me.dt750_085.V55_CodifColumn.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V55_Descr() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.V55_DescrColumn), Me.dt750_085.V55_DescrColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.V55_DescrColumn), value, Me.dt750_085.V55_DescrColumn.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V55_Mod() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.V55_ModColumn), Me.dt750_085.V55_ModColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.V55_ModColumn), value, Me.dt750_085.V55_ModColumn.ColumnName)
+            End Set
+        End Property
+
+
+        ''' <summary>
+        ''' The year is kept as text, so nothing here parses or checks it as a number.
+        ''' </summary>
+        Public Property V55_Anno() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.V55_AnnoColumn), Me.dt750_085.V55_AnnoColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.V55_AnnoColumn), value, Me.dt750_085.V55_AnnoColumn.ColumnName)
+            End Set
+        End Property
+
+
+        ''' <summary>
+        ''' The date is stored as a String. No date parsing or format check happens in this
+        ''' accessor.
+        ''' </summary>
+        Public Property V55_Data() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.V55_DataColumn), Me.dt750_085.V55_DataColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.V55_DataColumn), value, Me.dt750_085.V55_DataColumn.ColumnName)
+            End Set
+        End Property
+
+
+        ''' <summary>
+        ''' Decimal amount field. As with the Long fields, the plain getter passes False for
+        ''' bolNegative.
+        ''' </summary>
+        Public Property V56() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_085.V56Column), Me.dt750_085.V56Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_085.V56Column), value, Me.dt750_085.V56Column.ColumnName)
+            End Set
+        End Property
+        ''' <summary>
+        ''' Signed read of the amount. It forwards bolNegative to GetFieldDec in the same way as the
+        ''' Long overloads.
+        ''' </summary>
+        Public ReadOnly Property V56(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_085.V56Column), Me.dt750_085.V56Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        ''' <summary>
+        ''' Origin field, limited to 0 or 1 when it is set through this property.
+        ''' </summary>
+        Public Property Provenienza() As Short
+            Get
+                ' The getter does no range check. A value put into the column some other way than
+                ' through this setter is returned as it is.
+                Return Me.GetFieldShort(Me(Me.dt750_085.ProvenienzaColumn), Me.dt750_085.ProvenienzaColumn.ColumnName)
+            End Get
+            Set(ByVal value As Short)
+                ' Rejects any value other than 0 and 1. The test is a substring match on "0|1": 0
+                ' gives "0" and 1 gives "1", which both match, while 10 gives "10" and -1 gives
+                ' "-1", which do not.
+                If "0|1".Contains(value.ToString) = False Then
+                    ' On rejection a modal message box is shown, the stored value stays as it was
+                    ' and no exception reaches the caller. A caller cannot tell from the call
+                    ' alone whether the assignment took effect.
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna Provenienza della tabella 750_085", value.ToString))
+                Else
+                    ' Only values that pass the check above are written, so this setter never
+                    ' stores anything outside 0 and 1.
+                    Me.SetField(Me(Me.dt750_085.ProvenienzaColumn), value, Me.dt750_085.ProvenienzaColumn.ColumnName)
+                End If
+            End Set
+        End Property
+
+
+        Public Property ProCodFis() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.ProCodFisColumn), Me.dt750_085.ProCodFisColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.ProCodFisColumn), value, Me.dt750_085.ProCodFisColumn.ColumnName)
+            End Set
+        End Property
+
+
+        ''' <summary>
+        ''' Unlike Provenienza, this Short field is written without any check on bridator value.
+        ''' </summary>
+        Public Property ProStato() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_085.ProStatoColumn), Me.dt750_085.ProStatoColumn.ColumnName)
+            End Get
+            Set(ByVal value As Short)
+                Me.SetField(Me(Me.dt750_085.ProStatoColumn), value, Me.dt750_085.ProStatoColumn.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property V22() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_085.V22Column), Me.dt750_085.V22Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_085.V22Column), value, Me.dt750_085.V22Column.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property V22(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_085.V22Column), Me.dt750_085.V22Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+
+        Public Property Sys_NumArc() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_085.Sys_NumArcColumn), Me.dt750_085.Sys_NumArcColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dt750_085.Sys_NumArcColumn), value, Me.dt750_085.Sys_NumArcColumn.ColumnName)
+            End Set
+        End Property
+
+
+        ''' <summary>
+        ''' Sys_ fields use GetFieldInt and have no signed overload.
+        ''' </summary>
+        Public Property Sys_Identity() As Integer
+            Get
+                Return Me.GetFieldInt(Me(Me.dt750_085.Sys_IdentityColumn), Me.dt750_085.Sys_IdentityColumn.ColumnName)
+            End Get
+            Set(ByVal value As Integer)
+                Me.SetField(Me(Me.dt750_085.Sys_IdentityColumn), value, Me.dt750_085.Sys_IdentityColumn.ColumnName)
+            End Set
+        End Property
+
+
+        Public Property Sys_NumDic() As Integer
+            Get
+                Return Me.GetFieldInt(Me(Me.dt750_085.Sys_NumDicColumn), Me.dt750_085.Sys_NumDicColumn.ColumnName)
+            End Get
+            Set(ByVal value As Integer)
+                Me.SetField(Me(Me.dt750_085.Sys_NumDicColumn), value, Me.dt750_085.Sys_NumDicColumn.ColumnName)
+            End Set
+        End Property
+
+#End Region
+
+    End Class
+
 
 End Class

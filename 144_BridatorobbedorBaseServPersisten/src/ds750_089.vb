@@ -1,5 +1,5 @@
-Option Strict Off
 Option Explicit On
+Option Strict Off
 
 Imports Bridator.Framework.Base.Serv_DefBase
 Imports System.Data.SqlTypes
@@ -729,3 +729,1115 @@ Partial Public Class ds750_089
     End Class    '_750_089DataTable
 
 End Class   'ds750_089
+
+Partial Public Class ds750_089
+    Inherits DataSetBase
+
+    Partial Public Class _750_089Row
+        Inherits DataRowBase
+
+        '* Numero Rigo
+        Public Property C_Num_RH() As Short
+            Get
+                ' The row number is a Short read through GetFieldShort, which takes no
+                ' negative-value flag, so this field has no bolNegative overload, unlike the box
+                ' amounts and counts.
+                Return GetFieldShort(Me(dt750_089.C_Num_RHColumn), dt750_089.C_Num_RHColumn.ColumnName)
+            End Get
+            Set(ByVal Value As Short)
+                ' Writes take no negative-value flag. That option exists only on the read side, so
+                ' one setter serves both getters.
+                SetField(Me(dt750_089.C_Num_RHColumn), Value, dt750_089.C_Num_RHColumn.ColumnName)
+            End Set
+        End Property
+
+        '* Riquadro H
+        Public Property C_RH() As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RHColumn), dt750_089.C_RHColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_RHColumn), Value, dt750_089.C_RHColumn.ColumnName)
+            End Set
+        End Property
+        ''' <summary>
+        ''' This overload reads the same column as the read-write C_RH above. The plain getter is
+        ''' this same call with bolNegative fixed to False, so any difference between the two reads
+        ''' comes only from how GetFieldDec treats that flag.
+        ''' </summary>
+        Public ReadOnly Property C_RH(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RHColumn), dt750_089.C_RHColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Importo Frazione Riquadro H
+        Public Property C_FraRH() As Decimal
+            Get
+                ' The fractional amount sits in bridator own column, separate from C_RH. Writing either
+                ' one never changes the other.
+                Return GetFieldDec(Me(dt750_089.C_FraRHColumn), dt750_089.C_FraRHColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_FraRHColumn), Value, dt750_089.C_FraRHColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_FraRH(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_FraRHColumn), dt750_089.C_FraRHColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Numero Riquadro L
+        Public Property C_Num_RL() As Long
+            Get
+                ' The box counts for L, M, O (I), O (II), W and P are Long, wider than the Short
+                ' row number. They are read with GetFieldlong, which accepts the negative-value
+                ' flag.
+                Return GetFieldlong(Me(dt750_089.C_Num_RLColumn), dt750_089.C_Num_RLColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                SetField(Me(dt750_089.C_Num_RLColumn), Value, dt750_089.C_Num_RLColumn.ColumnName)
+            End Set
+        End Property
+        ''' <summary>
+        ''' The plain C_Num_RL getter is this call with bolNegative set to False.
+        ''' </summary>
+        Public ReadOnly Property C_Num_RL(ByVal bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(dt750_089.C_Num_RLColumn), dt750_089.C_Num_RLColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Riquadro L
+        Public Property C_RL() As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RLColumn), dt750_089.C_RLColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_RLColumn), Value, dt750_089.C_RLColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_RL(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RLColumn), dt750_089.C_RLColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Importo Frazione Riquadro L
+        Public Property C_FraRL() As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_FraRLColumn), dt750_089.C_FraRLColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_FraRLColumn), Value, dt750_089.C_FraRLColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_FraRL(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_FraRLColumn), dt750_089.C_FraRLColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Numero Riquadro M
+        Public Property C_Num_RM() As Long
+            Get
+                Return GetFieldlong(Me(dt750_089.C_Num_RMColumn), dt750_089.C_Num_RMColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                SetField(Me(dt750_089.C_Num_RMColumn), Value, dt750_089.C_Num_RMColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_Num_RM(ByVal bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(dt750_089.C_Num_RMColumn), dt750_089.C_Num_RMColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Riquadro M
+        Public Property C_RM() As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RMColumn), dt750_089.C_RMColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_RMColumn), Value, dt750_089.C_RMColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_RM(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RMColumn), dt750_089.C_RMColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Importo Frazione Riquadro M
+        Public Property C_FraRM() As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_FraRMColumn), dt750_089.C_FraRMColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_FraRMColumn), Value, dt750_089.C_FraRMColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_FraRM(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_FraRMColumn), dt750_089.C_FraRMColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* NUMERO riquadro O (I)
+        Public Property C_Num_RO_I() As Long
+            Get
+                Return GetFieldlong(Me(dt750_089.C_Num_RO_IColumn), dt750_089.C_Num_RO_IColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                SetField(Me(dt750_089.C_Num_RO_IColumn), Value, dt750_089.C_Num_RO_IColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_Num_RO_I(ByVal bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(dt750_089.C_Num_RO_IColumn), dt750_089.C_Num_RO_IColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Riquadro O (I)
+        Public Property C_RO_I() As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RO_IColumn), dt750_089.C_RO_IColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_RO_IColumn), Value, dt750_089.C_RO_IColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_RO_I(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RO_IColumn), dt750_089.C_RO_IColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Importo Frazione riquadro O (I)
+        Public Property C_FraRO_I() As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_FraRO_IColumn), dt750_089.C_FraRO_IColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_FraRO_IColumn), Value, dt750_089.C_FraRO_IColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_FraRO_I(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_FraRO_IColumn), dt750_089.C_FraRO_IColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* NUMERO riquadro O (II)
+        Public Property C_Num_RO_II() As Long
+            Get
+                ' Second instance of box O. It mirrors the O (I) accessors column for column, so a
+                ' change to one pair usually needs the same change in the other.
+                Return GetFieldlong(Me(dt750_089.C_Num_RO_IIColumn), dt750_089.C_Num_RO_IIColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                SetField(Me(dt750_089.C_Num_RO_IIColumn), Value, dt750_089.C_Num_RO_IIColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_Num_RO_II(ByVal bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(dt750_089.C_Num_RO_IIColumn), dt750_089.C_Num_RO_IIColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Riquadro O (II)
+        Public Property C_RO_II() As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RO_IIColumn), dt750_089.C_RO_IIColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_RO_IIColumn), Value, dt750_089.C_RO_IIColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_RO_II(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RO_IIColumn), dt750_089.C_RO_IIColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Importo Frazione riquadro O (II)
+        Public Property C_FraRO_II() As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_FraRO_IIColumn), dt750_089.C_FraRO_IIColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_FraRO_IIColumn), Value, dt750_089.C_FraRO_IIColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_FraRO_II(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_FraRO_IIColumn), dt750_089.C_FraRO_IIColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* NUMERO Riquadro W
+        Public Property C_Num_RW() As Long
+            Get
+                ' Box W sits between O and P in this row, as listed. Adding a box means repeating
+                ' the same three property pairs: count, amount and fraction.
+                Return GetFieldlong(Me(dt750_089.C_Num_RWColumn), dt750_089.C_Num_RWColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                SetField(Me(dt750_089.C_Num_RWColumn), Value, dt750_089.C_Num_RWColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_Num_RW(ByVal bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(dt750_089.C_Num_RWColumn), dt750_089.C_Num_RWColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Riquadro W
+        Public Property C_RW() As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RWColumn), dt750_089.C_RWColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_RWColumn), Value, dt750_089.C_RWColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_RW(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RWColumn), dt750_089.C_RWColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Importo Frazione Riquadro W
+        Public Property C_FraRW() As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_FraRWColumn), dt750_089.C_FraRWColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_FraRWColumn), Value, dt750_089.C_FraRWColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_FraRW(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_FraRWColumn), dt750_089.C_FraRWColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* NUMERO Riquadro P
+        Public Property C_Num_RP() As Long
+            Get
+                Return GetFieldlong(Me(dt750_089.C_Num_RPColumn), dt750_089.C_Num_RPColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Long)
+                SetField(Me(dt750_089.C_Num_RPColumn), Value, dt750_089.C_Num_RPColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_Num_RP(ByVal bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(dt750_089.C_Num_RPColumn), dt750_089.C_Num_RPColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Riquadro P
+        Public Property C_RP() As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RPColumn), dt750_089.C_RPColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_RPColumn), Value, dt750_089.C_RPColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_RP(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_RPColumn), dt750_089.C_RPColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Importo Frazione Riquadro P
+        Public Property C_FraRP() As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_FraRPColumn), dt750_089.C_FraRPColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_FraRPColumn), Value, dt750_089.C_FraRPColumn.ColumnName)
+            End Set
+        End Property
+        Public ReadOnly Property C_FraRP(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_FraRPColumn), dt750_089.C_FraRPColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Riquadro Totale
+        Public Property C_Totale() As Decimal
+            Get
+                ' The total has bridator own column and nothing in this row sums the boxes. Setting a
+                ' box amount or fraction leaves this value unchanged until it is set here.
+                Return GetFieldDec(Me(dt750_089.C_TotaleColumn), dt750_089.C_TotaleColumn.ColumnName, False)
+            End Get
+            Set(ByVal Value As Decimal)
+                SetField(Me(dt750_089.C_TotaleColumn), Value, dt750_089.C_TotaleColumn.ColumnName)
+            End Set
+        End Property
+        ''' <summary>
+        ''' The total keeps the same negative-value read option as the single boxes. Both getters
+        ''' read the one C_Totale column.
+        ''' </summary>
+        Public ReadOnly Property C_Totale(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return GetFieldDec(Me(dt750_089.C_TotaleColumn), dt750_089.C_TotaleColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        '* Numero Modulo
+        Public Property D_ACNumMod() As Short
+            Get
+                ' The module number follows the same Short pattern as C_Num_RH, so it has no
+                ' negative-value overload.
+                Return GetFieldShort(Me(dt750_089.D_ACNumModColumn), dt750_089.D_ACNumModColumn.ColumnName)
+            End Get
+            Set(ByVal Value As Short)
+                ' The module number is written with the same SetField call as the amounts. Only
+                ' the declared type, Short, differs.
+                SetField(Me(dt750_089.D_ACNumModColumn), Value, dt750_089.D_ACNumModColumn.ColumnName)
+            End Set
+        End Property
+
+    End Class
+
+End Class
+
+Partial Public Class ds750_089
+    Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    
+    Partial Public Class _750_089Row
+        Inherits Bridator.Framework.Base.Serv_DefBase.DataRowBase
+        
+        ''' <summary>
+        ''' Amount for code AC. The plain getter always passes False for the sign flag, and the
+        ''' setter hands the value to SetField with no flag.
+        ''' </summary>
+        Public Property D_AC() As Decimal
+            Get
+                ' The DataRow indexer fetches the stored value before GetFieldDec runs. On a
+                ' deleted row the indexer throws DeletedRowInaccessibleException before the helper
+                ' sees anything. Passing False makes this getter return exactly what D_AC(False)
+                ' returns.
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_ACColumn), Me.dt750_089.D_ACColumn.ColumnName, false)
+            End Get
+            Set
+                ' SetField gets the row's current value as well as the new one, so even a write
+                ' reads the row first. It fails the same way on a deleted row.
+                Me.SetField(Me(Me.dt750_089.D_ACColumn), value, Me.dt750_089.D_ACColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' The sign flag exists only for reads; the overload is ReadOnly, so no write takes it. If
+        ''' True flips the sign, an amount stored as 150.00 reads back as -150.00, and assigning
+        ''' that result to D_AC stores -150.00. Only values read with False can be written back
+        ''' unchanged.
+        ''' </summary>
+        Public ReadOnly Property D_AC(ByVal bolNegative As Boolean) As Decimal
+            Get
+                ' This uses the same column and helper as the parameterless getter, and only the
+                ' flag differs. Keep the two calls identical apart from it, or D_AC() and
+                ' D_AC(False) will drift apart.
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_ACColumn), Me.dt750_089.D_ACColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' The modification counter is a Short, so it holds -32768 through 32767. Code that
+        ''' increments it must handle the limit at 32767 before assigning, since 32768 cannot be
+        ''' stored.
+        ''' </summary>
+        Public Property D_DINumMod() As Short
+            Get
+                ' Counters are read through GetFieldShort, which takes no sign flag, so no counter
+                ' has a sign-flipping overload.
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_DINumModColumn), Me.dt750_089.D_DINumModColumn.ColumnName)
+            End Get
+            Set
+                ' Option Strict is Off, so an Integer assigned here is narrowed to Short
+                ' implicitly. A value outside the Short range cannot be stored.
+                Me.SetField(Me(Me.dt750_089.D_DINumModColumn), value, Me.dt750_089.D_DINumModColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Each later code repeats the AC shape: a Decimal amount with a read-write property, a
+        ''' read-only overload taking the sign flag, and a Short counter named with the NumMod
+        ''' suffix. A new code should copy all of these pieces so callers can handle every code the
+        ''' same way.
+        ''' </summary>
+        Public Property D_DI() As Decimal
+            Get
+                ' As with D_AC, the False flag makes the plain getter equal to D_DI(False).
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_DIColumn), Me.dt750_089.D_DIColumn.ColumnName, false)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_DIColumn), value, Me.dt750_089.D_DIColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Flagged read of D_DI. A value obtained with True should not be assigned back to D_DI
+        ''' unless the flipped sign is meant to be stored.
+        ''' </summary>
+        Public ReadOnly Property D_DI(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_DIColumn), Me.dt750_089.D_DIColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' Counter for FC, declared before bridator amount like the other NumMod pairs. The Short range
+        ''' limit applies here too.
+        ''' </summary>
+        Public Property D_FCNumMod() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_FCNumModColumn), Me.dt750_089.D_FCNumModColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_FCNumModColumn), value, Me.dt750_089.D_FCNumModColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property D_FC() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_FCColumn), Me.dt750_089.D_FCColumn.ColumnName, false)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_FCColumn), value, Me.dt750_089.D_FCColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property D_FC(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_FCColumn), Me.dt750_089.D_FCColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property D_IQNumMod() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_IQNumModColumn), Me.dt750_089.D_IQNumModColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_IQNumModColumn), value, Me.dt750_089.D_IQNumModColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property D_IQ() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_IQColumn), Me.dt750_089.D_IQColumn.ColumnName, false)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_IQColumn), value, Me.dt750_089.D_IQColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property D_IQ(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_IQColumn), Me.dt750_089.D_IQColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property D_IRNumMod() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_IRNumModColumn), Me.dt750_089.D_IRNumModColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_IRNumModColumn), value, Me.dt750_089.D_IRNumModColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property D_IR() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_IRColumn), Me.dt750_089.D_IRColumn.ColumnName, false)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_IRColumn), value, Me.dt750_089.D_IRColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property D_IR(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_IRColumn), Me.dt750_089.D_IRColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property D_ISNumMod() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_ISNumModColumn), Me.dt750_089.D_ISNumModColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_ISNumModColumn), value, Me.dt750_089.D_ISNumModColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property D_IS() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_ISColumn), Me.dt750_089.D_ISColumn.ColumnName, false)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_ISColumn), value, Me.dt750_089.D_ISColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property D_IS(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_ISColumn), Me.dt750_089.D_ISColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property D_OPNumMod() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_OPNumModColumn), Me.dt750_089.D_OPNumModColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_OPNumModColumn), value, Me.dt750_089.D_OPNumModColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property D_OP() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_OPColumn), Me.dt750_089.D_OPColumn.ColumnName, false)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_OPColumn), value, Me.dt750_089.D_OPColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property D_OP(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_OPColumn), Me.dt750_089.D_OPColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property D_RANumMod() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_RANumModColumn), Me.dt750_089.D_RANumModColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RANumModColumn), value, Me.dt750_089.D_RANumModColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property D_RA() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_RAColumn), Me.dt750_089.D_RAColumn.ColumnName, false)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RAColumn), value, Me.dt750_089.D_RAColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property D_RA(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_RAColumn), Me.dt750_089.D_RAColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property D_RBNumMod() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_RBNumModColumn), Me.dt750_089.D_RBNumModColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RBNumModColumn), value, Me.dt750_089.D_RBNumModColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property D_RB() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_RBColumn), Me.dt750_089.D_RBColumn.ColumnName, false)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RBColumn), value, Me.dt750_089.D_RBColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property D_RB(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_RBColumn), Me.dt750_089.D_RBColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property D_RDNumMod() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_RDNumModColumn), Me.dt750_089.D_RDNumModColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RDNumModColumn), value, Me.dt750_089.D_RDNumModColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property D_RD() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_RDColumn), Me.dt750_089.D_RDColumn.ColumnName, false)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RDColumn), value, Me.dt750_089.D_RDColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property D_RD(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_RDColumn), Me.dt750_089.D_RDColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property D_RENumMod() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_RENumModColumn), Me.dt750_089.D_RENumModColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RENumModColumn), value, Me.dt750_089.D_RENumModColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property D_RE() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_REColumn), Me.dt750_089.D_REColumn.ColumnName, false)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_REColumn), value, Me.dt750_089.D_REColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property D_RE(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_REColumn), Me.dt750_089.D_REColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property D_RFNumMod() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_RFNumModColumn), Me.dt750_089.D_RFNumModColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RFNumModColumn), value, Me.dt750_089.D_RFNumModColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property D_RF() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_RFColumn), Me.dt750_089.D_RFColumn.ColumnName, false)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RFColumn), value, Me.dt750_089.D_RFColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property D_RF(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_RFColumn), Me.dt750_089.D_RFColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property D_RGNumMod() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_RGNumModColumn), Me.dt750_089.D_RGNumModColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RGNumModColumn), value, Me.dt750_089.D_RGNumModColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property D_RG() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_RGColumn), Me.dt750_089.D_RGColumn.ColumnName, false)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RGColumn), value, Me.dt750_089.D_RGColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property D_RG(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_RGColumn), Me.dt750_089.D_RGColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property D_RHNumMod() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_RHNumModColumn), Me.dt750_089.D_RHNumModColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RHNumModColumn), value, Me.dt750_089.D_RHNumModColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property D_RH() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_RHColumn), Me.dt750_089.D_RHColumn.ColumnName, false)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RHColumn), value, Me.dt750_089.D_RHColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property D_RH(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_089.D_RHColumn), Me.dt750_089.D_RHColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property D_RJNumMod() As Short
+            Get
+                Return Me.GetFieldShort(Me(Me.dt750_089.D_RJNumModColumn), Me.dt750_089.D_RJNumModColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_089.D_RJNumModColumn), value, Me.dt750_089.D_RJNumModColumn.ColumnName)
+            End Set
+        End Property
+        
+    End Class
+    
+End Class
+
+Partial Class ds750_089
+  Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
+
+  Partial Public Class _750_089Row
+    Inherits Bridator.Framework.Base.Serv_DefBase.DataRowBase
+
+
+    ''' <summary>
+    ''' Decimal amounts come in pairs. This parameterless property reads with the negative flag set
+    ''' to False, and the read-only overload that follows passes the caller's flag on to
+    ''' GetFieldDec. Only the parameterless form can be assigned.
+    ''' </summary>
+    Public Property D_VO() As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.D_VOColumn), Me.dt750_089.D_VOColumn.ColumnName, False)
+      End Get
+      Set(ByVal Value As Decimal)
+        Me.SetField(Me(Me.dt750_089.D_VOColumn), Value, Me.dt750_089.D_VOColumn.ColumnName)
+      End Set
+    End Property
+
+    ''' <summary>
+    ''' Read-only. To store a value, assign the parameterless D_VO.
+    ''' </summary>
+    Public ReadOnly Property D_VO(ByVal bolNegative As Boolean) As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.D_VOColumn), Me.dt750_089.D_VOColumn.ColumnName, bolNegative)
+      End Get
+    End Property
+
+    ''' <summary>
+    ''' Whole-number columns are read through GetFieldShort, which takes no sign flag, so short
+    ''' fields have no overload.
+    ''' </summary>
+    Public Property D_StudiNumMod() As Short
+      Get
+        Return Me.GetFieldShort(Me(Me.dt750_089.D_StudiNumModColumn), Me.dt750_089.D_StudiNumModColumn.ColumnName)
+      End Get
+      Set(ByVal Value As Short)
+        Me.SetField(Me(Me.dt750_089.D_StudiNumModColumn), Value, Me.dt750_089.D_StudiNumModColumn.ColumnName)
+      End Set
+    End Property
+
+    Public Property D_Studi() As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.D_StudiColumn), Me.dt750_089.D_StudiColumn.ColumnName, False)
+      End Get
+      Set(ByVal Value As Decimal)
+        Me.SetField(Me(Me.dt750_089.D_StudiColumn), Value, Me.dt750_089.D_StudiColumn.ColumnName)
+      End Set
+    End Property
+
+    Public ReadOnly Property D_Studi(ByVal bolNegative As Boolean) As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.D_StudiColumn), Me.dt750_089.D_StudiColumn.ColumnName, bolNegative)
+      End Get
+    End Property
+
+    Public Property D_Totale() As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.D_TotaleColumn), Me.dt750_089.D_TotaleColumn.ColumnName, False)
+      End Get
+      Set(ByVal Value As Decimal)
+        Me.SetField(Me(Me.dt750_089.D_TotaleColumn), Value, Me.dt750_089.D_TotaleColumn.ColumnName)
+      End Set
+    End Property
+
+    Public ReadOnly Property D_Totale(ByVal bolNegative As Boolean) As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.D_TotaleColumn), Me.dt750_089.D_TotaleColumn.ColumnName, bolNegative)
+      End Get
+    End Property
+
+    Public Property E_TotCompPos() As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.E_TotCompPosColumn), Me.dt750_089.E_TotCompPosColumn.ColumnName, False)
+      End Get
+      Set(ByVal Value As Decimal)
+        Me.SetField(Me(Me.dt750_089.E_TotCompPosColumn), Value, Me.dt750_089.E_TotCompPosColumn.ColumnName)
+      End Set
+    End Property
+
+    Public ReadOnly Property E_TotCompPos(ByVal bolNegative As Boolean) As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.E_TotCompPosColumn), Me.dt750_089.E_TotCompPosColumn.ColumnName, bolNegative)
+      End Get
+    End Property
+
+    Public Property E_Perc() As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.E_PercColumn), Me.dt750_089.E_PercColumn.ColumnName, False)
+      End Get
+      Set(ByVal Value As Decimal)
+        Me.SetField(Me(Me.dt750_089.E_PercColumn), Value, Me.dt750_089.E_PercColumn.ColumnName)
+      End Set
+    End Property
+
+    Public ReadOnly Property E_Perc(ByVal bolNegative As Boolean) As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.E_PercColumn), Me.dt750_089.E_PercColumn.ColumnName, bolNegative)
+      End Get
+    End Property
+
+    Public Property E_Minimo() As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.E_MinimoColumn), Me.dt750_089.E_MinimoColumn.ColumnName, False)
+      End Get
+      Set(ByVal Value As Decimal)
+        Me.SetField(Me(Me.dt750_089.E_MinimoColumn), Value, Me.dt750_089.E_MinimoColumn.ColumnName)
+      End Set
+    End Property
+
+    Public ReadOnly Property E_Minimo(ByVal bolNegative As Boolean) As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.E_MinimoColumn), Me.dt750_089.E_MinimoColumn.ColumnName, bolNegative)
+      End Get
+    End Property
+
+    Public Property E_Massimo() As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.E_MassimoColumn), Me.dt750_089.E_MassimoColumn.ColumnName, False)
+      End Get
+      Set(ByVal Value As Decimal)
+        Me.SetField(Me(Me.dt750_089.E_MassimoColumn), Value, Me.dt750_089.E_MassimoColumn.ColumnName)
+      End Set
+    End Property
+
+    Public ReadOnly Property E_Massimo(ByVal bolNegative As Boolean) As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.E_MassimoColumn), Me.dt750_089.E_MassimoColumn.ColumnName, bolNegative)
+      End Get
+    End Property
+
+    ''' <summary>
+    ''' Unlike CalcTot, this short is stored without any check of bridator value.
+    ''' </summary>
+    Public Property E_CalTotale() As Short
+      Get
+        Return Me.GetFieldShort(Me(Me.dt750_089.E_CalTotaleColumn), Me.dt750_089.E_CalTotaleColumn.ColumnName)
+      End Get
+      Set(ByVal Value As Short)
+        Me.SetField(Me(Me.dt750_089.E_CalTotaleColumn), Value, Me.dt750_089.E_CalTotaleColumn.ColumnName)
+      End Set
+    End Property
+
+    Public Property E_Totale() As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.E_TotaleColumn), Me.dt750_089.E_TotaleColumn.ColumnName, False)
+      End Get
+      Set(ByVal Value As Decimal)
+        Me.SetField(Me(Me.dt750_089.E_TotaleColumn), Value, Me.dt750_089.E_TotaleColumn.ColumnName)
+      End Set
+    End Property
+
+    Public ReadOnly Property E_Totale(ByVal bolNegative As Boolean) As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.E_TotaleColumn), Me.dt750_089.E_TotaleColumn.ColumnName, bolNegative)
+      End Get
+    End Property
+
+    ''' <summary>
+    ''' Total-calculation code. Only the setter validates. The getter does not re-check, so a value
+    ''' placed in the column by other means is returned as is.
+    ''' </summary>
+    Public Property CalcTot() As Short
+      Get
+        Return Me.GetFieldShort(Me(Me.dt750_089.CalcTotColumn), Me.dt750_089.CalcTotColumn.ColumnName)
+      End Get
+      Set(ByVal Value As Short)
+        ' This is a substring test against "0|1|2". A Short renders as digits with an optional
+        ' minus sign, and the only such substrings are "0", "1" and "2", so exactly those three
+        ' values pass. Values such as -1, 3 or 12 are rejected.
+        If Not "0|1|2".Contains(Value.ToString) Then
+          ' A rejected value raises no exception. The user sees a modal message box and the column
+          ' keeps bridator previous value, so the caller gets no signal that the assignment did not
+          ' happen.
+          MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna CalcTot della tabella 750_089", Value.ToString))
+        Else
+          ' Only reached for 0, 1 or 2.
+          Me.SetField(Me(Me.dt750_089.CalcTotColumn), Value, Me.dt750_089.CalcTotColumn.ColumnName)
+        End If
+      End Set
+    End Property
+
+    Public Property MaxComp() As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.MaxCompColumn), Me.dt750_089.MaxCompColumn.ColumnName, False)
+      End Get
+      Set(ByVal Value As Decimal)
+        Me.SetField(Me(Me.dt750_089.MaxCompColumn), Value, Me.dt750_089.MaxCompColumn.ColumnName)
+      End Set
+    End Property
+
+    Public ReadOnly Property MaxComp(ByVal bolNegative As Boolean) As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.MaxCompColumn), Me.dt750_089.MaxCompColumn.ColumnName, bolNegative)
+      End Get
+    End Property
+
+    ''' <summary>
+    ''' String columns are read through GetFieldString and have no sign overload. Comp_A to Comp_E
+    ''' share this pattern.
+    ''' </summary>
+    Public Property Comp_A() As String
+      Get
+        Return Me.GetFieldString(Me(Me.dt750_089.Comp_AColumn), Me.dt750_089.Comp_AColumn.ColumnName)
+      End Get
+      Set(ByVal Value As String)
+        Me.SetField(Me(Me.dt750_089.Comp_AColumn), Value, Me.dt750_089.Comp_AColumn.ColumnName)
+      End Set
+    End Property
+
+    Public Property Comp_B() As String
+      Get
+        Return Me.GetFieldString(Me(Me.dt750_089.Comp_BColumn), Me.dt750_089.Comp_BColumn.ColumnName)
+      End Get
+      Set(ByVal Value As String)
+        Me.SetField(Me(Me.dt750_089.Comp_BColumn), Value, Me.dt750_089.Comp_BColumn.ColumnName)
+      End Set
+    End Property
+
+    Public Property Comp_C() As String
+      Get
+        Return Me.GetFieldString(Me(Me.dt750_089.Comp_CColumn), Me.dt750_089.Comp_CColumn.ColumnName)
+      End Get
+      Set(ByVal Value As String)
+        Me.SetField(Me(Me.dt750_089.Comp_CColumn), Value, Me.dt750_089.Comp_CColumn.ColumnName)
+      End Set
+    End Property
+
+    Public Property Comp_D() As String
+      Get
+        Return Me.GetFieldString(Me(Me.dt750_089.Comp_DColumn), Me.dt750_089.Comp_DColumn.ColumnName)
+      End Get
+      Set(ByVal Value As String)
+        Me.SetField(Me(Me.dt750_089.Comp_DColumn), Value, Me.dt750_089.Comp_DColumn.ColumnName)
+      End Set
+    End Property
+
+    Public Property Comp_E() As String
+      Get
+        Return Me.GetFieldString(Me(Me.dt750_089.Comp_EColumn), Me.dt750_089.Comp_EColumn.ColumnName)
+      End Get
+      Set(ByVal Value As String)
+        Me.SetField(Me(Me.dt750_089.Comp_EColumn), Value, Me.dt750_089.Comp_EColumn.ColumnName)
+      End Set
+    End Property
+
+    Public Property Compenso() As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.CompensoColumn), Me.dt750_089.CompensoColumn.ColumnName, False)
+      End Get
+      Set(ByVal Value As Decimal)
+        Me.SetField(Me(Me.dt750_089.CompensoColumn), Value, Me.dt750_089.CompensoColumn.ColumnName)
+      End Set
+    End Property
+
+    Public ReadOnly Property Compenso(ByVal bolNegative As Boolean) As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.CompensoColumn), Me.dt750_089.CompensoColumn.ColumnName, bolNegative)
+      End Get
+    End Property
+
+    Public Property Pagato() As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.PagatoColumn), Me.dt750_089.PagatoColumn.ColumnName, False)
+      End Get
+      Set(ByVal Value As Decimal)
+        Me.SetField(Me(Me.dt750_089.PagatoColumn), Value, Me.dt750_089.PagatoColumn.ColumnName)
+      End Set
+    End Property
+
+    Public ReadOnly Property Pagato(ByVal bolNegative As Boolean) As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.PagatoColumn), Me.dt750_089.PagatoColumn.ColumnName, bolNegative)
+      End Get
+    End Property
+
+    Public Property A_CriptoIAcc() As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.A_CriptoIAccColumn), Me.dt750_089.A_CriptoIAccColumn.ColumnName, False)
+      End Get
+      Set(ByVal Value As Decimal)
+        Me.SetField(Me(Me.dt750_089.A_CriptoIAccColumn), Value, Me.dt750_089.A_CriptoIAccColumn.ColumnName)
+      End Set
+    End Property
+
+    Public ReadOnly Property A_CriptoIAcc(ByVal bolNegative As Boolean) As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.A_CriptoIAccColumn), Me.dt750_089.A_CriptoIAccColumn.ColumnName, bolNegative)
+      End Get
+    End Property
+
+    Public Property A_CriptoIIAcc() As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.A_CriptoIIAccColumn), Me.dt750_089.A_CriptoIIAccColumn.ColumnName, False)
+      End Get
+      Set(ByVal Value As Decimal)
+        Me.SetField(Me(Me.dt750_089.A_CriptoIIAccColumn), Value, Me.dt750_089.A_CriptoIIAccColumn.ColumnName)
+      End Set
+    End Property
+
+    Public ReadOnly Property A_CriptoIIAcc(ByVal bolNegative As Boolean) As Decimal
+      Get
+        Return Me.GetFieldDec(Me(Me.dt750_089.A_CriptoIIAccColumn), Me.dt750_089.A_CriptoIIAccColumn.ColumnName, bolNegative)
+      End Get
+    End Property
+
+    ''' <summary>
+    ''' Record identifiers are stored as given. Nothing here generates them or enforces uniqueness.
+    ''' </summary>
+    Public Property Sys_NumArc() As String
+      Get
+        Return Me.GetFieldString(Me(Me.dt750_089.Sys_NumArcColumn), Me.dt750_089.Sys_NumArcColumn.ColumnName)
+      End Get
+      Set(ByVal Value As String)
+        Me.SetField(Me(Me.dt750_089.Sys_NumArcColumn), Value, Me.dt750_089.Sys_NumArcColumn.ColumnName)
+      End Set
+    End Property
+
+    ''' <summary>
+    ''' Integer column read through GetFieldInt. Assigning it overwrites the stored identity value
+    ''' with no check.
+    ''' </summary>
+    Public Property Sys_Identity() As Integer
+      Get
+        Return Me.GetFieldInt(Me(Me.dt750_089.Sys_IdentityColumn), Me.dt750_089.Sys_IdentityColumn.ColumnName)
+      End Get
+      Set(ByVal Value As Integer)
+        Me.SetField(Me(Me.dt750_089.Sys_IdentityColumn), Value, Me.dt750_089.Sys_IdentityColumn.ColumnName)
+      End Set
+    End Property
+
+    Public Property Sys_NumDic() As Integer
+      Get
+        Return Me.GetFieldInt(Me(Me.dt750_089.Sys_NumDicColumn), Me.dt750_089.Sys_NumDicColumn.ColumnName)
+      End Get
+      Set(ByVal Value As Integer)
+        Me.SetField(Me(Me.dt750_089.Sys_NumDicColumn), Value, Me.dt750_089.Sys_NumDicColumn.ColumnName)
+      End Set
+    End Property
+
+  End Class
+
+End Class

@@ -1,3 +1,12 @@
+Option Explicit On
+Option Strict Off
+Imports Bridator.Framework.Base.Serv_DefBase
+Imports System
+Imports System.ComponentModel
+Imports System.Data.SqlClient
+Imports System.Xml.XPath
+Imports System.Xml.Schema
+
 Partial Public Class ds750_185
     Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataSetBase
     
@@ -286,6 +295,2111 @@ Partial Public Class ds750_185
             Me.dcSys_ProcessId = MyBase.Columns("Sys_ProcessId")
             Me.dcSys_UserNumber = MyBase.Columns("Sys_UserNumber")
         End Sub
+        
+    End Class
+    
+End Class
+
+Partial Public Class ds750_185
+    Inherits DataSetBase
+
+    Partial Public Class _750_185Row
+        Inherits DataRowBase
+
+        Private dt750_185 As _750_185DataTable
+
+        Public Property CodCred_004 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.CodCred_004Column), Me.dt750_185.CodCred_004Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.CodCred_004Column), value, Me.dt750_185.CodCred_004Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property AnnoRif_004 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.AnnoRif_004Column), Me.dt750_185.AnnoRif_004Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.AnnoRif_004Column), value, Me.dt750_185.AnnoRif_004Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ImpDistr_004 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_004Column), Me.dt750_185.ImpDistr_004Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.ImpDistr_004Column), value, Me.dt750_185.ImpDistr_004Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpDistr_004(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_004Column), Me.dt750_185.ImpDistr_004Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Quota_004 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_004Column), Me.dt750_185.Quota_004Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.Quota_004Column), value, Me.dt750_185.Quota_004Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property Quota_004(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_004Column), Me.dt750_185.Quota_004Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property CodCred_005 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.CodCred_005Column), Me.dt750_185.CodCred_005Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.CodCred_005Column), value, Me.dt750_185.CodCred_005Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property AnnoRif_005 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.AnnoRif_005Column), Me.dt750_185.AnnoRif_005Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.AnnoRif_005Column), value, Me.dt750_185.AnnoRif_005Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ImpDistr_005 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_005Column), Me.dt750_185.ImpDistr_005Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.ImpDistr_005Column), value, Me.dt750_185.ImpDistr_005Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpDistr_005(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_005Column), Me.dt750_185.ImpDistr_005Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Quota_005 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_005Column), Me.dt750_185.Quota_005Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.Quota_005Column), value, Me.dt750_185.Quota_005Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property Quota_005(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_005Column), Me.dt750_185.Quota_005Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property CodCred_006 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.CodCred_006Column), Me.dt750_185.CodCred_006Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.CodCred_006Column), value, Me.dt750_185.CodCred_006Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property AnnoRif_006 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.AnnoRif_006Column), Me.dt750_185.AnnoRif_006Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.AnnoRif_006Column), value, Me.dt750_185.AnnoRif_006Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ImpDistr_006 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_006Column), Me.dt750_185.ImpDistr_006Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.ImpDistr_006Column), value, Me.dt750_185.ImpDistr_006Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpDistr_006(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_006Column), Me.dt750_185.ImpDistr_006Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Quota_006 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_006Column), Me.dt750_185.Quota_006Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.Quota_006Column), value, Me.dt750_185.Quota_006Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property Quota_006(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_006Column), Me.dt750_185.Quota_006Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property CodCred_007 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.CodCred_007Column), Me.dt750_185.CodCred_007Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.CodCred_007Column), value, Me.dt750_185.CodCred_007Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property AnnoRif_007 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.AnnoRif_007Column), Me.dt750_185.AnnoRif_007Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.AnnoRif_007Column), value, Me.dt750_185.AnnoRif_007Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ImpDistr_007 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_007Column), Me.dt750_185.ImpDistr_007Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.ImpDistr_007Column), value, Me.dt750_185.ImpDistr_007Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpDistr_007(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_007Column), Me.dt750_185.ImpDistr_007Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Quota_007 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_007Column), Me.dt750_185.Quota_007Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.Quota_007Column), value, Me.dt750_185.Quota_007Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property Quota_007(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_007Column), Me.dt750_185.Quota_007Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property CodCred_008 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.CodCred_008Column), Me.dt750_185.CodCred_008Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.CodCred_008Column), value, Me.dt750_185.CodCred_008Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property AnnoRif_008 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.AnnoRif_008Column), Me.dt750_185.AnnoRif_008Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.AnnoRif_008Column), value, Me.dt750_185.AnnoRif_008Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ImpDistr_008 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_008Column), Me.dt750_185.ImpDistr_008Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.ImpDistr_008Column), value, Me.dt750_185.ImpDistr_008Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpDistr_008(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_008Column), Me.dt750_185.ImpDistr_008Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Quota_008 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_008Column), Me.dt750_185.Quota_008Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.Quota_008Column), value, Me.dt750_185.Quota_008Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property Quota_008(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_008Column), Me.dt750_185.Quota_008Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property CodCred_009 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.CodCred_009Column), Me.dt750_185.CodCred_009Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.CodCred_009Column), value, Me.dt750_185.CodCred_009Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property AnnoRif_009 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.AnnoRif_009Column), Me.dt750_185.AnnoRif_009Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.AnnoRif_009Column), value, Me.dt750_185.AnnoRif_009Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ImpDistr_009 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_009Column), Me.dt750_185.ImpDistr_009Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.ImpDistr_009Column), value, Me.dt750_185.ImpDistr_009Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpDistr_009(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_009Column), Me.dt750_185.ImpDistr_009Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Quota_009 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_009Column), Me.dt750_185.Quota_009Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.Quota_009Column), value, Me.dt750_185.Quota_009Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property Quota_009(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_009Column), Me.dt750_185.Quota_009Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property CodCred_010 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.CodCred_010Column), Me.dt750_185.CodCred_010Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.CodCred_010Column), value, Me.dt750_185.CodCred_010Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property AnnoRif_010 As String
+            Get
+                Return Me.GetFieldString(Me.Item(Me.dt750_185.AnnoRif_010Column), Me.dt750_185.AnnoRif_010Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me.Item(Me.dt750_185.AnnoRif_010Column), value, Me.dt750_185.AnnoRif_010Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ImpDistr_010 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_010Column), Me.dt750_185.ImpDistr_010Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.ImpDistr_010Column), value, Me.dt750_185.ImpDistr_010Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpDistr_010(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.ImpDistr_010Column), Me.dt750_185.ImpDistr_010Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Quota_010 As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_010Column), Me.dt750_185.Quota_010Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me.Item(Me.dt750_185.Quota_010Column), value, Me.dt750_185.Quota_010Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property Quota_010(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me.Item(Me.dt750_185.Quota_010Column), Me.dt750_185.Quota_010Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+    End Class
+
+End Class
+
+Partial Public Class ds750_185
+    Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    
+    Partial Public Class _750_185Row
+        Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataRowBase
+        
+        Public Property CodCred_011() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.CodCred_011Column), Me.dt750_185.CodCred_011Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.CodCred_011Column), value, Me.dt750_185.CodCred_011Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property AnnoRif_011() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.AnnoRif_011Column), Me.dt750_185.AnnoRif_011Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.AnnoRif_011Column), value, Me.dt750_185.AnnoRif_011Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ImpDistr_011() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_011Column), Me.dt750_185.ImpDistr_011Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.ImpDistr_011Column), value, Me.dt750_185.ImpDistr_011Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpDistr_011(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_011Column), Me.dt750_185.ImpDistr_011Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Quota_011() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_011Column), Me.dt750_185.Quota_011Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.Quota_011Column), value, Me.dt750_185.Quota_011Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Quota_011(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_011Column), Me.dt750_185.Quota_011Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property CodCred_012() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.CodCred_012Column), Me.dt750_185.CodCred_012Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.CodCred_012Column), value, Me.dt750_185.CodCred_012Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property AnnoRif_012() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.AnnoRif_012Column), Me.dt750_185.AnnoRif_012Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.AnnoRif_012Column), value, Me.dt750_185.AnnoRif_012Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ImpDistr_012() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_012Column), Me.dt750_185.ImpDistr_012Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.ImpDistr_012Column), value, Me.dt750_185.ImpDistr_012Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpDistr_012(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_012Column), Me.dt750_185.ImpDistr_012Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Quota_012() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_012Column), Me.dt750_185.Quota_012Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.Quota_012Column), value, Me.dt750_185.Quota_012Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Quota_012(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_012Column), Me.dt750_185.Quota_012Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property CodCred_013() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.CodCred_013Column), Me.dt750_185.CodCred_013Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.CodCred_013Column), value, Me.dt750_185.CodCred_013Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property AnnoRif_013() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.AnnoRif_013Column), Me.dt750_185.AnnoRif_013Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.AnnoRif_013Column), value, Me.dt750_185.AnnoRif_013Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ImpDistr_013() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_013Column), Me.dt750_185.ImpDistr_013Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.ImpDistr_013Column), value, Me.dt750_185.ImpDistr_013Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpDistr_013(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_013Column), Me.dt750_185.ImpDistr_013Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Quota_013() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_013Column), Me.dt750_185.Quota_013Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.Quota_013Column), value, Me.dt750_185.Quota_013Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Quota_013(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_013Column), Me.dt750_185.Quota_013Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property CodCred_014() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.CodCred_014Column), Me.dt750_185.CodCred_014Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.CodCred_014Column), value, Me.dt750_185.CodCred_014Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property AnnoRif_014() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.AnnoRif_014Column), Me.dt750_185.AnnoRif_014Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.AnnoRif_014Column), value, Me.dt750_185.AnnoRif_014Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ImpDistr_014() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_014Column), Me.dt750_185.ImpDistr_014Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.ImpDistr_014Column), value, Me.dt750_185.ImpDistr_014Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpDistr_014(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_014Column), Me.dt750_185.ImpDistr_014Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Quota_014() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_014Column), Me.dt750_185.Quota_014Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.Quota_014Column), value, Me.dt750_185.Quota_014Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Quota_014(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_014Column), Me.dt750_185.Quota_014Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property CodCred_015() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.CodCred_015Column), Me.dt750_185.CodCred_015Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.CodCred_015Column), value, Me.dt750_185.CodCred_015Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property AnnoRif_015() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.AnnoRif_015Column), Me.dt750_185.AnnoRif_015Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.AnnoRif_015Column), value, Me.dt750_185.AnnoRif_015Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ImpDistr_015() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_015Column), Me.dt750_185.ImpDistr_015Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.ImpDistr_015Column), value, Me.dt750_185.ImpDistr_015Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpDistr_015(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_015Column), Me.dt750_185.ImpDistr_015Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Quota_015() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_015Column), Me.dt750_185.Quota_015Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.Quota_015Column), value, Me.dt750_185.Quota_015Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Quota_015(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_015Column), Me.dt750_185.Quota_015Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property CodCred_016() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.CodCred_016Column), Me.dt750_185.CodCred_016Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.CodCred_016Column), value, Me.dt750_185.CodCred_016Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property AnnoRif_016() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.AnnoRif_016Column), Me.dt750_185.AnnoRif_016Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.AnnoRif_016Column), value, Me.dt750_185.AnnoRif_016Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ImpDistr_016() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_016Column), Me.dt750_185.ImpDistr_016Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.ImpDistr_016Column), value, Me.dt750_185.ImpDistr_016Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpDistr_016(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_016Column), Me.dt750_185.ImpDistr_016Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Quota_016() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_016Column), Me.dt750_185.Quota_016Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.Quota_016Column), value, Me.dt750_185.Quota_016Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Quota_016(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_016Column), Me.dt750_185.Quota_016Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property CodCred_017() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.CodCred_017Column), Me.dt750_185.CodCred_017Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.CodCred_017Column), value, Me.dt750_185.CodCred_017Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property AnnoRif_017() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dt750_185.AnnoRif_017Column), Me.dt750_185.AnnoRif_017Column.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.AnnoRif_017Column), value, Me.dt750_185.AnnoRif_017Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ImpDistr_017() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_017Column), Me.dt750_185.ImpDistr_017Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.ImpDistr_017Column), value, Me.dt750_185.ImpDistr_017Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpDistr_017(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.ImpDistr_017Column), Me.dt750_185.ImpDistr_017Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Quota_017() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_017Column), Me.dt750_185.Quota_017Column.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_185.Quota_017Column), value, Me.dt750_185.Quota_017Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Quota_017(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.Quota_017Column), Me.dt750_185.Quota_017Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+    End Class
+    
+End Class
+
+Partial Public Class ds750_185
+    Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataSetBase
+
+    Partial Public Class _750_185Row
+        Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataRowBase
+
+        Public Property CodCred_018 As String
+            Get
+                Return GetFieldString(Me(Me.dt750_185.CodCred_018Column), Me.dt750_185.CodCred_018Column.ColumnName)
+            End Get
+            Set(Value As String)
+                SetField(Me(Me.dt750_185.CodCred_018Column), Value, Me.dt750_185.CodCred_018Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property AnnoRif_018 As String
+            Get
+                Return GetFieldString(Me(Me.dt750_185.AnnoRif_018Column), Me.dt750_185.AnnoRif_018Column.ColumnName)
+            End Get
+            Set(Value As String)
+                SetField(Me(Me.dt750_185.AnnoRif_018Column), Value, Me.dt750_185.AnnoRif_018Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ImpDistr_018 As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpDistr_018Column), Me.dt750_185.ImpDistr_018Column.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpDistr_018Column), Value, Me.dt750_185.ImpDistr_018Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpDistr_018(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpDistr_018Column), Me.dt750_185.ImpDistr_018Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Quota_018 As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.Quota_018Column), Me.dt750_185.Quota_018Column.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.Quota_018Column), Value, Me.dt750_185.Quota_018Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property Quota_018(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.Quota_018Column), Me.dt750_185.Quota_018Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property CodCred_019 As String
+            Get
+                Return GetFieldString(Me(Me.dt750_185.CodCred_019Column), Me.dt750_185.CodCred_019Column.ColumnName)
+            End Get
+            Set(Value As String)
+                SetField(Me(Me.dt750_185.CodCred_019Column), Value, Me.dt750_185.CodCred_019Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property AnnoRif_019 As String
+            Get
+                Return GetFieldString(Me(Me.dt750_185.AnnoRif_019Column), Me.dt750_185.AnnoRif_019Column.ColumnName)
+            End Get
+            Set(Value As String)
+                SetField(Me(Me.dt750_185.AnnoRif_019Column), Value, Me.dt750_185.AnnoRif_019Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ImpDistr_019 As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpDistr_019Column), Me.dt750_185.ImpDistr_019Column.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpDistr_019Column), Value, Me.dt750_185.ImpDistr_019Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpDistr_019(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpDistr_019Column), Me.dt750_185.ImpDistr_019Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property Quota_019 As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.Quota_019Column), Me.dt750_185.Quota_019Column.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.Quota_019Column), Value, Me.dt750_185.Quota_019Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property Quota_019(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.Quota_019Column), Me.dt750_185.Quota_019Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN16Somme As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN16SommeColumn), Me.dt750_185.ImpN16SommeColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN16SommeColumn), Value, Me.dt750_185.ImpN16SommeColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN16Somme(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN16SommeColumn), Me.dt750_185.ImpN16SommeColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN16Contr As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN16ContrColumn), Me.dt750_185.ImpN16ContrColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN16ContrColumn), Value, Me.dt750_185.ImpN16ContrColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN16Contr(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN16ContrColumn), Me.dt750_185.ImpN16ContrColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN16Inden As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN16IndenColumn), Me.dt750_185.ImpN16IndenColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN16IndenColumn), Value, Me.dt750_185.ImpN16IndenColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN16Inden(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN16IndenColumn), Me.dt750_185.ImpN16IndenColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN16Enasarco As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN16EnasarcoColumn), Me.dt750_185.ImpN16EnasarcoColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN16EnasarcoColumn), Value, Me.dt750_185.ImpN16EnasarcoColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN16Enasarco(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN16EnasarcoColumn), Me.dt750_185.ImpN16EnasarcoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN19c2 As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN19c2Column), Me.dt750_185.ImpN19c2Column.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN19c2Column), Value, Me.dt750_185.ImpN19c2Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN19c2(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN19c2Column), Me.dt750_185.ImpN19c2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN16c1 As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN16c1Column), Me.dt750_185.ImpN16c1Column.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN16c1Column), Value, Me.dt750_185.ImpN16c1Column.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN16c1(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN16c1Column), Me.dt750_185.ImpN16c1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN17MutuiAgr As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17MutuiAgrColumn), Me.dt750_185.ImpN17MutuiAgrColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN17MutuiAgrColumn), Value, Me.dt750_185.ImpN17MutuiAgrColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN17MutuiAgr(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17MutuiAgrColumn), Me.dt750_185.ImpN17MutuiAgrColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN17MutuiImm As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17MutuiImmColumn), Me.dt750_185.ImpN17MutuiImmColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN17MutuiImmColumn), Value, Me.dt750_185.ImpN17MutuiImmColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN17MutuiImm(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17MutuiImmColumn), Me.dt750_185.ImpN17MutuiImmColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN17MutuiMan As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17MutuiManColumn), Me.dt750_185.ImpN17MutuiManColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN17MutuiManColumn), Value, Me.dt750_185.ImpN17MutuiManColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN17MutuiMan(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17MutuiManColumn), Me.dt750_185.ImpN17MutuiManColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN17ErogCalamStr As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17ErogCalamStrColumn), Me.dt750_185.ImpN17ErogCalamStrColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN17ErogCalamStrColumn), Value, Me.dt750_185.ImpN17ErogCalamStrColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN17ErogCalamStr(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17ErogCalamStrColumn), Me.dt750_185.ImpN17ErogCalamStrColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN17Spese As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17SpeseColumn), Me.dt750_185.ImpN17SpeseColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN17SpeseColumn), Value, Me.dt750_185.ImpN17SpeseColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN17Spese(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17SpeseColumn), Me.dt750_185.ImpN17SpeseColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN17ErogStudio As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17ErogStudioColumn), Me.dt750_185.ImpN17ErogStudioColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN17ErogStudioColumn), Value, Me.dt750_185.ImpN17ErogStudioColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN17ErogStudio(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17ErogStudioColumn), Me.dt750_185.ImpN17ErogStudioColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN17ErogSpett As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17ErogSpettColumn), Me.dt750_185.ImpN17ErogSpettColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN17ErogSpettColumn), Value, Me.dt750_185.ImpN17ErogSpettColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN17ErogSpett(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17ErogSpettColumn), Me.dt750_185.ImpN17ErogSpettColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN17ErogMusic As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17ErogMusicColumn), Me.dt750_185.ImpN17ErogMusicColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN17ErogMusicColumn), Value, Me.dt750_185.ImpN17ErogMusicColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN17ErogMusic(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17ErogMusicColumn), Me.dt750_185.ImpN17ErogMusicColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN17ErogSocc As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17ErogSoccColumn), Me.dt750_185.ImpN17ErogSoccColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN17ErogSoccColumn), Value, Me.dt750_185.ImpN17ErogSoccColumn.ColumnName)
+            End Set
+        End Property
+
+        Public ReadOnly Property ImpN17ErogSocc(bolNegative As Boolean) As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17ErogSoccColumn), Me.dt750_185.ImpN17ErogSoccColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ImpN17ErogVenezia As Long
+            Get
+                Return GetFieldlong(Me(Me.dt750_185.ImpN17ErogVeneziaColumn), Me.dt750_185.ImpN17ErogVeneziaColumn.ColumnName, False)
+            End Get
+            Set(Value As Long)
+                SetField(Me(Me.dt750_185.ImpN17ErogVeneziaColumn), Value, Me.dt750_185.ImpN17ErogVeneziaColumn.ColumnName)
+            End Set
+        End Property
+
+    End Class
+
+End Class
+
+Partial Public Class ds750_185
+    Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    
+    Partial Public Class _750_185Row
+        Inherits Bridator.Framework.Base.Serv_DefBase.DataRowBase
+        
+        Public ReadOnly Property ImpN17ErogVenezia(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17ErogVeneziaColumn), Me.dt750_185.ImpN17ErogVeneziaColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17AltriOneri() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17AltriOneriColumn), Me.dt750_185.ImpN17AltriOneriColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17AltriOneriColumn), value, Me.dt750_185.ImpN17AltriOneriColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17AltriOneri(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17AltriOneriColumn), Me.dt750_185.ImpN17AltriOneriColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c10() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c10Column), Me.dt750_185.ImpN17c10Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c10Column), value, Me.dt750_185.ImpN17c10Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c10(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c10Column), Me.dt750_185.ImpN17c10Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c11Tipo1() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c11Tipo1Column), Me.dt750_185.ImpN17c11Tipo1Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c11Tipo1Column), value, Me.dt750_185.ImpN17c11Tipo1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c11Tipo1(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c11Tipo1Column), Me.dt750_185.ImpN17c11Tipo1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c11Tipo2() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c11Tipo2Column), Me.dt750_185.ImpN17c11Tipo2Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c11Tipo2Column), value, Me.dt750_185.ImpN17c11Tipo2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c11Tipo2(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c11Tipo2Column), Me.dt750_185.ImpN17c11Tipo2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c11Tipo3() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c11Tipo3Column), Me.dt750_185.ImpN17c11Tipo3Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c11Tipo3Column), value, Me.dt750_185.ImpN17c11Tipo3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c11Tipo3(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c11Tipo3Column), Me.dt750_185.ImpN17c11Tipo3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c12Tipo1() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c12Tipo1Column), Me.dt750_185.ImpN17c12Tipo1Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c12Tipo1Column), value, Me.dt750_185.ImpN17c12Tipo1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c12Tipo1(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c12Tipo1Column), Me.dt750_185.ImpN17c12Tipo1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c12Tipo2() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c12Tipo2Column), Me.dt750_185.ImpN17c12Tipo2Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c12Tipo2Column), value, Me.dt750_185.ImpN17c12Tipo2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c12Tipo2(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c12Tipo2Column), Me.dt750_185.ImpN17c12Tipo2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c12Tipo3() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c12Tipo3Column), Me.dt750_185.ImpN17c12Tipo3Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c12Tipo3Column), value, Me.dt750_185.ImpN17c12Tipo3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c12Tipo3(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c12Tipo3Column), Me.dt750_185.ImpN17c12Tipo3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c13Tipo1() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c13Tipo1Column), Me.dt750_185.ImpN17c13Tipo1Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c13Tipo1Column), value, Me.dt750_185.ImpN17c13Tipo1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c13Tipo1(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c13Tipo1Column), Me.dt750_185.ImpN17c13Tipo1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c13Tipo2() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c13Tipo2Column), Me.dt750_185.ImpN17c13Tipo2Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c13Tipo2Column), value, Me.dt750_185.ImpN17c13Tipo2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c13Tipo2(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c13Tipo2Column), Me.dt750_185.ImpN17c13Tipo2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c13Tipo3() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c13Tipo3Column), Me.dt750_185.ImpN17c13Tipo3Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c13Tipo3Column), value, Me.dt750_185.ImpN17c13Tipo3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c13Tipo3(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c13Tipo3Column), Me.dt750_185.ImpN17c13Tipo3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c14Tipo1() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c14Tipo1Column), Me.dt750_185.ImpN17c14Tipo1Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c14Tipo1Column), value, Me.dt750_185.ImpN17c14Tipo1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c14Tipo1(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c14Tipo1Column), Me.dt750_185.ImpN17c14Tipo1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c14Tipo2() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c14Tipo2Column), Me.dt750_185.ImpN17c14Tipo2Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c14Tipo2Column), value, Me.dt750_185.ImpN17c14Tipo2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c14Tipo2(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c14Tipo2Column), Me.dt750_185.ImpN17c14Tipo2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c14Tipo3() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c14Tipo3Column), Me.dt750_185.ImpN17c14Tipo3Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c14Tipo3Column), value, Me.dt750_185.ImpN17c14Tipo3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c14Tipo3(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c14Tipo3Column), Me.dt750_185.ImpN17c14Tipo3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c16Tipo1() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c16Tipo1Column), Me.dt750_185.ImpN17c16Tipo1Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c16Tipo1Column), value, Me.dt750_185.ImpN17c16Tipo1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c16Tipo1(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c16Tipo1Column), Me.dt750_185.ImpN17c16Tipo1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c16Tipo2() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c16Tipo2Column), Me.dt750_185.ImpN17c16Tipo2Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c16Tipo2Column), value, Me.dt750_185.ImpN17c16Tipo2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c16Tipo2(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c16Tipo2Column), Me.dt750_185.ImpN17c16Tipo2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c16Tipo3() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c16Tipo3Column), Me.dt750_185.ImpN17c16Tipo3Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c16Tipo3Column), value, Me.dt750_185.ImpN17c16Tipo3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c16Tipo3(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c16Tipo3Column), Me.dt750_185.ImpN17c16Tipo3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c17Tipo1() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c17Tipo1Column), Me.dt750_185.ImpN17c17Tipo1Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c17Tipo1Column), value, Me.dt750_185.ImpN17c17Tipo1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c17Tipo1(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c17Tipo1Column), Me.dt750_185.ImpN17c17Tipo1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c17Tipo2() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c17Tipo2Column), Me.dt750_185.ImpN17c17Tipo2Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c17Tipo2Column), value, Me.dt750_185.ImpN17c17Tipo2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c17Tipo2(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c17Tipo2Column), Me.dt750_185.ImpN17c17Tipo2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c17Tipo3() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c17Tipo3Column), Me.dt750_185.ImpN17c17Tipo3Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c17Tipo3Column), value, Me.dt750_185.ImpN17c17Tipo3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c17Tipo3(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c17Tipo3Column), Me.dt750_185.ImpN17c17Tipo3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpN17c24Tipo1() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c24Tipo1Column), Me.dt750_185.ImpN17c24Tipo1Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Of Long)(Me(Me.dt750_185.ImpN17c24Tipo1Column), value, Me.dt750_185.ImpN17c24Tipo1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpN17c24Tipo1(bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.ImpN17c24Tipo1Column), Me.dt750_185.ImpN17c24Tipo1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+    End Class
+    
+End Class
+
+Partial Class ds750_185
+    Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
+
+    Partial Class _750_185Row
+        Inherits Bridator.Framework.Base.Serv_DefBase.DataRowBase
+
+        Public Property QuotaN16c1() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN16c1Column), Me.dt750_185.QuotaN16c1Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN16c1Column), value, Me.dt750_185.QuotaN16c1Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN16c1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN16c1Column), Me.dt750_185.QuotaN16c1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17MutuiAgr() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17MutuiAgrColumn), Me.dt750_185.QuotaN17MutuiAgrColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17MutuiAgrColumn), value, Me.dt750_185.QuotaN17MutuiAgrColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17MutuiAgr(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17MutuiAgrColumn), Me.dt750_185.QuotaN17MutuiAgrColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17MutuiImm() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17MutuiImmColumn), Me.dt750_185.QuotaN17MutuiImmColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17MutuiImmColumn), value, Me.dt750_185.QuotaN17MutuiImmColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17MutuiImm(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17MutuiImmColumn), Me.dt750_185.QuotaN17MutuiImmColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17MutuiMan() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17MutuiManColumn), Me.dt750_185.QuotaN17MutuiManColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17MutuiManColumn), value, Me.dt750_185.QuotaN17MutuiManColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17MutuiMan(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17MutuiManColumn), Me.dt750_185.QuotaN17MutuiManColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17ErogCalamStr() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17ErogCalamStrColumn), Me.dt750_185.QuotaN17ErogCalamStrColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17ErogCalamStrColumn), value, Me.dt750_185.QuotaN17ErogCalamStrColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17ErogCalamStr(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17ErogCalamStrColumn), Me.dt750_185.QuotaN17ErogCalamStrColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17Spese() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17SpeseColumn), Me.dt750_185.QuotaN17SpeseColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17SpeseColumn), value, Me.dt750_185.QuotaN17SpeseColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17Spese(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17SpeseColumn), Me.dt750_185.QuotaN17SpeseColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17ErogStudio() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17ErogStudioColumn), Me.dt750_185.QuotaN17ErogStudioColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17ErogStudioColumn), value, Me.dt750_185.QuotaN17ErogStudioColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17ErogStudio(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17ErogStudioColumn), Me.dt750_185.QuotaN17ErogStudioColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17ErogSpett() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17ErogSpettColumn), Me.dt750_185.QuotaN17ErogSpettColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17ErogSpettColumn), value, Me.dt750_185.QuotaN17ErogSpettColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17ErogSpett(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17ErogSpettColumn), Me.dt750_185.QuotaN17ErogSpettColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17ErogMusic() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17ErogMusicColumn), Me.dt750_185.QuotaN17ErogMusicColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17ErogMusicColumn), value, Me.dt750_185.QuotaN17ErogMusicColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17ErogMusic(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17ErogMusicColumn), Me.dt750_185.QuotaN17ErogMusicColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17ErogSocc() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17ErogSoccColumn), Me.dt750_185.QuotaN17ErogSoccColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17ErogSoccColumn), value, Me.dt750_185.QuotaN17ErogSoccColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17ErogSocc(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17ErogSoccColumn), Me.dt750_185.QuotaN17ErogSoccColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17ErogVenezia() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17ErogVeneziaColumn), Me.dt750_185.QuotaN17ErogVeneziaColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17ErogVeneziaColumn), value, Me.dt750_185.QuotaN17ErogVeneziaColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17ErogVenezia(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17ErogVeneziaColumn), Me.dt750_185.QuotaN17ErogVeneziaColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17AltriOneri() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17AltriOneriColumn), Me.dt750_185.QuotaN17AltriOneriColumn.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17AltriOneriColumn), value, Me.dt750_185.QuotaN17AltriOneriColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17AltriOneri(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17AltriOneriColumn), Me.dt750_185.QuotaN17AltriOneriColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17c10() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c10Column), Me.dt750_185.QuotaN17c10Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17c10Column), value, Me.dt750_185.QuotaN17c10Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17c10(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c10Column), Me.dt750_185.QuotaN17c10Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17c11Tipo1() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c11Tipo1Column), Me.dt750_185.QuotaN17c11Tipo1Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17c11Tipo1Column), value, Me.dt750_185.QuotaN17c11Tipo1Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17c11Tipo1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c11Tipo1Column), Me.dt750_185.QuotaN17c11Tipo1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17c11Tipo2() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c11Tipo2Column), Me.dt750_185.QuotaN17c11Tipo2Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17c11Tipo2Column), value, Me.dt750_185.QuotaN17c11Tipo2Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17c11Tipo2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c11Tipo2Column), Me.dt750_185.QuotaN17c11Tipo2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17c11Tipo3() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c11Tipo3Column), Me.dt750_185.QuotaN17c11Tipo3Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17c11Tipo3Column), value, Me.dt750_185.QuotaN17c11Tipo3Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17c11Tipo3(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c11Tipo3Column), Me.dt750_185.QuotaN17c11Tipo3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17c12Tipo1() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c12Tipo1Column), Me.dt750_185.QuotaN17c12Tipo1Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17c12Tipo1Column), value, Me.dt750_185.QuotaN17c12Tipo1Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17c12Tipo1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c12Tipo1Column), Me.dt750_185.QuotaN17c12Tipo1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17c12Tipo2() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c12Tipo2Column), Me.dt750_185.QuotaN17c12Tipo2Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17c12Tipo2Column), value, Me.dt750_185.QuotaN17c12Tipo2Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17c12Tipo2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c12Tipo2Column), Me.dt750_185.QuotaN17c12Tipo2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17c12Tipo3() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c12Tipo3Column), Me.dt750_185.QuotaN17c12Tipo3Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17c12Tipo3Column), value, Me.dt750_185.QuotaN17c12Tipo3Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17c12Tipo3(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c12Tipo3Column), Me.dt750_185.QuotaN17c12Tipo3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17c13Tipo1() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c13Tipo1Column), Me.dt750_185.QuotaN17c13Tipo1Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17c13Tipo1Column), value, Me.dt750_185.QuotaN17c13Tipo1Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17c13Tipo1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c13Tipo1Column), Me.dt750_185.QuotaN17c13Tipo1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property QuotaN17c13Tipo2() As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c13Tipo2Column), Me.dt750_185.QuotaN17c13Tipo2Column.ColumnName, False)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dt750_185.QuotaN17c13Tipo2Column), value, Me.dt750_185.QuotaN17c13Tipo2Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' restituisce il valore specificando se deve considerare negativo il dato (dato senza considerare il flag S/N presente in Colonna+1)
+        ''' </summary>
+        ''' <param name="bolNegative">contiene true se desidero il valore negativo </param>
+        Public ReadOnly Property QuotaN17c13Tipo2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return MyBase.GetFieldlong(Me(Me.dt750_185.QuotaN17c13Tipo2Column), Me.dt750_185.QuotaN17c13Tipo2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+
+    End Class
+
+End Class
+
+Partial Public Class ds750_185
+    Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    
+    Partial Public Class _750_185Row
+        Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataRowBase
+        
+        Public ReadOnly Property QuotaN17c5(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c5Column), Me.dt750_185.QuotaN17c5Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c6() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c6Column), Me.dt750_185.QuotaN17c6Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c6Column), value, Me.dt750_185.QuotaN17c6Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c6(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c6Column), Me.dt750_185.QuotaN17c6Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c7() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c7Column), Me.dt750_185.QuotaN17c7Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c7Column), value, Me.dt750_185.QuotaN17c7Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c7(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c7Column), Me.dt750_185.QuotaN17c7Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c8() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c8Column), Me.dt750_185.QuotaN17c8Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c8Column), value, Me.dt750_185.QuotaN17c8Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c8(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c8Column), Me.dt750_185.QuotaN17c8Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17Verde() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17VerdeColumn), Me.dt750_185.QuotaN17VerdeColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17VerdeColumn), value, Me.dt750_185.QuotaN17VerdeColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17Verde(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17VerdeColumn), Me.dt750_185.QuotaN17VerdeColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17VerdeCond() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17VerdeCondColumn), Me.dt750_185.QuotaN17VerdeCondColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17VerdeCondColumn), value, Me.dt750_185.QuotaN17VerdeCondColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17VerdeCond(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17VerdeCondColumn), Me.dt750_185.QuotaN17VerdeCondColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c15Tipo1() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c15Tipo1Column), Me.dt750_185.QuotaN17c15Tipo1Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c15Tipo1Column), value, Me.dt750_185.QuotaN17c15Tipo1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c15Tipo1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c15Tipo1Column), Me.dt750_185.QuotaN17c15Tipo1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c15Tipo2() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c15Tipo2Column), Me.dt750_185.QuotaN17c15Tipo2Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c15Tipo2Column), value, Me.dt750_185.QuotaN17c15Tipo2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c15Tipo2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c15Tipo2Column), Me.dt750_185.QuotaN17c15Tipo2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c15Tipo3() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c15Tipo3Column), Me.dt750_185.QuotaN17c15Tipo3Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c15Tipo3Column), value, Me.dt750_185.QuotaN17c15Tipo3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c15Tipo3(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c15Tipo3Column), Me.dt750_185.QuotaN17c15Tipo3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c18Tipo1() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c18Tipo1Column), Me.dt750_185.QuotaN17c18Tipo1Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c18Tipo1Column), value, Me.dt750_185.QuotaN17c18Tipo1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c18Tipo1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c18Tipo1Column), Me.dt750_185.QuotaN17c18Tipo1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c18Tipo2() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c18Tipo2Column), Me.dt750_185.QuotaN17c18Tipo2Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c18Tipo2Column), value, Me.dt750_185.QuotaN17c18Tipo2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c18Tipo2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c18Tipo2Column), Me.dt750_185.QuotaN17c18Tipo2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c18Tipo3() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c18Tipo3Column), Me.dt750_185.QuotaN17c18Tipo3Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c18Tipo3Column), value, Me.dt750_185.QuotaN17c18Tipo3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c18Tipo3(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c18Tipo3Column), Me.dt750_185.QuotaN17c18Tipo3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c19Tipo1() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c19Tipo1Column), Me.dt750_185.QuotaN17c19Tipo1Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c19Tipo1Column), value, Me.dt750_185.QuotaN17c19Tipo1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c19Tipo1(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c19Tipo1Column), Me.dt750_185.QuotaN17c19Tipo1Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c19Tipo2() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c19Tipo2Column), Me.dt750_185.QuotaN17c19Tipo2Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c19Tipo2Column), value, Me.dt750_185.QuotaN17c19Tipo2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c19Tipo2(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c19Tipo2Column), Me.dt750_185.QuotaN17c19Tipo2Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c19Tipo3() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c19Tipo3Column), Me.dt750_185.QuotaN17c19Tipo3Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c19Tipo3Column), value, Me.dt750_185.QuotaN17c19Tipo3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c19Tipo3(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c19Tipo3Column), Me.dt750_185.QuotaN17c19Tipo3Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c29() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c29Column), Me.dt750_185.QuotaN17c29Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c29Column), value, Me.dt750_185.QuotaN17c29Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c29(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c29Column), Me.dt750_185.QuotaN17c29Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c30() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c30Column), Me.dt750_185.QuotaN17c30Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c30Column), value, Me.dt750_185.QuotaN17c30Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c30(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c30Column), Me.dt750_185.QuotaN17c30Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c31() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c31Column), Me.dt750_185.QuotaN17c31Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c31Column), value, Me.dt750_185.QuotaN17c31Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c31(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c31Column), Me.dt750_185.QuotaN17c31Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c32() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c32Column), Me.dt750_185.QuotaN17c32Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c32Column), value, Me.dt750_185.QuotaN17c32Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c32(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c32Column), Me.dt750_185.QuotaN17c32Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c33() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c33Column), Me.dt750_185.QuotaN17c33Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c33Column), value, Me.dt750_185.QuotaN17c33Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c33(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c33Column), Me.dt750_185.QuotaN17c33Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c34() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c34Column), Me.dt750_185.QuotaN17c34Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c34Column), value, Me.dt750_185.QuotaN17c34Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c34(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c34Column), Me.dt750_185.QuotaN17c34Column.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property QuotaN17c35() As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c35Column), Me.dt750_185.QuotaN17c35Column.ColumnName, False)
+            End Get
+            Set(ByVal value As Long)
+                Me.SetField(Me(Me.dt750_185.QuotaN17c35Column), value, Me.dt750_185.QuotaN17c35Column.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property QuotaN17c35(ByVal bolNegative As Boolean) As Long
+            Get
+                Return Me.GetFieldlong(Me(Me.dt750_185.QuotaN17c35Column), Me.dt750_185.QuotaN17c35Column.ColumnName, bolNegative)
+            End Get
+        End Property
         
     End Class
     

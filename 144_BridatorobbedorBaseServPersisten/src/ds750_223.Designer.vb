@@ -1,5 +1,5 @@
-Option Strict Off
 Option Explicit On
+Option Strict Off
 
 Imports System
 Imports System.Data
@@ -862,4 +862,1173 @@ Partial Public Class ds750_223
 
         #End Region
     End Class
+End Class
+
+Partial Public Class ds750_223
+    Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataSetBase
+
+    Partial Public Class _750_223Row
+        Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataRowBase
+        
+        Public ReadOnly Property ImpIVAFEIAcc(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.ImpIVAFEIAccColumn), Me.dt750_223.ImpIVAFEIAccColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpIVAFEIIAcc() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.ImpIVAFEIIAccColumn), Me.dt750_223.ImpIVAFEIIAccColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.ImpIVAFEIIAccColumn), value, Me.dt750_223.ImpIVAFEIIAccColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpIVAFEIIAcc(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.ImpIVAFEIIAccColumn), Me.dt750_223.ImpIVAFEIIAccColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpIVIEIAcc() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.ImpIVIEIAccColumn), Me.dt750_223.ImpIVIEIAccColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.ImpIVIEIAccColumn), value, Me.dt750_223.ImpIVIEIAccColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpIVIEIAcc(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.ImpIVIEIAccColumn), Me.dt750_223.ImpIVIEIAccColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property ImpIVIEIIAcc() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.ImpIVIEIIAccColumn), Me.dt750_223.ImpIVIEIIAccColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.ImpIVIEIIAccColumn), value, Me.dt750_223.ImpIVIEIIAccColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property ImpIVIEIIAcc(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.ImpIVIEIIAccColumn), Me.dt750_223.ImpIVIEIIAccColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N1_E_Da() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_E_DaColumn), Me.dt750_223.N1_E_DaColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N1_E_DaColumn), value, Me.dt750_223.N1_E_DaColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N1_E_Da(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_E_DaColumn), Me.dt750_223.N1_E_DaColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N1_E_A() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_E_AColumn), Me.dt750_223.N1_E_AColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N1_E_AColumn), value, Me.dt750_223.N1_E_AColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N1_E_A(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_E_AColumn), Me.dt750_223.N1_E_AColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N1_E_Importo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_E_ImportoColumn), Me.dt750_223.N1_E_ImportoColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N1_E_ImportoColumn), value, Me.dt750_223.N1_E_ImportoColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N1_E_Importo(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_E_ImportoColumn), Me.dt750_223.N1_E_ImportoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N1_Perc() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_PercColumn), Me.dt750_223.N1_PercColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N1_PercColumn), value, Me.dt750_223.N1_PercColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N1_Perc(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_PercColumn), Me.dt750_223.N1_PercColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N1_E_Massimo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_E_MassimoColumn), Me.dt750_223.N1_E_MassimoColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N1_E_MassimoColumn), value, Me.dt750_223.N1_E_MassimoColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N1_E_Massimo(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_E_MassimoColumn), Me.dt750_223.N1_E_MassimoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N2_E_Da() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_E_DaColumn), Me.dt750_223.N2_E_DaColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N2_E_DaColumn), value, Me.dt750_223.N2_E_DaColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N2_E_Da(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_E_DaColumn), Me.dt750_223.N2_E_DaColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N2_E_A() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_E_AColumn), Me.dt750_223.N2_E_AColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N2_E_AColumn), value, Me.dt750_223.N2_E_AColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N2_E_A(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_E_AColumn), Me.dt750_223.N2_E_AColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N2_E_Importo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_E_ImportoColumn), Me.dt750_223.N2_E_ImportoColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N2_E_ImportoColumn), value, Me.dt750_223.N2_E_ImportoColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N2_E_Importo(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_E_ImportoColumn), Me.dt750_223.N2_E_ImportoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N2_Perc() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_PercColumn), Me.dt750_223.N2_PercColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N2_PercColumn), value, Me.dt750_223.N2_PercColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N2_Perc(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_PercColumn), Me.dt750_223.N2_PercColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N2_E_Massimo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_E_MassimoColumn), Me.dt750_223.N2_E_MassimoColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N2_E_MassimoColumn), value, Me.dt750_223.N2_E_MassimoColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N2_E_Massimo(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_E_MassimoColumn), Me.dt750_223.N2_E_MassimoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N3_E_Da() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N3_E_DaColumn), Me.dt750_223.N3_E_DaColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N3_E_DaColumn), value, Me.dt750_223.N3_E_DaColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N3_E_Da(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N3_E_DaColumn), Me.dt750_223.N3_E_DaColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N3_E_A() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N3_E_AColumn), Me.dt750_223.N3_E_AColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N3_E_AColumn), value, Me.dt750_223.N3_E_AColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N3_E_A(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N3_E_AColumn), Me.dt750_223.N3_E_AColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N3_E_Importo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N3_E_ImportoColumn), Me.dt750_223.N3_E_ImportoColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N3_E_ImportoColumn), value, Me.dt750_223.N3_E_ImportoColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N3_E_Importo(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N3_E_ImportoColumn), Me.dt750_223.N3_E_ImportoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N3_Perc() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N3_PercColumn), Me.dt750_223.N3_PercColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N3_PercColumn), value, Me.dt750_223.N3_PercColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N3_Perc(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N3_PercColumn), Me.dt750_223.N3_PercColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N3_E_Massimo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N3_E_MassimoColumn), Me.dt750_223.N3_E_MassimoColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N3_E_MassimoColumn), value, Me.dt750_223.N3_E_MassimoColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N3_E_Massimo(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N3_E_MassimoColumn), Me.dt750_223.N3_E_MassimoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N4_E_Da() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N4_E_DaColumn), Me.dt750_223.N4_E_DaColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N4_E_DaColumn), value, Me.dt750_223.N4_E_DaColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N4_E_Da(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N4_E_DaColumn), Me.dt750_223.N4_E_DaColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N4_E_A() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N4_E_AColumn), Me.dt750_223.N4_E_AColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N4_E_AColumn), value, Me.dt750_223.N4_E_AColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N4_E_A(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N4_E_AColumn), Me.dt750_223.N4_E_AColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N4_E_Importo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N4_E_ImportoColumn), Me.dt750_223.N4_E_ImportoColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N4_E_ImportoColumn), value, Me.dt750_223.N4_E_ImportoColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N4_E_Importo(bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N4_E_ImportoColumn), Me.dt750_223.N4_E_ImportoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N4_Perc() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N4_PercColumn), Me.dt750_223.N4_PercColumn.ColumnName, False)
+            End Get
+            Set
+                Me.SetField(Me(Me.dt750_223.N4_PercColumn), value, Me.dt750_223.N4_PercColumn.ColumnName)
+            End Set
+        End Property
+        
+    End Class
+    
+End Class
+
+Partial Public Class ds750_223
+    Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    
+    Partial Public Class _750_223Row
+        Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataRowBase
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N4_Perc.
+        '''</summary>
+        Public ReadOnly Property N4_Perc(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N4_PercColumn), Me.dt750_223.N4_PercColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N4_E_Massimo.
+        '''</summary>
+        Public Property N4_E_Massimo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N4_E_MassimoColumn), Me.dt750_223.N4_E_MassimoColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.N4_E_MassimoColumn), value, Me.dt750_223.N4_E_MassimoColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N4_E_Massimo.
+        '''</summary>
+        Public ReadOnly Property N4_E_Massimo(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N4_E_MassimoColumn), Me.dt750_223.N4_E_MassimoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N5_E_Da.
+        '''</summary>
+        Public Property N5_E_Da() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N5_E_DaColumn), Me.dt750_223.N5_E_DaColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.N5_E_DaColumn), value, Me.dt750_223.N5_E_DaColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N5_E_Da.
+        '''</summary>
+        Public ReadOnly Property N5_E_Da(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N5_E_DaColumn), Me.dt750_223.N5_E_DaColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N5_E_A.
+        '''</summary>
+        Public Property N5_E_A() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N5_E_AColumn), Me.dt750_223.N5_E_AColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.N5_E_AColumn), value, Me.dt750_223.N5_E_AColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N5_E_A.
+        '''</summary>
+        Public ReadOnly Property N5_E_A(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N5_E_AColumn), Me.dt750_223.N5_E_AColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N5_E_Importo.
+        '''</summary>
+        Public Property N5_E_Importo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N5_E_ImportoColumn), Me.dt750_223.N5_E_ImportoColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.N5_E_ImportoColumn), value, Me.dt750_223.N5_E_ImportoColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N5_E_Importo.
+        '''</summary>
+        Public ReadOnly Property N5_E_Importo(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N5_E_ImportoColumn), Me.dt750_223.N5_E_ImportoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N5_Perc.
+        '''</summary>
+        Public Property N5_Perc() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N5_PercColumn), Me.dt750_223.N5_PercColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.N5_PercColumn), value, Me.dt750_223.N5_PercColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N5_Perc.
+        '''</summary>
+        Public ReadOnly Property N5_Perc(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N5_PercColumn), Me.dt750_223.N5_PercColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N5_E_Massimo.
+        '''</summary>
+        Public Property N5_E_Massimo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N5_E_MassimoColumn), Me.dt750_223.N5_E_MassimoColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.N5_E_MassimoColumn), value, Me.dt750_223.N5_E_MassimoColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N5_E_Massimo.
+        '''</summary>
+        Public ReadOnly Property N5_E_Massimo(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N5_E_MassimoColumn), Me.dt750_223.N5_E_MassimoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N6_E_Da.
+        '''</summary>
+        Public Property N6_E_Da() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N6_E_DaColumn), Me.dt750_223.N6_E_DaColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.N6_E_DaColumn), value, Me.dt750_223.N6_E_DaColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N6_E_Da.
+        '''</summary>
+        Public ReadOnly Property N6_E_Da(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N6_E_DaColumn), Me.dt750_223.N6_E_DaColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N6_E_A.
+        '''</summary>
+        Public Property N6_E_A() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N6_E_AColumn), Me.dt750_223.N6_E_AColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.N6_E_AColumn), value, Me.dt750_223.N6_E_AColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N6_E_A.
+        '''</summary>
+        Public ReadOnly Property N6_E_A(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N6_E_AColumn), Me.dt750_223.N6_E_AColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N6_E_Importo.
+        '''</summary>
+        Public Property N6_E_Importo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N6_E_ImportoColumn), Me.dt750_223.N6_E_ImportoColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.N6_E_ImportoColumn), value, Me.dt750_223.N6_E_ImportoColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N6_E_Importo.
+        '''</summary>
+        Public ReadOnly Property N6_E_Importo(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N6_E_ImportoColumn), Me.dt750_223.N6_E_ImportoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N6_Perc.
+        '''</summary>
+        Public Property N6_Perc() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N6_PercColumn), Me.dt750_223.N6_PercColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.N6_PercColumn), value, Me.dt750_223.N6_PercColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N6_Perc.
+        '''</summary>
+        Public ReadOnly Property N6_Perc(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N6_PercColumn), Me.dt750_223.N6_PercColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N6_E_Massimo.
+        '''</summary>
+        Public Property N6_E_Massimo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N6_E_MassimoColumn), Me.dt750_223.N6_E_MassimoColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.N6_E_MassimoColumn), value, Me.dt750_223.N6_E_MassimoColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna N6_E_Massimo.
+        '''</summary>
+        Public ReadOnly Property N6_E_Massimo(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.N6_E_MassimoColumn), Me.dt750_223.N6_E_MassimoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RA.
+        '''</summary>
+        Public Property Mov_RA() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RAColumn), Me.dt750_223.Mov_RAColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.Mov_RAColumn), value, Me.dt750_223.Mov_RAColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RA.
+        '''</summary>
+        Public ReadOnly Property Mov_RA(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RAColumn), Me.dt750_223.Mov_RAColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RB.
+        '''</summary>
+        Public Property Mov_RB() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RBColumn), Me.dt750_223.Mov_RBColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.Mov_RBColumn), value, Me.dt750_223.Mov_RBColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RB.
+        '''</summary>
+        Public ReadOnly Property Mov_RB(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RBColumn), Me.dt750_223.Mov_RBColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RH.
+        '''</summary>
+        Public Property Mov_RH() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RHColumn), Me.dt750_223.Mov_RHColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.Mov_RHColumn), value, Me.dt750_223.Mov_RHColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RH.
+        '''</summary>
+        Public ReadOnly Property Mov_RH(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RHColumn), Me.dt750_223.Mov_RHColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RL.
+        '''</summary>
+        Public Property Mov_RL() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RLColumn), Me.dt750_223.Mov_RLColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.Mov_RLColumn), value, Me.dt750_223.Mov_RLColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RL.
+        '''</summary>
+        Public ReadOnly Property Mov_RL(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RLColumn), Me.dt750_223.Mov_RLColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RM.
+        '''</summary>
+        Public Property Mov_RM() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RMColumn), Me.dt750_223.Mov_RMColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.Mov_RMColumn), value, Me.dt750_223.Mov_RMColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RM.
+        '''</summary>
+        Public ReadOnly Property Mov_RM(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RMColumn), Me.dt750_223.Mov_RMColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RO_I.
+        '''</summary>
+        Public Property Mov_RO_I() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RO_IColumn), Me.dt750_223.Mov_RO_IColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.Mov_RO_IColumn), value, Me.dt750_223.Mov_RO_IColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RO_I.
+        '''</summary>
+        Public ReadOnly Property Mov_RO_I(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RO_IColumn), Me.dt750_223.Mov_RO_IColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RO_II.
+        '''</summary>
+        Public Property Mov_RO_II() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RO_IIColumn), Me.dt750_223.Mov_RO_IIColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.Mov_RO_IIColumn), value, Me.dt750_223.Mov_RO_IIColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RO_II.
+        '''</summary>
+        Public ReadOnly Property Mov_RO_II(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RO_IIColumn), Me.dt750_223.Mov_RO_IIColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RW.
+        '''</summary>
+        Public Property Mov_RW() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RWColumn), Me.dt750_223.Mov_RWColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.Mov_RWColumn), value, Me.dt750_223.Mov_RWColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RW.
+        '''</summary>
+        Public ReadOnly Property Mov_RW(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RWColumn), Me.dt750_223.Mov_RWColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RP.
+        '''</summary>
+        Public Property Mov_RP() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RPColumn), Me.dt750_223.Mov_RPColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.Mov_RPColumn), value, Me.dt750_223.Mov_RPColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna Mov_RP.
+        '''</summary>
+        Public ReadOnly Property Mov_RP(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.Mov_RPColumn), Me.dt750_223.Mov_RPColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna MovFra_RA.
+        '''</summary>
+        Public Property MovFra_RA() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.MovFra_RAColumn), Me.dt750_223.MovFra_RAColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.MovFra_RAColumn), value, Me.dt750_223.MovFra_RAColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna MovFra_RA.
+        '''</summary>
+        Public ReadOnly Property MovFra_RA(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.MovFra_RAColumn), Me.dt750_223.MovFra_RAColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna MovFra_RB.
+        '''</summary>
+        Public Property MovFra_RB() As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.MovFra_RBColumn), Me.dt750_223.MovFra_RBColumn.ColumnName)
+            End Get
+            Set
+                Me.SetField(Me.Item(Me.dt750_223.MovFra_RBColumn), value, Me.dt750_223.MovFra_RBColumn.ColumnName)
+            End Set
+        End Property
+        
+        '''<summary>
+        '''Restituisce o imposta un valore riferito alla colonna MovFra_RB.
+        '''</summary>
+        Public ReadOnly Property MovFra_RB(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me.Item(Me.dt750_223.MovFra_RBColumn), Me.dt750_223.MovFra_RBColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+    End Class
+    
+End Class
+
+Partial Public Class ds750_223
+    Inherits DataSetBase
+    
+    Partial Public Class _750_223Row
+        Inherits DataRowBase
+        
+        Public Property Comp_RL() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RLColumn), Me.dt750_223.Comp_RLColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_RLColumn), value, Me.dt750_223.Comp_RLColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_RL(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RLColumn), Me.dt750_223.Comp_RLColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_RM() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RMColumn), Me.dt750_223.Comp_RMColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_RMColumn), value, Me.dt750_223.Comp_RMColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_RM(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RMColumn), Me.dt750_223.Comp_RMColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_RN() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RNColumn), Me.dt750_223.Comp_RNColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_RNColumn), value, Me.dt750_223.Comp_RNColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_RN(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RNColumn), Me.dt750_223.Comp_RNColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_RO() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_ROColumn), Me.dt750_223.Comp_ROColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_ROColumn), value, Me.dt750_223.Comp_ROColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_RO(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_ROColumn), Me.dt750_223.Comp_ROColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_RP() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RPColumn), Me.dt750_223.Comp_RPColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_RPColumn), value, Me.dt750_223.Comp_RPColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_RP(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RPColumn), Me.dt750_223.Comp_RPColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_RQ() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RQColumn), Me.dt750_223.Comp_RQColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_RQColumn), value, Me.dt750_223.Comp_RQColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_RQ(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RQColumn), Me.dt750_223.Comp_RQColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_RS() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RSColumn), Me.dt750_223.Comp_RSColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_RSColumn), value, Me.dt750_223.Comp_RSColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_RS(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RSColumn), Me.dt750_223.Comp_RSColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_RT() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RTColumn), Me.dt750_223.Comp_RTColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_RTColumn), value, Me.dt750_223.Comp_RTColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_RT(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RTColumn), Me.dt750_223.Comp_RTColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_RU() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RUColumn), Me.dt750_223.Comp_RUColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_RUColumn), value, Me.dt750_223.Comp_RUColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_RU(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RUColumn), Me.dt750_223.Comp_RUColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_RV() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RVColumn), Me.dt750_223.Comp_RVColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_RVColumn), value, Me.dt750_223.Comp_RVColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_RV(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RVColumn), Me.dt750_223.Comp_RVColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_RW() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RWColumn), Me.dt750_223.Comp_RWColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_RWColumn), value, Me.dt750_223.Comp_RWColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_RW(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RWColumn), Me.dt750_223.Comp_RWColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_RX() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RXColumn), Me.dt750_223.Comp_RXColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_RXColumn), value, Me.dt750_223.Comp_RXColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_RX(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_RXColumn), Me.dt750_223.Comp_RXColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_TR() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_TRColumn), Me.dt750_223.Comp_TRColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_TRColumn), value, Me.dt750_223.Comp_TRColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_TR(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_TRColumn), Me.dt750_223.Comp_TRColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_VO() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_VOColumn), Me.dt750_223.Comp_VOColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_VOColumn), value, Me.dt750_223.Comp_VOColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_VO(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_VOColumn), Me.dt750_223.Comp_VOColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property Comp_Studi() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_StudiColumn), Me.dt750_223.Comp_StudiColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.Comp_StudiColumn), value, Me.dt750_223.Comp_StudiColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property Comp_Studi(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.Comp_StudiColumn), Me.dt750_223.Comp_StudiColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N1_Da() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_DaColumn), Me.dt750_223.N1_DaColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.N1_DaColumn), value, Me.dt750_223.N1_DaColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N1_Da(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_DaColumn), Me.dt750_223.N1_DaColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N1_A() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_AColumn), Me.dt750_223.N1_AColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.N1_AColumn), value, Me.dt750_223.N1_AColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N1_A(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_AColumn), Me.dt750_223.N1_AColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N1_Minimo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_MinimoColumn), Me.dt750_223.N1_MinimoColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.N1_MinimoColumn), value, Me.dt750_223.N1_MinimoColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N1_Minimo(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_MinimoColumn), Me.dt750_223.N1_MinimoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N1_Massimo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_MassimoColumn), Me.dt750_223.N1_MassimoColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.N1_MassimoColumn), value, Me.dt750_223.N1_MassimoColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N1_Massimo(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_MassimoColumn), Me.dt750_223.N1_MassimoColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N1_Per() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_PerColumn), Me.dt750_223.N1_PerColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.N1_PerColumn), value, Me.dt750_223.N1_PerColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N1_Per(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N1_PerColumn), Me.dt750_223.N1_PerColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N2_Da() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_DaColumn), Me.dt750_223.N2_DaColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.N2_DaColumn), value, Me.dt750_223.N2_DaColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N2_Da(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_DaColumn), Me.dt750_223.N2_DaColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N2_A() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_AColumn), Me.dt750_223.N2_AColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.N2_AColumn), value, Me.dt750_223.N2_AColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public ReadOnly Property N2_A(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_AColumn), Me.dt750_223.N2_AColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+        
+        Public Property N2_Minimo() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dt750_223.N2_MinimoColumn), Me.dt750_223.N2_MinimoColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dt750_223.N2_MinimoColumn), value, Me.dt750_223.N2_MinimoColumn.ColumnName)
+            End Set
+        End Property
+    End Class
+    
 End Class

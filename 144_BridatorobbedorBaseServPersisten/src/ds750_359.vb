@@ -1,10 +1,8 @@
 Option Strict Off
 Option Explicit On
 
-Imports Bridator.Framework.Log.logbase
 Imports Bridator.Framework.Base.Serv_DefBase
 Imports System.ComponentModel
-Imports Bridator.Framework.Attributes
 <Serializable()> _
 <System.Diagnostics.DebuggerStepThrough()> _
 Public Class ds750_359

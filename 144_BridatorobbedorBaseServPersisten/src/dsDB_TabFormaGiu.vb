@@ -7,9 +7,6 @@ Imports System.IO
 
 
 Imports Bridator.Framework.Base.Serv_DefBase
-Imports Bridator.Framework.Base.Serv_DefBase.i_DataSetBase
-Imports Bridator.Framework.Base.Serv_DefBase.DataSetClass
-Imports Bridator.Framework.Base.Serv_DefBase.DataExceptionClass
 
 
 <System.Serializable(), System.Diagnostics.DebuggerStepThrough()> Public Class dsDB_TabFormaGiu

@@ -1,10 +1,11 @@
-Option Strict Off
 Option Explicit On
+Option Strict Off
 
 Imports System
 Imports System.Data
 Imports System.Collections
 Imports Bridator.Framework.Base.Serv_DefBase
+Imports System.Security.Permissions
 
 
 Partial Public Class dsTraBIL_Periodo
@@ -1390,3 +1391,4901 @@ Partial Public Class dsTraBIL_Periodo
 		End Sub 'InitClass
 	End Class '_BIL_001DataTable
 End Class 'dsTraBIL_Periodo
+
+Partial Public Class dsTraBIL_Periodo
+    Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    
+    Partial Public Class _BIL_001DataTable
+        Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataTableBase
+        Implements Global.System.Collections.IEnumerable
+        
+        ''' <summary>
+        ''' Every accessor in this table has the same shape: it returns the field of the same name
+        ''' with a "dc" prefix, with no check, no lazy creation and no copy. DataColumn is a
+        ''' reference type, so the caller gets the table's own column object. Setting ReadOnly,
+        ''' DefaultValue, AllowDBNull, MaxLength or Expression on the returned value changes the
+        ''' column for every row and every other holder of this table. If the field has not been
+        ''' assigned yet, the getter returns Nothing.
+        ''' </summary>
+        Public ReadOnly Property FLAGColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFLAG
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' The order in which these properties are declared has no effect on column ordinals. A
+        ''' DataColumn's Ordinal comes from the order of Columns.Add, so code that reads rows by
+        ''' index must not rely on the layout of this file.
+        ''' </summary>
+        Public ReadOnly Property DatVarColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatVar
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' OraVar is the partner of DatVar. The same Dat/Ora naming recurs as DatVarOmn/OraVarOmn
+        ''' and DatVarAmm/OraVarAmm, and as Var_Data/Var_Ora next to Var_SiglaOp. These getters do
+        ''' nothing to keep a pair in step, so code that writes one member of a pair decides on bridator
+        ''' own whether to write the other.
+        ''' </summary>
+        Public ReadOnly Property OraVarColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcOraVar
+            End Get
+        End Property
+        
+        Public ReadOnly Property FlagEditColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFlagEdit
+            End Get
+        End Property
+        
+        Public ReadOnly Property KeyDicColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcKeyDic
+            End Get
+        End Property
+        
+        Public ReadOnly Property KeyRagSocColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcKeyRagSoc
+            End Get
+        End Property
+        
+        Public ReadOnly Property KeyCodFisColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcKeyCodFis
+            End Get
+        End Property
+        
+        Public ReadOnly Property TipoSocColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcTipoSoc
+            End Get
+        End Property
+        
+        Public ReadOnly Property ParIvaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcParIva
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodFisColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodFis
+            End Get
+        End Property
+        
+        Public ReadOnly Property SubInsColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcSubIns
+            End Get
+        End Property
+        
+        Public ReadOnly Property Denom1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDenom1
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' The Filler columns are numbered 01 to 22 but are not placed together: 01 sits here, 02
+        ''' to 14 are a run, 15 to 21 are another run, and 22 stands alone. Their number says
+        ''' nothing about their position next to other columns, so code that walks fillers by number
+        ''' cannot assume they are adjacent.
+        ''' </summary>
+        Public ReadOnly Property Filler01Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller01
+            End Get
+        End Property
+        
+        Public ReadOnly Property ReddIrapColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcReddIrap
+            End Get
+        End Property
+        
+        Public ReadOnly Property TipoDichColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcTipoDich
+            End Get
+        End Property
+        
+        Public ReadOnly Property TipoDichIrapColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcTipoDichIrap
+            End Get
+        End Property
+        
+        Public ReadOnly Property TipoDichCNMColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcTipoDichCNM
+            End Get
+        End Property
+        
+        Public ReadOnly Property TipoDichSemp770Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcTipoDichSemp770
+            End Get
+        End Property
+        
+        Public ReadOnly Property CorrIntParz770Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCorrIntParz770
+            End Get
+        End Property
+        
+        Public ReadOnly Property ImpDalColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcImpDal
+            End Get
+        End Property
+        
+        Public ReadOnly Property ImpAlColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcImpAl
+            End Get
+        End Property
+        
+        Public ReadOnly Property SimulazioneColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcSimulazione
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' The three Prg columns follow the TipoDich family, but their suffixes do not match it one
+        ''' to one. There are PrgTipoDichCNM, PrgTipoDichIrap and PrgTipoDichRed, against TipoDich,
+        ''' TipoDichIrap, TipoDichCNM and TipoDichSemp770. There is no Prg column for Semp770, and
+        ''' "Red" appears only here.
+        ''' </summary>
+        Public ReadOnly Property PrgTipoDichCNMColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcPrgTipoDichCNM
+            End Get
+        End Property
+        
+        Public ReadOnly Property PrgTipoDichIrapColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcPrgTipoDichIrap
+            End Get
+        End Property
+        
+        Public ReadOnly Property PrgTipoDichRedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcPrgTipoDichRed
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatVarOmnColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatVarOmn
+            End Get
+        End Property
+        
+        Public ReadOnly Property OraVarOmnColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcOraVarOmn
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnagColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnag
+            End Get
+        End Property
+        
+        Public ReadOnly Property NoGestAnagColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNoGestAnag
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComLegColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComLeg
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComLegColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComLeg
+            End Get
+        End Property
+        
+        Public ReadOnly Property ProLegColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProLeg
+            End Get
+        End Property
+        
+        Public ReadOnly Property IndLegColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcIndLeg
+            End Get
+        End Property
+        
+        Public ReadOnly Property CapLegColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCapLeg
+            End Get
+        End Property
+        
+        Public ReadOnly Property PreTelColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcPreTel
+            End Get
+        End Property
+        
+        Public ReadOnly Property NumTelColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNumTel
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' CodPro1, DesPro1 and NumRea1 form a triple that is repeated as CodPro2, DesPro2 and
+        ''' NumRea2 further down. The digit is the only thing that separates the two sets, so code
+        ''' that builds these names from a counter takes 1 or 2 and no other value.
+        ''' </summary>
+        Public ReadOnly Property CodPro1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodPro1
+            End Get
+        End Property
+        
+        Public ReadOnly Property DesPro1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDesPro1
+            End Get
+        End Property
+        
+        Public ReadOnly Property NumRea1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNumRea1
+            End Get
+        End Property
+        
+        Public ReadOnly Property CapSocEuroColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCapSocEuro
+            End Get
+        End Property
+        
+        Public ReadOnly Property NumAzioniColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNumAzioni
+            End Get
+        End Property
+        
+        Public ReadOnly Property SotCapitaleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcSotCapitale
+            End Get
+        End Property
+        
+        Public ReadOnly Property CapVersEuroColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCapVersEuro
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComCamComColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComCamCom
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeTribColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeTrib
+            End Get
+        End Property
+        
+        Public ReadOnly Property QuotaBorsaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcQuotaBorsa
+            End Get
+        End Property
+        
+        Public ReadOnly Property AlboCooperativoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcAlboCooperativo
+            End Get
+        End Property
+        
+        Public ReadOnly Property SocDirColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcSocDir
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodiceAttiColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodiceAtti
+            End Get
+        End Property
+        
+        Public ReadOnly Property DescrAttColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDescrAtt
+            End Get
+        End Property
+        
+        Public ReadOnly Property DenomCapoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDenomCapo
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodEstColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodEst
+            End Get
+        End Property
+        
+        Public ReadOnly Property EsteroColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcEstero
+            End Get
+        End Property
+        
+        Public ReadOnly Property IndicazioneXBRLColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcIndicazioneXBRL
+            End Get
+        End Property
+        
+        Public ReadOnly Property SocLiquidaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcSocLiquida
+            End Get
+        End Property
+        
+        Public ReadOnly Property SocUnicoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcSocUnico
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler02Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller02
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler03Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller03
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler04Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller04
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler05Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller05
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler06Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller06
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler07Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller07
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler08Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller08
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler09Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller09
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler10Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller10
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler11Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller11
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler12Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller12
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler13Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller13
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler14Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller14
+            End Get
+        End Property
+        
+        Public ReadOnly Property EMailColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcEMail
+            End Get
+        End Property
+        
+        Public ReadOnly Property NonInviareMailColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNonInviareMail
+            End Get
+        End Property
+        
+        Public ReadOnly Property TipoAmmColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcTipoAmm
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatVarAmmColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatVarAmm
+            End Get
+        End Property
+        
+        Public ReadOnly Property OraVarAmmColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcOraVarAmm
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' From here on, most people in the record are stored as a Cogn/Nome/CodAna triple whose
+        ''' suffix names the role, for example CognAmm, NomeAmm, CodAnaAmm. Not every role has all
+        ''' three. SegreCognome/SegreNome, CognPresDir/NomePresDir and CognPresDel/NomePresDel have
+        ''' no CodAna column, so a generic routine that looks up "CodAna" plus a role suffix must
+        ''' handle a missing column for these.
+        ''' </summary>
+        Public ReadOnly Property CognAmmColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognAmm
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeAmmColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeAmm
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaAmmColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaAmm
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognLiqColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognLiq
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeLiqColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeLiq
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaLiqColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaLiq
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognPresColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognPres
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomePresColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomePres
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' FirmaDocPDFPres is named after the role, while the five numbered slots below use
+        ''' FirmaDocPDF01 to 05. Only some roles have a FirmaDocPDF column at all: Pres, AmmiDel and
+        ''' the five AmmiCon slots. The numbered liquidator slots get theirs later as
+        ''' FirmaPDFLiqui01 to 05.
+        ''' </summary>
+        Public ReadOnly Property FirmaDocPDFPresColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFirmaDocPDFPres
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaPresColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaPres
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognAmmiDelColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognAmmiDel
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeAmmiDelColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeAmmiDel
+            End Get
+        End Property
+        
+        Public ReadOnly Property FirmaDocPDFAmmiDelColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFirmaDocPDFAmmiDel
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaAmmiDelColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaAmmiDel
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognAmmiDisColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognAmmiDis
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeAmmiDisColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeAmmiDis
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaAmmiDisColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaAmmiDis
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' The AmmiCon slots run from 1 to 5, and each slot has four columns: CognAmmiCon&lt;n&gt;,
+        ''' NomeAmmiCon&lt;n&gt;, FirmaDocPDF&lt;nn&gt; and CodAnaAmmiCon&lt;n&gt;. The signature
+        ''' column pads the slot number to two digits, while bridator neighbours do not. For slot 3 the
+        ''' names are "CognAmmiCon3", "NomeAmmiCon3", "FirmaDocPDF03" and "CodAnaAmmiCon3", so
+        ''' name-building code must format the signature index with two digits.
+        ''' </summary>
+        Public ReadOnly Property CognAmmiCon1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognAmmiCon1
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeAmmiCon1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeAmmiCon1
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' FirmaDocPDF01 goes with slot 1 of AmmiCon only by bridator position and number. Nothing in
+        ''' the name ties it to AmmiCon, so renumbering a slot means changing both spellings
+        ''' together.
+        ''' </summary>
+        Public ReadOnly Property FirmaDocPDF01Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFirmaDocPDF01
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaAmmiCon1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaAmmiCon1
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognAmmiCon2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognAmmiCon2
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeAmmiCon2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeAmmiCon2
+            End Get
+        End Property
+        
+        Public ReadOnly Property FirmaDocPDF02Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFirmaDocPDF02
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaAmmiCon2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaAmmiCon2
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognAmmiCon3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognAmmiCon3
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeAmmiCon3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeAmmiCon3
+            End Get
+        End Property
+        
+        Public ReadOnly Property FirmaDocPDF03Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFirmaDocPDF03
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaAmmiCon3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaAmmiCon3
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognAmmiCon4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognAmmiCon4
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeAmmiCon4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeAmmiCon4
+            End Get
+        End Property
+        
+        Public ReadOnly Property FirmaDocPDF04Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFirmaDocPDF04
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaAmmiCon4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaAmmiCon4
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognAmmiCon5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognAmmiCon5
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeAmmiCon5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeAmmiCon5
+            End Get
+        End Property
+        
+        Public ReadOnly Property FirmaDocPDF05Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFirmaDocPDF05
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaAmmiCon5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaAmmiCon5
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognPresDualColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognPresDual
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomePresDualColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomePresDual
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaPresDualColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaPresDual
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognCollColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognColl
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeCollColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeColl
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaCollColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaColl
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognPresComiColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognPresComi
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomePresComiColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomePresComi
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaPresComiColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaPresComi
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognPresConsColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognPresCons
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomePresConsColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomePresCons
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaPresConsColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaPresCons
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' The Reviso columns put the role before the part of the name (RevisoCognome, RevisoNome),
+        ''' the opposite of the Cogn&lt;role&gt;/Nome&lt;role&gt; pattern used elsewhere. Their code
+        ''' column is CodAnaRev and not CodAnaReviso. SegreCognome/SegreNome follow the same
+        ''' role-first order.
+        ''' </summary>
+        Public ReadOnly Property RevisoCognomeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcRevisoCognome
+            End Get
+        End Property
+        
+        Public ReadOnly Property RevisoNomeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcRevisoNome
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaRevColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaRev
+            End Get
+        End Property
+        
+        Public ReadOnly Property SegreCognomeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcSegreCognome
+            End Get
+        End Property
+        
+        Public ReadOnly Property SegreNomeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcSegreNome
+            End Get
+        End Property
+        
+        Public ReadOnly Property ModalitaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcModalita
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodUfficioColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodUfficio
+            End Get
+        End Property
+        
+        Public ReadOnly Property SubCodUfficioColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcSubCodUfficio
+            End Get
+        End Property
+        
+        Public ReadOnly Property DesUfficioColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDesUfficio
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodPro2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodPro2
+            End Get
+        End Property
+        
+        Public ReadOnly Property DesPro2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDesPro2
+            End Get
+        End Property
+        
+        Public ReadOnly Property NumRea2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNumRea2
+            End Get
+        End Property
+        
+        Public ReadOnly Property AutorizzazioneColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcAutorizzazione
+            End Get
+        End Property
+        
+        Public ReadOnly Property DataSottAllColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDataSottAll
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComSottAllColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComSottAll
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComSottAllColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComSottAll
+            End Get
+        End Property
+        
+        Public ReadOnly Property DataRegVerbColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDataRegVerb
+            End Get
+        End Property
+        
+        Public ReadOnly Property NumRegVerbColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNumRegVerb
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodicePraticaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodicePratica
+            End Get
+        End Property
+        
+        Public ReadOnly Property PagineNIColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcPagineNI
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognPresDirColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognPresDir
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomePresDirColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomePresDir
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' The Prof columns describe one separate person with a fuller set than the other roles:
+        ''' ProfCognome, ProfNome, ProfCF, ProfQualifica, ProfCodAnaInt, the address columns
+        ''' ProfCodComFis/ProfComFis/ProfProFis/ProfIndFis/ProfCapFis, ProfPreTel/ProfNumTel,
+        ''' ProfTelefono and ProfEMail. This is the only role whose address and contact columns sit
+        ''' alongside bridator name.
+        ''' </summary>
+        Public ReadOnly Property ProfCognomeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfCognome
+            End Get
+        End Property
+        
+        Public ReadOnly Property ProfNomeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfNome
+            End Get
+        End Property
+        
+        Public ReadOnly Property ProfCFColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfCF
+            End Get
+        End Property
+        
+        Public ReadOnly Property ProfQualificaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfQualifica
+            End Get
+        End Property
+        
+        Public ReadOnly Property NumeroAlboColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNumeroAlbo
+            End Get
+        End Property
+        
+        Public ReadOnly Property SiglaProvinciaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcSiglaProvincia
+            End Get
+        End Property
+        
+        Public ReadOnly Property DesProvinciaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDesProvincia
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognPresDelColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognPresDel
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomePresDelColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomePresDel
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' The Escludi_, ConformitaDes and DichConf...NPag families share two-letter suffixes, but
+        ''' the suffix sets differ. Escludi_ has NI, VA, VP, AA and AI. ConformitaDes has NI, VA,
+        ''' AA, AI and XX. DichConf...NPag exists for VA, XX and AA, plus a DichConfNPag with no
+        ''' suffix next to DichConfCod. VP appears only under Escludi_, and XX never appears under
+        ''' Escludi_. A loop that reuses one suffix list across these families will ask for columns
+        ''' that do not exist.
+        ''' </summary>
+        Public ReadOnly Property ConformitaDesNIColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcConformitaDesNI
+            End Get
+        End Property
+        
+        Public ReadOnly Property DichConfCodColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDichConfCod
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' DichConfNPag has no two-letter suffix, while bridator siblings DichConfVANPag, DichConfXXNPag
+        ''' and DichConfAANPag put the suffix between "DichConf" and "NPag". The suffix goes in the
+        ''' middle of the name, not at the end.
+        ''' </summary>
+        Public ReadOnly Property DichConfNPagColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDichConfNPag
+            End Get
+        End Property
+        
+        Public ReadOnly Property ConformitaDesVAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcConformitaDesVA
+            End Get
+        End Property
+        
+        Public ReadOnly Property ConformitaDesAAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcConformitaDesAA
+            End Get
+        End Property
+        
+        Public ReadOnly Property ConformitaDesAIColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcConformitaDesAI
+            End Get
+        End Property
+        
+        Public ReadOnly Property ConformitaDesXXColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcConformitaDesXX
+            End Get
+        End Property
+        
+        Public ReadOnly Property DenGruppoSocColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDenGruppoSoc
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler15Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller15
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler16Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller16
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler17Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller17
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler18Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller18
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler19Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller19
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler20Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller20
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler21Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller21
+            End Get
+        End Property
+        
+        Public ReadOnly Property Escludi_NIColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcEscludi_NI
+            End Get
+        End Property
+        
+        Public ReadOnly Property Escludi_VAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcEscludi_VA
+            End Get
+        End Property
+        
+        Public ReadOnly Property Escludi_VPColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcEscludi_VP
+            End Get
+        End Property
+        
+        Public ReadOnly Property Escludi_AAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcEscludi_AA
+            End Get
+        End Property
+        
+        Public ReadOnly Property Escludi_AIColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcEscludi_AI
+            End Get
+        End Property
+        
+        Public ReadOnly Property DataApproBilColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDataApproBil
+            End Get
+        End Property
+        
+        Public ReadOnly Property QualificaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcQualifica
+            End Get
+        End Property
+        
+        Public ReadOnly Property Filler22Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFiller22
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodiceValutaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodiceValuta
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' The ColleLiqui slots run from 1 to 5 like the AmmiCon slots, with Cogn, Nome and CodAna
+        ''' columns per slot. Their signature columns are not placed inside each slot. They come
+        ''' later as FirmaPDFLiqui01 to 05, again with two-digit numbers, so slot 2 maps to
+        ''' "CognColleLiqui2" and to "FirmaPDFLiqui02".
+        ''' </summary>
+        Public ReadOnly Property CognColleLiqui1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognColleLiqui1
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeColleLiqui1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeColleLiqui1
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaColleLiqui1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaColleLiqui1
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognColleLiqui2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognColleLiqui2
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeColleLiqui2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeColleLiqui2
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaColleLiqui2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaColleLiqui2
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognColleLiqui3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognColleLiqui3
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeColleLiqui3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeColleLiqui3
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaColleLiqui3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaColleLiqui3
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognColleLiqui4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognColleLiqui4
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeColleLiqui4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeColleLiqui4
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaColleLiqui4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaColleLiqui4
+            End Get
+        End Property
+        
+        Public ReadOnly Property CognColleLiqui5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCognColleLiqui5
+            End Get
+        End Property
+        
+        Public ReadOnly Property NomeColleLiqui5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcNomeColleLiqui5
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodAnaColleLiqui5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodAnaColleLiqui5
+            End Get
+        End Property
+        
+        Public ReadOnly Property AziendaDiProvaColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcAziendaDiProva
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' FirmaPDFLiqui&lt;nn&gt; is spelled without the "Doc" that appears in
+        ''' FirmaDocPDF&lt;nn&gt;. Code that builds signature column names for both the AmmiCon and
+        ''' ColleLiqui slots needs two different prefixes.
+        ''' </summary>
+        Public ReadOnly Property FirmaPDFLiqui01Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFirmaPDFLiqui01
+            End Get
+        End Property
+        
+        Public ReadOnly Property FirmaPDFLiqui02Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFirmaPDFLiqui02
+            End Get
+        End Property
+        
+        Public ReadOnly Property FirmaPDFLiqui03Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFirmaPDFLiqui03
+            End Get
+        End Property
+        
+        Public ReadOnly Property FirmaPDFLiqui04Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFirmaPDFLiqui04
+            End Get
+        End Property
+        
+        Public ReadOnly Property FirmaPDFLiqui05Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcFirmaPDFLiqui05
+            End Get
+        End Property
+        
+        Public ReadOnly Property DichConfVANPagColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDichConfVANPag
+            End Get
+        End Property
+        
+        Public ReadOnly Property DichConfXXNPagColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDichConfXXNPag
+            End Get
+        End Property
+        
+        Public ReadOnly Property DichConfAANPagColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDichConfAANPag
+            End Get
+        End Property
+        
+        Public ReadOnly Property Var_DataColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcVar_Data
+            End Get
+        End Property
+        
+        Public ReadOnly Property Var_OraColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcVar_Ora
+            End Get
+        End Property
+        
+        Public ReadOnly Property Var_SiglaOpColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcVar_SiglaOp
+            End Get
+        End Property
+        
+        Public ReadOnly Property ID_PosizioneColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcID_Posizione
+            End Get
+        End Property
+        
+        Public ReadOnly Property ProfCodAnaIntColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfCodAnaInt
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' From here on, roles gain a DatNas/CodCom/Com triple in the same role order as the name
+        ''' columns: Amm, Liq, ColleLiqui1 to 5, Pres, AmmDel, AmmiDis, AmmiCon1 to 5, PresDir and
+        ''' PresDual. These triples use the same role suffix as the matching Cogn/Nome columns,
+        ''' except in the two places noted below.
+        ''' </summary>
+        Public ReadOnly Property DatNasAmmColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasAmm
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComAmmColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComAmm
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComAmmColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComAmm
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasLiqColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasLiq
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComLiqColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComLiq
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComLiqColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComLiq
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasColleLiqui1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasColleLiqui1
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComColleLiqui1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComColleLiqui1
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComColleLiqui1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComColleLiqui1
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasColleLiqui2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasColleLiqui2
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComColleLiqui2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComColleLiqui2
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComColleLiqui2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComColleLiqui2
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasColleLiqui3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasColleLiqui3
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComColleLiqui3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComColleLiqui3
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComColleLiqui3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComColleLiqui3
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasColleLiqui4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasColleLiqui4
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComColleLiqui4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComColleLiqui4
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComColleLiqui4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComColleLiqui4
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasColleLiqui5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasColleLiqui5
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComColleLiqui5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComColleLiqui5
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComColleLiqui5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComColleLiqui5
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' DatNasPre drops the final "s", while CodComPres and ComPres keep it, and the name
+        ''' columns use CognPres/NomePres. A lookup that appends "Pres" to "DatNas" will not find
+        ''' this column.
+        ''' </summary>
+        Public ReadOnly Property DatNasPreColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasPre
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComPresColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComPres
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComPresColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComPres
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' The AmmDel triple here is spelled DatNasAmmDel, CodComAmmDel and ComAmmDel, whereas the
+        ''' same role's name columns above use AmmiDel (CognAmmiDel, NomeAmmiDel, CodAnaAmmiDel).
+        ''' Name-based code has to keep both spellings. AmmiDis, by contrast, keeps "Ammi" in bridator
+        ''' triple.
+        ''' </summary>
+        Public ReadOnly Property DatNasAmmDelColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasAmmDel
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComAmmDelColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComAmmDel
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComAmmDelColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComAmmDel
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasAmmiDisColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasAmmiDis
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComAmmiDisColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComAmmiDis
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComAmmiDisColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComAmmiDis
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasAmmiCon1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasAmmiCon1
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComAmmiCon1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComAmmiCon1
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComAmmiCon1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComAmmiCon1
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasAmmiCon2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasAmmiCon2
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComAmmiCon2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComAmmiCon2
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComAmmiCon2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComAmmiCon2
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasAmmiCon3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasAmmiCon3
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComAmmiCon3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComAmmiCon3
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComAmmiCon3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComAmmiCon3
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasAmmiCon4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasAmmiCon4
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComAmmiCon4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComAmmiCon4
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComAmmiCon4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComAmmiCon4
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasAmmiCon5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasAmmiCon5
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComAmmiCon5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComAmmiCon5
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComAmmiCon5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComAmmiCon5
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasPresDirColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasPresDir
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComPresDirColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComPresDir
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComPresDirColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComPresDir
+            End Get
+        End Property
+        
+        Public ReadOnly Property DatNasPresDualColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcDatNasPresDual
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComPresDualColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComPresDual
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComPresDualColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComPresDual
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' The Prof address columns carry a "Fis" suffix (ProfCodComFis, ProfComFis, ProfProFis,
+        ''' ProfIndFis, ProfCapFis). The record's own address columns use "Leg" instead (CodComLeg,
+        ''' ComLeg, ProLeg, IndLeg, CapLeg). The two sets line up by their stem: CodCom, Com, Pro,
+        ''' Ind and Cap.
+        ''' </summary>
+        Public ReadOnly Property ProfCodComFisColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfCodComFis
+            End Get
+        End Property
+        
+        Public ReadOnly Property ProfComFisColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfComFis
+            End Get
+        End Property
+        
+        Public ReadOnly Property ProfProFisColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfProFis
+            End Get
+        End Property
+        
+        Public ReadOnly Property ProfIndFisColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfIndFis
+            End Get
+        End Property
+        
+        Public ReadOnly Property ProfCapFisColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfCapFis
+            End Get
+        End Property
+        
+        Public ReadOnly Property ProfPreTelColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfPreTel
+            End Get
+        End Property
+        
+        Public ReadOnly Property ProfNumTelColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfNumTel
+            End Get
+        End Property
+        
+        Public ReadOnly Property ProfEMailColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfEMail
+            End Get
+        End Property
+        
+        Public ReadOnly Property Sys_IdentityColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcSys_Identity
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' Telefono exists alongside PreTel and NumTel, just as ProfTelefono exists alongside
+        ''' ProfPreTel and ProfNumTel. These getters do not derive one form from the other, so code
+        ''' that writes the split form leaves the single column unchanged, and the reverse is also
+        ''' true.
+        ''' </summary>
+        Public ReadOnly Property TelefonoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcTelefono
+            End Get
+        End Property
+        
+        Public ReadOnly Property ProfTelefonoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcProfTelefono
+            End Get
+        End Property
+        
+        ''' <summary>
+        ''' CodFisAmm, CodComResAmm and ComResAmm are separate from CodComAmm and ComAmm in the
+        ''' DatNas triple above. The "Res" pair is a second pair of columns for the same role, so
+        ''' writing one pair leaves the other untouched.
+        ''' </summary>
+        Public ReadOnly Property CodFisAmmColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodFisAmm
+            End Get
+        End Property
+        
+        Public ReadOnly Property CodComResAmmColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcCodComResAmm
+            End Get
+        End Property
+        
+        Public ReadOnly Property ComResAmmColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.dcComResAmm
+            End Get
+        End Property
+    End Class
+    
+End Class
+
+Partial Public Class dsTraBIL_Periodo
+    Inherits DataSetBase
+    Partial Public Class _BIL_001Row
+        Inherits DataRowBase
+
+        ''' <summary>
+        ''' TipoDich is the only property in this row whose setter checks the value. TipoDichIrap,
+        ''' TipoDichCNM, TipoDichSemp770 and the Prg sequence numbers accept any Int16.
+        ''' </summary>
+        Public Property TipoDich() As Int16
+            Get
+                Return Me.GetFieldShort(Me(Me.dtBIL_001.TipoDichColumn), Me.dtBIL_001.TipoDichColumn.ColumnName)
+            End Get
+            Set(ByVal value As Int16)
+                ' This is a substring test, but it still accepts exactly 0 to 5 because every
+                ' digit in the list is separated by "|". For example, 12 becomes "12", which never
+                ' appears since "1" and "2" are not adjacent. Likewise, -1 becomes "-1" and is
+                ' rejected.
+                If Not "0|1|2|3|4|5".Contains(value.ToString) Then
+                    ' A rejected value only raises a modal message box, which blocks until a user
+                    ' closes it. The column keeps bridator previous value and no exception reaches the
+                    ' caller, so the caller cannot tell from the setter whether the write
+                    ' happened.
+                    MsgBox(String.Format("Il valore {0} non e' un valore ammesso nel combo associato alla colonna TipoDich della tabella BIL_001", value.ToString))
+                Else
+                    ' The column is written only for an accepted code. Any range change must be
+                    ' made in the list above as well as in the combo this message refers to.
+                    Me.SetField(Me(Me.dtBIL_001.TipoDichColumn), value, Me.dtBIL_001.TipoDichColumn.ColumnName)
+                End If
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Unlike TipoDich, this setter stores any Int16 without a check, including negatives and
+        ''' values outside the codes used for TipoDich.
+        ''' </summary>
+        Public Property TipoDichIrap() As Int16
+            Get
+                Return Me.GetFieldShort(Me(Me.dtBIL_001.TipoDichIrapColumn), Me.dtBIL_001.TipoDichIrapColumn.ColumnName)
+            End Get
+            Set(ByVal value As Int16)
+                Me.SetField(Me(Me.dtBIL_001.TipoDichIrapColumn), value, Me.dtBIL_001.TipoDichIrapColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property TipoDichCNM() As Int16
+            Get
+                Return Me.GetFieldShort(Me(Me.dtBIL_001.TipoDichCNMColumn), Me.dtBIL_001.TipoDichCNMColumn.ColumnName)
+            End Get
+            Set(ByVal value As Int16)
+                Me.SetField(Me(Me.dtBIL_001.TipoDichCNMColumn), value, Me.dtBIL_001.TipoDichCNMColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property TipoDichSemp770() As Int16
+            Get
+                Return Me.GetFieldShort(Me(Me.dtBIL_001.TipoDichSemp770Column), Me.dtBIL_001.TipoDichSemp770Column.ColumnName)
+            End Get
+            Set(ByVal value As Int16)
+                Me.SetField(Me(Me.dtBIL_001.TipoDichSemp770Column), value, Me.dtBIL_001.TipoDichSemp770Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property CorrIntParz770() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.CorrIntParz770Column), Me.dtBIL_001.CorrIntParz770Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.CorrIntParz770Column), value, Me.dtBIL_001.CorrIntParz770Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' ImpDal and ImpAl are plain strings. Nothing in this row checks that either is set or
+        ''' that one comes before the other.
+        ''' </summary>
+        Public Property ImpDal() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.ImpDalColumn), Me.dtBIL_001.ImpDalColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.ImpDalColumn), value, Me.dtBIL_001.ImpDalColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property ImpAl() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.ImpAlColumn), Me.dtBIL_001.ImpAlColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.ImpAlColumn), value, Me.dtBIL_001.ImpAlColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property Simulazione() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.SimulazioneColumn), Me.dtBIL_001.SimulazioneColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.SimulazioneColumn), value, Me.dtBIL_001.SimulazioneColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property PrgTipoDichCNM() As Int16
+            Get
+                Return Me.GetFieldShort(Me(Me.dtBIL_001.PrgTipoDichCNMColumn), Me.dtBIL_001.PrgTipoDichCNMColumn.ColumnName)
+            End Get
+            Set(ByVal value As Int16)
+                Me.SetField(Me(Me.dtBIL_001.PrgTipoDichCNMColumn), value, Me.dtBIL_001.PrgTipoDichCNMColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property PrgTipoDichIrap() As Int16
+            Get
+                Return Me.GetFieldShort(Me(Me.dtBIL_001.PrgTipoDichIrapColumn), Me.dtBIL_001.PrgTipoDichIrapColumn.ColumnName)
+            End Get
+            Set(ByVal value As Int16)
+                Me.SetField(Me(Me.dtBIL_001.PrgTipoDichIrapColumn), value, Me.dtBIL_001.PrgTipoDichIrapColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property PrgTipoDichRed() As Int16
+            Get
+                Return Me.GetFieldShort(Me(Me.dtBIL_001.PrgTipoDichRedColumn), Me.dtBIL_001.PrgTipoDichRedColumn.ColumnName)
+            End Get
+            Set(ByVal value As Int16)
+                Me.SetField(Me(Me.dtBIL_001.PrgTipoDichRedColumn), value, Me.dtBIL_001.PrgTipoDichRedColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' DatVarOmn and OraVarOmn are separate string columns. Setting one never updates the
+        ''' other, so callers must write both together.
+        ''' </summary>
+        Public Property DatVarOmn() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.DatVarOmnColumn), Me.dtBIL_001.DatVarOmnColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.DatVarOmnColumn), value, Me.dtBIL_001.DatVarOmnColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property OraVarOmn() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.OraVarOmnColumn), Me.dtBIL_001.OraVarOmnColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.OraVarOmnColumn), value, Me.dtBIL_001.OraVarOmnColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property CodAnag() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.CodAnagColumn), Me.dtBIL_001.CodAnagColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.CodAnagColumn), value, Me.dtBIL_001.CodAnagColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property NoGestAnag() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.NoGestAnagColumn), Me.dtBIL_001.NoGestAnagColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.NoGestAnagColumn), value, Me.dtBIL_001.NoGestAnagColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property CodComLeg() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.CodComLegColumn), Me.dtBIL_001.CodComLegColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.CodComLegColumn), value, Me.dtBIL_001.CodComLegColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property ComLeg() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.ComLegColumn), Me.dtBIL_001.ComLegColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.ComLegColumn), value, Me.dtBIL_001.ComLegColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property ProLeg() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.ProLegColumn), Me.dtBIL_001.ProLegColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.ProLegColumn), value, Me.dtBIL_001.ProLegColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property IndLeg() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.IndLegColumn), Me.dtBIL_001.IndLegColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.IndLegColumn), value, Me.dtBIL_001.IndLegColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property CapLeg() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.CapLegColumn), Me.dtBIL_001.CapLegColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.CapLegColumn), value, Me.dtBIL_001.CapLegColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property PreTel() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.PreTelColumn), Me.dtBIL_001.PreTelColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.PreTelColumn), value, Me.dtBIL_001.PreTelColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property NumTel() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.NumTelColumn), Me.dtBIL_001.NumTelColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.NumTelColumn), value, Me.dtBIL_001.NumTelColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property CodPro1() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.CodPro1Column), Me.dtBIL_001.CodPro1Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.CodPro1Column), value, Me.dtBIL_001.CodPro1Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property DesPro1() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.DesPro1Column), Me.dtBIL_001.DesPro1Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.DesPro1Column), value, Me.dtBIL_001.DesPro1Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property NumRea1() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.NumRea1Column), Me.dtBIL_001.NumRea1Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.NumRea1Column), value, Me.dtBIL_001.NumRea1Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The parameterless getter always passes False for bolNegative. Use the indexed overload
+        ''' below when the other behaviour is wanted.
+        ''' </summary>
+        Public Property CapSocEuro() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dtBIL_001.CapSocEuroColumn), Me.dtBIL_001.CapSocEuroColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dtBIL_001.CapSocEuroColumn), value, Me.dtBIL_001.CapSocEuroColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' This reads the same column as CapSocEuro. CapSocEuro(False) returns the same value as
+        ''' the parameterless property, and the overload is read-only, so writes go through the
+        ''' parameterless setter.
+        ''' </summary>
+        Public ReadOnly Property CapSocEuro(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dtBIL_001.CapSocEuroColumn), Me.dtBIL_001.CapSocEuroColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' NumAzioni is a Decimal rather than an integer, so fractional counts are stored as given.
+        ''' </summary>
+        Public Property NumAzioni() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dtBIL_001.NumAzioniColumn), Me.dtBIL_001.NumAzioniColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dtBIL_001.NumAzioniColumn), value, Me.dtBIL_001.NumAzioniColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' This is the same column as NumAzioni. NumAzioni(False) matches the parameterless getter.
+        ''' </summary>
+        Public ReadOnly Property NumAzioni(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dtBIL_001.NumAzioniColumn), Me.dtBIL_001.NumAzioniColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property SotCapitale() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.SotCapitaleColumn), Me.dtBIL_001.SotCapitaleColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.SotCapitaleColumn), value, Me.dtBIL_001.SotCapitaleColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' No relation to CapSocEuro is enforced here. CapVersEuro can be set higher than
+        ''' CapSocEuro without any check.
+        ''' </summary>
+        Public Property CapVersEuro() As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dtBIL_001.CapVersEuroColumn), Me.dtBIL_001.CapVersEuroColumn.ColumnName, False)
+            End Get
+            Set(ByVal value As Decimal)
+                Me.SetField(Me(Me.dtBIL_001.CapVersEuroColumn), value, Me.dtBIL_001.CapVersEuroColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' This is the same column as CapVersEuro. CapVersEuro(False) matches the parameterless
+        ''' getter.
+        ''' </summary>
+        Public ReadOnly Property CapVersEuro(ByVal bolNegative As Boolean) As Decimal
+            Get
+                Return Me.GetFieldDec(Me(Me.dtBIL_001.CapVersEuroColumn), Me.dtBIL_001.CapVersEuroColumn.ColumnName, bolNegative)
+            End Get
+        End Property
+
+        Public Property ComCamCom() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.ComCamComColumn), Me.dtBIL_001.ComCamComColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.ComCamComColumn), value, Me.dtBIL_001.ComCamComColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property NomeTrib() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.NomeTribColumn), Me.dtBIL_001.NomeTribColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.NomeTribColumn), value, Me.dtBIL_001.NomeTribColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property QuotaBorsa() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.QuotaBorsaColumn), Me.dtBIL_001.QuotaBorsaColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.QuotaBorsaColumn), value, Me.dtBIL_001.QuotaBorsaColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property AlboCooperativo() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.AlboCooperativoColumn), Me.dtBIL_001.AlboCooperativoColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.AlboCooperativoColumn), value, Me.dtBIL_001.AlboCooperativoColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property SocDir() As String
+            Get
+                Return Me.GetFieldString(Me(Me.dtBIL_001.SocDirColumn), Me.dtBIL_001.SocDirColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                Me.SetField(Me(Me.dtBIL_001.SocDirColumn), value, Me.dtBIL_001.SocDirColumn.ColumnName)
+            End Set
+        End Property
+
+    End Class
+
+End Class
+
+Partial Public Class dsTraBIL_Periodo
+    Inherits DataSetBase
+
+    Partial Public Class _BIL_001Row
+        Inherits DataRowBase
+
+        ''' <summary>
+        ''' All properties follow one pattern. The getter passes the current cell value and the
+        ''' column name to a typed helper. The setter passes the current cell value, the new value
+        ''' and the column name to SetField. The names come from the table's column objects, not
+        ''' from literals, so renaming a column in the table needs no change here.
+        ''' </summary>
+        Public Property DichConfCod() As String
+            Get
+                ' The DataRow indexer returns DBNull.Value for an empty cell. What the property
+                ' then returns is decided by GetFieldString, not by this getter.
+                Return GetFieldString(Me(Me.dtBIL_001.DichConfCodColumn), Me.dtBIL_001.DichConfCodColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                ' The cell is read before the write and handed to SetField together with the new
+                ' value, so SetField sees both the old and the new content of the column.
+                Me.SetField(Me(Me.dtBIL_001.DichConfCodColumn), Value, Me.dtBIL_001.DichConfCodColumn.ColumnName)
+            End Set
+        End Property
+        Public Property DichConfNPag() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.DichConfNPagColumn), Me.dtBIL_001.DichConfNPagColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.DichConfNPagColumn), Value, Me.dtBIL_001.DichConfNPagColumn.ColumnName)
+            End Set
+        End Property
+        Public Property ConformitaDesVA() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ConformitaDesVAColumn), Me.dtBIL_001.ConformitaDesVAColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.ConformitaDesVAColumn), Value, Me.dtBIL_001.ConformitaDesVAColumn.ColumnName)
+            End Set
+        End Property
+        Public Property ConformitaDesAA() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ConformitaDesAAColumn), Me.dtBIL_001.ConformitaDesAAColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.ConformitaDesAAColumn), Value, Me.dtBIL_001.ConformitaDesAAColumn.ColumnName)
+            End Set
+        End Property
+        Public Property ConformitaDesAI() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ConformitaDesAIColumn), Me.dtBIL_001.ConformitaDesAIColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.ConformitaDesAIColumn), Value, Me.dtBIL_001.ConformitaDesAIColumn.ColumnName)
+            End Set
+        End Property
+        Public Property ConformitaDesXX() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ConformitaDesXXColumn), Me.dtBIL_001.ConformitaDesXXColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.ConformitaDesXXColumn), Value, Me.dtBIL_001.ConformitaDesXXColumn.ColumnName)
+            End Set
+        End Property
+        Public Property DenGruppoSoc() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.DenGruppoSocColumn), Me.dtBIL_001.DenGruppoSocColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.DenGruppoSocColumn), Value, Me.dtBIL_001.DenGruppoSocColumn.ColumnName)
+            End Set
+        End Property
+        ''' <summary>
+        ''' The FillerNN properties are read and written like any other column. Nothing in this
+        ''' class gives them a meaning, a default or a check.
+        ''' </summary>
+        Public Property Filler15() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.Filler15Column), Me.dtBIL_001.Filler15Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.Filler15Column), Value, Me.dtBIL_001.Filler15Column.ColumnName)
+            End Set
+        End Property
+        Public Property Filler16() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.Filler16Column), Me.dtBIL_001.Filler16Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.Filler16Column), Value, Me.dtBIL_001.Filler16Column.ColumnName)
+            End Set
+        End Property
+        Public Property Filler17() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.Filler17Column), Me.dtBIL_001.Filler17Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.Filler17Column), Value, Me.dtBIL_001.Filler17Column.ColumnName)
+            End Set
+        End Property
+        Public Property Filler18() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.Filler18Column), Me.dtBIL_001.Filler18Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.Filler18Column), Value, Me.dtBIL_001.Filler18Column.ColumnName)
+            End Set
+        End Property
+        Public Property Filler19() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.Filler19Column), Me.dtBIL_001.Filler19Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.Filler19Column), Value, Me.dtBIL_001.Filler19Column.ColumnName)
+            End Set
+        End Property
+        Public Property Filler20() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.Filler20Column), Me.dtBIL_001.Filler20Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.Filler20Column), Value, Me.dtBIL_001.Filler20Column.ColumnName)
+            End Set
+        End Property
+        ''' <summary>
+        ''' Filler21 is the only numeric field of this row. It reads through GetFieldShort and
+        ''' passes a Short to SetField. If bridator column type changes, the property type, the getter
+        ''' helper and the setter argument must change together.
+        ''' </summary>
+        Public Property Filler21() As Short
+            Get
+                Return GetFieldShort(Me(Me.dtBIL_001.Filler21Column), Me.dtBIL_001.Filler21Column.ColumnName)
+            End Get
+            Set(ByVal Value As Short)
+                Me.SetField(Me(Me.dtBIL_001.Filler21Column), Value, Me.dtBIL_001.Filler21Column.ColumnName)
+            End Set
+        End Property
+        ''' <summary>
+        ''' The exclusion flags are plain strings, not Booleans. No allowed value set or conversion
+        ''' is enforced here, so readers and writers must agree on the encoding.
+        ''' </summary>
+        Public Property Escludi_NI() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.Escludi_NIColumn), Me.dtBIL_001.Escludi_NIColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.Escludi_NIColumn), Value, Me.dtBIL_001.Escludi_NIColumn.ColumnName)
+            End Set
+        End Property
+        Public Property Escludi_VA() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.Escludi_VAColumn), Me.dtBIL_001.Escludi_VAColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.Escludi_VAColumn), Value, Me.dtBIL_001.Escludi_VAColumn.ColumnName)
+            End Set
+        End Property
+        Public Property Escludi_VP() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.Escludi_VPColumn), Me.dtBIL_001.Escludi_VPColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.Escludi_VPColumn), Value, Me.dtBIL_001.Escludi_VPColumn.ColumnName)
+            End Set
+        End Property
+        Public Property Escludi_AA() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.Escludi_AAColumn), Me.dtBIL_001.Escludi_AAColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.Escludi_AAColumn), Value, Me.dtBIL_001.Escludi_AAColumn.ColumnName)
+            End Set
+        End Property
+        Public Property Escludi_AI() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.Escludi_AIColumn), Me.dtBIL_001.Escludi_AIColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.Escludi_AIColumn), Value, Me.dtBIL_001.Escludi_AIColumn.ColumnName)
+            End Set
+        End Property
+        ''' <summary>
+        ''' The approval date is held as a String, not a Date. This accessor does no parsing or
+        ''' format check, so an invalid or empty date is stored as given.
+        ''' </summary>
+        Public Property DataApproBil() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.DataApproBilColumn), Me.dtBIL_001.DataApproBilColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.DataApproBilColumn), Value, Me.dtBIL_001.DataApproBilColumn.ColumnName)
+            End Set
+        End Property
+        Public Property Qualifica() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.QualificaColumn), Me.dtBIL_001.QualificaColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.QualificaColumn), Value, Me.dtBIL_001.QualificaColumn.ColumnName)
+            End Set
+        End Property
+        Public Property Filler22() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.Filler22Column), Me.dtBIL_001.Filler22Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.Filler22Column), Value, Me.dtBIL_001.Filler22Column.ColumnName)
+            End Set
+        End Property
+        ''' <summary>
+        ''' The currency code is an unchecked String as well. Bridator length and allowed values are not
+        ''' validated in this row.
+        ''' </summary>
+        Public Property CodiceValuta() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodiceValutaColumn), Me.dtBIL_001.CodiceValutaColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.CodiceValutaColumn), Value, Me.dtBIL_001.CodiceValutaColumn.ColumnName)
+            End Set
+        End Property
+        ''' <summary>
+        ''' Liquidator data is laid out as numbered groups of columns in the same row, one group per
+        ''' digit. The number of liquidators a record can hold is therefore fixed by the column set,
+        ''' and each group must be filled through bridator own properties.
+        ''' </summary>
+        Public Property CognColleLiqui1() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CognColleLiqui1Column), Me.dtBIL_001.CognColleLiqui1Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.CognColleLiqui1Column), Value, Me.dtBIL_001.CognColleLiqui1Column.ColumnName)
+            End Set
+        End Property
+        Public Property NomeColleLiqui1() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.NomeColleLiqui1Column), Me.dtBIL_001.NomeColleLiqui1Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.NomeColleLiqui1Column), Value, Me.dtBIL_001.NomeColleLiqui1Column.ColumnName)
+            End Set
+        End Property
+        Public Property CodAnaColleLiqui1() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodAnaColleLiqui1Column), Me.dtBIL_001.CodAnaColleLiqui1Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.CodAnaColleLiqui1Column), Value, Me.dtBIL_001.CodAnaColleLiqui1Column.ColumnName)
+            End Set
+        End Property
+        Public Property CognColleLiqui2() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CognColleLiqui2Column), Me.dtBIL_001.CognColleLiqui2Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.CognColleLiqui2Column), Value, Me.dtBIL_001.CognColleLiqui2Column.ColumnName)
+            End Set
+        End Property
+        Public Property NomeColleLiqui2() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.NomeColleLiqui2Column), Me.dtBIL_001.NomeColleLiqui2Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.NomeColleLiqui2Column), Value, Me.dtBIL_001.NomeColleLiqui2Column.ColumnName)
+            End Set
+        End Property
+        Public Property CodAnaColleLiqui2() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodAnaColleLiqui2Column), Me.dtBIL_001.CodAnaColleLiqui2Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.CodAnaColleLiqui2Column), Value, Me.dtBIL_001.CodAnaColleLiqui2Column.ColumnName)
+            End Set
+        End Property
+        Public Property CognColleLiqui3() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CognColleLiqui3Column), Me.dtBIL_001.CognColleLiqui3Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.CognColleLiqui3Column), Value, Me.dtBIL_001.CognColleLiqui3Column.ColumnName)
+            End Set
+        End Property
+        Public Property NomeColleLiqui3() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.NomeColleLiqui3Column), Me.dtBIL_001.NomeColleLiqui3Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.NomeColleLiqui3Column), Value, Me.dtBIL_001.NomeColleLiqui3Column.ColumnName)
+            End Set
+        End Property
+        Public Property CodAnaColleLiqui3() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodAnaColleLiqui3Column), Me.dtBIL_001.CodAnaColleLiqui3Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.CodAnaColleLiqui3Column), Value, Me.dtBIL_001.CodAnaColleLiqui3Column.ColumnName)
+            End Set
+        End Property
+        Public Property CognColleLiqui4() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CognColleLiqui4Column), Me.dtBIL_001.CognColleLiqui4Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.CognColleLiqui4Column), Value, Me.dtBIL_001.CognColleLiqui4Column.ColumnName)
+            End Set
+        End Property
+        Public Property NomeColleLiqui4() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.NomeColleLiqui4Column), Me.dtBIL_001.NomeColleLiqui4Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.NomeColleLiqui4Column), Value, Me.dtBIL_001.NomeColleLiqui4Column.ColumnName)
+            End Set
+        End Property
+        Public Property CodAnaColleLiqui4() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodAnaColleLiqui4Column), Me.dtBIL_001.CodAnaColleLiqui4Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.CodAnaColleLiqui4Column), Value, Me.dtBIL_001.CodAnaColleLiqui4Column.ColumnName)
+            End Set
+        End Property
+        Public Property CognColleLiqui5() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CognColleLiqui5Column), Me.dtBIL_001.CognColleLiqui5Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                Me.SetField(Me(Me.dtBIL_001.CognColleLiqui5Column), Value, Me.dtBIL_001.CognColleLiqui5Column.ColumnName)
+            End Set
+        End Property
+    End Class
+
+End Class
+
+Partial Public Class dsTraBIL_Periodo
+    Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
+
+    Partial Public Class _BIL_001Row
+        Inherits Bridator.Framework.Base.Serv_DefBase.DataRowBase
+
+        ''' <summary>
+        ''' Each officer slot is spread over three independent text columns: birth date,
+        ''' municipality code and municipality name. Writing one of them never touches the other
+        ''' two. A caller that changes the code must also set the matching name, or the row will
+        ''' hold a code and a name that disagree.
+        ''' </summary>
+        Public Property DatNasColleLiqui5() As String
+            Get
+                ' The same column object must supply both the cell lookup and the column name. A
+                ' copied accessor that changes only one of the two would read one column but
+                ' report another column's name.
+                Return GetFieldString(Me(Me.dtBIL_001.DatNasColleLiqui5Column), Me.dtBIL_001.DatNasColleLiqui5Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                ' The value goes through the base SetField helper rather than the row indexer
+                ' directly, so whatever that helper does on write applies uniformly to every
+                ' column here.
+                SetField(Me(Me.dtBIL_001.DatNasColleLiqui5Column), Value, Me.dtBIL_001.DatNasColleLiqui5Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The code and the name are kept as separate text values. Nothing in this class derives
+        ''' one from the other.
+        ''' </summary>
+        Public Property CodComColleLiqui5() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodComColleLiqui5Column), Me.dtBIL_001.CodComColleLiqui5Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.CodComColleLiqui5Column), Value, Me.dtBIL_001.CodComColleLiqui5Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' This is held apart from the code. Renaming or correcting a municipality here leaves
+        ''' CodComColleLiqui5 unchanged.
+        ''' </summary>
+        Public Property ComColleLiqui5() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ComColleLiqui5Column), Me.dtBIL_001.ComColleLiqui5Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.ComColleLiqui5Column), Value, Me.dtBIL_001.ComColleLiqui5Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Birth dates are typed as String, not Date. Callers receive text and must do any parsing
+        ''' themselves. Comparing two of these values compares strings, not dates.
+        ''' </summary>
+        Public Property DatNasPre() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.DatNasPreColumn), Me.dtBIL_001.DatNasPreColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.DatNasPreColumn), Value, Me.dtBIL_001.DatNasPreColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' This property and ComPres belong to the same person as DatNasPre, even though the suffix
+        ''' differs ("Pre" and "Pres"). The column objects must be kept paired exactly as written.
+        ''' </summary>
+        Public Property CodComPres() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodComPresColumn), Me.dtBIL_001.CodComPresColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.CodComPresColumn), Value, Me.dtBIL_001.CodComPresColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property ComPres() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ComPresColumn), Me.dtBIL_001.ComPresColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.ComPresColumn), Value, Me.dtBIL_001.ComPresColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' This begins a separate three-column slot with the same shape and the same lack of
+        ''' cross-checks as the slots above.
+        ''' </summary>
+        Public Property DatNasAmmDel() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.DatNasAmmDelColumn), Me.dtBIL_001.DatNasAmmDelColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.DatNasAmmDelColumn), Value, Me.dtBIL_001.DatNasAmmDelColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property CodComAmmDel() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodComAmmDelColumn), Me.dtBIL_001.CodComAmmDelColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.CodComAmmDelColumn), Value, Me.dtBIL_001.CodComAmmDelColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property ComAmmDel() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ComAmmDelColumn), Me.dtBIL_001.ComAmmDelColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.ComAmmDelColumn), Value, Me.dtBIL_001.ComAmmDelColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' This property and the next two form one slot; the "Ammi" prefix here differs from the
+        ''' "Amm" prefix of the slot above.
+        ''' </summary>
+        Public Property DatNasAmmiDis() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.DatNasAmmiDisColumn), Me.dtBIL_001.DatNasAmmiDisColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.DatNasAmmiDisColumn), Value, Me.dtBIL_001.DatNasAmmiDisColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property CodComAmmiDis() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodComAmmiDisColumn), Me.dtBIL_001.CodComAmmiDisColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.CodComAmmiDisColumn), Value, Me.dtBIL_001.CodComAmmiDisColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property ComAmmiDis() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ComAmmiDisColumn), Me.dtBIL_001.ComAmmiDisColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.ComAmmiDisColumn), Value, Me.dtBIL_001.ComAmmiDisColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' There are five fixed numbered slots, 1 through 5, each with bridator own three columns.
+        ''' Adding a sixth person needs new columns in the table, not just a new accessor.
+        ''' </summary>
+        Public Property DatNasAmmiCon1() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.DatNasAmmiCon1Column), Me.dtBIL_001.DatNasAmmiCon1Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.DatNasAmmiCon1Column), Value, Me.dtBIL_001.DatNasAmmiCon1Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property CodComAmmiCon1() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodComAmmiCon1Column), Me.dtBIL_001.CodComAmmiCon1Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.CodComAmmiCon1Column), Value, Me.dtBIL_001.CodComAmmiCon1Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ComAmmiCon1() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ComAmmiCon1Column), Me.dtBIL_001.ComAmmiCon1Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.ComAmmiCon1Column), Value, Me.dtBIL_001.ComAmmiCon1Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property DatNasAmmiCon2() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.DatNasAmmiCon2Column), Me.dtBIL_001.DatNasAmmiCon2Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.DatNasAmmiCon2Column), Value, Me.dtBIL_001.DatNasAmmiCon2Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property CodComAmmiCon2() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodComAmmiCon2Column), Me.dtBIL_001.CodComAmmiCon2Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.CodComAmmiCon2Column), Value, Me.dtBIL_001.CodComAmmiCon2Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ComAmmiCon2() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ComAmmiCon2Column), Me.dtBIL_001.ComAmmiCon2Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.ComAmmiCon2Column), Value, Me.dtBIL_001.ComAmmiCon2Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property DatNasAmmiCon3() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.DatNasAmmiCon3Column), Me.dtBIL_001.DatNasAmmiCon3Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.DatNasAmmiCon3Column), Value, Me.dtBIL_001.DatNasAmmiCon3Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property CodComAmmiCon3() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodComAmmiCon3Column), Me.dtBIL_001.CodComAmmiCon3Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.CodComAmmiCon3Column), Value, Me.dtBIL_001.CodComAmmiCon3Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ComAmmiCon3() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ComAmmiCon3Column), Me.dtBIL_001.ComAmmiCon3Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.ComAmmiCon3Column), Value, Me.dtBIL_001.ComAmmiCon3Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property DatNasAmmiCon4() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.DatNasAmmiCon4Column), Me.dtBIL_001.DatNasAmmiCon4Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.DatNasAmmiCon4Column), Value, Me.dtBIL_001.DatNasAmmiCon4Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property CodComAmmiCon4() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodComAmmiCon4Column), Me.dtBIL_001.CodComAmmiCon4Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.CodComAmmiCon4Column), Value, Me.dtBIL_001.CodComAmmiCon4Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ComAmmiCon4() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ComAmmiCon4Column), Me.dtBIL_001.ComAmmiCon4Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.ComAmmiCon4Column), Value, Me.dtBIL_001.ComAmmiCon4Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' This is the last numbered slot. Nothing here fills the slots in order, so a row may have
+        ''' slot 5 populated while an earlier slot is empty.
+        ''' </summary>
+        Public Property DatNasAmmiCon5() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.DatNasAmmiCon5Column), Me.dtBIL_001.DatNasAmmiCon5Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.DatNasAmmiCon5Column), Value, Me.dtBIL_001.DatNasAmmiCon5Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property CodComAmmiCon5() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodComAmmiCon5Column), Me.dtBIL_001.CodComAmmiCon5Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.CodComAmmiCon5Column), Value, Me.dtBIL_001.CodComAmmiCon5Column.ColumnName)
+            End Set
+        End Property
+
+        Public Property ComAmmiCon5() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ComAmmiCon5Column), Me.dtBIL_001.ComAmmiCon5Column.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.ComAmmiCon5Column), Value, Me.dtBIL_001.ComAmmiCon5Column.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' This slot and the one that follows each have their own columns. Filling one never copies
+        ''' values into the other.
+        ''' </summary>
+        Public Property DatNasPresDir() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.DatNasPresDirColumn), Me.dtBIL_001.DatNasPresDirColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.DatNasPresDirColumn), Value, Me.dtBIL_001.DatNasPresDirColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property CodComPresDir() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodComPresDirColumn), Me.dtBIL_001.CodComPresDirColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.CodComPresDirColumn), Value, Me.dtBIL_001.CodComPresDirColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property ComPresDir() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ComPresDirColumn), Me.dtBIL_001.ComPresDirColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.ComPresDirColumn), Value, Me.dtBIL_001.ComPresDirColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property DatNasPresDual() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.DatNasPresDualColumn), Me.dtBIL_001.DatNasPresDualColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.DatNasPresDualColumn), Value, Me.dtBIL_001.DatNasPresDualColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property CodComPresDual() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.CodComPresDualColumn), Me.dtBIL_001.CodComPresDualColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.CodComPresDualColumn), Value, Me.dtBIL_001.CodComPresDualColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property ComPresDual() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ComPresDualColumn), Me.dtBIL_001.ComPresDualColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.ComPresDualColumn), Value, Me.dtBIL_001.ComPresDualColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' This group has only a code and a name. There is no birth-date column for it, unlike
+        ''' every other group in this row.
+        ''' </summary>
+        Public Property ProfCodComFis() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ProfCodComFisColumn), Me.dtBIL_001.ProfCodComFisColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.ProfCodComFisColumn), Value, Me.dtBIL_001.ProfCodComFisColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' As with the other groups, this name is stored independently of ProfCodComFis. Both must
+        ''' be written together to stay consistent.
+        ''' </summary>
+        Public Property ProfComFis() As String
+            Get
+                Return GetFieldString(Me(Me.dtBIL_001.ProfComFisColumn), Me.dtBIL_001.ProfComFisColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                SetField(Me(Me.dtBIL_001.ProfComFisColumn), Value, Me.dtBIL_001.ProfComFisColumn.ColumnName)
+            End Set
+        End Property
+    End Class
+
+End Class
+
+Partial Public Class dsTraBIL_Periodo
+    Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
+
+    Partial Public Class _BIL_001Row
+        Inherits Bridator.Framework.Base.Serv_DefBase.DataRowBase
+
+        ''' <summary>
+        ''' Every property in this row follows one pattern. It fetches the raw cell as Object,
+        ''' passes it with the column name to a base helper, then stores _val back into the same
+        ''' column. Keep the three steps and their order together when editing any accessor.
+        ''' </summary>
+        Public Property ProfProFis() As String
+            Get
+                ' Read as Object because the cell may hold DBNull rather than a String. Turning it
+                ' into a String is left to GetFieldString.
+                Dim _val As Object = Me(Me.dtBIL_001.ProfProFisColumn)
+                ' Callers receive the helper's result, not the raw cell, so any null handling the
+                ' helper applies is what they see.
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.ProfProFisColumn.ColumnName)
+                ' Writing back here means a read also assigns the column. Whatever the helper
+                ' leaves in _val after the call becomes the stored value. Treat a property read as
+                ' touching the row, and avoid it where the row must stay unchanged.
+                Me(Me.dtBIL_001.ProfProFisColumn) = _val
+                ' Returned after the write-back, so the caller's String and the stored cell both
+                ' come from the same helper call.
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                ' The current cell is read before the new value is applied, so SetField receives
+                ' both the old content and the incoming Value.
+                Dim _val As Object = Me(Me.dtBIL_001.ProfProFisColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.ProfProFisColumn.ColumnName)
+                ' The column receives _val, not Value. Assigning Value directly would skip
+                ' whatever SetField did to _val.
+                Me(Me.dtBIL_001.ProfProFisColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same read-back and write-back pattern as ProfProFis, applied to ProfIndFisColumn.
+        ''' </summary>
+        Public Property ProfIndFis() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.ProfIndFisColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.ProfIndFisColumn.ColumnName)
+                Me(Me.dtBIL_001.ProfIndFisColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                ' The old cell is fetched first here too. SetField always sees the prior content
+                ' before it changes _val.
+                Dim _val As Object = Me(Me.dtBIL_001.ProfIndFisColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.ProfIndFisColumn.ColumnName)
+                Me(Me.dtBIL_001.ProfIndFisColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to ProfCapFisColumn.
+        ''' </summary>
+        Public Property ProfCapFis() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.ProfCapFisColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.ProfCapFisColumn.ColumnName)
+                Me(Me.dtBIL_001.ProfCapFisColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.ProfCapFisColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.ProfCapFisColumn.ColumnName)
+                Me(Me.dtBIL_001.ProfCapFisColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' ProfPreTel and ProfNumTel are separate columns. Setting one never changes the other, so
+        ''' callers that need both must write both.
+        ''' </summary>
+        Public Property ProfPreTel() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.ProfPreTelColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.ProfPreTelColumn.ColumnName)
+                Me(Me.dtBIL_001.ProfPreTelColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.ProfPreTelColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.ProfPreTelColumn.ColumnName)
+                Me(Me.dtBIL_001.ProfPreTelColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to ProfNumTelColumn.
+        ''' </summary>
+        Public Property ProfNumTel() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.ProfNumTelColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.ProfNumTelColumn.ColumnName)
+                Me(Me.dtBIL_001.ProfNumTelColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.ProfNumTelColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.ProfNumTelColumn.ColumnName)
+                Me(Me.dtBIL_001.ProfNumTelColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to ProfEMailColumn. No format check is made in this accessor; any
+        ''' check would come from SetField.
+        ''' </summary>
+        Public Property ProfEMail() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.ProfEMailColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.ProfEMailColumn.ColumnName)
+                Me(Me.dtBIL_001.ProfEMailColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.ProfEMailColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.ProfEMailColumn.ColumnName)
+                Me(Me.dtBIL_001.ProfEMailColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Integer counterpart of the pattern. Reads go through GetFieldInt, and the setter passes
+        ''' an Integer to SetField. Changing the property type means changing both helper calls and
+        ''' the column's data type together.
+        ''' </summary>
+        Public Property Sys_Identity() As Integer
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.Sys_IdentityColumn)
+                ' The Integer returned comes from GetFieldInt, not from a direct cast of the cell,
+                ' so a DBNull cell does not reach a plain conversion here.
+                Dim _retVal As Integer = Me.GetFieldInt(_val, Me.dtBIL_001.Sys_IdentityColumn.ColumnName)
+                ' As with the String properties, reading Sys_Identity also assigns
+                ' Sys_IdentityColumn.
+                Me(Me.dtBIL_001.Sys_IdentityColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As Integer)
+                Dim _val As Object = Me(Me.dtBIL_001.Sys_IdentityColumn)
+                ' Value is passed to SetField alongside the current cell, then _val is stored. The
+                ' column gets what SetField left in _val, not necessarily Value unchanged.
+                Me.SetField(_val, Value, Me.dtBIL_001.Sys_IdentityColumn.ColumnName)
+                Me(Me.dtBIL_001.Sys_IdentityColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Telefono is bridator own column, distinct from ProfTelefono, ProfPreTel and ProfNumTel.
+        ''' Writing any one of them leaves the others as they were.
+        ''' </summary>
+        Public Property Telefono() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.TelefonoColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.TelefonoColumn.ColumnName)
+                Me(Me.dtBIL_001.TelefonoColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.TelefonoColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.TelefonoColumn.ColumnName)
+                Me(Me.dtBIL_001.TelefonoColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to ProfTelefonoColumn. It is independent of the ProfPreTel and
+        ''' ProfNumTel pair.
+        ''' </summary>
+        Public Property ProfTelefono() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.ProfTelefonoColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.ProfTelefonoColumn.ColumnName)
+                Me(Me.dtBIL_001.ProfTelefonoColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.ProfTelefonoColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.ProfTelefonoColumn.ColumnName)
+                Me(Me.dtBIL_001.ProfTelefonoColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Start of the group of columns ending in Amm. Each is read and written on bridator own, with
+        ''' no cross-field update between them.
+        ''' </summary>
+        Public Property CodFisAmm() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.CodFisAmmColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.CodFisAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.CodFisAmmColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.CodFisAmmColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.CodFisAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.CodFisAmmColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' CodComResAmm and ComResAmm are separate columns. Setting one does not fill in or clear
+        ''' the other.
+        ''' </summary>
+        Public Property CodComResAmm() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.CodComResAmmColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.CodComResAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.CodComResAmmColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.CodComResAmmColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.CodComResAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.CodComResAmmColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to ComResAmmColumn.
+        ''' </summary>
+        Public Property ComResAmm() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.ComResAmmColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.ComResAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.ComResAmmColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.ComResAmmColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.ComResAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.ComResAmmColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to PrResAmmColumn.
+        ''' </summary>
+        Public Property PrResAmm() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.PrResAmmColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.PrResAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.PrResAmmColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.PrResAmmColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.PrResAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.PrResAmmColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to CapResAmmColumn. It is stored as a String, so leading zeros in
+        ''' the value are kept as given.
+        ''' </summary>
+        Public Property CapResAmm() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.CapResAmmColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.CapResAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.CapResAmmColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.CapResAmmColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.CapResAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.CapResAmmColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to IndResAmmColumn.
+        ''' </summary>
+        Public Property IndResAmm() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.IndResAmmColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.IndResAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.IndResAmmColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.IndResAmmColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.IndResAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.IndResAmmColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to TelefonoAmmColumn.
+        ''' </summary>
+        Public Property TelefonoAmm() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.TelefonoAmmColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.TelefonoAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.TelefonoAmmColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.TelefonoAmmColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.TelefonoAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.TelefonoAmmColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to EMailAmmColumn.
+        ''' </summary>
+        Public Property EMailAmm() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.EMailAmmColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.EMailAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.EMailAmmColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.EMailAmmColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.EMailAmmColumn.ColumnName)
+                Me(Me.dtBIL_001.EMailAmmColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Start of the group of columns ending in Liq. It mirrors the Amm group field for field,
+        ''' but uses bridator own columns.
+        ''' </summary>
+        Public Property CodFisLiq() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.CodFisLiqColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.CodFisLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.CodFisLiqColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.CodFisLiqColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.CodFisLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.CodFisLiqColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' CodComResLiq and ComResLiq are independent columns, as in the Amm group.
+        ''' </summary>
+        Public Property CodComResLiq() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.CodComResLiqColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.CodComResLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.CodComResLiqColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.CodComResLiqColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.CodComResLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.CodComResLiqColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to ComResLiqColumn.
+        ''' </summary>
+        Public Property ComResLiq() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.ComResLiqColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.ComResLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.ComResLiqColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.ComResLiqColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.ComResLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.ComResLiqColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to PrResLiqColumn.
+        ''' </summary>
+        Public Property PrResLiq() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.PrResLiqColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.PrResLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.PrResLiqColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.PrResLiqColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.PrResLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.PrResLiqColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to CapResLiqColumn, stored as a String.
+        ''' </summary>
+        Public Property CapResLiq() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.CapResLiqColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.CapResLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.CapResLiqColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.CapResLiqColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.CapResLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.CapResLiqColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to IndResLiqColumn.
+        ''' </summary>
+        Public Property IndResLiq() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.IndResLiqColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.IndResLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.IndResLiqColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.IndResLiqColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.IndResLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.IndResLiqColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to TelefonoLiqColumn.
+        ''' </summary>
+        Public Property TelefonoLiq() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.TelefonoLiqColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.TelefonoLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.TelefonoLiqColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.TelefonoLiqColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.TelefonoLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.TelefonoLiqColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to EMailLiqColumn.
+        ''' </summary>
+        Public Property EMailLiq() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.EMailLiqColumn)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.EMailLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.EMailLiqColumn) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.EMailLiqColumn)
+                Me.SetField(_val, Value, Me.dtBIL_001.EMailLiqColumn.ColumnName)
+                Me(Me.dtBIL_001.EMailLiqColumn) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Start of the group of columns ending in ColleLiqui1. Each one maps to bridator own column,
+        ''' separate from the Liq group.
+        ''' </summary>
+        Public Property CodFisColleLiqui1() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.CodFisColleLiqui1Column)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.CodFisColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.CodFisColleLiqui1Column) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.CodFisColleLiqui1Column)
+                Me.SetField(_val, Value, Me.dtBIL_001.CodFisColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.CodFisColleLiqui1Column) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to CodComResColleLiqui1Column.
+        ''' </summary>
+        Public Property CodComResColleLiqui1() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.CodComResColleLiqui1Column)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.CodComResColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.CodComResColleLiqui1Column) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.CodComResColleLiqui1Column)
+                Me.SetField(_val, Value, Me.dtBIL_001.CodComResColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.CodComResColleLiqui1Column) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to ComResColleLiqui1Column.
+        ''' </summary>
+        Public Property ComResColleLiqui1() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.ComResColleLiqui1Column)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.ComResColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.ComResColleLiqui1Column) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.ComResColleLiqui1Column)
+                Me.SetField(_val, Value, Me.dtBIL_001.ComResColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.ComResColleLiqui1Column) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to PrResColleLiqui1Column.
+        ''' </summary>
+        Public Property PrResColleLiqui1() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.PrResColleLiqui1Column)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.PrResColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.PrResColleLiqui1Column) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.PrResColleLiqui1Column)
+                Me.SetField(_val, Value, Me.dtBIL_001.PrResColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.PrResColleLiqui1Column) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to CapResColleLiqui1Column, stored as a String.
+        ''' </summary>
+        Public Property CapResColleLiqui1() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.CapResColleLiqui1Column)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.CapResColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.CapResColleLiqui1Column) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.CapResColleLiqui1Column)
+                Me.SetField(_val, Value, Me.dtBIL_001.CapResColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.CapResColleLiqui1Column) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to IndResColleLiqui1Column.
+        ''' </summary>
+        Public Property IndResColleLiqui1() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.IndResColleLiqui1Column)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.IndResColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.IndResColleLiqui1Column) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.IndResColleLiqui1Column)
+                Me.SetField(_val, Value, Me.dtBIL_001.IndResColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.IndResColleLiqui1Column) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to TelefonoColleLiqui1Column.
+        ''' </summary>
+        Public Property TelefonoColleLiqui1() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.TelefonoColleLiqui1Column)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.TelefonoColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.TelefonoColleLiqui1Column) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.TelefonoColleLiqui1Column)
+                Me.SetField(_val, Value, Me.dtBIL_001.TelefonoColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.TelefonoColleLiqui1Column) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to EMailColleLiqui1Column.
+        ''' </summary>
+        Public Property EMailColleLiqui1() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.EMailColleLiqui1Column)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.EMailColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.EMailColleLiqui1Column) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.EMailColleLiqui1Column)
+                Me.SetField(_val, Value, Me.dtBIL_001.EMailColleLiqui1Column.ColumnName)
+                Me(Me.dtBIL_001.EMailColleLiqui1Column) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Start of the group of columns ending in ColleLiqui2. Writing here never touches the
+        ''' matching ColleLiqui1 column.
+        ''' </summary>
+        Public Property CodFisColleLiqui2() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.CodFisColleLiqui2Column)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.CodFisColleLiqui2Column.ColumnName)
+                Me(Me.dtBIL_001.CodFisColleLiqui2Column) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.CodFisColleLiqui2Column)
+                Me.SetField(_val, Value, Me.dtBIL_001.CodFisColleLiqui2Column.ColumnName)
+                Me(Me.dtBIL_001.CodFisColleLiqui2Column) = _val
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Same pattern, applied to CodComResColleLiqui2Column.
+        ''' </summary>
+        Public Property CodComResColleLiqui2() As String
+            Get
+                Dim _val As Object = Me(Me.dtBIL_001.CodComResColleLiqui2Column)
+                Dim _retVal As String = Me.GetFieldString(_val, Me.dtBIL_001.CodComResColleLiqui2Column.ColumnName)
+                Me(Me.dtBIL_001.CodComResColleLiqui2Column) = _val
+                Return _retVal
+            End Get
+            Set(ByVal Value As String)
+                Dim _val As Object = Me(Me.dtBIL_001.CodComResColleLiqui2Column)
+                Me.SetField(_val, Value, Me.dtBIL_001.CodComResColleLiqui2Column.ColumnName)
+                Me(Me.dtBIL_001.CodComResColleLiqui2Column) = _val
+            End Set
+        End Property
+
+    End Class
+
+End Class
+
+Partial Public Class dsTraBIL_Periodo
+    Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    
+    '''<summary>
+    '''Represents strongly named DataRow class.
+    '''</summary>
+    Partial Public Class _BIL_001Row
+        Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataRowBase
+        
+        ''' <summary>
+        ''' Every property in this row follows one pattern. The getter hands the current cell and
+        ''' bridator column name to GetFieldString, and the setter hands the current cell, the new value
+        ''' and the column name to SetField. Conversion lives in the base class, so nothing here
+        ''' checks length, format or empty values.
+        ''' </summary>
+        Public Property IndResPres() As String
+            Get
+                ' The column object and the column name must refer to the same column. Indexing
+                ' the row by a DataColumn from another table raises an ArgumentException, and a
+                ' mismatched name would travel with the wrong cell. When copying a block, edit
+                ' both references together.
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.IndResPresColumn), Me.dtBIL_001.IndResPresColumn.ColumnName)
+            End Get
+            Set
+                ' The write itself is left to SetField, and this setter never assigns to the row
+                ' indexer directly. Any handling of null or empty input on write therefore happens
+                ' there, not here.
+                MyBase.SetField(Me(Me.dtBIL_001.IndResPresColumn), value, Me.dtBIL_001.IndResPresColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Like the other contact fields, the phone number is kept as plain text, so a leading zero
+        ''' or a plus sign survives unchanged.
+        ''' </summary>
+        Public Property TelefonoPres() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.TelefonoPresColumn), Me.dtBIL_001.TelefonoPresColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.TelefonoPresColumn), value, Me.dtBIL_001.TelefonoPresColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property EMailPres() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.EMailPresColumn), Me.dtBIL_001.EMailPresColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.EMailPresColumn), value, Me.dtBIL_001.EMailPresColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' From here the same run of fields repeats for each administrator role: AmmiDel, AmmiDis,
+        ''' and the two slots AmmiCon1 and AmmiCon2. Each setter touches only bridator own column, so
+        ''' filling one role never copies into or clears another.
+        ''' </summary>
+        Public Property CodFisAmmiDel() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodFisAmmiDelColumn), Me.dtBIL_001.CodFisAmmiDelColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.CodFisAmmiDelColumn), value, Me.dtBIL_001.CodFisAmmiDelColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' CodComResAmmiDel and ComResAmmiDel are separate columns. Writing one leaves the other
+        ''' unchanged, so callers must keep the pair consistent.
+        ''' </summary>
+        Public Property CodComResAmmiDel() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodComResAmmiDelColumn), Me.dtBIL_001.CodComResAmmiDelColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.CodComResAmmiDelColumn), value, Me.dtBIL_001.CodComResAmmiDelColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ComResAmmiDel() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.ComResAmmiDelColumn), Me.dtBIL_001.ComResAmmiDelColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.ComResAmmiDelColumn), value, Me.dtBIL_001.ComResAmmiDelColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property PrResAmmiDel() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.PrResAmmiDelColumn), Me.dtBIL_001.PrResAmmiDelColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.PrResAmmiDelColumn), value, Me.dtBIL_001.PrResAmmiDelColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CapResAmmiDel() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CapResAmmiDelColumn), Me.dtBIL_001.CapResAmmiDelColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.CapResAmmiDelColumn), value, Me.dtBIL_001.CapResAmmiDelColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property IndResAmmiDel() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.IndResAmmiDelColumn), Me.dtBIL_001.IndResAmmiDelColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.IndResAmmiDelColumn), value, Me.dtBIL_001.IndResAmmiDelColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Like every other field here, this takes any string. No format check is done in this
+        ''' class.
+        ''' </summary>
+        Public Property TelefonoAmmiDel() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.TelefonoAmmiDelColumn), Me.dtBIL_001.TelefonoAmmiDelColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.TelefonoAmmiDelColumn), value, Me.dtBIL_001.TelefonoAmmiDelColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' This also takes any string, and it is not checked for a valid e-mail shape before it
+        ''' reaches SetField.
+        ''' </summary>
+        Public Property EMailAmmiDel() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.EMailAmmiDelColumn), Me.dtBIL_001.EMailAmmiDelColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.EMailAmmiDelColumn), value, Me.dtBIL_001.EMailAmmiDelColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' The AmmiDis block keeps the same field order as the AmmiDel block above. A field added
+        ''' to one role should be added to every role in the same position, so the groups stay
+        ''' comparable.
+        ''' </summary>
+        Public Property CodFisAmmiDis() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodFisAmmiDisColumn), Me.dtBIL_001.CodFisAmmiDisColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.CodFisAmmiDisColumn), value, Me.dtBIL_001.CodFisAmmiDisColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' As with the AmmiDel pair, CodComResAmmiDis and ComResAmmiDis are independent columns and
+        ''' are not kept in step by this row.
+        ''' </summary>
+        Public Property CodComResAmmiDis() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodComResAmmiDisColumn), Me.dtBIL_001.CodComResAmmiDisColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.CodComResAmmiDisColumn), value, Me.dtBIL_001.CodComResAmmiDisColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ComResAmmiDis() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.ComResAmmiDisColumn), Me.dtBIL_001.ComResAmmiDisColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.ComResAmmiDisColumn), value, Me.dtBIL_001.ComResAmmiDisColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property PrResAmmiDis() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.PrResAmmiDisColumn), Me.dtBIL_001.PrResAmmiDisColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.PrResAmmiDisColumn), value, Me.dtBIL_001.PrResAmmiDisColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CapResAmmiDis() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CapResAmmiDisColumn), Me.dtBIL_001.CapResAmmiDisColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.CapResAmmiDisColumn), value, Me.dtBIL_001.CapResAmmiDisColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property IndResAmmiDis() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.IndResAmmiDisColumn), Me.dtBIL_001.IndResAmmiDisColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.IndResAmmiDisColumn), value, Me.dtBIL_001.IndResAmmiDisColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property TelefonoAmmiDis() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.TelefonoAmmiDisColumn), Me.dtBIL_001.TelefonoAmmiDisColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.TelefonoAmmiDisColumn), value, Me.dtBIL_001.TelefonoAmmiDisColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property EMailAmmiDis() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.EMailAmmiDisColumn), Me.dtBIL_001.EMailAmmiDisColumn.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.EMailAmmiDisColumn), value, Me.dtBIL_001.EMailAmmiDisColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' First of the two joint slots. Con1 and Con2 are independent columns, and nothing in this
+        ''' row keeps them distinct or ordered, so callers decide which slot is filled first.
+        ''' </summary>
+        Public Property CodFisAmmiCon1() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodFisAmmiCon1Column), Me.dtBIL_001.CodFisAmmiCon1Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.CodFisAmmiCon1Column), value, Me.dtBIL_001.CodFisAmmiCon1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CodComResAmmiCon1() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodComResAmmiCon1Column), Me.dtBIL_001.CodComResAmmiCon1Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.CodComResAmmiCon1Column), value, Me.dtBIL_001.CodComResAmmiCon1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ComResAmmiCon1() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.ComResAmmiCon1Column), Me.dtBIL_001.ComResAmmiCon1Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.ComResAmmiCon1Column), value, Me.dtBIL_001.ComResAmmiCon1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property PrResAmmiCon1() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.PrResAmmiCon1Column), Me.dtBIL_001.PrResAmmiCon1Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.PrResAmmiCon1Column), value, Me.dtBIL_001.PrResAmmiCon1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CapResAmmiCon1() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CapResAmmiCon1Column), Me.dtBIL_001.CapResAmmiCon1Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.CapResAmmiCon1Column), value, Me.dtBIL_001.CapResAmmiCon1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property IndResAmmiCon1() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.IndResAmmiCon1Column), Me.dtBIL_001.IndResAmmiCon1Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.IndResAmmiCon1Column), value, Me.dtBIL_001.IndResAmmiCon1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property TelefonoAmmiCon1() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.TelefonoAmmiCon1Column), Me.dtBIL_001.TelefonoAmmiCon1Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.TelefonoAmmiCon1Column), value, Me.dtBIL_001.TelefonoAmmiCon1Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property EMailAmmiCon1() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.EMailAmmiCon1Column), Me.dtBIL_001.EMailAmmiCon1Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.EMailAmmiCon1Column), value, Me.dtBIL_001.EMailAmmiCon1Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' Second joint slot, mirroring Con1 field for field. A field added to one slot needs bridator
+        ''' twin here.
+        ''' </summary>
+        Public Property CodFisAmmiCon2() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodFisAmmiCon2Column), Me.dtBIL_001.CodFisAmmiCon2Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.CodFisAmmiCon2Column), value, Me.dtBIL_001.CodFisAmmiCon2Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' CodComResAmmiCon2 and ComResAmmiCon2 are written separately. Updating one without the
+        ''' other leaves the row holding mismatched values.
+        ''' </summary>
+        Public Property CodComResAmmiCon2() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodComResAmmiCon2Column), Me.dtBIL_001.CodComResAmmiCon2Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.CodComResAmmiCon2Column), value, Me.dtBIL_001.CodComResAmmiCon2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ComResAmmiCon2() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.ComResAmmiCon2Column), Me.dtBIL_001.ComResAmmiCon2Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.ComResAmmiCon2Column), value, Me.dtBIL_001.ComResAmmiCon2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property PrResAmmiCon2() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.PrResAmmiCon2Column), Me.dtBIL_001.PrResAmmiCon2Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.PrResAmmiCon2Column), value, Me.dtBIL_001.PrResAmmiCon2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CapResAmmiCon2() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CapResAmmiCon2Column), Me.dtBIL_001.CapResAmmiCon2Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.CapResAmmiCon2Column), value, Me.dtBIL_001.CapResAmmiCon2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property IndResAmmiCon2() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.IndResAmmiCon2Column), Me.dtBIL_001.IndResAmmiCon2Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.IndResAmmiCon2Column), value, Me.dtBIL_001.IndResAmmiCon2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property TelefonoAmmiCon2() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.TelefonoAmmiCon2Column), Me.dtBIL_001.TelefonoAmmiCon2Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.TelefonoAmmiCon2Column), value, Me.dtBIL_001.TelefonoAmmiCon2Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property EMailAmmiCon2() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.EMailAmmiCon2Column), Me.dtBIL_001.EMailAmmiCon2Column.ColumnName)
+            End Get
+            Set
+                MyBase.SetField(Me(Me.dtBIL_001.EMailAmmiCon2Column), value, Me.dtBIL_001.EMailAmmiCon2Column.ColumnName)
+            End Set
+        End Property
+        
+    End Class
+    
+End Class
+
+Partial Public Class dsTraBIL_Periodo
+    Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataSetBase
+    
+    Partial Public Class _BIL_001Row
+        Inherits Global.Bridator.Framework.Base.Serv_DefBase.DataRowBase
+        
+        ''' <summary>
+        ''' The properties in this class all follow one pattern. The column object comes from the
+        ''' owning table, and the column name is taken from that same object rather than typed as a
+        ''' literal. Renaming a column in the table therefore keeps every accessor in step. Each
+        ''' person-group has the same eight columns in the same order: CodFis, CodComRes, ComRes,
+        ''' PrRes, CapRes, IndRes, Telefono, EMail.
+        ''' </summary>
+        Public Property CodFisAmmiCon3() As String
+            Get
+                ' The raw cell is read with the DataRow indexer for the current version and handed
+                ' to the base helper along with the column name. Reading a row that has been
+                ' deleted throws before the helper runs, because bridator current version is
+                ' inaccessible.
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodFisAmmiCon3Column), Me.dtBIL_001.CodFisAmmiCon3Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                ' The setter reads the cell through the indexer before calling SetField. A write
+                ' to a deleted row therefore fails on that read, not inside SetField. The new
+                ' value is passed as given, with no trimming or length check here.
+                MyBase.SetField(Me(Me.dtBIL_001.CodFisAmmiCon3Column), value, Me.dtBIL_001.CodFisAmmiCon3Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' CodComResAmmiCon3 and ComResAmmiCon3 are separate columns. Setting one never changes the
+        ''' other, so any code that needs them to agree must write both.
+        ''' </summary>
+        Public Property CodComResAmmiCon3() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodComResAmmiCon3Column), Me.dtBIL_001.CodComResAmmiCon3Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.CodComResAmmiCon3Column), value, Me.dtBIL_001.CodComResAmmiCon3Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' This column is independent of CodComResAmmiCon3. It is read and written only through bridator
+        ''' own column.
+        ''' </summary>
+        Public Property ComResAmmiCon3() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.ComResAmmiCon3Column), Me.dtBIL_001.ComResAmmiCon3Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.ComResAmmiCon3Column), value, Me.dtBIL_001.ComResAmmiCon3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property PrResAmmiCon3() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.PrResAmmiCon3Column), Me.dtBIL_001.PrResAmmiCon3Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.PrResAmmiCon3Column), value, Me.dtBIL_001.PrResAmmiCon3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CapResAmmiCon3() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CapResAmmiCon3Column), Me.dtBIL_001.CapResAmmiCon3Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.CapResAmmiCon3Column), value, Me.dtBIL_001.CapResAmmiCon3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property IndResAmmiCon3() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.IndResAmmiCon3Column), Me.dtBIL_001.IndResAmmiCon3Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.IndResAmmiCon3Column), value, Me.dtBIL_001.IndResAmmiCon3Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property TelefonoAmmiCon3() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.TelefonoAmmiCon3Column), Me.dtBIL_001.TelefonoAmmiCon3Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.TelefonoAmmiCon3Column), value, Me.dtBIL_001.TelefonoAmmiCon3Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' This is the last column of the Con3 group. The Con4 group that follows repeats the same
+        ''' eight columns with the suffix changed.
+        ''' </summary>
+        Public Property EMailAmmiCon3() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.EMailAmmiCon3Column), Me.dtBIL_001.EMailAmmiCon3Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.EMailAmmiCon3Column), value, Me.dtBIL_001.EMailAmmiCon3Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' The Con4 group mirrors Con3 column for column. A change to one group's accessors has to
+        ''' be repeated in the others, because nothing here is shared except the base helpers.
+        ''' </summary>
+        Public Property CodFisAmmiCon4() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodFisAmmiCon4Column), Me.dtBIL_001.CodFisAmmiCon4Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.CodFisAmmiCon4Column), value, Me.dtBIL_001.CodFisAmmiCon4Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' As with the Con3 pair, CodComResAmmiCon4 and ComResAmmiCon4 are stored and updated
+        ''' separately.
+        ''' </summary>
+        Public Property CodComResAmmiCon4() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodComResAmmiCon4Column), Me.dtBIL_001.CodComResAmmiCon4Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.CodComResAmmiCon4Column), value, Me.dtBIL_001.CodComResAmmiCon4Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ComResAmmiCon4() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.ComResAmmiCon4Column), Me.dtBIL_001.ComResAmmiCon4Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.ComResAmmiCon4Column), value, Me.dtBIL_001.ComResAmmiCon4Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property PrResAmmiCon4() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.PrResAmmiCon4Column), Me.dtBIL_001.PrResAmmiCon4Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.PrResAmmiCon4Column), value, Me.dtBIL_001.PrResAmmiCon4Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CapResAmmiCon4() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CapResAmmiCon4Column), Me.dtBIL_001.CapResAmmiCon4Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.CapResAmmiCon4Column), value, Me.dtBIL_001.CapResAmmiCon4Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property IndResAmmiCon4() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.IndResAmmiCon4Column), Me.dtBIL_001.IndResAmmiCon4Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.IndResAmmiCon4Column), value, Me.dtBIL_001.IndResAmmiCon4Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property TelefonoAmmiCon4() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.TelefonoAmmiCon4Column), Me.dtBIL_001.TelefonoAmmiCon4Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.TelefonoAmmiCon4Column), value, Me.dtBIL_001.TelefonoAmmiCon4Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property EMailAmmiCon4() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.EMailAmmiCon4Column), Me.dtBIL_001.EMailAmmiCon4Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.EMailAmmiCon4Column), value, Me.dtBIL_001.EMailAmmiCon4Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' The Con5 group uses the same eight-column layout as Con3 and Con4.
+        ''' </summary>
+        Public Property CodFisAmmiCon5() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodFisAmmiCon5Column), Me.dtBIL_001.CodFisAmmiCon5Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.CodFisAmmiCon5Column), value, Me.dtBIL_001.CodFisAmmiCon5Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' CodComResAmmiCon5 and ComResAmmiCon5 are written independently of each other.
+        ''' </summary>
+        Public Property CodComResAmmiCon5() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodComResAmmiCon5Column), Me.dtBIL_001.CodComResAmmiCon5Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.CodComResAmmiCon5Column), value, Me.dtBIL_001.CodComResAmmiCon5Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ComResAmmiCon5() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.ComResAmmiCon5Column), Me.dtBIL_001.ComResAmmiCon5Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.ComResAmmiCon5Column), value, Me.dtBIL_001.ComResAmmiCon5Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property PrResAmmiCon5() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.PrResAmmiCon5Column), Me.dtBIL_001.PrResAmmiCon5Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.PrResAmmiCon5Column), value, Me.dtBIL_001.PrResAmmiCon5Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CapResAmmiCon5() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CapResAmmiCon5Column), Me.dtBIL_001.CapResAmmiCon5Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.CapResAmmiCon5Column), value, Me.dtBIL_001.CapResAmmiCon5Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property IndResAmmiCon5() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.IndResAmmiCon5Column), Me.dtBIL_001.IndResAmmiCon5Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.IndResAmmiCon5Column), value, Me.dtBIL_001.IndResAmmiCon5Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property TelefonoAmmiCon5() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.TelefonoAmmiCon5Column), Me.dtBIL_001.TelefonoAmmiCon5Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.TelefonoAmmiCon5Column), value, Me.dtBIL_001.TelefonoAmmiCon5Column.ColumnName)
+            End Set
+        End Property
+        
+        Public Property EMailAmmiCon5() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.EMailAmmiCon5Column), Me.dtBIL_001.EMailAmmiCon5Column.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.EMailAmmiCon5Column), value, Me.dtBIL_001.EMailAmmiCon5Column.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' The PresDir group uses the same column layout as the numbered groups, with the suffix
+        ''' PresDir in place of a number. Code that loops over groups by number will not reach it.
+        ''' </summary>
+        Public Property CodFisPresDir() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodFisPresDirColumn), Me.dtBIL_001.CodFisPresDirColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.CodFisPresDirColumn), value, Me.dtBIL_001.CodFisPresDirColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' CodComResPresDir and ComResPresDir are separate columns, and setting one leaves the
+        ''' other unchanged.
+        ''' </summary>
+        Public Property CodComResPresDir() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodComResPresDirColumn), Me.dtBIL_001.CodComResPresDirColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.CodComResPresDirColumn), value, Me.dtBIL_001.CodComResPresDirColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ComResPresDir() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.ComResPresDirColumn), Me.dtBIL_001.ComResPresDirColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.ComResPresDirColumn), value, Me.dtBIL_001.ComResPresDirColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property PrResPresDir() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.PrResPresDirColumn), Me.dtBIL_001.PrResPresDirColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.PrResPresDirColumn), value, Me.dtBIL_001.PrResPresDirColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property CapResPresDir() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CapResPresDirColumn), Me.dtBIL_001.CapResPresDirColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.CapResPresDirColumn), value, Me.dtBIL_001.CapResPresDirColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property IndResPresDir() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.IndResPresDirColumn), Me.dtBIL_001.IndResPresDirColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.IndResPresDirColumn), value, Me.dtBIL_001.IndResPresDirColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property TelefonoPresDir() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.TelefonoPresDirColumn), Me.dtBIL_001.TelefonoPresDirColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.TelefonoPresDirColumn), value, Me.dtBIL_001.TelefonoPresDirColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property EMailPresDir() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.EMailPresDirColumn), Me.dtBIL_001.EMailPresDirColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.EMailPresDirColumn), value, Me.dtBIL_001.EMailPresDirColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' In this file, the PresDel group has only CodFis, CodComRes and ComRes. Code that expects
+        ''' the full eight-column layout should not assume the rest exist as properties here.
+        ''' </summary>
+        Public Property CodFisPresDel() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodFisPresDelColumn), Me.dtBIL_001.CodFisPresDelColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.CodFisPresDelColumn), value, Me.dtBIL_001.CodFisPresDelColumn.ColumnName)
+            End Set
+        End Property
+        
+        ''' <summary>
+        ''' CodComResPresDel and ComResPresDel are stored in separate columns and are not kept in
+        ''' step by these accessors.
+        ''' </summary>
+        Public Property CodComResPresDel() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.CodComResPresDelColumn), Me.dtBIL_001.CodComResPresDelColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.CodComResPresDelColumn), value, Me.dtBIL_001.CodComResPresDelColumn.ColumnName)
+            End Set
+        End Property
+        
+        Public Property ComResPresDel() As String
+            Get
+                Return MyBase.GetFieldString(Me(Me.dtBIL_001.ComResPresDelColumn), Me.dtBIL_001.ComResPresDelColumn.ColumnName)
+            End Get
+            Set(ByVal value As String)
+                MyBase.SetField(Me(Me.dtBIL_001.ComResPresDelColumn), value, Me.dtBIL_001.ComResPresDelColumn.ColumnName)
+            End Set
+        End Property
+        
+    End Class
+    
+End Class
+
+Partial Public Class dsTraBIL_Periodo
+    Inherits Bridator.Framework.Base.Serv_DefBase.DataSetBase
+
+    Partial Public Class _BIL_001Row
+        Inherits Bridator.Framework.Base.Serv_DefBase.DataRowBase
+
+#Region "Properties"
+
+        ''' <summary>
+        ''' Each property reads and writes bridator column through the cached table field, passing the
+        ''' column name with the value.
+        ''' </summary>
+        Public Property PrResPresDel As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_001.PrResPresDelColumn), dtBIL_001.PrResPresDelColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_001.PrResPresDelColumn), Value, dtBIL_001.PrResPresDelColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property CapResPresDel As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_001.CapResPresDelColumn), dtBIL_001.CapResPresDelColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_001.CapResPresDelColumn), Value, dtBIL_001.CapResPresDelColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property IndResPresDel As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_001.IndResPresDelColumn), dtBIL_001.IndResPresDelColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_001.IndResPresDelColumn), Value, dtBIL_001.IndResPresDelColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property TelefonoPresDel As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_001.TelefonoPresDelColumn), dtBIL_001.TelefonoPresDelColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_001.TelefonoPresDelColumn), Value, dtBIL_001.TelefonoPresDelColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property EMailPresDel As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_001.EMailPresDelColumn), dtBIL_001.EMailPresDelColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_001.EMailPresDelColumn), Value, dtBIL_001.EMailPresDelColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' InsManProf is the only Short field here. The rest of this row's fields are strings.
+        ''' </summary>
+        Public Property InsManProf As Short
+            Get
+                Return MyBase.GetFieldShort(Me(dtBIL_001.InsManProfColumn), dtBIL_001.InsManProfColumn.ColumnName)
+            End Get
+            Set(ByVal Value As Short)
+                MyBase.SetField(Of Short)(Me(dtBIL_001.InsManProfColumn), Value, dtBIL_001.InsManProfColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' The last period date is kept as a String, not a Date, so any format rules belong to the
+        ''' code that writes it.
+        ''' </summary>
+        Public Property DataUltimoPeriodo As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_001.DataUltimoPeriodoColumn), dtBIL_001.DataUltimoPeriodoColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_001.DataUltimoPeriodoColumn), Value, dtBIL_001.DataUltimoPeriodoColumn.ColumnName)
+            End Set
+        End Property
+#End Region
+
+#Region "ChildConstraints"
+
+        ''' <summary>
+        ''' Gets the BIL_004 rows linked through the relation named "BIL_001BIL_004". Returns an
+        ''' empty array when there are none. If the table has no relation of that name, the lookup
+        ''' gives Nothing and GetChildRows throws.
+        ''' </summary>
+        Public Function GetBIL_004Rows() As _BIL_004Row()
+            Return CType(Me.GetChildRows(Me.Table.ChildRelations("BIL_001BIL_004")), _BIL_004Row())
+        End Function
+#End Region
+
+    End Class
+
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Public Class _BIL_004DataTable
+        Inherits Bridator.Framework.Base.Serv_DefBase.DataTableBase
+        Implements System.Collections.IEnumerable
+
+        Private dcFLAG As DataColumn
+        Private dcDatVar As DataColumn
+        Private dcOraVar As DataColumn
+        Private dcFlagEdit As DataColumn
+        Private dcChiavePadre As DataColumn
+        Private dcDataCloseBil As DataColumn
+        Private dcDataOpenBil As DataColumn
+        Private dcPeriodoCorrente As DataColumn
+        Private dcSimulazione As DataColumn
+        Private dcPeriodoChiuso As DataColumn
+        Private dcTipoBilancio As DataColumn
+        Private dcTipoNI As DataColumn
+        Private dcConsorzi As DataColumn
+        Private dcLinguaDocumenti As DataColumn
+        Private dcRipCEE As DataColumn
+        Private dcRipCons As DataColumn
+        Private dcSys_Identity As DataColumn
+
+        ''' <summary>
+        ''' Builds the columns before setting the base properties. InitClass only needs the table
+        ''' name passed to the base constructor.
+        ''' </summary>
+        Friend Sub New()
+            MyBase.New("BIL_004")
+            Me.InitClass()
+            ' These base-class settings are the same in both constructors, so a change to one must
+            ' go into the other.
+            MyBase.NomeDatabase = "BNSTUDIO"
+            MyBase.YearForDbUnico = "0000"
+            MyBase.Schema = ""
+            MyBase.OrdineAggiornamento = 1
+            MyBase.ProgramNs = "obbedor"
+        End Sub
+
+        ''' <summary>
+        ''' Takes only the name from the given table. No columns are copied from it here.
+        ''' </summary>
+        Friend Sub New(ByVal table As DataTable)
+            MyBase.New(table.TableName)
+            MyBase.NomeDatabase = "BNSTUDIO"
+            MyBase.YearForDbUnico = "0000"
+            MyBase.Schema = ""
+            MyBase.OrdineAggiornamento = 1
+            MyBase.ProgramNs = "obbedor"
+        End Sub
+
+        ''' <summary>
+        ''' Binds each field to the column of the same name in this table. A name with no matching
+        ''' column leaves bridator field Nothing.
+        ''' </summary>
+        Friend Sub InitVars()
+            Me.dcFLAG = MyBase.Columns("FLAG")
+            Me.dcDatVar = MyBase.Columns("DatVar")
+            Me.dcOraVar = MyBase.Columns("OraVar")
+            Me.dcFlagEdit = MyBase.Columns("FlagEdit")
+            Me.dcChiavePadre = MyBase.Columns("ChiavePadre")
+            Me.dcDataCloseBil = MyBase.Columns("DataCloseBil")
+            Me.dcDataOpenBil = MyBase.Columns("DataOpenBil")
+            Me.dcPeriodoCorrente = MyBase.Columns("PeriodoCorrente")
+            Me.dcSimulazione = MyBase.Columns("Simulazione")
+            Me.dcPeriodoChiuso = MyBase.Columns("PeriodoChiuso")
+            Me.dcTipoBilancio = MyBase.Columns("TipoBilancio")
+            Me.dcTipoNI = MyBase.Columns("TipoNI")
+            Me.dcConsorzi = MyBase.Columns("Consorzi")
+            Me.dcLinguaDocumenti = MyBase.Columns("LinguaDocumenti")
+            Me.dcRipCEE = MyBase.Columns("RipCEE")
+            Me.dcRipCons = MyBase.Columns("RipCons")
+            Me.dcSys_Identity = MyBase.Columns("Sys_Identity")
+        End Sub
+
+        ''' <summary>
+        ''' Columns are added in this order, which fixes their ordinals. A string longer than a
+        ''' column's MaxLength makes the assignment throw, so FLAG takes 1 character and
+        ''' DataCloseBil takes 8.
+        ''' </summary>
+        Private Sub InitClass()
+            Me.dcFLAG = New DataColumn("FLAG", GetType(String), Nothing, System.Data.MappingType.Element)
+            Me.dcFLAG.MaxLength = 1
+            MyBase.Columns.Add(Me.dcFLAG)
+            Me.dcDatVar = New DataColumn("DatVar", GetType(String), Nothing, System.Data.MappingType.Element)
+            Me.dcDatVar.MaxLength = 6
+            MyBase.Columns.Add(Me.dcDatVar)
+            Me.dcOraVar = New DataColumn("OraVar", GetType(String), Nothing, System.Data.MappingType.Element)
+            Me.dcOraVar.MaxLength = 4
+            MyBase.Columns.Add(Me.dcOraVar)
+            Me.dcFlagEdit = New DataColumn("FlagEdit", GetType(String), Nothing, System.Data.MappingType.Element)
+            Me.dcFlagEdit.MaxLength = 1
+            MyBase.Columns.Add(Me.dcFlagEdit)
+            Me.dcChiavePadre = New DataColumn("ChiavePadre", GetType(String), Nothing, System.Data.MappingType.Element)
+            Me.dcChiavePadre.MaxLength = 4
+            ' The "PK" extended property marks ChiavePadre, DataCloseBil, DataOpenBil and
+            ' Simulazione as key columns for code that reads ExtendedProperties. The in-memory key
+            ' is ChiavePadre plus Sys_Identity, set below.
+            Me.dcChiavePadre.ExtendedProperties.Add("PK", True)
+            MyBase.Columns.Add(Me.dcChiavePadre)
+            Me.dcDataCloseBil = New DataColumn("DataCloseBil", GetType(String), Nothing, System.Data.MappingType.Element)
+            Me.dcDataCloseBil.MaxLength = 8
+            Me.dcDataCloseBil.ExtendedProperties.Add("PK", True)
+            MyBase.Columns.Add(Me.dcDataCloseBil)
+            Me.dcDataOpenBil = New DataColumn("DataOpenBil", GetType(String), Nothing, System.Data.MappingType.Element)
+            Me.dcDataOpenBil.MaxLength = 8
+            Me.dcDataOpenBil.ExtendedProperties.Add("PK", True)
+            MyBase.Columns.Add(Me.dcDataOpenBil)
+            Me.dcPeriodoCorrente = New DataColumn("PeriodoCorrente", GetType(String), Nothing, System.Data.MappingType.Element)
+            Me.dcPeriodoCorrente.MaxLength = 1
+            MyBase.Columns.Add(Me.dcPeriodoCorrente)
+            Me.dcSimulazione = New DataColumn("Simulazione", GetType(String), Nothing, System.Data.MappingType.Element)
+            Me.dcSimulazione.MaxLength = 1
+            Me.dcSimulazione.ExtendedProperties.Add("PK", True)
+            MyBase.Columns.Add(Me.dcSimulazione)
+            Me.dcPeriodoChiuso = New DataColumn("PeriodoChiuso", GetType(String), Nothing, System.Data.MappingType.Element)
+            Me.dcPeriodoChiuso.MaxLength = 1
+            MyBase.Columns.Add(Me.dcPeriodoChiuso)
+            ' TipoBilancio, TipoNI and LinguaDocumenti are Short columns, read and written through
+            ' GetFieldShort and SetField(Of Short). The other flag-like columns are one-character
+            ' strings.
+            Me.dcTipoBilancio = New DataColumn("TipoBilancio", GetType(Short), Nothing, System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.dcTipoBilancio)
+            Me.dcTipoNI = New DataColumn("TipoNI", GetType(Short), Nothing, System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.dcTipoNI)
+            Me.dcConsorzi = New DataColumn("Consorzi", GetType(String), Nothing, System.Data.MappingType.Element)
+            Me.dcConsorzi.MaxLength = 1
+            MyBase.Columns.Add(Me.dcConsorzi)
+            Me.dcLinguaDocumenti = New DataColumn("LinguaDocumenti", GetType(Short), Nothing, System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.dcLinguaDocumenti)
+            Me.dcRipCEE = New DataColumn("RipCEE", GetType(String), Nothing, System.Data.MappingType.Element)
+            Me.dcRipCEE.MaxLength = 1
+            MyBase.Columns.Add(Me.dcRipCEE)
+            Me.dcRipCons = New DataColumn("RipCons", GetType(String), Nothing, System.Data.MappingType.Element)
+            Me.dcRipCons.MaxLength = 1
+            MyBase.Columns.Add(Me.dcRipCons)
+            ' Each new row takes the next counter value, starting at 1 and rising by 1, when it is
+            ' created. Within one table this keeps ChiavePadre plus Sys_Identity distinct even for
+            ' rows with the same ChiavePadre.
+            Me.dcSys_Identity = New DataColumn("Sys_Identity", GetType(Integer), Nothing, System.Data.MappingType.Element)
+            ' Sys_Identity never takes DBNull, so every row has a key value for FindByKey.
+            Me.dcSys_Identity.AllowDBNull = False
+            Me.dcSys_Identity.AutoIncrement = True
+            Me.dcSys_Identity.AutoIncrementSeed = 1
+            Me.dcSys_Identity.AutoIncrementStep = 1
+            MyBase.Columns.Add(Me.dcSys_Identity)
+            ' The primary key is ChiavePadre plus Sys_Identity, in that order. Passing True makes
+            ' this constraint the table's PrimaryKey, which Rows.Find in FindByKey needs, and it
+            ' also makes ChiavePadre non-nullable. It is added after both columns, since a
+            ' constraint may only use columns already in this table.
+            Me.Constraints.Add(New UniqueConstraint(
+              "UqcBIL_004",
+              New DataColumn() {Me.dcChiavePadre, Me.dcSys_Identity},
+              True))
+        End Sub
+
+#Region "Columns"
+
+        Public ReadOnly Property FLAGColumn() As DataColumn
+            Get
+                Return Me.dcFLAG
+            End Get
+        End Property
+
+        Public ReadOnly Property DatVarColumn() As DataColumn
+            Get
+                Return Me.dcDatVar
+            End Get
+        End Property
+
+        Public ReadOnly Property OraVarColumn() As DataColumn
+            Get
+                Return Me.dcOraVar
+            End Get
+        End Property
+
+        Public ReadOnly Property FlagEditColumn() As DataColumn
+            Get
+                Return Me.dcFlagEdit
+            End Get
+        End Property
+
+        Public ReadOnly Property ChiavePadreColumn() As DataColumn
+            Get
+                Return Me.dcChiavePadre
+            End Get
+        End Property
+
+        Public ReadOnly Property DataCloseBilColumn() As DataColumn
+            Get
+                Return Me.dcDataCloseBil
+            End Get
+        End Property
+
+        Public ReadOnly Property DataOpenBilColumn() As DataColumn
+            Get
+                Return Me.dcDataOpenBil
+            End Get
+        End Property
+
+        Public ReadOnly Property PeriodoCorrenteColumn() As DataColumn
+            Get
+                Return Me.dcPeriodoCorrente
+            End Get
+        End Property
+
+        Public ReadOnly Property SimulazioneColumn() As DataColumn
+            Get
+                Return Me.dcSimulazione
+            End Get
+        End Property
+
+        Public ReadOnly Property PeriodoChiusoColumn() As DataColumn
+            Get
+                Return Me.dcPeriodoChiuso
+            End Get
+        End Property
+
+        Public ReadOnly Property TipoBilancioColumn() As DataColumn
+            Get
+                Return Me.dcTipoBilancio
+            End Get
+        End Property
+
+        Public ReadOnly Property TipoNIColumn() As DataColumn
+            Get
+                Return Me.dcTipoNI
+            End Get
+        End Property
+
+        Public ReadOnly Property ConsorziColumn() As DataColumn
+            Get
+                Return Me.dcConsorzi
+            End Get
+        End Property
+
+        Public ReadOnly Property LinguaDocumentiColumn() As DataColumn
+            Get
+                Return Me.dcLinguaDocumenti
+            End Get
+        End Property
+
+        Public ReadOnly Property RipCEEColumn() As DataColumn
+            Get
+                Return Me.dcRipCEE
+            End Get
+        End Property
+
+        Public ReadOnly Property RipConsColumn() As DataColumn
+            Get
+                Return Me.dcRipCons
+            End Get
+        End Property
+
+        Public ReadOnly Property Sys_IdentityColumn() As DataColumn
+            Get
+                Return Me.dcSys_Identity
+            End Get
+        End Property
+#End Region
+
+        ''' <summary>
+        ''' Counts every row in Rows, including rows marked Deleted.
+        ''' </summary>
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return MyBase.Rows.Count
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' An index outside 0 to Count - 1 makes Rows throw.
+        ''' </summary>
+        Public Default ReadOnly Property Item(ByVal index As Integer) As _BIL_004Row
+            Get
+                Return CType(Me.Rows(index), _BIL_004Row)
+            End Get
+        End Property
+
+        Public Overrides Function Clone() As System.Data.DataTable
+            ' The clone has bridator own DataColumn objects, so InitVars binds the column fields to the
+            ' clone's columns by name. Without it, the clone's typed accessors would point at the
+            ' source table's columns.
+            Dim cln As _BIL_004DataTable = CType(MyBase.Clone, _BIL_004DataTable)
+            cln.InitVars()
+            Return cln
+        End Function
+
+        ''' <summary>
+        ''' Makes a detached row of this table's type. It already has bridator Sys_Identity value but is
+        ''' not in Rows until Add_BIL_004Row.
+        ''' </summary>
+        Public Function New_BIL_004Row() As _BIL_004Row
+            Return CType(Me.NewRow, _BIL_004Row)
+        End Function
+
+        ''' <summary>
+        ''' Rows.Remove drops the row outright, as Delete followed by AcceptChanges would. The
+        ''' removal is then absent from GetChanges and cannot reach the database through change
+        ''' tracking.
+        ''' </summary>
+        Public Sub Remove_BIL_004Row(ByVal row As _BIL_004Row)
+            MyBase.Rows.Remove(row)
+        End Sub
+
+        ''' <summary>
+        ''' Throws if the row belongs to another table or breaks the unique key.
+        ''' </summary>
+        Public Sub Add_BIL_004Row(ByVal row As _BIL_004Row)
+            MyBase.Rows.Add(row)
+        End Sub
+
+        ''' <summary>
+        ''' Gives each row as a DataRow, so a For Each over this table needs a cast to _BIL_004Row.
+        ''' </summary>
+        Public Function GetEnumerator() As System.Collections.IEnumerator Implements System.Collections.IEnumerable.GetEnumerator
+            Return MyBase.Rows.GetEnumerator
+        End Function
+
+        ''' <summary>
+        ''' This override makes NewRow and loaded rows come back as _BIL_004Row, so the casts in
+        ''' Item and New_BIL_004Row hold.
+        ''' </summary>
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As System.Data.DataRowBuilder) As System.Data.DataRow
+            Return New _BIL_004Row(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As System.Type
+            Return GetType(_BIL_004Row)
+        End Function
+
+        Public Overloads Function FindByKey(ByVal ChiavePadre As String, ByVal Sys_Identity As Integer) As _BIL_004Row
+            ' The values must follow the key order ChiavePadre, then Sys_Identity. Returns Nothing
+            ' when no row matches.
+            Return CType(MyBase.Rows.Find(New Object() {ChiavePadre, Sys_Identity}), _BIL_004Row)
+        End Function
+
+    End Class
+
+    '''<summary>
+    '''Represents strongly named DataRow class.
+    '''</summary>
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Partial Public Class _BIL_004Row
+        Inherits Bridator.Framework.Base.Serv_DefBase.DataRowBase
+
+        ''' <summary>
+        ''' Caches the owning table so the property accessors can reach bridator typed columns.
+        ''' </summary>
+        Friend Sub New(ByVal rb As DataRowBuilder)
+            MyBase.New(rb)
+            Me.dtBIL_004 = CType(Me.Table, _BIL_004DataTable)
+        End Sub
+
+#Region "Properties"
+
+        ''' <summary>
+        ''' Every property here goes through the base GetField and SetField helpers with the column
+        ''' name. A new column needs a field, an InitVars line, an InitClass block, a column
+        ''' property and a row property, all using the same name.
+        ''' </summary>
+        Public Property FLAG As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_004.FLAGColumn), dtBIL_004.FLAGColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_004.FLAGColumn), Value, dtBIL_004.FLAGColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property DatVar As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_004.DatVarColumn), dtBIL_004.DatVarColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_004.DatVarColumn), Value, dtBIL_004.DatVarColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property OraVar As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_004.OraVarColumn), dtBIL_004.OraVarColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_004.OraVarColumn), Value, dtBIL_004.OraVarColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property FlagEdit As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_004.FlagEditColumn), dtBIL_004.FlagEditColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_004.FlagEditColumn), Value, dtBIL_004.FlagEditColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property ChiavePadre As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_004.ChiavePadreColumn), dtBIL_004.ChiavePadreColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_004.ChiavePadreColumn), Value, dtBIL_004.ChiavePadreColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Read on bridator own, this close date is only part of the row's key. The in-memory key is
+        ''' ChiavePadre plus Sys_Identity.
+        ''' </summary>
+        Public Property DataCloseBil As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_004.DataCloseBilColumn), dtBIL_004.DataCloseBilColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_004.DataCloseBilColumn), Value, dtBIL_004.DataCloseBilColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property DataOpenBil As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_004.DataOpenBilColumn), dtBIL_004.DataOpenBilColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_004.DataOpenBilColumn), Value, dtBIL_004.DataOpenBilColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property PeriodoCorrente As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_004.PeriodoCorrenteColumn), dtBIL_004.PeriodoCorrenteColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_004.PeriodoCorrenteColumn), Value, dtBIL_004.PeriodoCorrenteColumn.ColumnName)
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Simulazione carries the "PK" marker, so a change to bridator value alters that marked key.
+        ''' </summary>
+        Public Property Simulazione As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_004.SimulazioneColumn), dtBIL_004.SimulazioneColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_004.SimulazioneColumn), Value, dtBIL_004.SimulazioneColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property PeriodoChiuso As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_004.PeriodoChiusoColumn), dtBIL_004.PeriodoChiusoColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_004.PeriodoChiusoColumn), Value, dtBIL_004.PeriodoChiusoColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property TipoBilancio As Short
+            Get
+                Return MyBase.GetFieldShort(Me(dtBIL_004.TipoBilancioColumn), dtBIL_004.TipoBilancioColumn.ColumnName)
+            End Get
+            Set(ByVal Value As Short)
+                MyBase.SetField(Of Short)(Me(dtBIL_004.TipoBilancioColumn), Value, dtBIL_004.TipoBilancioColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property TipoNI As Short
+            Get
+                Return MyBase.GetFieldShort(Me(dtBIL_004.TipoNIColumn), dtBIL_004.TipoNIColumn.ColumnName)
+            End Get
+            Set(ByVal Value As Short)
+                MyBase.SetField(Of Short)(Me(dtBIL_004.TipoNIColumn), Value, dtBIL_004.TipoNIColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property Consorzi As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_004.ConsorziColumn), dtBIL_004.ConsorziColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_004.ConsorziColumn), Value, dtBIL_004.ConsorziColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property LinguaDocumenti As Short
+            Get
+                Return MyBase.GetFieldShort(Me(dtBIL_004.LinguaDocumentiColumn), dtBIL_004.LinguaDocumentiColumn.ColumnName)
+            End Get
+            Set(ByVal Value As Short)
+                MyBase.SetField(Of Short)(Me(dtBIL_004.LinguaDocumentiColumn), Value, dtBIL_004.LinguaDocumentiColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property RipCEE As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_004.RipCEEColumn), dtBIL_004.RipCEEColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_004.RipCEEColumn), Value, dtBIL_004.RipCEEColumn.ColumnName)
+            End Set
+        End Property
+
+        Public Property RipCons As String
+            Get
+                Return MyBase.GetFieldString(Me(dtBIL_004.RipConsColumn), dtBIL_004.RipConsColumn.ColumnName)
+            End Get
+            Set(ByVal Value As String)
+                MyBase.SetField(Of String)(Me(dtBIL_004.RipConsColumn), Value, dtBIL_004.RipConsColumn.ColumnName)
+            End Set
+        End Property
+#End Region
+
+#Region "ChildConstraints"
+#End Region
+
+    End Class
+
+End Class
