@@ -256,7 +256,6 @@ namespace LibreriaWS.EstrattoAddizionali {
     public partial class DocumentiImuResponse {
         
         [System.ServiceModel.MessageBodyMemberAttribute(Name="DocumentiImuResponse", Namespace="http://www.sonoincloud.it/", Order=0)]
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public DocumentiImuResponseBody Body;
         
         public DocumentiImuResponse() {
@@ -273,7 +272,6 @@ namespace LibreriaWS.EstrattoAddizionali {
     public partial class DocumentiTasiResponse {
         
         [System.ServiceModel.MessageBodyMemberAttribute(Name="DocumentiTasiResponse", Namespace="http://www.sonoincloud.it/", Order=0)]
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public DocumentiTasiResponseBody Body;
         
         public DocumentiTasiResponse() {
@@ -290,7 +288,6 @@ namespace LibreriaWS.EstrattoAddizionali {
     public partial class DocumentiTariResponse {
         
         [System.ServiceModel.MessageBodyMemberAttribute(Name="DocumentiTariResponse", Namespace="http://www.sonoincloud.it/", Order=0)]
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public DocumentiTariResponseBody Body;
         
         public DocumentiTariResponse() {
@@ -308,7 +305,6 @@ namespace LibreriaWS.EstrattoAddizionali {
     public partial class ChiamateResidueResponse {
         
         [System.ServiceModel.MessageBodyMemberAttribute(Name="ChiamateResidueResponse", Namespace="http://www.sonoincloud.it/", Order=0)]
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public ChiamateResidueResponseBody Body;
         
         public ChiamateResidueResponse() {
@@ -325,7 +321,6 @@ namespace LibreriaWS.EstrattoAddizionali {
     public partial class EstrattoModificheResponse {
         
         [System.ServiceModel.MessageBodyMemberAttribute(Name="EstrattoModificheResponse", Namespace="http://www.sonoincloud.it/", Order=0)]
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public EstrattoModificheResponseBody Body;
         
         public EstrattoModificheResponse() {
@@ -343,7 +338,6 @@ namespace LibreriaWS.EstrattoAddizionali {
     public partial class EstrattoXmlAliquoteImuResponse {
         
         [System.ServiceModel.MessageBodyMemberAttribute(Name="EstrattoXmlAliquoteImuResponse", Namespace="http://www.sonoincloud.it/", Order=0)]
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public EstrattoXmlAliquoteImuResponseBody Body;
         
         public EstrattoXmlAliquoteImuResponse() {
@@ -360,7 +354,6 @@ namespace LibreriaWS.EstrattoAddizionali {
     public partial class EstrattoXmlAliquoteTasiResponse {
         
         [System.ServiceModel.MessageBodyMemberAttribute(Name="EstrattoXmlAliquoteTasiResponse", Namespace="http://www.sonoincloud.it/", Order=0)]
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public EstrattoXmlAliquoteTasiResponseBody Body;
         
         public EstrattoXmlAliquoteTasiResponse() {
@@ -377,7 +370,6 @@ namespace LibreriaWS.EstrattoAddizionali {
     public partial class EstrattoXmlAliquoteTariResponse {
         
         [System.ServiceModel.MessageBodyMemberAttribute(Name="EstrattoXmlAliquoteTariResponse", Namespace="http://www.sonoincloud.it/", Order=0)]
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public EstrattoXmlAliquoteTariResponseBody Body;
         
         public EstrattoXmlAliquoteTariResponse() {
@@ -394,7 +386,6 @@ namespace LibreriaWS.EstrattoAddizionali {
     public partial class EstrattoXmlAddizionaliComunaliResponse {
         
         [System.ServiceModel.MessageBodyMemberAttribute(Name="EstrattoXmlAddizionaliComunaliResponse", Namespace="http://www.sonoincloud.it/", Order=0)]
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public EstrattoXmlAddizionaliComunaliResponseBody Body;
         
         public EstrattoXmlAddizionaliComunaliResponse() {
@@ -411,7 +402,6 @@ namespace LibreriaWS.EstrattoAddizionali {
     public partial class EstrattoCompletoAliquoteImuResponse {
         
         [System.ServiceModel.MessageBodyMemberAttribute(Name="EstrattoCompletoAliquoteImuResponse", Namespace="http://www.sonoincloud.it/", Order=0)]
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public EstrattoCompletoAliquoteImuResponseBody Body;
         
         public EstrattoCompletoAliquoteImuResponse() {
@@ -428,7 +418,6 @@ namespace LibreriaWS.EstrattoAddizionali {
     public partial class EstrattoCompletoAliquoteTasiResponse {
         
         [System.ServiceModel.MessageBodyMemberAttribute(Name="EstrattoCompletoAliquoteTasiResponse", Namespace="http://www.sonoincloud.it/", Order=0)]
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public EstrattoCompletoAliquoteTasiResponseBody Body;
         
         public EstrattoCompletoAliquoteTasiResponse() {
@@ -445,7 +434,6 @@ namespace LibreriaWS.EstrattoAddizionali {
     public partial class EstrattoCompletoAliquoteTariResponse {
         
         [System.ServiceModel.MessageBodyMemberAttribute(Name="EstrattoCompletoAliquoteTariResponse", Namespace="http://www.sonoincloud.it/", Order=0)]
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public EstrattoCompletoAliquoteTariResponseBody Body;
         
         public EstrattoCompletoAliquoteTariResponse() {
@@ -462,7 +450,6 @@ namespace LibreriaWS.EstrattoAddizionali {
     public partial class EstrattoCompletoAddizionaliComunaliResponse {
         
         [System.ServiceModel.MessageBodyMemberAttribute(Name="EstrattoCompletoAddizionaliComunaliResponse", Namespace="http://www.sonoincloud.it/", Order=0)]
-        [System.Xml.Serialization.XmlElementAttribute(Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
         public EstrattoCompletoAddizionaliComunaliResponseBody Body;
         
         public EstrattoCompletoAddizionaliComunaliResponse() {
@@ -474,9 +461,8 @@ namespace LibreriaWS.EstrattoAddizionali {
     }
 
     /// <remarks/>
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
     [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "2.0.2")]
-    [System.Xml.Serialization.XmlSerializerFormatAttribute()]
+    [System.ServiceModel.XmlSerializerFormatAttribute()]
     [System.ServiceModel.ServiceContractAttribute(Namespace="http://www.sonoincloud.it/", ConfigurationName="WSSoap")]
     public interface WSSoap {
         

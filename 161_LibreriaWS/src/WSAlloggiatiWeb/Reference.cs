@@ -3,45 +3,6 @@ namespace LibreriaWS.WSAlloggiatiWeb {
     using System;
     
     
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "2.0.3-preview3.21351.2")]
-    [System.SerializableAttribute()]
-    [System.Runtime.Serialization.DataContractAttribute(Name="TipoTabella", Namespace="AlloggiatiService/Service_types")]
-    public enum TipoTabella : int {
-        
-        [System.Runtime.Serialization.EnumMemberAttribute()]
-        Tipi_Alloggiato = 0,
-        
-        [System.Runtime.Serialization.EnumMemberAttribute()]
-        Tipi_Documento = 1,
-        
-        [System.Runtime.Serialization.EnumMemberAttribute()]
-        Tipi_Turismo = 2,
-        
-        [System.Runtime.Serialization.EnumMemberAttribute()]
-        Tipi_Ospite_Single = 3,
-        
-        [System.Runtime.Serialization.EnumMemberAttribute()]
-        Tipi_Ospite = 4,
-        
-        [System.Runtime.Serialization.EnumMemberAttribute()]
-        Tipi_Sesso = 5,
-        
-        [System.Runtime.Serialization.EnumMemberAttribute()]
-        Tipi_TitoloStudio = 6,
-        
-        [System.Runtime.Serialization.EnumMemberAttribute()]
-        Tipi_TipoAlloggiato = 7,
-        
-        [System.Runtime.Serialization.EnumMemberAttribute()]
-        Tipi_Stato = 8,
-        
-        [System.Runtime.Serialization.EnumMemberAttribute()]
-        Tipi_Cittadinanza = 9,
-        
-        [System.Runtime.Serialization.EnumMemberAttribute()]
-        Tipi_TipoParentela = 10,
-    }
     
     [System.Diagnostics.DebuggerStepThroughAttribute()]
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "9.0.8.47")]
@@ -230,7 +191,7 @@ namespace LibreriaWS.WSAlloggiatiWeb {
         }
         
         [System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue=false)]
-        public string Token {
+        public string token {
             get {
                 return this.TokenField;
             }
@@ -308,7 +269,7 @@ namespace LibreriaWS.WSAlloggiatiWeb {
     [System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
     public partial class GenerateTokenResponseBody {
         
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=1)]
         public EsitoOperazioneServizio result;
         
         [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=0)]
@@ -369,7 +330,7 @@ namespace LibreriaWS.WSAlloggiatiWeb {
     [System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
     public partial class TestResponseBody {
         
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=1)]
         public ElencoSchedineEsito result;
         
         [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=0)]
@@ -402,7 +363,7 @@ namespace LibreriaWS.WSAlloggiatiWeb {
     [System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
     public partial class GestioneAppartamenti_TestResponseBody {
         
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=1)]
         public ElencoSchedineEsito result;
         
         [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=0)]
@@ -432,7 +393,7 @@ namespace LibreriaWS.WSAlloggiatiWeb {
     [System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
     public partial class GestioneAppartamenti_FileUnico_TestResponseBody {
         
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=1)]
         public ElencoSchedineEsito result;
         
         [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=0)]
@@ -462,7 +423,7 @@ namespace LibreriaWS.WSAlloggiatiWeb {
     [System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
     public partial class SendResponseBody {
         
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=1)]
         public ElencoSchedineEsito result;
         
         [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=0)]
@@ -495,7 +456,7 @@ namespace LibreriaWS.WSAlloggiatiWeb {
     [System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
     public partial class GestioneAppartamenti_SendResponseBody {
         
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=1)]
         public ElencoSchedineEsito result;
         
         [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=0)]
@@ -525,7 +486,7 @@ namespace LibreriaWS.WSAlloggiatiWeb {
     [System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
     public partial class GestioneAppartamenti_FileUnico_SendResponseBody {
         
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=1)]
         public ElencoSchedineEsito result;
         
         [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=0)]
@@ -555,7 +516,7 @@ namespace LibreriaWS.WSAlloggiatiWeb {
     [System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
     public partial class TabellaResponseBody {
         
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=1)]
         public string CSV;
         
         [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=0)]
@@ -585,7 +546,7 @@ namespace LibreriaWS.WSAlloggiatiWeb {
     [System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced)]
     public partial class RicevutaResponseBody {
         
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=1)]
         public byte[] PDF;
         
         [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=0)]

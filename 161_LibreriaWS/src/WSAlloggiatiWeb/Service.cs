@@ -4,6 +4,7 @@ using System.Runtime.Serialization;
 namespace LibreriaWS.WSAlloggiatiWeb {
     [GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "2.0.3-preview3.21351.2")]
     [ServiceContractAttribute(Namespace="AlloggiatiService", ConfigurationName="LibreriaWS.WSAlloggiatiWeb.ServiceSoap")]
+    [System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults=true)]
     public interface ServiceSoap {
         
         [System.ServiceModel.OperationContractAttribute(Action="AlloggiatiService/GenerateToken", ReplyAction="*")]
@@ -96,5 +97,32 @@ namespace LibreriaWS.WSAlloggiatiWeb {
         
         [EnumMemberAttribute()]
         ListaAppartamenti,
+        
+        [EnumMemberAttribute()]
+        Tipi_Turismo,
+        
+        [EnumMemberAttribute()]
+        Tipi_Ospite_Single,
+        
+        [EnumMemberAttribute()]
+        Tipi_Ospite,
+        
+        [EnumMemberAttribute()]
+        Tipi_Sesso,
+        
+        [EnumMemberAttribute()]
+        Tipi_TitoloStudio,
+        
+        [EnumMemberAttribute()]
+        Tipi_TipoAlloggiato,
+        
+        [EnumMemberAttribute()]
+        Tipi_Stato,
+        
+        [EnumMemberAttribute()]
+        Tipi_Cittadinanza,
+        
+        [EnumMemberAttribute()]
+        Tipi_TipoParentela,
     }
 }

@@ -1,12 +1,7 @@
 namespace LibreriaWS.WSAttivazioni {
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="http://ws.vendor.example/ws")]
-    public class Aggiornamenti {
+    public partial class Aggiornamenti {
         
         private int idField;
-        
-        private string releaseField;
         
         private System.DateTime dataRilascioField;
         
@@ -18,7 +13,7 @@ namespace LibreriaWS.WSAttivazioni {
         
         private System.Nullable<bool> swScaricatoField;
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=0)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=6)]
         public int Id {
             get {
                 return this.idField;
@@ -28,17 +23,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=1)]
-        public string Release {
-            get {
-                return this.releaseField;
-            }
-            set {
-                this.releaseField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=2)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=7)]
         public System.DateTime DataRilascio {
             get {
                 return this.dataRilascioField;
@@ -48,7 +33,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=3)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=8)]
         public string NomeFile {
             get {
                 return this.nomeFileField;
@@ -58,7 +43,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=4)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=9)]
         public string NoteFile {
             get {
                 return this.noteFileField;
@@ -68,7 +53,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=5)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=10)]
         public bool Selezionato {
             get {
                 return this.selezionatoField;
@@ -78,7 +63,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=6)]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=11)]
         public System.Nullable<bool> swScaricato {
             get {
                 return this.swScaricatoField;
@@ -89,70 +74,9 @@ namespace LibreriaWS.WSAttivazioni {
         }
     }
     
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
     [System.Diagnostics.DebuggerStepThroughAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="http://ws.vendor.example/ws")]
-    public class Faq {
-        
-        private int idField;
-        
-        private System.DateTime dataField;
-        
-        private string titoloField;
-        
-        private string contenutoField;
-        
-        private string areeField;
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=0)]
-        public int Id {
-            get {
-                return this.idField;
-            }
-            set {
-                this.idField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=1)]
-        public System.DateTime Data {
-            get {
-                return this.dataField;
-            }
-            set {
-                this.dataField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=2)]
-        public string Titolo {
-            get {
-                return this.titoloField;
-            }
-            set {
-                this.titoloField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=3)]
-        public string Contenuto {
-            get {
-                return this.contenutoField;
-            }
-            set {
-                this.contenutoField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=4)]
-        public string Aree {
-            get {
-                return this.areeField;
-            }
-            set {
-                this.areeField = value;
-            }
-        }
+    public partial class Faq {
     }
     
     [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
@@ -257,56 +181,19 @@ namespace LibreriaWS.WSAttivazioni {
         }
     }
     
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="http://ws.vendor.example/ws")]
-    public class AggiornamentiWeb {
+    public partial class AggiornamentiWeb {
         
         private int licenzaUsoField;
         
-        private string releaseField;
-        
         private System.DateTime dataEffettuazioneField;
         
-        private short tipoField;
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=0)]
-        public int LicenzaUso {
-            get {
-                return this.licenzaUsoField;
-            }
-            set {
-                this.licenzaUsoField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=1)]
-        public string Release {
-            get {
-                return this.releaseField;
-            }
-            set {
-                this.releaseField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=2)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=5)]
         public System.DateTime DataEffettuazione {
             get {
                 return this.dataEffettuazioneField;
             }
             set {
                 this.dataEffettuazioneField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=3)]
-        public short Tipo {
-            get {
-                return this.tipoField;
-            }
-            set {
-                this.tipoField = value;
             }
         }
     }
@@ -413,12 +300,7 @@ namespace LibreriaWS.WSAttivazioni {
         }
     }
     
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="http://ws.vendor.example/ws")]
-    public class LicenzePagheTravasi {
-        
-        private int idField;
+    public partial class LicenzePagheTravasi {
         
         private int licenzaUsoField;
         
@@ -432,17 +314,7 @@ namespace LibreriaWS.WSAttivazioni {
         
         private System.Nullable<System.DateTime> dataOraAttivazioneField;
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=0)]
-        public int Id {
-            get {
-                return this.idField;
-            }
-            set {
-                this.idField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=1)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=6)]
         public int LicenzaUso {
             get {
                 return this.licenzaUsoField;
@@ -452,7 +324,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=2)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=7)]
         public string NomeDatabase {
             get {
                 return this.nomeDatabaseField;
@@ -462,7 +334,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=3)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=8)]
         public int CodiceAzienda {
             get {
                 return this.codiceAziendaField;
@@ -472,7 +344,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=4)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=9)]
         public int Mese {
             get {
                 return this.meseField;
@@ -482,7 +354,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=5)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=10)]
         public int Anno {
             get {
                 return this.annoField;
@@ -492,7 +364,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=6)]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=11)]
         public System.Nullable<System.DateTime> DataOraAttivazione {
             get {
                 return this.dataOraAttivazioneField;
@@ -581,16 +453,7 @@ namespace LibreriaWS.WSAttivazioni {
         }
     }
     
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="http://ws.vendor.example/ws")]
-    public class DatiFormule {
-        
-        private int idField;
-        
-        private string tipoField;
-        
-        private string nomeField;
+    public partial class DatiFormule {
         
         private System.DateTime dataField;
         
@@ -600,37 +463,7 @@ namespace LibreriaWS.WSAttivazioni {
         
         private System.Nullable<int> licenzaUsoField;
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=0)]
-        public int Id {
-            get {
-                return this.idField;
-            }
-            set {
-                this.idField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=1)]
-        public string Tipo {
-            get {
-                return this.tipoField;
-            }
-            set {
-                this.tipoField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=2)]
-        public string Nome {
-            get {
-                return this.nomeField;
-            }
-            set {
-                this.nomeField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=3)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=5)]
         public System.DateTime Data {
             get {
                 return this.dataField;
@@ -640,7 +473,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=4)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=6)]
         public string FileAllegato {
             get {
                 return this.fileAllegatoField;
@@ -650,7 +483,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=5)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=7)]
         public string FileSecondario {
             get {
                 return this.fileSecondarioField;
@@ -659,24 +492,9 @@ namespace LibreriaWS.WSAttivazioni {
                 this.fileSecondarioField = value;
             }
         }
-        
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=6)]
-        public System.Nullable<int> LicenzaUso {
-            get {
-                return this.licenzaUsoField;
-            }
-            set {
-                this.licenzaUsoField = value;
-            }
-        }
     }
     
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="http://ws.vendor.example/ws")]
-    public class DatiClienteFE {
-        
-        private int idField;
+    public partial class DatiClienteFE {
         
         private int licenzaUsoField;
         
@@ -736,27 +554,7 @@ namespace LibreriaWS.WSAttivazioni {
         
         private System.Nullable<bool> swRappresentanteLegaleField;
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=0)]
-        public int Id {
-            get {
-                return this.idField;
-            }
-            set {
-                this.idField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=1)]
-        public int LicenzaUso {
-            get {
-                return this.licenzaUsoField;
-            }
-            set {
-                this.licenzaUsoField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlElementAttribute(Order=2)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=8)]
         public int IdAzienda {
             get {
                 return this.idAziendaField;
@@ -766,7 +564,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=3)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=9)]
         public string RagionprineVane {
             get {
                 return this.ragionprineVaneField;
@@ -776,7 +574,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=4)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=10)]
         public string PartitaIva {
             get {
                 return this.partitaIvaField;
@@ -786,7 +584,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=5)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=11)]
         public string CodiceFiscale {
             get {
                 return this.codiceFiscaleField;
@@ -796,7 +594,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=6)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=12)]
         public string Indirizzo {
             get {
                 return this.indirizzoField;
@@ -806,7 +604,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=7)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=13)]
         public string CAP {
             get {
                 return this.cAPField;
@@ -816,7 +614,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=8)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=14)]
         public string Localita {
             get {
                 return this.localitaField;
@@ -826,7 +624,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=9)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=15)]
         public string Provincia {
             get {
                 return this.provinciaField;
@@ -836,7 +634,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=10)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=16)]
         public string EmailPec {
             get {
                 return this.emailPecField;
@@ -846,7 +644,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=11)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=17)]
         public string Email {
             get {
                 return this.emailField;
@@ -856,7 +654,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=12)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=18)]
         public string CognomeNomeRappresentante {
             get {
                 return this.cognomeNomeRappresentanteField;
@@ -866,7 +664,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=13)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=19)]
         public string RuoloRappresentante {
             get {
                 return this.ruoloRappresentanteField;
@@ -876,7 +674,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=14)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=20)]
         public string TelefonoRappresentante {
             get {
                 return this.telefonoRappresentanteField;
@@ -886,7 +684,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=15)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=21)]
         public string EmailRappresentante {
             get {
                 return this.emailRappresentanteField;
@@ -896,7 +694,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=16)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=22)]
         public string CognomeNomeReferente {
             get {
                 return this.cognomeNomeReferenteField;
@@ -906,7 +704,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=17)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=23)]
         public string RuoloReferente {
             get {
                 return this.ruoloReferenteField;
@@ -916,7 +714,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=18)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=24)]
         public string EmailReferente {
             get {
                 return this.emailReferenteField;
@@ -926,7 +724,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=19)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=25)]
         public string TelefonoReferente {
             get {
                 return this.telefonoReferenteField;
@@ -936,7 +734,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=20)]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=26)]
         public System.Nullable<bool> swInviato {
             get {
                 return this.swInviatoField;
@@ -946,7 +744,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=21)]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=27)]
         public System.Nullable<bool> swAttivato {
             get {
                 return this.swAttivatoField;
@@ -956,7 +754,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=22)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=28)]
         public string RegistroImpresa {
             get {
                 return this.registroImpresaField;
@@ -966,7 +764,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=23)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=29)]
         public string REA {
             get {
                 return this.rEAField;
@@ -976,7 +774,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=24)]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=30)]
         public System.Nullable<bool> swFattureAttive {
             get {
                 return this.swFattureAttiveField;
@@ -986,7 +784,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=25)]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=31)]
         public System.Nullable<bool> swFatturePassive {
             get {
                 return this.swFatturePassiveField;
@@ -996,7 +794,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(Order=26)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=32)]
         public string TelefonoAzienda {
             get {
                 return this.telefonoAziendaField;
@@ -1006,7 +804,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=27)]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=33)]
         public System.Nullable<int> NrFatture {
             get {
                 return this.nrFattureField;
@@ -1016,7 +814,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=28)]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=34)]
         public System.Nullable<bool> swResponsabileConservazione {
             get {
                 return this.swResponsabileConservazioneField;
@@ -1026,7 +824,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=29)]
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true, Order=35)]
         public System.Nullable<bool> swRappresentanteLegale {
             get {
                 return this.swRappresentanteLegaleField;
@@ -1038,20 +836,9 @@ namespace LibreriaWS.WSAttivazioni {
     }
     
     [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
     [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
     [System.ServiceModel.MessageContractAttribute(WrapperName="CancellaDatiFormule", WrapperNamespace="http://ws.vendor.example/ws", IsWrapped=true)]
-    public class CancellaDatiFormuleRequest {
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=0)]
-        public string tipo;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=1)]
-        public string nome;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=2)]
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
-        public System.Nullable<int> licenzauso;
+    public partial class CancellaDatiFormuleRequest {
         
         public CancellaDatiFormuleRequest() {
         }
@@ -1064,64 +851,18 @@ namespace LibreriaWS.WSAttivazioni {
     }
     
     [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
     [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
     [System.ServiceModel.MessageContractAttribute(WrapperName="CancellaDatiFormuleResponse", WrapperNamespace="http://ws.vendor.example/ws", IsWrapped=true)]
-    public class CancellaDatiFormuleResponse {
+    public partial class CancellaDatiFormuleResponse {
         
         public CancellaDatiFormuleResponse() {
         }
     }
     
     [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
     [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
     [System.ServiceModel.MessageContractAttribute(WrapperName="SincronizzaDatiClenti", WrapperNamespace="http://ws.vendor.example/ws", IsWrapped=true)]
-    public class SincronizzaDatiClentiRequest {
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=0)]
-        public int LicenzaUso;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=1)]
-        public string RagionprineVane;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=2)]
-        public short NrPostazioni;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=3)]
-        public string LoginSito;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=4)]
-        public string PasswordSito;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=5)]
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
-        public System.Nullable<int> NumeroCedoliniAnno;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=6)]
-        public short LicenzaUsoRivenditore;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=7)]
-        public string NumeriTelefono;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=8)]
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
-        public System.Nullable<bool> swAssistenzaEstesa;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=9)]
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
-        public System.Nullable<bool> swCloud;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=10)]
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
-        public System.Nullable<int> NumeroAziendeGaeDocumenti;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=11)]
-        public string descrizioneinterna;
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=12)]
-        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
-        public System.Nullable<System.DateTime> datascadenzacontratto;
+    public partial class SincronizzaDatiClentiRequest {
         
         public SincronizzaDatiClentiRequest() {
         }
@@ -1157,13 +898,9 @@ namespace LibreriaWS.WSAttivazioni {
     }
     
     [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
     [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
     [System.ServiceModel.MessageContractAttribute(WrapperName="SincronizzaDatiClentiResponse", WrapperNamespace="http://ws.vendor.example/ws", IsWrapped=true)]
-    public class SincronizzaDatiClentiResponse {
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://ws.vendor.example/ws", Order=0)]
-        public bool SincronizzaDatiClentiResult;
+    public partial class SincronizzaDatiClentiResponse {
         
         public SincronizzaDatiClentiResponse() {
         }

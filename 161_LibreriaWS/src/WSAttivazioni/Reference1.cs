@@ -171,6 +171,7 @@ namespace LibreriaWS.WSAttivazioni {
         
         private string areeField;
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=0)]
         public int Id {
             get {
                 return this.idField;
@@ -180,6 +181,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=1)]
         public System.DateTime Data {
             get {
                 return this.dataField;
@@ -189,6 +191,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=2)]
         public string Titolo {
             get {
                 return this.titoloField;
@@ -198,6 +201,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=3)]
         public string Contenuto {
             get {
                 return this.contenutoField;
@@ -207,6 +211,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=4)]
         public string Aree {
             get {
                 return this.areeField;
@@ -403,6 +408,7 @@ namespace LibreriaWS.WSAttivazioni {
         
         private bool sincronizzaDatiClentiResultField;
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=0)]
         public bool SincronizzaDatiClentiResult {
             get {
                 return this.sincronizzaDatiClentiResultField;
@@ -421,6 +427,7 @@ namespace LibreriaWS.WSAttivazioni {
         private EndPointApp[] getEndpointAppResultField;
         
         [System.Xml.Serialization.XmlArrayItemAttribute("EndPointApp", IsNullable=false)]
+        [System.Xml.Serialization.XmlElementAttribute(Order=0)]
         public EndPointApp[] GetEndpointAppResult {
             get {
                 return this.getEndpointAppResultField;
@@ -804,6 +811,7 @@ namespace LibreriaWS.WSAttivazioni {
         
         private int putFEResultField;
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=0)]
         public int PutFEResult {
             get {
                 return this.putFEResultField;
@@ -821,6 +829,7 @@ namespace LibreriaWS.WSAttivazioni {
         
         private int putFEAnnoResultField;
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=0)]
         public int PutFEAnnoResult {
             get {
                 return this.putFEAnnoResultField;
@@ -925,6 +934,7 @@ namespace LibreriaWS.WSAttivazioni {
         
         private System.Nullable<int> licenzausoField;
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=0)]
         public string tipo {
             get {
                 return this.tipoField;
@@ -934,6 +944,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=1)]
         public string nome {
             get {
                 return this.nomeField;
@@ -943,6 +954,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=2)]
         public System.Nullable<int> licenzauso {
             get {
                 return this.licenzausoField;
@@ -984,6 +996,7 @@ namespace LibreriaWS.WSAttivazioni {
         
         private System.Nullable<System.DateTime> datascadenzacontrattoField;
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=0)]
         public int LicenzaUso {
             get {
                 return this.licenzaUsoField;
@@ -993,6 +1006,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=1)]
         public string RagionprineVane {
             get {
                 return this.ragionprineVaneField;
@@ -1002,6 +1016,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=2)]
         public short NrPostazioni {
             get {
                 return this.nrPostazioniField;
@@ -1011,6 +1026,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=3)]
         public string LoginSito {
             get {
                 return this.loginSitoField;
@@ -1020,6 +1036,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=4)]
         public string PasswordSito {
             get {
                 return this.passwordSitoField;
@@ -1029,6 +1046,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=5)]
         public System.Nullable<int> NumeroCedoliniAnno {
             get {
                 return this.numeroCedoliniAnnoField;
@@ -1038,6 +1056,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=6)]
         public short LicenzaUsoRivenditore {
             get {
                 return this.licenzaUsoRivenditoreField;
@@ -1047,6 +1066,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=7)]
         public string NumeriTelefono {
             get {
                 return this.numeriTelefonoField;
@@ -1056,6 +1076,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=8)]
         public System.Nullable<bool> swAssistenzaEstesa {
             get {
                 return this.swAssistenzaEstesaField;
@@ -1065,6 +1086,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=9)]
         public System.Nullable<bool> swCloud {
             get {
                 return this.swCloudField;
@@ -1074,6 +1096,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=10)]
         public System.Nullable<int> NumeroAziendeGaeDocumenti {
             get {
                 return this.numeroAziendeGaeDocumentiField;
@@ -1083,6 +1106,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=11)]
         public string descrizioneinterna {
             get {
                 return this.descrizioneinternaField;
@@ -1092,6 +1116,7 @@ namespace LibreriaWS.WSAttivazioni {
             }
         }
         
+        [System.Xml.Serialization.XmlElementAttribute(Order=12)]
         public System.Nullable<System.DateTime> datascadenzacontratto {
             get {
                 return this.datascadenzacontrattoField;

@@ -2,13 +2,9 @@ namespace LibreriaWS.WSAttivazioni {
     using System.Xml.Serialization;
 
     [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
     [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
     [System.ServiceModel.MessageContractAttribute(WrapperName="PutFEResponse", WrapperNamespace="http://www.vendor.example/ws", IsWrapped=true)]
-    public class PutFEResponse {
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://www.vendor.example/ws", Order=0)]
-        public int PutFEResult;
+    public partial class PutFEResponse {
         
         public PutFEResponse() {
         }
@@ -77,13 +73,9 @@ namespace LibreriaWS.WSAttivazioni {
     }
 
     [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
     [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
     [System.ServiceModel.MessageContractAttribute(WrapperName="PutFEAnnoResponse", WrapperNamespace="http://www.vendor.example/ws", IsWrapped=true)]
-    public class PutFEAnnoResponse {
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://www.vendor.example/ws", Order=0)]
-        public int PutFEAnnoResult;
+    public partial class PutFEAnnoResponse {
         
         public PutFEAnnoResponse() {
         }
@@ -330,13 +322,9 @@ namespace LibreriaWS.WSAttivazioni {
     }
 
     [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
     [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
     [System.ServiceModel.MessageContractAttribute(WrapperName="GetEndpointAppResponse", WrapperNamespace="http://www.vendor.example/ws", IsWrapped=true)]
-    public class GetEndpointAppResponse {
-        
-        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://www.vendor.example/ws", Order=0)]
-        public EndPointApp[] GetEndpointAppResult;
+    public partial class GetEndpointAppResponse {
         
         public GetEndpointAppResponse() {
         }

@@ -1,17 +1,12 @@
 namespace LibreriaWS.WSCloud
 {
     [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "2.0.2")]
     [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
     [System.ServiceModel.MessageContractAttribute(IsWrapped = false)]
-    public class EseguiBackupRequest
+    public partial class EseguiBackupRequest
     {
         [System.ServiceModel.MessageBodyMemberAttribute(Name = "EseguiBackup", Namespace = "http://tempuri.org/", Order = 0)]
         public LibreriaWS.WSCloud.EseguiBackupRequestBody Body;
-
-        public EseguiBackupRequest()
-        {
-        }
 
         public EseguiBackupRequest(LibreriaWS.WSCloud.EseguiBackupRequestBody Body)
         {
@@ -40,21 +35,11 @@ namespace LibreriaWS.WSCloud
     }
 
     [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "2.0.2")]
     [System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)]
     [System.ServiceModel.MessageContractAttribute(IsWrapped = false)]
-    public class EseguiBackupResponse
+    public partial class EseguiBackupResponse
     {
         [System.ServiceModel.MessageBodyMemberAttribute(Name = "EseguiBackupResponse", Namespace = "http://tempuri.org/", Order = 0)]
         public LibreriaWS.WSCloud.EseguiBackupResponseBody Body;
-
-        public EseguiBackupResponse()
-        {
-        }
-
-        public EseguiBackupResponse(LibreriaWS.WSCloud.EseguiBackupResponseBody Body)
-        {
-            this.Body = Body;
-        }
     }
 }

@@ -3,6 +3,7 @@ namespace LibreriaWS.WSCloud {
     
     [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "2.0.2")]
     [System.ServiceModel.ServiceContractAttribute(ConfigurationName="LibreriaWS.WSCloud.WSCloudSoap")]
+    [System.ServiceModel.XmlSerializerFormatAttribute(SupportFaults=true)]
     public interface WSCloudSoap {
         
         [System.ServiceModel.OperationContractAttribute(Action="http://tempuri.org/EseguiBackup", ReplyAction="*")]
@@ -46,13 +47,13 @@ namespace LibreriaWS.WSCloud {
     public partial class EseguiBackupResponse {
         
         [System.Xml.Serialization.XmlElementAttribute("EseguiBackupResponse", Form=System.Xml.Schema.XmlSchemaForm.Unqualified, Order=0)]
-        public EseguiBackupResponseBody EseguiBackupResponse;
+        public EseguiBackupResponseBody EseguiBackupResponse1;
         
         public EseguiBackupResponse() {
         }
         
-        public EseguiBackupResponse(EseguiBackupResponseBody EseguiBackupResponse) {
-            this.EseguiBackupResponse = EseguiBackupResponse;
+        public EseguiBackupResponse(EseguiBackupResponseBody EseguiBackupResponse1) {
+            this.EseguiBackupResponse1 = EseguiBackupResponse1;
         }
     }
     
@@ -110,13 +111,13 @@ namespace LibreriaWS.WSCloud {
     public partial class EseguiRipristinoResponse {
         
         [System.Xml.Serialization.XmlElementAttribute("EseguiRipristinoResponse", Form=System.Xml.Schema.XmlSchemaForm.Unqualified, Order=0)]
-        public EseguiRipristinoResponseBody EseguiRipristinoResponse;
+        public EseguiRipristinoResponseBody EseguiRipristinoResponse1;
         
         public EseguiRipristinoResponse() {
         }
         
-        public EseguiRipristinoResponse(EseguiRipristinoResponseBody EseguiRipristinoResponse) {
-            this.EseguiRipristinoResponse = EseguiRipristinoResponse;
+        public EseguiRipristinoResponse(EseguiRipristinoResponseBody EseguiRipristinoResponse1) {
+            this.EseguiRipristinoResponse1 = EseguiRipristinoResponse1;
         }
     }
     
@@ -174,13 +175,13 @@ namespace LibreriaWS.WSCloud {
     public partial class PubblicaFTPResponse {
         
         [System.Xml.Serialization.XmlElementAttribute("PubblicaFTPResponse", Form=System.Xml.Schema.XmlSchemaForm.Unqualified, Order=0)]
-        public PubblicaFTPResponseBody PubblicaFTPResponse;
+        public PubblicaFTPResponseBody PubblicaFTPResponse1;
         
         public PubblicaFTPResponse() {
         }
         
-        public PubblicaFTPResponse(PubblicaFTPResponseBody PubblicaFTPResponse) {
-            this.PubblicaFTPResponse = PubblicaFTPResponse;
+        public PubblicaFTPResponse(PubblicaFTPResponseBody PubblicaFTPResponse1) {
+            this.PubblicaFTPResponse1 = PubblicaFTPResponse1;
         }
     }
     

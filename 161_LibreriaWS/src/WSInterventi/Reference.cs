@@ -371,13 +371,13 @@ namespace LibreriaWS.WSInterventi {
     public partial class CaricaRichiesteResponse {
         
         [System.Xml.Serialization.XmlElementAttribute("CaricaRichiesteResponse", Form=System.Xml.Schema.XmlSchemaForm.Unqualified, Order=0)]
-        public CaricaRichiesteResponseBody CaricaRichiesteResponse;
+        public CaricaRichiesteResponseBody CaricaRichiesteResponse1;
         
         public CaricaRichiesteResponse() {
         }
         
-        public CaricaRichiesteResponse(CaricaRichiesteResponseBody CaricaRichiesteResponse) {
-            this.CaricaRichiesteResponse = CaricaRichiesteResponse;
+        public CaricaRichiesteResponse(CaricaRichiesteResponseBody CaricaRichiesteResponse1) {
+            this.CaricaRichiesteResponse1 = CaricaRichiesteResponse1;
         }
     }
     
@@ -403,13 +403,13 @@ namespace LibreriaWS.WSInterventi {
     public partial class CaricaRichiesteClienteResponse {
         
         [System.Xml.Serialization.XmlElementAttribute("CaricaRichiesteClienteResponse", Form=System.Xml.Schema.XmlSchemaForm.Unqualified, Order=0)]
-        public CaricaRichiesteClienteResponseBody CaricaRichiesteClienteResponse;
+        public CaricaRichiesteClienteResponseBody CaricaRichiesteClienteResponse1;
         
         public CaricaRichiesteClienteResponse() {
         }
         
-        public CaricaRichiesteClienteResponse(CaricaRichiesteClienteResponseBody CaricaRichiesteClienteResponse) {
-            this.CaricaRichiesteClienteResponse = CaricaRichiesteClienteResponse;
+        public CaricaRichiesteClienteResponse(CaricaRichiesteClienteResponseBody CaricaRichiesteClienteResponse1) {
+            this.CaricaRichiesteClienteResponse1 = CaricaRichiesteClienteResponse1;
         }
     }
     
@@ -435,13 +435,13 @@ namespace LibreriaWS.WSInterventi {
     public partial class BloccaRichiestaResponse {
         
         [System.Xml.Serialization.XmlElementAttribute("BloccaRichiestaResponse", Form=System.Xml.Schema.XmlSchemaForm.Unqualified, Order=0)]
-        public BloccaRichiestaResponseBody BloccaRichiestaResponse;
+        public BloccaRichiestaResponseBody BloccaRichiestaResponse1;
         
         public BloccaRichiestaResponse() {
         }
         
-        public BloccaRichiestaResponse(BloccaRichiestaResponseBody BloccaRichiestaResponse) {
-            this.BloccaRichiestaResponse = BloccaRichiestaResponse;
+        public BloccaRichiestaResponse(BloccaRichiestaResponseBody BloccaRichiestaResponse1) {
+            this.BloccaRichiestaResponse1 = BloccaRichiestaResponse1;
         }
     }
     
@@ -467,13 +467,13 @@ namespace LibreriaWS.WSInterventi {
     public partial class InvioInterventoResponse {
         
         [System.Xml.Serialization.XmlElementAttribute("InvioInterventoResponse", Form=System.Xml.Schema.XmlSchemaForm.Unqualified, Order=0)]
-        public InvioInterventoResponseBody InvioInterventoResponse;
+        public InvioInterventoResponseBody InvioInterventoResponse1;
         
         public InvioInterventoResponse() {
         }
         
-        public InvioInterventoResponse(InvioInterventoResponseBody InvioInterventoResponse) {
-            this.InvioInterventoResponse = InvioInterventoResponse;
+        public InvioInterventoResponse(InvioInterventoResponseBody InvioInterventoResponse1) {
+            this.InvioInterventoResponse1 = InvioInterventoResponse1;
         }
     }
     
@@ -757,7 +757,6 @@ namespace LibreriaWS.WSInterventi {
         }
     }
     
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("svcutil", "2.2.0-preview1.23462.5")]
     public partial class Richiesta : object, System.ComponentModel.INotifyPropertyChanged {
         
         public event System.ComponentModel.PropertyChangedEventHandler PropertyChanged;

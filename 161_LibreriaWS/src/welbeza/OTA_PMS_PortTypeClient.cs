@@ -6,6 +6,9 @@ namespace LibreriaWS.welbeza {
         public OTA_PMS_PortTypeClient() {
         }
         
+#if NETFRAMEWORK
+        // These read the endpoint from the configuration file, which only .NET Framework's WCF
+        // client has.
         public OTA_PMS_PortTypeClient(string endpointConfigurationName) : 
                 base(endpointConfigurationName) {
         }
@@ -17,6 +20,8 @@ namespace LibreriaWS.welbeza {
         public OTA_PMS_PortTypeClient(string endpointConfigurationName, System.ServiceModel.EndpointAddress remoteAddress) : 
                 base(endpointConfigurationName, remoteAddress) {
         }
+        
+#endif
         
         public OTA_PMS_PortTypeClient(System.ServiceModel.Channels.Binding binding, System.ServiceModel.EndpointAddress remoteAddress) : 
                 base(binding, remoteAddress) {
