@@ -20,8 +20,8 @@ namespace GestioneAnagrafica
         public UCAnagraficaPGr()
         {
             InitializeComponent();
-            bmpRicercaAnagrafica.Source = Varie.CaricaImmagine("Nuovo.ico");
-            bmpStoricoAnagrafica.Source = Varie.CaricaImmagine("ricezionetelefonata.ico");
+            bmpRicercaAnagrafica.Source = Libreria.Varie.CaricaImmagine("Nuovo.ico");
+            bmpStoricoAnagrafica.Source = Libreria.Varie.CaricaImmagine("ricezionetelefonata.ico");
         }
 
         /// <summary>

@@ -6,6 +6,7 @@ using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Documents;
 using System.Windows.Input;
+using Pagamenti = Libreria.ProviderPagamenti;
 
 namespace GestioneAnagrafica
 {
@@ -136,7 +137,7 @@ namespace GestioneAnagrafica
         {
             if (e.ChangedButton == MouseButton.Right)
             {
-                Controlli.InputBox getValore = new Controlli.InputBox("Importo prenotazione", Controlli.TipoTexbox.Decimali, 10);
+                Controlli.InputBox getValore = new Controlli.InputBox("Importo prenotazione", Controlli.TipoTexbox.Decimale, 10);
                 getValore.ValoreDecimale = pagamentiOnline.ImportoPrenotazione;
                 getValore.ShowDialog();
                 pagamentiOnline.ImportoPrenotazione = getValore.ValoreDecimale;

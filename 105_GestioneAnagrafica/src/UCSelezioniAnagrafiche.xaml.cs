@@ -1,5 +1,4 @@
 using Controlli;
-using GestioneAnagrafica.Campagne;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using GestioneAnagrafica.VVModel;

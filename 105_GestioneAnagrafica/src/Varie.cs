@@ -1,6 +1,5 @@
 using Controlli;
 using GestioneAnagrafica.DataAccess;
-using GestioneAnagrafica.Funzioni;
 using GestioneAnagrafica.Model;
 using Libreria;
 using Libreria.DataContext;
@@ -449,7 +448,7 @@ namespace GestioneAnagrafica
                             carattere = comune.Substring(i, 1);
                             int pos = caratterino.IndexOf(carattere);
                             if (pos >= 0)
-                                comune = comune.Replace(carattere, Convert.ToString(pos));
+                                comune = comune.Substring(0, i) + Convert.ToString(pos) + comune.Substring(i + 1);
                             else
                             {
                                 if (!char.IsDigit(carattere, 0))
@@ -605,7 +604,7 @@ namespace GestioneAnagrafica
                             carattere = comune.Substring(i, 1);
                             int pos = caratterino.IndexOf(carattere);
                             if (pos >= 0)
-                                comune = comune.Replace(carattere, Convert.ToString(pos));
+                                comune = comune.Substring(0, i) + Convert.ToString(pos) + comune.Substring(i + 1);
                             else
                             {
                                 if (!(char.IsDigit(carattere, 0)))
@@ -732,7 +731,7 @@ namespace GestioneAnagrafica
                         carattere = comunenascita.Substring(i, 1);
                         int pos = caratterino.IndexOf(carattere);
                         if (pos >= 0)
-                            comunenascita = comunenascita.Replace(carattere, Convert.ToString(pos));
+                            comunenascita = comunenascita.Substring(0, i) + Convert.ToString(pos) + comunenascita.Substring(i + 1);
                     }
                     // This can be null when the town is not in the list. The code is still
                     // returned.

@@ -8,7 +8,6 @@ using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
 using Libreria.GestioneTabelle;
-using Libreria.GestioneServer;
 using Microsoft.EntityFrameworkCore;
 using System.Runtime.ConstrainedExecution;
 

@@ -111,7 +111,7 @@ public partial class WPFQrCode : Window, INotifyPropertyChanged
 
         // With module 103 the data came from the FTP folder, and the file just used is deleted
         // there.
-        if (Varie.controlloattivazionemodulo(103))
+        if (Libreria.Varie.controlloattivazionemodulo(103))
         {
             GestioneFtp gestioneftp = new GestioneFtp();
             gestioneftp.CancellaFtp("qrcode", listaqrcode[indiceqrcode]);
@@ -147,7 +147,7 @@ public partial class WPFQrCode : Window, INotifyPropertyChanged
             return;
         // From here on, keystrokes are no longer appended and Aggiorna is accepted.
         swAttivo = false;
-        if (!Varie.controlloattivazionemodulo(103))
+        if (!Libreria.Varie.controlloattivazionemodulo(103))
         {
             // Scanned text is mapped back to JSON punctuation: "È" and "é" become "{", "°" a
             // double quote, "ç" a colon, "*" "}". Quotes already present turn into "@" first, so
@@ -181,7 +181,7 @@ public partial class WPFQrCode : Window, INotifyPropertyChanged
     /// </summary>
     private void Window_Loaded(object sender, RoutedEventArgs e)
     {
-        if (!Varie.controlloattivazionemodulo(103))
+        if (!Libreria.Varie.controlloattivazionemodulo(103))
         {
             var cursoreprecedente = Mouse.OverrideCursor;
             Mouse.OverrideCursor = Cursors.Wait;

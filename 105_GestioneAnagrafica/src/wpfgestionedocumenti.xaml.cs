@@ -241,7 +241,7 @@ namespace GestioneAnagrafica
 
         public void LinkDocumento(object sender, RoutedEventArgs e)
         {
-            InputBox ip = new InputBox("Imposta il percorso", TipoTexbox.Normale, 256);
+            InputBox ip = new InputBox("Imposta il percorso", TipoTexbox.Standard, 256);
             // Returns when the box is cancelled or no value is entered. An empty string still goes
             // on, and a .url file is written with an empty line.
             if (!(bool)ip.ShowDialog() || ip.Valore == null)

@@ -11,7 +11,6 @@ using System.Windows;
 using System.Windows.Forms;
 using System.Xml;
 using System.Xml.Linq;
-using Libreria.Model.Condivise.Synchronization.Client;
 using Microsoft.SqlServer.Management.Smo;
 using Newtonsoft.Json;
 

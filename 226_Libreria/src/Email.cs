@@ -136,7 +136,7 @@ namespace Libreria
         /// HTML campaign overload. immagini lists image file names inside the
         /// "&lt;nomehtml&gt;_files" folder on the shared server folder.
         /// </summary>
-        public static bool SendEmail(System.Text.StringBuilder LIndirizzi, string Oggetto, string Corpo, string Allegato, int IdAccount, bool swrichiestalettura, bool swcc, string nomehtml, List<string> immagini)
+        public static bool SendEmail(System.Text.StringBuilder LIndirizzi, string Oggetto, string Corpo, string Allegato, int IdAccount, bool swrichiestalettura, bool swcc, string nomehtml, List<string> immagini = null)
         {
             return sendemail(LIndirizzi, Oggetto, Corpo, Allegato, IdAccount, swrichiestalettura, swcc, nomehtml, immagini);
         }

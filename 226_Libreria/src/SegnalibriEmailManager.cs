@@ -1,4 +1,3 @@
-using Interrogazioni;
 using System.Collections.Generic;
 using System.Linq;
 

@@ -35,9 +35,6 @@ namespace Libreria
 
             // Create the validating reader.
             XmlValidatingReader vreader = new XmlValidatingReader(sr);
-            // A null resolver stops the reader from fetching external resources, so only the
-            // schema passed in is used.
-            vreader.XmlResolver = null;
             XmlSchemaCollection xsc = new XmlSchemaCollection();
             xsc.Add(filexsd);
             vreader.Schemas.Add(xsc);

@@ -1,5 +1,4 @@
 using Libreria.Model;
-using Libreria.Model.Condivise;
 using Microsoft.EntityFrameworkCore;
 using Microsoft.Win32;
 using System;

@@ -32,11 +32,7 @@ namespace Libreria
         public string idOperazione { get; set; }
         public string timeStamp { get; set; }
         public string payMailUrl { get; set; }
-        /// <summary>
-        /// The property type is spelled errorenexi, while the class below is erroreNexi; C# names
-        /// are case-sensitive, so this refers to a different type.
-        /// </summary>
-        public errorenexi errore { get; set; }
+        public erroreNexi errore { get; set; }
     }
     public class erroreNexi
     {

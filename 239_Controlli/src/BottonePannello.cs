@@ -3,7 +3,7 @@ using System;
 namespace Controlli
 {
     /// <summary>
-    /// Button carrying an Action in Evento, which nothing in this class calls.
+    /// Button of a PannelloBottoni; the panel runs its Evento on click.
     /// </summary>
     public class BottonePannello : Button
     {

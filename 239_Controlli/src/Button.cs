@@ -19,6 +19,41 @@ namespace Controlli
             Click += Button_Click;
         }
 
+        /// <summary>
+        /// Width in characters of the caption, as DimensioneCarettere reckons it.
+        /// </summary>
+        public int Size
+        {
+            get { return size; }
+            set
+            {
+                size = value;
+                Width = DimensioneCarettere.Calcola(value);
+            }
+        }
+
+        private int size;
+
+        /// <summary>
+        /// Lowest user level (InfoGlobali.ModuloUtente) that may use the button; a user below it
+        /// finds the button disabled.
+        /// </summary>
+        public static readonly DependencyProperty AutorizzazioniMinimeProperty =
+            DependencyProperty.RegisterAttached("AutorizzazioniMinime", typeof(short), typeof(Button),
+            new FrameworkPropertyMetadata((short)0, OnAutorizzazioniMinimeChanged));
+
+        public static short GetAutorizzazioniMinime(DependencyObject d) =>
+            (short)d.GetValue(AutorizzazioniMinimeProperty);
+
+        public static void SetAutorizzazioniMinime(DependencyObject d, short value) =>
+            d.SetValue(AutorizzazioniMinimeProperty, value);
+
+        private static void OnAutorizzazioniMinimeChanged(DependencyObject d, DependencyPropertyChangedEventArgs e)
+        {
+            if (d is UIElement elemento && Libreria.InfoGlobali.ModuloUtente < (short)e.NewValue)
+                elemento.IsEnabled = false;
+        }
+
         private void Button_Click(object sender, RoutedEventArgs e)
         {
             var focus = Keyboard.FocusedElement;
@@ -28,7 +63,7 @@ namespace Controlli
 		        var txt = focus as System.Windows.Controls.TextBox;
                 // Expects the TextBox inside StackPanel, inside Grid, inside Controlli.TextBox;
                 // any other nesting leaves focus untouched.
-                var sp = (txt.Parent as StackPanel);
+                var sp = (txt.Parent as System.Windows.Controls.StackPanel);
                 if (sp == null) return;
                 var grid = (sp.Parent as Grid);
                 if (grid == null) return;

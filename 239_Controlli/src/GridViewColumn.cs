@@ -12,6 +12,21 @@ namespace Controlli
         /// </summary>
         public string NomeProperty { get; set; }
 
+        /// <summary>
+        /// Width in characters of the column, as DimensioneCarettere reckons it.
+        /// </summary>
+        public int Size
+        {
+            get { return size; }
+            set
+            {
+                size = value;
+                Width = DimensioneCarettere.Calcola(value);
+            }
+        }
+
+        private int size;
+
         #endregion
     }
 }

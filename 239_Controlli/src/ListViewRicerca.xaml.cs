@@ -523,7 +523,7 @@ namespace Controlli
                 gv.Columns.Add(col);
 
                 DataTemplate cell = new DataTemplate();
-                FrameworkElementFactory fac = new FrameworkElementFactory(typeof(TextBlock));
+                FrameworkElementFactory fac = new FrameworkElementFactory(typeof(System.Windows.Controls.TextBlock));
                 cell.VisualTree = fac;
                 Binding bind = new Binding(c.NomeProperty);
 
@@ -593,8 +593,8 @@ namespace Controlli
                     }
 
                 }
-                fac.SetBinding(TextBlock.TextProperty, bind);
-                fac.SetValue(TextBlock.TextWrappingProperty, TextWrapping.Wrap);
+                fac.SetBinding(System.Windows.Controls.TextBlock.TextProperty, bind);
+                fac.SetValue(System.Windows.Controls.TextBlock.TextWrappingProperty, TextWrapping.Wrap);
 
                 col.CellTemplate = cell;
                 // These handlers are added once per column, so Enter and double-click raise the

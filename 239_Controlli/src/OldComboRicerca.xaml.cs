@@ -1387,7 +1387,7 @@ namespace Controlli
                 return i.ToString(FormattazioneRicerca);
         }
 
-        private void btnAggiungi_Click(object sender, RoutedEventArgs e)
+        protected virtual void btnAggiungi_Click(object sender, RoutedEventArgs e)
         {
             ElementoEventArgs _e = new ElementoEventArgs();
             // The new element's type comes from the first generic argument of ItemsSource and

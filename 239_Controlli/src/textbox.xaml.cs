@@ -4,7 +4,6 @@ using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Input;
-using Libreria.Database;
 using System.Reflection;
 using System.Globalization;
 using System.Threading;
@@ -25,7 +24,7 @@ namespace Controlli
         /// Built lazily on the first calendar open and reused afterwards, so the calendar and the
         /// "Vai a oggi" button are created once per control.
         /// </summary>
-        private StackPanel stackcalendario = null;
+        private System.Windows.Controls.StackPanel stackcalendario = null;
         private List<DateTime> datebloccate;
         private System.Windows.Controls.Calendar calendario;
         /// <summary>
@@ -882,6 +881,51 @@ namespace Controlli
             }
 
         }
+        public TextAlignment TextAlignment
+        {
+            get { return caselladitesto.TextAlignment; }
+            set { caselladitesto.TextAlignment = value; }
+        }
+
+        /// <summary>
+        /// Alignment of the text, in the screens' own words.
+        /// </summary>
+        public Allineamento Allinea
+        {
+            get
+            {
+                switch (caselladitesto.TextAlignment)
+                {
+                    case TextAlignment.Right: return Allineamento.Destra;
+                    case TextAlignment.Center: return Allineamento.Centro;
+                    default: return Allineamento.Sinistra;
+                }
+            }
+            set
+            {
+                switch (value)
+                {
+                    case Allineamento.Destra: caselladitesto.TextAlignment = TextAlignment.Right; break;
+                    case Allineamento.Centro: caselladitesto.TextAlignment = TextAlignment.Center; break;
+                    default: caselladitesto.TextAlignment = TextAlignment.Left; break;
+                }
+            }
+        }
+
+        /// <summary>
+        /// Width in characters of the field, as DimensioneCarettere reckons it.
+        /// </summary>
+        public int Size
+        {
+            get { return size; }
+            set
+            {
+                size = value;
+                Width = DimensioneCarettere.Calcola(value);
+            }
+        }
+
+        private int size;
         public bool IsTabStop
         {
             set { caselladitesto.IsTabStop = value;}
@@ -1072,7 +1116,7 @@ namespace Controlli
 
         private void TextBox_TextChanged(object sender, TextChangedEventArgs e)
         {
-            StackPanel psack = Parent as StackPanel;
+            System.Windows.Controls.StackPanel psack = Parent as System.Windows.Controls.StackPanel;
 
             // Copies the edit text into Text when Text is unbound, or when the control sits in a
             // StackPanel named "stkfiltri", where the binding alone is not relied on to keep Text
@@ -1466,7 +1510,7 @@ namespace Controlli
         /// </summary>
         void caselladitesto_TextChanged(object sender, TextChangedEventArgs e)
         {
-            StackPanel psack = Parent as StackPanel;
+            System.Windows.Controls.StackPanel psack = Parent as System.Windows.Controls.StackPanel;
             if (GetBindingExpression(TextProperty) == null || (psack != null && psack.Name == "stkfiltri"))
                 TextChangedEvent(sender, e);
         }
@@ -2538,11 +2582,11 @@ namespace Controlli
         /// matches the current date, because the Calendar does not allow a blacked-out date to be
         /// selected.
         /// </summary>
-        private StackPanel CreaCalendario()
+        private System.Windows.Controls.StackPanel CreaCalendario()
         {
             if (stackcalendario == null)
             {
-                stackcalendario = new StackPanel();
+                stackcalendario = new System.Windows.Controls.StackPanel();
                 stackcalendario.Orientation = Orientation.Vertical;
                 stackcalendario.Children.Add(calendario);
                 stackcalendario.Width = calendario.Width;

@@ -17,6 +17,7 @@ namespace GestioneAnagrafica.DataAccess
     using GestioneAnagrafica.Model;
     using System;
     using System.Linq;
+    using Varie = GestioneAnagrafica.Varie;
 
     #endregion
 

@@ -7,6 +7,7 @@ using System.Collections.Generic;
 using System.Collections.ObjectModel;
 using System.Data.Common;
 using System.Linq;
+using Microsoft.EntityFrameworkCore;
 
 
 namespace GestioneAnagrafica.DataAccess

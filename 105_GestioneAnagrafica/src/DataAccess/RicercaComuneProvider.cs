@@ -43,7 +43,7 @@ public static class RicercaComuneProvider {
                     Cap = item.Cap ?? 0,
                     ZonaTariffaria = item.ZonaTariffaria ?? 0,
                     CodiceNazioneEpt = item.CodiceNazioneEpt ?? 0,
-                    swBlackList = item.swBlackList ?? 0,
+                    swBlackList = item.swBlackList ?? false,
                     CodiceDmag = item.CodiceDmag ?? 0,
                 };
                 // This lookup uses the region id taken from the province. It only works because

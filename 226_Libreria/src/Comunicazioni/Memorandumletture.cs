@@ -1,4 +1,3 @@
-using LibreriaWS.CustomAnnotations;
 using System;
 using System.ComponentModel;
 

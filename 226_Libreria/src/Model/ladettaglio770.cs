@@ -1,4 +1,3 @@
-using Libreria.FrameworkUtility;
 using System.ComponentModel.DataAnnotations.Schema;
 
 namespace Libreria.Model

@@ -1,5 +1,4 @@
 using System.Collections.Generic;
-using Libreria.FrameworkUtility;
 using System.ComponentModel.DataAnnotations.Schema;
 
 namespace Libreria.Model

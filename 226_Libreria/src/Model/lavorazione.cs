@@ -1,5 +1,4 @@
 using System;
-using Libreria.FrameworkUtility;
 using System.ComponentModel.DataAnnotations.Schema;
 
 namespace Libreria.Model

@@ -13,11 +13,11 @@ namespace Libreria.DataContext.Mapping
     {
         public void Configure(EntityTypeBuilder<Libreria.Model.autorizzazionecigdettaglio> modelBuilder)
         {
-            modelBuilder.HasOne<autorizzazionicig>(u => u.autorizzazionicig)
+            modelBuilder.HasOne<Model.autorizzazionicig>(u => u.autorizzazionicig)
             .WithMany(w => w.autorizzazionecigdettaglio)
             .HasForeignKey(k => k.IdAutorizzazioneCIG);
 
-            modelBuilder.HasOne<cedolinieventicalcoli>(u => u.cedolinieventicalcoli)
+            modelBuilder.HasOne<Model.cedolinieventicalcoli>(u => u.cedolinieventicalcoli)
             .WithMany(w => w.autorizzazionecigdettaglio)
             .HasForeignKey(k => k.IdCedoliniEventiCalcoli);
 

@@ -14,7 +14,7 @@ namespace Libreria.DataContext.Mapping
         public void Configure(EntityTypeBuilder<Libreria.Model.autorizzazionicig> modelBuilder)
         {
 
-            modelBuilder.HasOne<aziendeenti>(u => u.aziendeenti)
+            modelBuilder.HasOne<Model.aziendeenti>(u => u.aziendeenti)
            .WithMany(w => w.autorizzazionicig)
            .HasForeignKey(k => k.IdAziendeEnti);
             // Repeats the mapping in autorizzazionecigdettaglio; changing the key here but not

@@ -1,5 +1,4 @@
 using Libreria.Model;
-using LibreriaWeb.Servizio;
 using Microsoft.EntityFrameworkCore;
 using Microsoft.EntityFrameworkCore.Metadata.Builders;
 

@@ -1,7 +1,4 @@
-using Libreria.Base.LinqTraduceTools.TempTools;
 using System.Xml.Serialization;
-using Libreria.DataContext.Controller;
-using Libreria.Base.LinqTraduceTools;
 using Libreria.DataContext;
 using Microsoft.EntityFrameworkCore;
 using Microsoft.EntityFrameworkCore.Metadata.Builders;

@@ -2,7 +2,6 @@ using Microsoft.EntityFrameworkCore;
 using Microsoft.EntityFrameworkCore.Metadata.Builders;
 using Libreria.Model;
 using System.ComponentModel.DataAnnotations;
-using Libreria.Config;
 using System.Reflection.Emit;
 namespace Libreria.DataContext.Mapping
 {

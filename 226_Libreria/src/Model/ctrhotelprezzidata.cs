@@ -1,0 +1,23 @@
+using System.ComponentModel.DataAnnotations;
+using System.ComponentModel.DataAnnotations.Schema;
+
+namespace Libreria.Model
+{
+    /// <summary>
+    /// ENTITY FRAMEWORK
+    /// Tabella ctrhotelprezzidata
+    /// </summary>
+    public class ctrhotelprezzidata
+    {
+        public int Id { get; set; }
+        public int? IdTipologieRisorse { get; set; }
+        public int IdCtrhotel { get; set; }
+        public int? IdArrangiamento { get; set; }
+        public decimal? Valore { get; set; }
+        public DateTime Data { get; set; }
+        public int? NumeroLetti { get; set; }
+        public virtual tipologierisorse tipologierisorse { get; set; }
+        public virtual ctrhotel ctrhotel { get; set; }
+        public virtual articoli articoli { get; set; }
+    }
+}

@@ -1,0 +1,28 @@
+using System.ComponentModel.DataAnnotations;
+using System.ComponentModel.DataAnnotations.Schema;
+
+namespace Libreria.Model
+{
+    /// <summary>
+    /// ENTITY FRAMEWORK
+    /// Tabella distintaeffetti
+    /// </summary>
+    public class distintaeffetti
+    {
+        public int Id { get; set; }
+        public int? BancaPresentazione { get; set; }
+        public int? IdPrimaNotaPresentazione { get; set; }
+        public int? IdPrimaNotaIncasso { get; set; }
+        public int? IdPrimaNotaAccredito { get; set; }
+        public virtual conticorrenti conticorrenti { get; set; }
+        public virtual primanota primanota_IdPrimaNotaPresentazione { get; set; }
+        public virtual primanota primanota_IdPrimaNotaIncasso { get; set; }
+        public virtual primanota primanota_IdPrimaNotaAccredito { get; set; }
+        public virtual List<effetti>? effetti { get; set; }
+
+        public distintaeffetti()
+        {
+            this.effetti = new List<effetti>();
+        }
+    }
+}

@@ -1,0 +1,16 @@
+using System.ComponentModel.DataAnnotations;
+using System.ComponentModel.DataAnnotations.Schema;
+
+namespace Libreria.Model
+{
+    /// <summary>
+    /// ENTITY FRAMEWORK
+    /// Tabella profiliniprospetti
+    /// </summary>
+    public class profiliniprospetti
+    {
+        public int Id { get; set; }
+        public int? IdProfiloNi { get; set; }
+        public virtual profilini profilini { get; set; }
+    }
+}

@@ -1,0 +1,32 @@
+using System.ComponentModel.DataAnnotations;
+using System.ComponentModel.DataAnnotations.Schema;
+
+namespace Libreria.Model
+{
+    /// <summary>
+    /// ENTITY FRAMEWORK
+    /// Tabella qualifiche
+    /// </summary>
+    public class qualifiche
+    {
+        public int Id { get; set; }
+        public int IdSettore { get; set; }
+        public decimal? PercentualeEsenzioneInps { get; set; }
+        public decimal? PercentualeEsenzioneInail { get; set; }
+        public string TipoMalattia { get; set; }
+        public string QualificaAssicurativa { get; set; }
+        public virtual settori settori { get; set; }
+        public virtual List<qualifichecontributi>? qualifichecontributi { get; set; }
+        public virtual List<rapportilavorovarianti>? rapportilavorovarianti { get; set; }
+        public virtual List<qualificheenti>? qualificheenti { get; set; }
+        public virtual List<prospetticontabili>? prospetticontabili { get; set; }
+
+        public qualifiche()
+        {
+            this.qualifichecontributi = new List<qualifichecontributi>();
+            this.rapportilavorovarianti = new List<rapportilavorovarianti>();
+            this.qualificheenti = new List<qualificheenti>();
+            this.prospetticontabili = new List<prospetticontabili>();
+        }
+    }
+}

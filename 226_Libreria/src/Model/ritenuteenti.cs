@@ -1,0 +1,30 @@
+using System.ComponentModel.DataAnnotations;
+using System.ComponentModel.DataAnnotations.Schema;
+
+namespace Libreria.Model
+{
+    /// <summary>
+    /// ENTITY FRAMEWORK
+    /// Tabella ritenuteenti
+    /// </summary>
+    public class ritenuteenti
+    {
+        public int Id { get; set; }
+        public string Codice { get; set; }
+        public string Descrizione { get; set; }
+        public virtual List<cedolinienti>? cedolinienti { get; set; }
+        public virtual List<qualificheenti>? qualificheenti { get; set; }
+        public virtual List<rapportipelrelixnti>? rapportipelrelixnti { get; set; }
+        public virtual List<aziendeattivita>? aziendeattivita { get; set; }
+        public virtual List<ritenutecontributi>? ritenutecontributi { get; set; }
+
+        public ritenuteenti()
+        {
+            this.cedolinienti = new List<cedolinienti>();
+            this.qualificheenti = new List<qualificheenti>();
+            this.rapportipelrelixnti = new List<rapportipelrelixnti>();
+            this.aziendeattivita = new List<aziendeattivita>();
+            this.ritenutecontributi = new List<ritenutecontributi>();
+        }
+    }
+}

@@ -1,0 +1,24 @@
+using System.ComponentModel.DataAnnotations;
+using System.ComponentModel.DataAnnotations.Schema;
+
+namespace Libreria.Model
+{
+    /// <summary>
+    /// ENTITY FRAMEWORK
+    /// Tabella uniemensgiorno
+    /// </summary>
+    public class uniemensgiorno
+    {
+        public int Id { get; set; }
+        public int IdUniemensdipendenti { get; set; }
+        public int? IdUniemensmeseprec { get; set; }
+        public virtual uniemensdipendenti uniemensdipendenti { get; set; }
+        public virtual uniemensmeseprec uniemensmeseprec { get; set; }
+        public virtual List<uniemensgiornodettaglio>? uniemensgiornodettaglio { get; set; }
+
+        public uniemensgiorno()
+        {
+            this.uniemensgiornodettaglio = new List<uniemensgiornodettaglio>();
+        }
+    }
+}

@@ -1,0 +1,22 @@
+using System.ComponentModel.DataAnnotations;
+using System.ComponentModel.DataAnnotations.Schema;
+
+namespace Libreria.Model
+{
+    /// <summary>
+    /// ENTITY FRAMEWORK
+    /// Tabella uniemenspadipendenti
+    /// </summary>
+    public class uniemenspadipendenti
+    {
+        public int Id { get; set; }
+        public int? IdUniemenspaposizione { get; set; }
+        public virtual uniemenspaposizione uniemenspaposizione { get; set; }
+        public virtual List<uniemenspadipendentiretribuzione>? uniemenspadipendentiretribuzione { get; set; }
+
+        public uniemenspadipendenti()
+        {
+            this.uniemenspadipendentiretribuzione = new List<uniemenspadipendentiretribuzione>();
+        }
+    }
+}

@@ -1,0 +1,16 @@
+namespace Controlli
+{
+    /// <summary>
+    /// Kind of value that a Controlli.TextBox (and the InputBox built on it) accepts and returns.
+    /// </summary>
+    public enum TipoTexbox
+    {
+        Standard,
+        Intero,
+        Decimale,
+        Byte,
+        Short,
+        Data,
+        Ora
+    }
+}
