@@ -2,11 +2,8 @@ namespace RALNELIA.Iva.Base.Serv_PerSysTracont {
     using System;
     
     
-    [global::System.Serializable()]
-    [global::System.Diagnostics.DebuggerStepThrough()]
     public partial class dsTmpTraIva : global::Bridator.Framework.Base.Serv_DefBase.DataSetBase {
         
-        [global::System.Diagnostics.DebuggerStepThrough()]
         public partial class X802DatDataTable : global::Bridator.Framework.Base.Serv_DefBase.DataTableBase, global::System.Collections.IEnumerable {
             
             public global::System.Data.DataColumn X802_DBIVA2025TCOColumn {

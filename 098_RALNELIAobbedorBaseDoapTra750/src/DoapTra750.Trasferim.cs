@@ -5,7 +5,6 @@ using Bridator.Framework.Base.Serv_DefBase;
 using RALNELIA.Framework.CS.Base.Serv_Utility_v3;
 using Bridator.obbedor.Base.Serv_Persistenza;
 using RALNELIA.obbedor.Base.Serv_PerSysTracont;
-using RALNELIA.obbedor.Base.Serv_PerSysTracont.dsTmpTraSPTableAdapters;
 
 
 namespace RALNELIA.obbedor.Base.Doap_Tra750

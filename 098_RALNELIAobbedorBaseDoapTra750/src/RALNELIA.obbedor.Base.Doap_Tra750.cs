@@ -333,14 +333,14 @@ namespace RALNELIA.obbedor.Base.Doap_Tra750
             return functionReturnValue + strTable;
         }
 
-        private Form070DataSet._750_070Row _RdTab070()
+        private ds750_070._750_070Row _RdTab070()
         {
-            Form070DataSet._750_070Row rd;
-            Form070DataSet ds = new Form070DataSet();
+            ds750_070._750_070Row rd;
+            ds750_070 ds = new ds750_070();
             Conditions conds = new Conditions();
 
             conds.AddNewCondition("", ds._750_070.TableName, ds._750_070.ChiavePadreColumn.ColumnName, "=", "070");
-            ds = (Form070DataSet)AcdaGenerico.FindBySingola(ds, ds._750_070.TableName, conds);
+            ds = (ds750_070)AcdaGenerico.FindBySingola(ds, ds._750_070.TableName, conds);
             // When no 070 row exists, a new row keyed "070" is created but not added to the table,
             // so the caller receives a detached row.
             if (ds._750_070.Count == 0)

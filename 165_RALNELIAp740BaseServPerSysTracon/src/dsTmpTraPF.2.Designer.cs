@@ -5,13 +5,10 @@ namespace RALNELIA.p740.Base.Serv_PerSysTracont {
     /// <summary>
     ///Represents a strongly typed in-memory cache of data.
     ///</summary>
-    [global::System.Serializable()]
-	[global::System.Diagnostics.DebuggerStepThrough()]
     public partial class dsTmpTraPF : Bridator.Framework.Base.Serv_DefBase.DataSetBase {
         /// <summary>
         ///Represents the strongly named DataTable class.
         ///</summary>
-        [global::System.Diagnostics.DebuggerStepThrough()]
         public partial class X802REDataTable : Bridator.Framework.Base.Serv_DefBase.DataTableBase , global::System.Collections.IEnumerable {
 
             private void InitClass() {

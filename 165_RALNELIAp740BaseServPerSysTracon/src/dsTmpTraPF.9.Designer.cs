@@ -5,10 +5,7 @@ namespace RALNELIA.p740.Base.Serv_PerSysTracont {
     /// <summary>
     ///Represents a strongly typed in-memory cache of data.
     ///</summary>
-    [global::System.Serializable()]
-    [global::System.Diagnostics.DebuggerStepThroughAttribute()]
     public partial class dsTmpTraPF : Bridator.Framework.Base.Serv_DefBase.DataSetBase {
-        [global::System.Diagnostics.DebuggerStepThroughAttribute()]
         public partial class X810ECDataTable : Bridator.Framework.Base.Serv_DefBase.DataTableBase, global::System.Collections.IEnumerable {
             
             private void InitClass() {

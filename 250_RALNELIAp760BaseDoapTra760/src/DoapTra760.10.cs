@@ -8,12 +8,6 @@ namespace RALNELIA.p760.Base.Doap_Tra760
 {
     public partial class DoapTra760
     {
-        private RALNELIA.p760.Base.Serv_PerSysTracont.dsTmpTraSC _dsTmpTraSC;
-        private Bridator.p760.Base.Serv_Persistenza.dsAnagrafica760._760_001Row _drAnagragrafica760;
-        private Bridator.p760.Base.Serv_Persistenza.dsAnagrafica760._760_088Row _drQuadriCompilati760;
-        private Int16 _shrTipoDichiarazione;
-        private Int16 _shrmTipoDich;
-        DSContainer _objDsContanier;
 
         private void _QuaACPadre(DataRow dr)
         {

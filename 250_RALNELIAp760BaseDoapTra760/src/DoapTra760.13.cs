@@ -1,13 +1,11 @@
 using System.Data;
 using System.Windows.Forms;
 using Bridator.Framework.Base.Acda_AccessoBase;
-using Bridator.Framework.Base.Acda_ConnessioneBase;
 using Bridator.Framework.Base.Pres_Utenti;
 using Bridator.Framework.Base.Serv_DefBase;
 using Bridator.Framework.Base.Serv_Utility;
 using Bridator.p760.Base.Serv_Persistenza;
 using RALNELIA.p760.Base.Serv_PerSysTracont;
-using RALNELIA.p760.Base.Serv_Utility;
 
 namespace RALNELIA.p760.Base.Doap_Tra760
 {

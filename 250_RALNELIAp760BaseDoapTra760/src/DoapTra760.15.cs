@@ -2,7 +2,6 @@ using RALNELIA.Framework.CS.Base.Serv_Utility;
 using RALNELIA.p760.Base.Serv_PerSysTracont;
 using Bridator.Framework.Base.Acda_Accesso;
 using Bridator.Framework.Base.Serv_DefBase;
-using Bridator.Framework.Base.Serv_Utility.ApplicationLogging;
 using System.Data;
 using Bridator.p760.Base.Serv_Persistenza;
 

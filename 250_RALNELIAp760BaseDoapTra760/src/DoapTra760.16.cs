@@ -8,13 +8,6 @@ namespace RALNELIA.p760.Base.Doap_Tra760
 {
   public partial class DoapTra760
   {
-    private TrasferimentiEventHandler _objTrasferimentiEventHandler;
-    private dsTmpTraSC _dsTmpTraSC;
-    private dsAnagrafica760._760_001Row _drAnagragrafica760;
-    private dsAnagrafica760._760_088Row _drQuadriCompilati760;
-    private int _intFlagQuadroChiuso;
-    private short _shrTipoDichiarazione, _shrmTipoDich;
-    private DSContainer _objDsContanier;
 
     #region RF Erogazioni
     private void _QuaRFErog(DataRow dr)

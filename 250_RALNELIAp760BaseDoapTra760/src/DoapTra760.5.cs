@@ -449,7 +449,7 @@ namespace RALNELIA.p760.Base.Doap_Tra760
             // change flag is set. The last-change stamp below is always written too.
             _ScriviIntErrCont(dr088, dr801);
                         
-            _AggDatiUltVarDich(_dr100);
+            _AggDatiUltVarDich(compiled100Record);
 
             // The forced-data check runs while the handler is still attached, so it must stay
             // before RemoveEventHandler.
@@ -534,8 +534,8 @@ namespace RALNELIA.p760.Base.Doap_Tra760
             dr088.ChkLst_ImpPDSNo = " ";
             dr088.ChkLst_ImpPDSUnNec = "X";
 
-            // ConsideraVersato is taken from _dr070, so that row must be set before this runs.
-            dr088.ConsideraVersato = _dr070.F24SoloVers;
+            // ConsideraVersato is taken from form070Row, so that row must be set before this runs.
+            dr088.ConsideraVersato = form070Row.F24SoloVers;
         }
 
         private void _CalcChkLst(Bridator.p760.Base.Serv_Persistenza.dsAnagrafica760._760_088Row dr088)

@@ -153,8 +153,8 @@ namespace RALNELIA.p760.Base.Doap_Tra760
 		private void _AggDatiUltVarQuaRERFRG()
 		{
 			// Date and time are stamped together, so both always describe the same update.
-			_dr100.DatVarRERFRG = RALNELIA.Framework.CS.Base.Serv_Utility.Calcoli.RetCurDate();
-			_dr100.OraVarRERFRG = RALNELIA.Framework.CS.Base.Serv_Utility.Calcoli.RetCurTime();
+			compiled100Record.DatVarRERFRG = RALNELIA.Framework.CS.Base.Serv_Utility.Calcoli.RetCurDate();
+			compiled100Record.OraVarRERFRG = RALNELIA.Framework.CS.Base.Serv_Utility.Calcoli.RetCurTime();
 		}
 
 		/// <summary>

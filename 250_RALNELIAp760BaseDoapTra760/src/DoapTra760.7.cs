@@ -10,7 +10,6 @@ using Bridator.Framework.Base.Serv_DefBase;
 using Bridator.Framework.Base.Pres_Utenti;
 using Bridator.Framework.Base.Serv_NLog;
 using Bridator.p760.Base.Serv_Persistenza;
-using Bridator.p760.Base.Serv_PerSysTracont;
 
 namespace RALNELIA.p760.Base.Doap_Tra760
 {

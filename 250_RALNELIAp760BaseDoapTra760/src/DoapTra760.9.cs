@@ -624,7 +624,7 @@ namespace RALNELIA.p760.Base.Doap_Tra760
                                                 if(!bolErrPRegistrazione)
                                                 {
                                                     //Salvo dati modificati
-                                                    _AggDatiUltVarDich(_dr100);
+                                                    _AggDatiUltVarDich(compiled100Record);
                                                     // The registry record is written back only in
                                                     // locking mode. Without locking, only the
                                                     // last-change data above is updated.

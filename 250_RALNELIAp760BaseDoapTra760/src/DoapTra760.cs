@@ -24,7 +24,7 @@ namespace RALNELIA.p760.Base.Doap_Tra760
 
         private bool _bolAccessoJaltevia = false;
         private string _strNumArc760 = "";
-        private object _objProgram = null;
+        private dynamic _objProgram = null;
         private DbConfig _objDbConfig = null;
         private DataSetBase _objDsTabTrak = null;
         private dsTmpTraSC _dsTmpTraSC = null;
@@ -51,7 +51,7 @@ namespace RALNELIA.p760.Base.Doap_Tra760
         private DataSetBase _dsResult_ControlloAziendaCTB = null;
         private DataSetBase _dsResult_CercaEsercizioCTB = null;
         private RALNELIA.Framework.CS.Base.Serv_Utility.Configuration _objConf = null;
-        private object _clsNet = null;
+        private dynamic _clsNet = null;
         private int _FormHwnd = 0;
         private string _strCurrCodFis = "";
         private bool _bolFlagConversione = false;

@@ -259,7 +259,7 @@ namespace RALNELIA.p760.Base.Doap_Tra760 {
                 if (Profile.IsDebugActive) Profile.StackFrameTmr(new StackFrame(true), Profile.OpType.Ini);
 
                 _RetElencoDich();
-                _dr070 = _RdTab070();
+                form070Row = _RdTab070();
                 // The data transfer runs only when every file check left x at 0. If the archive
                 // was already converted (x = 3) or a file check set x, only the log header and bridator
                 // warning line are written.

@@ -18,6 +18,15 @@ namespace Bridator.Framework.Base.Acda_Accesso
         }
 
         /// <summary>
+        /// The table as the statements name it: [schema].[name], or [name] with no schema.
+        /// </summary>
+        internal static string NomeTabella(DataTable dt)
+        {
+            string strSchema = (dt as DataTableBase)?.Schema ?? "";
+            return (strSchema == "" ? "" : "[" + strSchema + "].") + "[" + dt.TableName + "]";
+        }
+
+        /// <summary>
         /// Fills ds's table strTableName with the rows that meet the conditions; ds is returned.
         /// </summary>
         public static DataSetBase FindBy(DataSetBase ds, string strTableName, Conditions objConditions)
@@ -27,7 +36,7 @@ namespace Bridator.Framework.Base.Acda_Accesso
             using (var cmd = new SqlCommand { Connection = cn })
             {
                 string strWhere = objConditions == null ? "" : objConditions.CreaWhere(cmd);
-                cmd.CommandText = "SELECT * FROM [" + strTableName + "]" + (strWhere.Length > 0 ? " WHERE " + strWhere : "");
+                cmd.CommandText = "SELECT * FROM " + NomeTabella(dt) + (strWhere.Length > 0 ? " WHERE " + strWhere : "");
                 using (var da = new SqlDataAdapter(cmd)) da.Fill(dt);
             }
             return ds;
@@ -76,13 +85,15 @@ namespace Bridator.Framework.Base.Acda_Accesso
     public static class AcdaBase
     {
         /// <summary>
-        /// Inserts and updates go table by table in the data set's order (parents first), deletions
-        /// in the reverse order (children first). The written rows are accepted, and ds is returned.
+        /// Inserts and updates go table by table in writing order (OrdineAggiornamento, then the data
+        /// set's order: parents first), deletions in the reverse order (children first). The written
+        /// rows are accepted, and ds is returned.
         /// </summary>
         public static DataSetBase ScriviDati(DataSetBase ds)
         {
             if (ds == null || !ds.HasChanges()) return ds;
-            var tabelle = ds.Tables.Cast<DataTable>().ToList();
+            var tabelle = ds.Tables.Cast<DataTable>().Select((t, i) => (t, i))
+                .OrderBy(x => (x.t as DataTableBase)?.OrdineAggiornamento ?? 0).ThenBy(x => x.i).Select(x => x.t).ToList();
             foreach (DataTable dt in tabelle)
                 _Scrivi(dt, DataViewRowState.Added | DataViewRowState.ModifiedCurrent);
             for (int i = tabelle.Count - 1; i >= 0; i--)
@@ -95,7 +106,7 @@ namespace Bridator.Framework.Base.Acda_Accesso
             DataRow[] righe = dt.Select(null, null, stato);
             if (righe.Length == 0) return;
             using (var cn = ConnessioneDB.Apri(AcdaGenerico.Database(dt)))
-            using (var da = new SqlDataAdapter("SELECT * FROM [" + dt.TableName + "]", cn))
+            using (var da = new SqlDataAdapter("SELECT * FROM " + AcdaGenerico.NomeTabella(dt), cn))
             using (var cb = new SqlCommandBuilder(da) { QuotePrefix = "[", QuoteSuffix = "]" })
             {
                 da.Update(righe);

@@ -16,6 +16,25 @@ namespace Bridator.Framework.Base.Acda_Accesso
         }
 
         /// <summary>
+        /// The kinds of statement and server the callers name as the first argument; every one
+        /// builds the same SQL Server statement.
+        /// </summary>
+        public static class SQLActionTypes
+        {
+            public const short Select = 0;
+        }
+
+        public static class TipoDB
+        {
+            public const short SqlServer = 0;
+        }
+
+        public static class Distintivo
+        {
+            public const short GetAggregazione = 0;
+        }
+
+        /// <summary>
         /// The comparison of a column with a value. The callers name equality under these names.
         /// </summary>
         public enum TipoConfronto
@@ -54,7 +73,7 @@ namespace Bridator.Framework.Base.Acda_Accesso
             public readonly List<KeyValuePair<string, string>> Campi = new List<KeyValuePair<string, string>>();
         }
 
-        private readonly short _shrTipo;
+        private readonly int _shrTipo;
         private readonly string _strTabella;
         private readonly SelectColumns _objColonne;
         private readonly List<Join> _lstJoin = new List<Join>();
@@ -67,7 +86,7 @@ namespace Bridator.Framework.Base.Acda_Accesso
         /// </summary>
         public bool Delete = false;
 
-        public SQLHelper(short shrTipo, string strTabella, SelectColumns objColonne = null)
+        public SQLHelper(int shrTipo, string strTabella, SelectColumns objColonne = null)
         {
             _shrTipo = shrTipo;
             _strTabella = strTabella;

@@ -1,0 +1,196 @@
+// A 760 data set that DoapTra760 reads and writes and no file held (no Bridator.p760.Base.Serv_Persistenza
+// in the suite): written in the style of the 750 data sets (ds750_*) with only the tables, columns and
+// members the 760 transfer calls; the column types follow what the transfer writes into them.
+namespace Bridator.p760.Base.Serv_Persistenza
+{
+    using System;
+    using System.Data;
+    using Bridator.Framework.Base.Serv_DefBase;
+
+    [Serializable()]
+    public partial class ds760_032 : DataSetBase
+    {
+        private _760_032DataTable dt760_032;
+
+        public ds760_032() : base()
+        {
+            this.InitClass();
+        }
+
+        private void InitClass()
+        {
+            this.DataSetName = "ds760_032";
+            this.dt760_032 = new _760_032DataTable();
+            base.Tables.Add(this.dt760_032);
+        }
+
+        internal void InitVars()
+        {
+            this.dt760_032 = (_760_032DataTable)base.Tables["760_032"];
+            if (this.dt760_032 != null) this.dt760_032.InitVars();
+        }
+
+        public override DataSet Clone()
+        {
+            ds760_032 cln = (ds760_032)base.Clone();
+            cln.InitVars();
+            return cln;
+        }
+
+        public _760_032DataTable _760_032
+        {
+            get { return this.dt760_032; }
+        }
+
+        public partial class _760_032DataTable : DataTableBase, System.Collections.IEnumerable
+        {
+            private DataColumn dcChiaveCustom;
+            private DataColumn dcChiavePadre;
+            private DataColumn dcSys_NumArc;
+            private DataColumn dcSys_NumDic;
+
+            internal _760_032DataTable() : base("760_032")
+            {
+                this.InitClass();
+                this.NomeDatabase = "BNSTUDIO-2024";
+                this.OrdineAggiornamento = 0;
+            }
+
+            private void InitClass()
+            {
+                this.dcChiaveCustom = new DataColumn("ChiaveCustom", typeof(String), null, MappingType.Element);
+                base.Columns.Add(this.dcChiaveCustom);
+                this.dcChiavePadre = new DataColumn("ChiavePadre", typeof(String), null, MappingType.Element);
+                base.Columns.Add(this.dcChiavePadre);
+                this.dcSys_NumArc = new DataColumn("Sys_NumArc", typeof(String), null, MappingType.Element);
+                base.Columns.Add(this.dcSys_NumArc);
+                this.dcSys_NumDic = new DataColumn("Sys_NumDic", typeof(Int32), null, MappingType.Element);
+                base.Columns.Add(this.dcSys_NumDic);
+            }
+
+            internal void InitVars()
+            {
+                this.dcChiaveCustom = base.Columns["ChiaveCustom"];
+                this.dcChiavePadre = base.Columns["ChiavePadre"];
+                this.dcSys_NumArc = base.Columns["Sys_NumArc"];
+                this.dcSys_NumDic = base.Columns["Sys_NumDic"];
+            }
+
+            public DataColumn ChiaveCustomColumn
+            {
+                get { return this.dcChiaveCustom; }
+            }
+
+            public DataColumn ChiavePadreColumn
+            {
+                get { return this.dcChiavePadre; }
+            }
+
+            public DataColumn Sys_NumArcColumn
+            {
+                get { return this.dcSys_NumArc; }
+            }
+
+            public DataColumn Sys_NumDicColumn
+            {
+                get { return this.dcSys_NumDic; }
+            }
+
+            public int Count
+            {
+                get { return this.Rows.Count; }
+            }
+
+            public _760_032Row this[int index]
+            {
+                get { return (_760_032Row)this.Rows[index]; }
+            }
+
+            public override DataTable Clone()
+            {
+                _760_032DataTable cln = (_760_032DataTable)base.Clone();
+                cln.InitVars();
+                return cln;
+            }
+
+            public _760_032Row New_760_032Row()
+            {
+                return (_760_032Row)this.NewRow();
+            }
+
+            public void Add_760_032Row(_760_032Row row)
+            {
+                this.Rows.Add(row);
+            }
+
+            public System.Collections.IEnumerator GetEnumerator()
+            {
+                return this.Rows.GetEnumerator();
+            }
+
+            protected override DataRow NewRowFromBuilder(DataRowBuilder builder)
+            {
+                return new _760_032Row(builder);
+            }
+
+            protected override Type GetRowType()
+            {
+                return typeof(_760_032Row);
+            }
+        }
+
+        public partial class _760_032Row : DataRowBase
+        {
+            private _760_032DataTable dt760_032;
+
+            internal _760_032Row(DataRowBuilder rb) : base(rb)
+            {
+                this.dt760_032 = (_760_032DataTable)this.Table;
+            }
+
+            public string ChiaveCustom
+            {
+                get { return this.GetFieldString(this[this.dt760_032.ChiaveCustomColumn], this.dt760_032.ChiaveCustomColumn.ColumnName); }
+                set
+                {
+                    object objValue = this[this.dt760_032.ChiaveCustomColumn];
+                    this.SetField(ref objValue, value, this.dt760_032.ChiaveCustomColumn.ColumnName);
+                    this[this.dt760_032.ChiaveCustomColumn] = objValue;
+                }
+            }
+
+            public string ChiavePadre
+            {
+                get { return this.GetFieldString(this[this.dt760_032.ChiavePadreColumn], this.dt760_032.ChiavePadreColumn.ColumnName); }
+                set
+                {
+                    object objValue = this[this.dt760_032.ChiavePadreColumn];
+                    this.SetField(ref objValue, value, this.dt760_032.ChiavePadreColumn.ColumnName);
+                    this[this.dt760_032.ChiavePadreColumn] = objValue;
+                }
+            }
+
+            public string Sys_NumArc
+            {
+                get { return this.GetFieldString(this[this.dt760_032.Sys_NumArcColumn], this.dt760_032.Sys_NumArcColumn.ColumnName); }
+                set
+                {
+                    object objValue = this[this.dt760_032.Sys_NumArcColumn];
+                    this.SetField(ref objValue, value, this.dt760_032.Sys_NumArcColumn.ColumnName);
+                    this[this.dt760_032.Sys_NumArcColumn] = objValue;
+                }
+            }
+
+            public int Sys_NumDic
+            {
+                get { return this.GetFieldInt(this[this.dt760_032.Sys_NumDicColumn], this.dt760_032.Sys_NumDicColumn.ColumnName); }
+                set
+                {
+                    object objValue = this[this.dt760_032.Sys_NumDicColumn];
+                    this.SetField(ref objValue, value, this.dt760_032.Sys_NumDicColumn.ColumnName);
+                    this[this.dt760_032.Sys_NumDicColumn] = objValue;
+                }
+            }
+        }
+    }
+}
