@@ -88,13 +88,13 @@ namespace ControlliTelematici
                 Directory.Delete(dir, true);
             }
             dlgdelete.Close();
+            // The flag is stored before the worker starts, since ControllaFile builds the request's
+            // mode from it.
+            this.swcontrolldiprova = swcontrolldiprova;
             BackgroundWorker bg = new BackgroundWorker();
             bg.DoWork += ControllaFile;
             bg.RunWorkerCompleted += FineControllo;
             bg.RunWorkerAsync();
-            // The flag is stored after RunWorkerAsync, so ControllaFile can start before it is set
-            // and build the request with the previous mode.
-            this.swcontrolldiprova = swcontrolldiprova;
 
         }
 
@@ -117,25 +117,25 @@ namespace ControlliTelematici
             // Validation errors come from the output XML located by ControllaFile, not from the
             // deserialized outcome, because they are read as raw elements.
             XDocument xml = XDocument.Load(filelog);
-            var errorivalidazione = xml.getDescendants("ErroriValidazione").FirstOrDefault();
+            var errorivalidazione = XMLHelper.getDescendants(xml, "ErroriValidazione").FirstOrDefault();
             if (errorivalidazione != null)
             {
 
                 model.swErroriUniemens = true;
-                foreach (XElement element in errorivalidazione.getDescendants("Errore"))
+                foreach (XElement element in XMLHelper.getDescendants(errorivalidazione, "Errore"))
                 {
                     Errore errore = new Errore();
                     errore.Msg = new ControlliTelematici.Model.ErroreMsg();
                     // Builds the context as "AnnoMeseDenuncia : x CFAzienda : y Matricola : z
                     // CFLavoratore : w" so each error names the period, company and worker.
                     var precontesto = new StringBuilder("AnnoMeseDenuncia : ");
-                    precontesto.Append(element.GetAttributeValue("AnnoMeseDenuncia").ToString());
+                    precontesto.Append(XMLHelper.GetAttributeValue(element, "AnnoMeseDenuncia").ToString());
                     precontesto.Append(" CFAzienda : ");
-                    precontesto.Append(element.GetAttributeValue("CFAzienda").ToString());
+                    precontesto.Append(XMLHelper.GetAttributeValue(element, "CFAzienda").ToString());
                     precontesto.Append(" Matricola : ");
-                    precontesto.Append(element.GetAttributeValue("Matricola").ToString());
+                    precontesto.Append(XMLHelper.GetAttributeValue(element, "Matricola").ToString());
                     precontesto.Append(" CFLavoratore : ");
-                    precontesto.Append(element.GetAttributeValue("CFLavoratore").ToString());
+                    precontesto.Append(XMLHelper.GetAttributeValue(element, "CFLavoratore").ToString());
 
 
                     errore.contesto = precontesto.ToString();

@@ -7,6 +7,10 @@ namespace Libreria
     public static class Estensioni
     {
         public static bool IsNullOrZero(this int? valore) => FunzioniNumeriche.IsNullOrZero(valore);
+        public static bool IsNullOrZero(this int valore) => FunzioniNumeriche.IsNullOrZero(valore);
+        public static bool IsNullOrZero(this decimal valore) => FunzioniNumeriche.IsNullOrZero(valore);
+        public static bool IsNullOrZero(this byte valore) => FunzioniNumeriche.IsNullOrZero(valore);
+        public static bool IsNullOrZero(this TimeSpan? valore) => FunzioniNumeriche.IsNullOrZero(valore);
         public static bool IsNullOrZero(this short? valore) => FunzioniNumeriche.IsNullOrZero(valore);
         public static bool IsNullOrZero(this long? valore) => FunzioniNumeriche.IsNullOrZero(valore);
         public static bool IsNullOrZero(this byte? valore) => FunzioniNumeriche.IsNullOrZero(valore);
@@ -16,6 +20,7 @@ namespace Libreria
         public static bool IsNullOrZero(this string valore) => FunzioniNumeriche.IsNullOrZero(valore);
 
         public static decimal ToDecimal(this decimal? valore) => FunzioniNumeriche.ToDecimal(valore);
+        public static decimal ToDecimal(this decimal valore) => valore;
         public static decimal ToDecimal(this int? valore) => FunzioniNumeriche.ToDecimal(valore);
         public static decimal ToDecimal(this short? valore) => FunzioniNumeriche.ToDecimal(valore);
         public static decimal ToDecimal(this long? valore) => FunzioniNumeriche.ToDecimal(valore);

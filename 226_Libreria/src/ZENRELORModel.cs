@@ -40,7 +40,7 @@ namespace Libreria
                 OnPropertyChanged("IsDuplicate");
             }
         }
-        public void OnPropertyChanged(string propertyName)
+        public void OnPropertyChanged([CallerMemberName] string propertyName = null)
         {
             if (PropertyChanged != null)
                 PropertyChanged(this, new PropertyChangedEventArgs(propertyName));

@@ -1,7 +1,6 @@
 using CodiceFiscale.VVModel;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
-using GestioneAnagrafica.Varie;
 using Libreria;
 using System.Windows;
 using System.Windows.Controls;

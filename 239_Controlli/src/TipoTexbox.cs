@@ -11,6 +11,8 @@ namespace Controlli
         Byte,
         Short,
         Data,
-        Ora
+        Ora,
+        /// <summary>Plain text, the same as Standard.</summary>
+        Normale = Standard
     }
 }

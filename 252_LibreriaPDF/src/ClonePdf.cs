@@ -55,7 +55,7 @@ namespace LibreriaPDF
         System.IO.MemoryStream memoryPdfStream = new System.IO.MemoryStream();
         PdfStamper stamper = null;
 
-        iTextSharp.text.Font fontbase = FontFactory.GetFont("Courier", 12, Font.NORMAL, BaseColor.BLACK);
+        iTextSharp.text.Font fontbase = FontFactory.GetFont("Courier", 12, Font.NORMAL, new BaseColor(0, 0, 0));
 
         private float spostamentox;
         private float spostamentoy;
@@ -187,9 +187,9 @@ namespace LibreriaPDF
             // must exist in the template or the call fails.
             PdfContentByte cb = stamper.GetOverContent(pagina);
 
-            int alignamento = ColumnText.ALIGN_LEFT;
-            if (swallineaadestra == true) alignamento = ColumnText.ALIGN_RIGHT;
-            else if (swallineaadestra == null) alignamento = ColumnText.ALIGN_CENTER;
+            int alignamento = Element.ALIGN_LEFT;
+            if (swallineaadestra == true) alignamento = Element.ALIGN_RIGHT;
+            else if (swallineaadestra == null) alignamento = Element.ALIGN_CENTER;
 
             ColumnText.ShowTextAligned(cb, alignamento, new Phrase(testo, fontbase), x, y, rotazione);
         }
@@ -265,7 +265,7 @@ namespace LibreriaPDF
 
             cb.SaveState();
             cb.SetGState(gState);
-            cb.SetColorFill(BaseColor.DARK_GRAY);
+            cb.SetColorFill(new BaseColor(64, 64, 64));
             cb.BeginText();
             cb.SetFontAndSize(BaseFont.CreateFont("Courier", BaseFont.CP1252, true), 16F);
             // Fixed coordinates near the middle of an A4 portrait page; on other page sizes the

@@ -509,7 +509,7 @@ namespace LibreriaPDF
             float y = y1 + a1 - 1;
             // The stroke must be a SolidColorBrush; a null stroke throws on the color read.
             SolidColorBrush bord = (SolidColorBrush)esaminato.GetType().GetProperty("Stroke").GetValue(esaminato);
-            cb.SetRGBColorStroke(bord.Color.R, bord.Color.G, bord.Color.B);
+            cb.SetRgbColorStroke(bord.Color.R, bord.Color.G, bord.Color.B);
             cb.Rectangle(x1, (float)(lunghezzamodulo - y), (float)Math.Abs(x - x1), (float)Math.Abs(y - y1));
             cb.Stroke();
         }
@@ -529,7 +529,7 @@ namespace LibreriaPDF
                 bord = (SolidColorBrush)esaminato.GetType().GetProperty("Stroke").GetValue(esaminato);
             if (bord == null)
                 bord = Brushes.Black;
-            cb.SetRGBColorStroke(bord.Color.R, bord.Color.G, bord.Color.B);
+            cb.SetRgbColorStroke(bord.Color.R, bord.Color.G, bord.Color.B);
             cb.MoveTo(x1, (float)lunghezzamodulo - y1);
             cb.LineTo(x2, (float)lunghezzamodulo - y2);
             cb.Stroke();
@@ -632,7 +632,7 @@ namespace LibreriaPDF
                     break;
             }
             SolidColorBrush font = (SolidColorBrush)esaminato.GetType().GetProperty("Foreground").GetValue(esaminato);
-            cb.SetRGBColorStroke(font.Color.R, font.Color.G, font.Color.B);
+            cb.SetRgbColorStroke(font.Color.R, font.Color.G, font.Color.B);
             // Shifts the baseline up 6 points; the x is padded by 4 below.
             float y = (float)(lunghezzamodulo - (y1 - 6));
             cb.SetTextMatrix((float)x1 + 4, y);

@@ -1,10 +1,8 @@
 using GestioneTabelle.DataAccess;
 using GestioneTabelle.Model;
-using GestioneTabelle.View;
 using Libreria;
 using Libreria.GestioneTabelle;
 using Libreria.Model;
-using Libreria.Modello;
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;

@@ -1116,3 +1116,126 @@ public partial class UniEMensIndivAutoInterfaceEsitiElaborazioneEsitoElaborazion
         }
     }
 }
+
+// The types below are named by the interface classes above and by the check window; their
+// members are those that the files read and write.
+
+[System.SerializableAttribute()]
+[System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true)]
+public partial class ErroreMsg
+{
+    [System.Xml.Serialization.XmlTextAttribute()]
+    public string Value { get; set; }
+}
+
+[System.SerializableAttribute()]
+[System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true)]
+public partial class ErroreChiave
+{
+    [System.Xml.Serialization.XmlAttributeAttribute()]
+    public string Nome { get; set; }
+
+    [System.Xml.Serialization.XmlTextAttribute()]
+    public string Value { get; set; }
+}
+
+[System.SerializableAttribute()]
+[System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true)]
+public partial class ErroreArgomento
+{
+    [System.Xml.Serialization.XmlAttributeAttribute()]
+    public string DatoErrato { get; set; }
+
+    [System.Xml.Serialization.XmlTextAttribute()]
+    public string Value { get; set; }
+}
+
+[System.SerializableAttribute()]
+[System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true)]
+public partial class UniEMensIndivAutoInterfaceForzatura
+{
+    public UniEMensIndivAutoInterfaceForzaturaEsitoControlliEstesi EsitoControlliEstesi { get; set; }
+
+    [System.Xml.Serialization.XmlAttributeAttribute()]
+    public string NomeFile { get; set; }
+
+    [System.Xml.Serialization.XmlAttributeAttribute()]
+    public int VersCtrlPrimaEsecuzione { get; set; }
+}
+
+[System.SerializableAttribute()]
+[System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true)]
+public partial class UniEMensIndivAutoInterfaceForzaturaEsitoControlliEstesi
+{
+    public string Inizio { get; set; }
+
+    [System.Xml.Serialization.XmlElementAttribute("Errore")]
+    public Errore[] Errore { get; set; }
+
+    public string Fine { get; set; }
+}
+
+[System.SerializableAttribute()]
+[System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true)]
+public partial class UniEMensIndivAutoInterfaceEsitiElaborazioneEsitoElaborazioneRigaErrore
+{
+    public string MotivoErrore { get; set; }
+}
+
+/// <summary>Run mode of the validator: a real run, a trial run, or the positions check.</summary>
+[System.SerializableAttribute()]
+public enum ModalitaEsecuzione
+{
+    Esecuzione,
+    Prova,
+    Check,
+}
+
+/// <summary>Outcome of one file, after the counters of the summary (Riepilogo).</summary>
+[System.SerializableAttribute()]
+public enum ValoriEsitoElaborazione
+{
+    ElaboratoCorrettamente,
+    NonValido,
+    ErroriBloccanti,
+    ErroriForzabili,
+    ErroriApplicativi,
+    Forzato,
+    Escluso,
+}
+
+[System.SerializableAttribute()]
+public enum CostantiSINO
+{
+    SI,
+    NO,
+}
+
+[System.SerializableAttribute()]
+public enum GravitaMessaggio
+{
+    Informazione,
+    Avvertimento,
+    Errore,
+}
+
+[System.SerializableAttribute()]
+public enum CodiciRitornoProgramma
+{
+    OK,
+    KO,
+}
+
+[System.SerializableAttribute()]
+public enum ProtocolliProxy
+{
+    HTTP,
+    HTTPS,
+}
+
+[System.SerializableAttribute()]
+public enum ModalitaProxy
+{
+    Manuale,
+    Automatica,
+}

@@ -13,7 +13,8 @@ namespace Libreria.Model
         public int? IdApprendistatoAnzianita { get; set; }
         public int IdElemento { get; set; }
         public int IdLivello { get; set; }
-        public decimal? Valore { get; set; }
+        public string Tipo { get; set; }
+        public decimal Valore { get; set; }
         public virtual apprendistatoanzianita apprendistatoanzianita { get; set; }
         public virtual elementiretributivi elementiretributivi { get; set; }
         public virtual livelli livelli { get; set; }

@@ -10,6 +10,10 @@ namespace Libreria.Model
     public class articoli
     {
         public int Id { get; set; }
+        public string UtfArticolo { get; set; }
+        public string UtfTipoContrassegno { get; set; }
+        public string UtfTaglioContrassegno { get; set; }
+        public string IntraNomenclatura { get; set; }
         public int? IdFornitoreAbituale { get; set; }
         public int? IdFornitoreArt74 { get; set; }
         public int? IdDepositoPreferenziale { get; set; }

@@ -10,6 +10,8 @@ namespace Libreria.Model
     public class causalicontabili
     {
         public int Id { get; set; }
+        public string RegistroIncassoPagamento { get; set; }
+        public int? SezionaleIVA { get; set; }
         public int IdModellicontabili { get; set; }
         public bool? swEsportaPN { get; set; }
         public virtual List<sezionaliiva>? sezionaliiva_IdCausaleCorrispettivi { get; set; }

@@ -58,6 +58,10 @@ namespace Libreria.Model
         public int? htlTipoRapporto { get; set; }
         public bool? swRichiestaInformazioniPA { get; set; }
         public bool? sianswInviato { get; set; }
+        public string TipoBlackList { get; set; }
+        public bool? htlswDocumentoRF { get; set; }
+        public bool? swSplitPayment { get; set; }
+        public bool? swFattureVenditaRA { get; set; }
         public virtual List<cassa>? cassa { get; set; }
         public virtual List<agenticlifor>? agenticlifor { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }

@@ -9,10 +9,11 @@ namespace Libreria.Model
     /// </summary>
     public class codicidm
     {
-        public int Codice { get; set; }
+        public string Codice { get; set; }
         public DateTime? Al { get; set; }
         public DateTime? Dal { get; set; }
         public string Descrizione { get; set; }
+        public bool? swInfoAgg { get; set; }
         public short? IndiceTag { get; set; }
         public bool? swFlagRichiesta1 { get; set; }
         public bool? swFlagRichiesta2 { get; set; }

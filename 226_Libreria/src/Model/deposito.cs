@@ -10,6 +10,15 @@ namespace Libreria.Model
     public class deposito
     {
         public int Id { get; set; }
+        public bool? swHtlIncidenzaColazione { get; set; }
+        public bool? swHtlIncidenzaPranzo { get; set; }
+        public bool? swHtlIncidenzaCena { get; set; }
+        public bool? swDepositoPrincipale { get; set; }
+        public bool? swDepositoMateriePrime { get; set; }
+        public bool? swDepositoSemilavorati { get; set; }
+        public string HaccpProcedura { get; set; }
+        public string HaccpScheda { get; set; }
+        public DateTime? DataFineUtilizzo { get; set; }
         public int? IdDeposito { get; set; }
         public short IdAziende { get; set; }
         public int IdAziendeAttivita { get; set; }

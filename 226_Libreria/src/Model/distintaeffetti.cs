@@ -10,6 +10,7 @@ namespace Libreria.Model
     public class distintaeffetti
     {
         public int Id { get; set; }
+        public int NumeroDistinta { get; set; }
         public int? BancaPresentazione { get; set; }
         public int? IdPrimaNotaPresentazione { get; set; }
         public int? IdPrimaNotaIncasso { get; set; }

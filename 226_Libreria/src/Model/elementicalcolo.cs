@@ -12,7 +12,8 @@ namespace Libreria.Model
         public int Id { get; set; }
         public int IdContratto { get; set; }
         public int IdElemento { get; set; }
-        public decimal? Valore { get; set; }
+        public byte Progressivo { get; set; }
+        public decimal Valore { get; set; }
         public string TipoValore { get; set; }
         public string Operazione { get; set; }
         public virtual contratti contratti { get; set; }

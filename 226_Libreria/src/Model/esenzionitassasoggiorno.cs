@@ -9,7 +9,7 @@ namespace Libreria.Model
     /// </summary>
     public class esenzionitassasoggiorno
     {
-        public int Codice { get; set; }
+        public string Codice { get; set; }
         public decimal? Percentuale { get; set; }
     }
 }

@@ -9,8 +9,8 @@ namespace Libreria.Model
     /// </summary>
     public class esenzionitassasoggiornocodici
     {
-        public int Codice { get; set; }
-        public int CodiceComune { get; set; }
-        public int CodiceRiduzione { get; set; }
+        public string Codice { get; set; }
+        public string CodiceComune { get; set; }
+        public string CodiceRiduzione { get; set; }
     }
 }

@@ -9,7 +9,8 @@ namespace Libreria.Model
     /// </summary>
     public class incentiviinps
     {
-        public int Codice { get; set; }
+        public string Codice { get; set; }
+        public bool? swAzzeramentoDSUD { get; set; }
         public decimal? SogliaMese { get; set; }
         public decimal? SogliaGG { get; set; }
         public decimal? PercentualeCtrDatore { get; set; }

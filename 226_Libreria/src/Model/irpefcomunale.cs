@@ -11,7 +11,7 @@ namespace Libreria.Model
     {
         public int Id { get; set; }
         public string CodiceComune { get; set; }
-        public decimal? Aliquota1 { get; set; }
+        public decimal Aliquota1 { get; set; }
         public decimal? Scaglione1 { get; set; }
         public decimal? Aliquota2 { get; set; }
         public decimal? Scaglione2 { get; set; }
@@ -23,6 +23,8 @@ namespace Libreria.Model
         public decimal? Scaglione5 { get; set; }
         public decimal? Esenzione { get; set; }
         public int Anno { get; set; }
+        public bool swAliquotaUnica { get; set; }
+        public bool? swScaglioni { get; set; }
         public virtual comuni comuni { get; set; }
     }
 }

@@ -10,7 +10,8 @@ namespace Libreria.Model
     public class irpefordinaria
     {
         public int Id { get; set; }
-        public decimal? Aliquota { get; set; }
+        public decimal Reddito { get; set; }
+        public decimal Aliquota { get; set; }
         public int Anno { get; set; }
     }
 }

@@ -17,7 +17,7 @@ namespace Libreria.Model
         public DateTime DataArrivo { get; set; }
         public DateTime DataPartenza { get; set; }
         public string Descrizione { get; set; }
-        public DateTime? OraArrivo { get; set; }
+        public TimeSpan? OraArrivo { get; set; }
         public string PastoArrivo { get; set; }
         public virtual List<prenotazionitipologie>? prenotazionitipologie { get; set; }
         public virtual tabellaparametri tabellaparametri_IdVoloArrivo { get; set; }

@@ -26,6 +26,7 @@ namespace Libreria.Model
         public int? NumeroAdulti { get; set; }
         public int? NumeroBambini { get; set; }
         public string Pasto { get; set; }
+        public string NoteGovernante { get; set; }
         public virtual annotazioni annotazioni { get; set; }
         public virtual List<prenotazioniattivita>? prenotazioniattivita { get; set; }
         public virtual prenotazionidettaglio prenotazionidettaglio { get; set; }

@@ -10,6 +10,8 @@ namespace Libreria.Model
     public class primanota
     {
         public int Id { get; set; }
+        public string NomeFileXmlFE { get; set; }
+        public int? IdPrimaNotaIvaperCassa { get; set; }
         public string CodicePagamento { get; set; }
         public int? IdCentrocosto { get; set; }
         public int? IdCausaleContabile { get; set; }

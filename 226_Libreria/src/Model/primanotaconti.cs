@@ -10,6 +10,10 @@ namespace Libreria.Model
     public class primanotaconti
     {
         public int Id { get; set; }
+        public DateTime? DataInizioRateo { get; set; }
+        public DateTime? DataFineRateo { get; set; }
+        public string CalcoloDateRateiRisconti { get; set; }
+        public bool? swRateoRiscontoNoContabilita { get; set; }
         public int? IdSchedaClifor { get; set; }
         public int? IdSchedaSchedaContabile { get; set; }
         public int? IdPrimaNota { get; set; }

@@ -12,6 +12,9 @@ namespace Libreria.Model
         public short Id { get; set; }
         public string Alias { get; set; }
         public string NomeAssembly { get; set; }
+        public string Cartella { get; set; }
+        public string Icona { get; set; }
+        public string Tooltip { get; set; }
         public virtual List<logaccessi>? logaccessi { get; set; }
         public virtual List<tabmenu>? tabmenu { get; set; }
 

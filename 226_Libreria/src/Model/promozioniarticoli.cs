@@ -10,6 +10,7 @@ namespace Libreria.Model
     public class promozioniarticoli
     {
         public int Id { get; set; }
+        public string TipoSconto { get; set; }
         public int IdPromozioni { get; set; }
         public int? IdCliente { get; set; }
         public int? IdListinoVendita { get; set; }

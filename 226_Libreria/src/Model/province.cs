@@ -9,9 +9,10 @@ namespace Libreria.Model
     /// </summary>
     public class province
     {
-        public int Id { get; set; }
+        public short Id { get; set; }
         public string Descrizione { get; set; }
         public string CodiceAuto { get; set; }
         public short CodiceIstat { get; set; }
+        public byte IdRegioni { get; set; }
     }
 }

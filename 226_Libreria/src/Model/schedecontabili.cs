@@ -10,6 +10,9 @@ namespace Libreria.Model
     public class schedecontabili
     {
         public int Id { get; set; }
+        public int Codice { get; set; }
+        public string Tipo { get; set; }
+        public string Natura { get; set; }
         public string Descrizione { get; set; }
         public virtual List<pianoconti>? pianoconti { get; set; }
         public virtual List<corrispettiviconti>? corrispettiviconti { get; set; }

@@ -10,6 +10,7 @@ namespace Libreria.Model
     public class scontimagazzino
     {
         public int Id { get; set; }
+        public string TipoSconto { get; set; }
         public int? IdFornitore { get; set; }
         public short IdAzienda { get; set; }
         public int? IdListinoVendita { get; set; }

@@ -11,6 +11,7 @@ namespace Libreria.Model
     {
         public int Id { get; set; }
         public string Descrizione { get; set; }
+        public string Tipo { get; set; }
         public virtual List<contratti>? contratti { get; set; }
         public virtual List<qualifiche>? qualifiche { get; set; }
         public virtual List<settoricontributi>? settoricontributi { get; set; }

@@ -10,7 +10,6 @@ using CodiceFiscale.Model;
 using GestioneAnagrafica;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
-using GestioneAnagrafica.Varie;
 
 using Libreria;
 using Libreria.GestioneTabelle;
