@@ -13,6 +13,12 @@ namespace Controlli
         Data,
         Ora,
         /// <summary>Plain text, the same as Standard.</summary>
-        Normale = Standard
+        Normale = Standard,
+        /// <summary>Plain text, the same as Standard.</summary>
+        Testo = Standard,
+        /// <summary>Plain text, the same as Standard.</summary>
+        TestoLibero = Standard,
+        /// <summary>A password typed as plain text (the value is read from ValoreStringa), the same as Standard.</summary>
+        Password = Standard
     }
 }

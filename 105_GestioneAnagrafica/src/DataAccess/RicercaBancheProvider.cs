@@ -36,5 +36,37 @@ namespace GestioneAnagrafica.DataAccess
             }
             return Table.OrderBy(f => f.Abi).ThenBy(f => f.Cab).ToList();
         }
+
+        /// <summary>
+        /// The branch of an Italian IBAN (IT, two check digits, CIN, ABI of five digits, CAB of
+        /// five digits, account), with its bank; null when the IBAN is too short, its ABI or CAB
+        /// is not a number, or no branch has them.
+        /// </summary>
+        public static Filiali GetFiliale(string iban)
+        {
+            if (string.IsNullOrEmpty(iban)) return null;
+            string codice = iban.Replace(" ", string.Empty).ToUpper();
+            if (codice.Length < 15) return null;
+            if (!int.TryParse(codice.Substring(5, 5), out int abi) || !int.TryParse(codice.Substring(10, 5), out int cab)) return null;
+            using (var db = new LibreriaFilesContext())
+            {
+                var item = db.tababicab.FirstOrDefault(x => x.Abi == abi && x.Cab == cab);
+                if (item == null) return null;
+                var b = db.tababi.FirstOrDefault(x => x.Abi == abi);
+                return new Filiali
+                {
+                    Id = item.Id,
+                    Abi = item.Abi,
+                    Cab = item.Cab,
+                    Filiale = item.Filiale,
+                    Indirizzo = item.Indirizzo,
+                    Localita = item.Localita,
+                    Cap = item.Cap,
+                    Provincia = item.Provincia,
+                    Stato = item.Stato,
+                    Banca = b != null ? new Banche { Abi = b.Abi, Descrizione = b.Descrizione, Stato = b.Stato, Sostituto = b.Sostituto ?? 0 } : new Banche { Abi = item.Abi, Descrizione = string.Empty }
+                };
+            }
+        }
     }
 }

@@ -218,7 +218,7 @@ namespace TabelleAnf.VVModel
 
             // Only the first chosen file is used; an empty selection returns before any data is
             // touched.
-            string file = Varie.SceltaFile("xls")[0];
+            string file = Varie.SceltaFile("xls")?[0];
             if (file == null)
                 return;
             FunzioniExcel exp = new FunzioniExcel(file);

@@ -1,6 +1,5 @@
 using Libreria;
 using Libreria.DataContext;
-using Libreria.Helper;
 using Libreria.Model;
 using LibreriaPaghe.CalcolaMinimi.Model;
 using Microsoft.EntityFrameworkCore;
@@ -383,6 +382,34 @@ namespace LibreriaPaghe.CalcolaMinimi.DataAccess
         /// This maps a pay value to an element. For type "Q", a non-zero value is also stored as
         /// the quantity.
         /// </summary>
+        /// <summary>
+        /// This builds the pay elements stored on the contract itself at a date. Level, province
+        /// and company are optional keys of a contract value: a value with the key set applies
+        /// only to that level, province or company, and for each element the most specific value
+        /// wins, then the latest one on or before the date.
+        /// </summary>
+        internal ObservableCollection<LibreriaPaghe.CalcolaMinimi.Model.ElementiRetributivi> GetElementiContrattuali(int idcontratto, DateTime datadecorrenza, int? idprovincia, int? idlivello, int? idaziendaminimi)
+        {
+            ObservableCollection<LibreriaPaghe.CalcolaMinimi.Model.ElementiRetributivi> elementi = new ObservableCollection<Model.ElementiRetributivi>();
+            using (LibreriaDBContext SOLTARIX = new LibreriaDBContext())
+            {
+                var lista = SOLTARIX.valoripaga.Include("elementiretributivi")
+                    .Where(x => x.IdContratto == idcontratto && x.Decorrenza <= datadecorrenza
+                             && (x.IdLivello == null || x.IdLivello == idlivello)
+                             && (x.IdProvincia == null || x.IdProvincia == idprovincia)
+                             && (x.IdAzienda == null || x.IdAzienda == idaziendaminimi))
+                    .ToList();
+                foreach (var gruppo in lista.GroupBy(x => x.IdElemento))
+                {
+                    valoripaga item = gruppo.OrderByDescending(x => x.IdLivello != null)
+                                            .ThenByDescending(x => x.IdProvincia != null)
+                                            .ThenByDescending(x => x.IdAzienda != null)
+                                            .ThenByDescending(x => x.Decorrenza).First();
+                    elementi.Add(nuovoelemento(item));
+                }
+            }
+            return elementi;
+        }
         private LibreriaPaghe.CalcolaMinimi.Model.ElementiRetributivi nuovoelemento(valoripaga item)
         {
             LibreriaPaghe.CalcolaMinimi.Model.ElementiRetributivi elemento = new Model.ElementiRetributivi();
