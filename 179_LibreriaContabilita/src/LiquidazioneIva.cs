@@ -378,7 +378,7 @@ namespace LibreriaContabilita
 
             using (LibreriaDBContext db = new LibreriaDBContext())
             {
-                var Credimposta = db.tributiutilizzo.Where(x => (int)x.tributi.IdAzienda == InfoGlobali.IdAziendaCorrente && x.tributi.Anno == anno && x.tributi.Mese == 0 && (x.tributi.Codice.StartsWith("66") == true || x.tributi.Codice.StartsWith("67") == true)).Include(a => a.tributi).Include(b => b.tributi1);
+                var Credimposta = db.tributiutilizzo.Where(x => (int)x.tributi.IdAzienda == InfoGlobali.IdAziendaCorrente && x.tributi.Anno == anno && x.tributi.Mese == 0 && (x.tributi.Codice.StartsWith("66") == true || x.tributi.Codice.StartsWith("67") == true)).Include(a => a.tributi).Include(b => b.tributi_IdTributoProvenienza);
                 foreach (var item in Credimposta)
                 {
                     CreditiImposta credimposta = new CreditiImposta();

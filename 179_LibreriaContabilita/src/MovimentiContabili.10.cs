@@ -52,6 +52,30 @@ namespace LibreriaContabilita
             } //using
         }
 
+        /// <summary>
+        /// The cost-centre allocations of the journal lines of the current company's entries of
+        /// this year, each copied into a new Movimenticosti (a null amount reads 0).
+        /// </summary>
+        public static ObservableCollection<Movimenticosti> LeggiCostiEsercizio(int esercizio)
+        {
+            ObservableCollection<Movimenticosti> lista = new ObservableCollection<Movimenticosti>();
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                var righe = (from Tcosti in DNROC.movimenticosti
+                             join Tpnc in DNROC.primanotaconti on Tcosti.IdPrimaNotaConti equals Tpnc.Id
+                             join Tpn in DNROC.primanota on Tpnc.IdPrimaNota equals Tpn.Id
+                             where Tpn.IdAzienda == InfoGlobali.IdAziendaCorrente && Tpn.Esercizio == esercizio
+                             select Tcosti).ToList();
+                foreach (var riga in righe)
+                {
+                    Movimenticosti costo = new Movimenticosti();
+                    GestioneDB.CopiaProprieta(riga, costo);
+                    lista.Add(costo);
+                }
+            }
+            return lista;
+        }
+
         public static void AggiornaCosti(Movimenticosti itemdarec)
         {
             using (LibreriaDBContext DNROC = new LibreriaDBContext())
@@ -155,6 +179,51 @@ namespace LibreriaContabilita
 
             }
 
+        }
+
+        /// <summary>
+        /// The balance of one account (tipoconto and idscheda of the journal lines) in the activity
+        /// and year, from the entries registered up to alladata: each line moves it by the
+        /// update sign and the kind of its reason's model (AggiornaSaldi).
+        /// </summary>
+        public static SaldiContabili CalcoloSaldi(int? idattivita, int esercizio, string tipoconto, int idscheda, DateTime alladata)
+        {
+            SaldiContabili saldoconto = new SaldiContabili();
+            saldoconto.IdAttivita = idattivita;
+            saldoconto.Esercizio = esercizio;
+            saldoconto.TipoConto = tipoconto;
+            saldoconto.IdConto = idscheda;
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                var righe = (from Tpnc in DNROC.primanotaconti
+                             join Tpn in DNROC.primanota on Tpnc.IdPrimaNota equals Tpn.Id
+                             join Tcau in DNROC.causalicontabili on Tpn.IdCausaleContabile equals Tcau.Id
+                             join Tmod in DNROC.modellicontabili on Tcau.IdModellicontabili equals Tmod.Id
+                             where Tpn.IdAttivita == idattivita && Tpn.Esercizio == esercizio && Tpn.DataRegistrazione <= alladata
+                                && Tpnc.TipoConto == tipoconto && Tpnc.IdScheda == idscheda
+                             select new { Tpnc.ImportoDare, Tpnc.ImportoAvere, Tmod.AggiornamentoPco, Tmod.TipoModello, Tpn.DataRegistrazione }).ToList();
+                foreach (var riga in righe)
+                {
+                    AggiornaSaldi(saldoconto, riga.AggiornamentoPco, riga.TipoModello, riga.ImportoDare, riga.ImportoAvere);
+                    if (riga.DataRegistrazione > saldoconto.UltimaRegistrazione)
+                        saldoconto.UltimaRegistrazione = riga.DataRegistrazione;
+                }
+            }
+            return saldoconto;
+        }
+
+        /// <summary>
+        /// The Enasarco already booked in the certifications of this company, Enasarco year and
+        /// counterpart, leaving out the certification idcertificazione (the one being saved).
+        /// </summary>
+        public static decimal TotaleEneasarco(int idazienda, int esercizio, int idcertificazione, int? idclifor)
+        {
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                return DNROC.certificazioni
+                    .Where(x => x.IdAzienda == idazienda && x.EsercizioEnasarco == esercizio && x.IdClifor == idclifor && x.Id != idcertificazione)
+                    .Sum(x => x.Enasarco) ?? 0;
+            }
         }
         /// <summary>
         /// Never returns null; callers test Id against 0 to tell whether a certificate exists.

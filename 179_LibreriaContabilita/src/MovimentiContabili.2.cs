@@ -9,11 +9,9 @@ using Microsoft.EntityFrameworkCore;
 using GestioneAnagrafica.Model;
 
 using System.Data;
-using vm = LibreriaContabilita.ViewModel;
 using Libreria.Model;
 using GestioneAnagrafica;
 using System.Windows;
-using GestioneAnagrafica.ViewModel;
 
 namespace LibreriaContabilita
 {
@@ -147,6 +145,34 @@ namespace LibreriaContabilita
                     .Select(Tpn => new { Tpn.Id }).ToList();
                 // Returns the id of the first match, or 0 when none is found. With duplicates,
                 // which one is first is left to the database.
+                if (result.Count() != 0) ret = result.First().Id;
+            }
+
+            return ret;
+        }
+
+        /// <summary>
+        /// Looks up an entry by its VAT protocol: register (of the reason's model), section,
+        /// protocol number and bis part (a null bis finds the entries without one). Returns 0 when
+        /// no entry is found.
+        /// </summary>
+        public static int LeggiPNProtocollo(int attivita, int esercizio, string registro, int sezionale, int? protocollo, int? protocollobis)
+        {
+            int ret = 0;
+
+            using (Libreria.DataContext.LibreriaDBContext dc = new Libreria.DataContext.LibreriaDBContext())
+            {
+                var result = dc.primanota
+                    .Join(dc.causalicontabili, Tpn => Tpn.IdCausaleContabile, causale => causale.Id, (Tpn, causale) => new { Tpn, causale })
+                    .Join(dc.modellicontabili, h => h.causale.IdModellicontabili, modello => modello.Id, (h, modello) => new { h.Tpn, h.causale, modello })
+                    .Where(h => h.Tpn.IdAzienda == InfoGlobali.IdAziendaCorrente
+                        && h.Tpn.IdAttivita == attivita
+                        && h.Tpn.Esercizio == esercizio
+                        && h.modello.RegistroIVA == registro
+                        && h.causale.SezionaleIVA == sezionale
+                        && h.Tpn.ProtocolloIva == protocollo
+                        && h.Tpn.ProtocolloIvaBis == protocollobis)
+                    .Select(h => new { h.Tpn.Id }).ToList();
                 if (result.Count() != 0) ret = result.First().Id;
             }
 

@@ -11,7 +11,6 @@ using System.Data.Common;
 using LibreriaContabilita.Model;
 using Libreria;
 using Libreria.DataContext;
-using LibreriaContabilita.UI;
 
 namespace LibreriaContabilita
 {
@@ -30,7 +29,7 @@ namespace LibreriaContabilita
             // The warehouse link icon is shown only when the Magazzino module is active and the
             // user profile is Universale, Completa or ContabilitaIntegrataMagazzino. Otherwise
             // every row stays hidden.
-            bool controllomodulo = Varie.controlloattivazionemodulo((int)EnumModuliAttivabili.Magazzino);
+            bool controllomodulo = Libreria.Varie.controlloattivazionemodulo((int)EnumModuliAttivabili.Magazzino);
             if (InfoGlobali.ModuloUtente != (int)EnumUtenza.Universale && InfoGlobali.ModuloUtente != (int)EnumUtenza.Completa && InfoGlobali.ModuloUtente != (int)EnumUtenza.ContabilitaIntegrataMagazzino)
                 swVisibileriga = Visibility.Hidden;
             if (!controllomodulo)
@@ -209,7 +208,7 @@ namespace LibreriaContabilita
                                 datipn.SezionaleIVA = (int?)result["SezionaleIVA"];
                             // Every entry gets the document icon, but swVisibile starts Hidden. It
                             // becomes visible only for a row that links a warehouse movement.
-                            datipn.ImmagineDoc = Varie.CaricaImmagine("Pictures.ico");
+                            datipn.ImmagineDoc = Libreria.Varie.CaricaImmagine("Pictures.ico");
                             datipn.swVisibile = Visibility.Hidden;
                             if (result["IdTmovmag"] != DBNull.Value)
                             {

@@ -2,10 +2,6 @@ using Libreria;
 using Libreria.DataContext;
 using LibreriaContabilita;
 using LibreriaContabilita.Model;
-using LibreriaContabilita.Query;
-using LibreriaMagazzino.DataContext;
-using LibreriaMagazzino.Model;
-using LibreriaMagazzino.Query;
 using Microsoft.Data.SqlClient;
 using Microsoft.EntityFrameworkCore;
 using Microsoft.Win32;
@@ -46,7 +42,7 @@ namespace LibreriaContabilita
             // The import-documents marker can only show when module 3 is active and the user
             // module is Professionista, AinC or TurismoAinC; in every other case it stays hidden
             // for all entries.
-            bool swainc = Varie.controlloattivazionemodulo(3);
+            bool swainc = Libreria.Varie.controlloattivazionemodulo(3);
             if (!(InfoGlobali.ModuloUtente == (Int32)ModuliUtente.Professionista || InfoGlobali.ModuloUtente == (Int32)ModuliUtente.AinC || InfoGlobali.ModuloUtente == (Int32)ModuliUtente.TurismoAinC) || !swainc)
                 VisibilitaImportDocumenti = Visibility.Hidden;
 
@@ -234,7 +230,7 @@ namespace LibreriaContabilita
                                 primanota.swAcquistiVentilazione = (bool)dr["swAcquistiVentilazione"];
                             if (!(dr["SezionaleIVA"] == DBNull.Value))
                                 primanota.SezionaleIVA = (int)dr["SezionaleIVA"];
-                            primanota.ImmagineDoc = Varie.CaricaImmagine("Pictures.ico");
+                            primanota.ImmagineDoc = Libreria.Varie.CaricaImmagine("Pictures.ico");
                             // The marker starts out hidden and can only become visible when a
                             // warehouse movement is linked to the entry.
                             primanota.swVisibile = Visibility.Hidden;

@@ -8,6 +8,7 @@ using System.Xml.Linq;
 using System.Data.SqlClient;
 using GestioneAnagrafica;
 using System.Data;
+using Libreria;
 
 namespace LibreriaContabilita
 {

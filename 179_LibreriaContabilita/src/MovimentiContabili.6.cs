@@ -67,6 +67,58 @@ namespace LibreriaContabilita
         }
 
         /// <summary>
+        /// Checks that the VAT protocol (register of the reason's model, section, number and bis)
+        /// is not already used in the activity and year by another entry than idpriman. Returns
+        /// the message with the registration date and number of the entry that holds it, or an
+        /// empty string.
+        /// </summary>
+        public static string CtrProtocollo(int idattivita, int esercizio, string registro, int? sezionale, int? protocollo, int? protocollobis, int idpriman)
+        {
+            string risp = "";
+            using (LibreriaDBContext db = new LibreriaDBContext())
+            {
+                var pn = RegistrazioniProtocollo(db, idattivita, esercizio, registro, sezionale)
+                    .Where(x => x.ProtocolloIva == protocollo && x.ProtocolloIvaBis == protocollobis && x.Id != idpriman).FirstOrDefault();
+                if (pn != null)
+                    risp = "Protocollo già esistente " + pn.DataRegistrazione.ToShortDateString() + "-" + pn.NumeroRegistrazione.ToString("#######");
+            }
+            return risp;
+        }
+
+        /// <summary>
+        /// Checks that the VAT protocol follows the registration dates in its register and
+        /// section: no lower protocol with a later date, no higher protocol with an earlier date.
+        /// Returns the message with the entry out of order, or an empty string.
+        /// </summary>
+        public static string CtrProtocolloData(int idattivita, int esercizio, DateTime dataregistrazione, string registro, int? sezionale, int? protocollo, int? protocollobis)
+        {
+            string risp = "";
+            using (LibreriaDBContext db = new LibreriaDBContext())
+            {
+                var pn = RegistrazioniProtocollo(db, idattivita, esercizio, registro, sezionale)
+                    .Where(x => (x.ProtocolloIva < protocollo && x.DataRegistrazione > dataregistrazione)
+                             || (x.ProtocolloIva > protocollo && x.DataRegistrazione < dataregistrazione)).FirstOrDefault();
+                if (pn != null)
+                    risp = "Protocollo non in sequenza con la data: protocollo " + pn.ProtocolloIva.ToString() + " del " + pn.DataRegistrazione.ToShortDateString();
+            }
+            return risp;
+        }
+
+        /// <summary>
+        /// The entries of the current company, activity and year whose reason has this VAT
+        /// section and whose model has this VAT register.
+        /// </summary>
+        private static IQueryable<Libreria.Model.primanota> RegistrazioniProtocollo(LibreriaDBContext db, int idattivita, int esercizio, string registro, int? sezionale)
+        {
+            return db.primanota
+                .Join(db.causalicontabili, Tpn => Tpn.IdCausaleContabile, causale => causale.Id, (Tpn, causale) => new { Tpn, causale })
+                .Join(db.modellicontabili, h => h.causale.IdModellicontabili, modello => modello.Id, (h, modello) => new { h.Tpn, h.causale, modello })
+                .Where(h => h.Tpn.IdAzienda == InfoGlobali.IdAziendaCorrente && h.Tpn.IdAttivita == idattivita && h.Tpn.Esercizio == esercizio
+                         && h.modello.RegistroIVA == registro && h.causale.SezionaleIVA == sezionale)
+                .Select(h => h.Tpn);
+        }
+
+        /// <summary>
         /// Returns the Id of the first entry with the same counterpart, document date and number,
         /// or 0 when there is none. Only the argument is trimmed, so a stored number with
         /// surrounding spaces does not match. A null numerodocumento throws on Trim.

@@ -32,10 +32,46 @@ namespace LibreriaContabilita
             .ToList();
                 // Only the first match is used. The lookup is by primary key, so at most one row
                 // is expected.
-                IdPrimanota = ListaPrimanota.First().Id;
+                IdPrimanota = (int)ListaPrimanota.First().Id;
             }
             PN = GetPN(IdPrimanota);
             return PN;
+        }
+
+        /// <summary>
+        /// Returns the journal entry with this id, with its account lines (ListaConti) and VAT
+        /// lines (ListaIva). When no entry has that id the returned object keeps Id 0.
+        /// </summary>
+        public static Primanota GetPN(int id)
+        {
+            Primanota PN = new Primanota();
+            using (LibreriaDBContext Contesto = new LibreriaDBContext())
+            {
+                var rxdoc = Contesto.primanota.Where(x => x.Id == id).FirstOrDefault();
+                if (rxdoc == null)
+                    return PN;
+                Libreria.GestioneDB.CopiaProprieta(rxdoc, PN);
+            }
+            PN.ListaConti = LeggiPNConti(PN.Id);
+            PN.ListaIva = GetPNIva(PN.Id);
+            return PN;
+        }
+
+        /// <summary>
+        /// Returns the cash-basis VAT entries that GestioneIvaPerCassa wrote for the entry with
+        /// this id (IdPrimaNotaIvaperCassa), each with its lines.
+        /// </summary>
+        public static ObservableCollection<Primanota> LeggiPN(int idprimanota)
+        {
+            ObservableCollection<Primanota> listapn = new ObservableCollection<Primanota>();
+            List<int> ids;
+            using (LibreriaDBContext Contesto = new LibreriaDBContext())
+            {
+                ids = Contesto.primanota.Where(x => x.IdPrimaNotaIvaperCassa == idprimanota).OrderBy(x => x.Id).Select(x => x.Id).ToList();
+            }
+            foreach (int id in ids)
+                listapn.Add(GetPN(id));
+            return listapn;
         }
 
         /// <summary>

@@ -110,7 +110,7 @@ namespace LibreriaContabilita
                                             // CancellaIvaPerCassa gives it back through
                                             // ScalaNumerazione with the same key, so both keys
                                             // must change together.
-                                            primanotaivacassa.NumeroRegistrazione = Varie.GetNumerazione("PN", codiceazienda, codiceattivita, primanotaivacassa.Esercizio, 0, "", true);
+                                            primanotaivacassa.NumeroRegistrazione = Libreria.Varie.GetNumerazione("PN", codiceazienda, codiceattivita, primanotaivacassa.Esercizio, 0, "", true);
                                             primanotaivacassa.IdCausaleContabile = newCausale.Id;
                                             primanotaivacassa.DescrizioneRegistrazione = PNCorrente.DescrizioneRegistrazione;
                                             primanotaivacassa.DataDocumento = pndoc.DataDocumento;
@@ -138,13 +138,13 @@ namespace LibreriaContabilita
                                                         sez = "PROTC";
                                                         break;
                                                 }
-                                                primanotaivacassa.ProtocolloIva = Varie.GetNumerazione(sez, codiceazienda, codiceattivita, primanotaivacassa.Esercizio, (int)newCausale.SezionaleIVA, "", true);
+                                                primanotaivacassa.ProtocolloIva = Libreria.Varie.GetNumerazione(sez, codiceazienda, codiceattivita, primanotaivacassa.Esercizio, (int)newCausale.SezionaleIVA, "", true);
                                             }
                                             else
                                                 primanotaivacassa.ProtocolloIva = incasso.ProtocolloIvaIvaperCassa;
                                             // Controllo se sezionale gestisce una numerazione unica
                                             if (!newCausale.SezionaleIVACEE.IsNullOrZero() && !sezionaleiva2.swNumerazioneProtocollo.GetValueOrDefault())
-                                                primanotaivacassa.ProtocolloCEEIva = Varie.GetNumerazione("PROTV", codiceazienda, codiceattivita, primanotaivacassa.Esercizio, (int)newCausale.SezionaleIVACEE, "", true);
+                                                primanotaivacassa.ProtocolloCEEIva = Libreria.Varie.GetNumerazione("PROTV", codiceazienda, codiceattivita, primanotaivacassa.Esercizio, (int)newCausale.SezionaleIVACEE, "", true);
 
                                             primanotaivacassa.DataCompetenza = PNCorrente.DataRegistrazione;
                                             primanotaivacassa.TotaleRegistrazione = totimpincasso;
@@ -233,7 +233,7 @@ namespace LibreriaContabilita
                                                     // as VAT-inclusive. The tax is extracted from it and
                                                     // the remainder becomes the taxable amount, so
                                                     // imponibile plus imposta equals importoimponibile.
-                                                    ivacassa.Imposta = Varie.CalcoloImposta(importoimponibile, ivacassa.CodiceIva, true);
+                                                    ivacassa.Imposta = Libreria.Varie.CalcoloImposta(importoimponibile, ivacassa.CodiceIva, true);
                                                     ivacassa.Imponibile = importoimponibile - (decimal)ivacassa.Imposta;
                                                 }
                                                 primanotaivacassa.ListaIva.Add(ivacassa);
@@ -344,12 +344,12 @@ namespace LibreriaContabilita
                             }
 
                             if (!pn.ProtocolloIva.IsNullOrZero())
-                                Varie.ScalaNumerazione(sez, codiceazienda, codiceattivita, pn.Esercizio, (int)newCausale.SezionaleIVA, "", (int)pn.ProtocolloIva);
+                                Libreria.Varie.ScalaNumerazione(sez, codiceazienda, codiceattivita, pn.Esercizio, (int)newCausale.SezionaleIVA, "", (int)pn.ProtocolloIva);
                             if (!pn.ProtocolloCEEIva.IsNullOrZero())
-                                Varie.ScalaNumerazione("PROTV", codiceazienda, codiceattivita, pn.Esercizio, (int)newCausale.SezionaleIVACEE, "", (int)pn.ProtocolloCEEIva);
+                                Libreria.Varie.ScalaNumerazione("PROTV", codiceazienda, codiceattivita, pn.Esercizio, (int)newCausale.SezionaleIVACEE, "", (int)pn.ProtocolloCEEIva);
                         }
 
-                        Varie.ScalaNumerazione("PN", codiceazienda, codiceattivita, pn.Esercizio, 0, "", pn.NumeroRegistrazione);
+                        Libreria.Varie.ScalaNumerazione("PN", codiceazienda, codiceattivita, pn.Esercizio, 0, "", pn.NumeroRegistrazione);
                     }
 
 

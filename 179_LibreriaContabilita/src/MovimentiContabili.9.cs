@@ -26,7 +26,7 @@ namespace LibreriaContabilita
                 // depend on the end date being set together with the start date.
                 var queryele= from Tpni in DNROC.primanotaconti
                               join pn in DNROC.primanota 
-                              on new { IdPrimaNota = Tpni.IdPrimaNota } equals new { IdPrimaNota = pn.Id }
+                              on new { IdPrimaNota = Tpni.IdPrimaNota } equals new { IdPrimaNota = (int?)pn.Id }
                               where (true && (idattivita == 0 || pn.IdAttivita == idattivita) && (pn.Esercizio == esercizio) && Tpni.DataInizioRateo!=null)
                               select new {movcon=Tpni,priman=pn,calcoli=DNROC.rateirisconti.Where(Trr=>Trr.IdPrimaNotaConti==Tpni.Id).ToList() };
 
@@ -38,7 +38,7 @@ namespace LibreriaContabilita
                     PrimaNotaRateirisconti itempn = new PrimaNotaRateirisconti();
 
                     itempn.Id = ele.movcon.Id;
-                    itempn.IdPrimaNota = ele.movcon.IdPrimaNota;
+                    itempn.IdPrimaNota = (int)ele.movcon.IdPrimaNota;
                     itempn.Esercizio = ele.priman.Esercizio;
                     itempn.DataRegistrazione = ele.priman.DataRegistrazione;
                     itempn.NumeroRegistrazione = ele.priman.NumeroRegistrazione;

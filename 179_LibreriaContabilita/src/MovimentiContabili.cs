@@ -21,7 +21,7 @@ namespace LibreriaContabilita
         {
             ObservableCollection<Model.Primanota> listaprimanote = new ObservableCollection<Model.Primanota>();
             Visibility Visibilita = Visibility.Visible, VisibilitaAttivita = Visibility.Visible;
-            bool SwContabilitaMagazzino = Varie.controlloattivazionemodulo(3);
+            bool SwContabilitaMagazzino = Libreria.Varie.controlloattivazionemodulo(3);
 
             // The warehouse-link flag can show only under module 2, 3 or 13, and only when module
             // 3 is active. In every other case it stays hidden, even for entries that have a

@@ -1,11 +1,11 @@
-using GestioneAnagrafica.WPFGestioneDocumenti;
+using GestioneAnagrafica;
+using static GestioneAnagrafica.WPFGestioneDocumenti;
 using Libreria.Model;
 using System;
 using System.Linq;
 using System.Collections.ObjectModel;
 using System.Windows;
 using Libreria.DataContext;
-using LibreriaContabilitaModel;
 using LibreriaContabilita.Model;
 using Libreria;
 

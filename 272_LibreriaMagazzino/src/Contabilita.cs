@@ -11,6 +11,7 @@ namespace LibreriaMagazzino
     using LibreriaContabilita.PianoConti;
     using LibreriaMagazzino.DataAccess;
     using LibreriaMagazzino.Model;
+    using Varie = Libreria.Varie;
     using System;
     using System.Collections.ObjectModel;
     using System.Linq;

@@ -201,6 +201,55 @@ public static partial class DistintaBase
     }
 
     /// <summary>
+    /// The component rows of the article iddistinta, ordered by Progressivo, each with its
+    /// component's code, description and producer and the code of its unit of measure.
+    /// </summary>
+    private static ObservableCollection<Model.DistintaBase> LeggiDistinta()
+    {
+        var lista = new ObservableCollection<Model.DistintaBase>();
+        string cmd = "select distintabase.Id, distintabase.IdArticolo, distintabase.Progressivo, distintabase.IdArticoloFiglio, distintabase.Quantita, ";
+        cmd = cmd + "distintabase.PrezzoAcquisto, distintabase.PrezzoVendita, distintabase.IdUnitaMisura, ";
+        cmd = cmd + "articoli.Codice, articoli.Descrizione, produttori.Descrizione as Produttore, unitamisure.Codice as UnitaMisura ";
+        cmd = cmd + "from distintabase ";
+        cmd = cmd + "inner join articoli on articoli.Id = distintabase.IdArticoloFiglio ";
+        cmd = cmd + "left outer join produttori on produttori.Id = articoli.IdProduttore ";
+        cmd = cmd + "left outer join unitamisure on unitamisure.Id = distintabase.IdUnitaMisura ";
+        cmd = cmd + "where distintabase.IdArticolo = @idarticolo order by distintabase.Progressivo";
+
+        using (Libreria.DataContext.LibreriaDBContext db = new Libreria.DataContext.LibreriaDBContext())
+        {
+            using (System.Data.Common.DbCommand command = Microsoft.EntityFrameworkCore.RelationalDatabaseFacadeExtensions.GetDbConnection(db.Database).CreateCommand())
+            {
+                command.CommandText = cmd;
+                command.Parameters.Add(Libreria.Varie.ImpostaParametro("@idarticolo", iddistinta, System.Data.DbType.Int32));
+                Microsoft.EntityFrameworkCore.RelationalDatabaseFacadeExtensions.OpenConnection(db.Database);
+                using (System.Data.Common.DbDataReader reader = command.ExecuteReader())
+                {
+                    while (reader.Read())
+                    {
+                        Model.DistintaBase riga = new Model.DistintaBase();
+                        riga.Id = (int)reader["Id"];
+                        riga.IdArticolo = (int)reader["IdArticolo"];
+                        if (reader["Progressivo"] != DBNull.Value) riga.Progressivo = (short)reader["Progressivo"];
+                        riga.IdArticoloFiglio = (int)reader["IdArticoloFiglio"];
+                        if (reader["Quantita"] != DBNull.Value) riga.Quantita = (decimal)reader["Quantita"];
+                        if (reader["PrezzoAcquisto"] != DBNull.Value) riga.PrezzoAcquisto = (decimal)reader["PrezzoAcquisto"];
+                        if (reader["PrezzoVendita"] != DBNull.Value) riga.PrezzoVendita = (decimal)reader["PrezzoVendita"];
+                        if (reader["IdUnitaMisura"] != DBNull.Value) riga.IdUnitaMisura = (int)reader["IdUnitaMisura"];
+                        if (reader["Codice"] != DBNull.Value) riga.CodiceArticoloFiglio = (string)reader["Codice"];
+                        if (reader["Descrizione"] != DBNull.Value) riga.DescrizioneArticoloFiglio = (string)reader["Descrizione"];
+                        if (reader["Produttore"] != DBNull.Value) riga.ProduttoreArticoloFiglio = (string)reader["Produttore"];
+                        if (reader["UnitaMisura"] != DBNull.Value) riga.UnitaMisura = (string)reader["UnitaMisura"];
+                        lista.Add(riga);
+                    }
+                    reader.Close();
+                }
+            }
+        }
+        return lista;
+    }
+
+    /// <summary>
     /// Rebuilds the static result list on every call, so a second explosion discards the first
     /// one's result. Each top-level line starts from bridator own quantity.
     /// </summary>

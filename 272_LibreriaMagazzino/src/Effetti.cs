@@ -6,10 +6,8 @@ using System.Windows;
 using LibreriaMagazzino.Model;
 using Libreria;
 using Libreria.DataContext;
-using Libreria.Medesimo.Models;
 using Microsoft.EntityFrameworkCore;
 using GestioneAnagrafica.Model;
-using GestioneAnagrafica.Models;
 
 namespace LibreriaMagazzino
 {

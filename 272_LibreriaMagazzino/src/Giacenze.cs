@@ -70,7 +70,7 @@ namespace LibreriaMagazzino
 					Model.Articoli datiarticolo = new Model.Articoli();
 					datiarticolo.Id = item.Id;
 					datiarticolo.Capacita = item.Capacita;
-					datiarticolo.IdUnitaMisura = item.IdUnitaMisura;
+					datiarticolo.IdUnitaMisura = item.IdUnitaMisura.ToInt();
 					datiarticolo.TipoArticolo = item.TipoArticolo;
 					articoli.Add(datiarticolo);
 				}
@@ -111,7 +111,7 @@ namespace LibreriaMagazzino
 					datigiacenza.Id = item.Id;
 					datigiacenza.IdArticoloDeposito = item.IdArticoloDeposito;
 					datigiacenza.IdArticolo = item.IdArticolo;
-					datigiacenza.IdDeposito = item.IdDeposito;
+					datigiacenza.IdDeposito = item.IdDeposito.ToInt();
 					datigiacenza.Esercizio = item.Esercizio;
 					datigiacenza.Sezionale = item.Sezionale;
 					// Nulls and zeros are left at the model's default, so the decimal cast never

@@ -518,6 +518,45 @@ namespace LibreriaMagazzino
             return listaescadenzelotti;
         }
         /// <summary>
+        /// Looks for the lot or the serial on the other lot lines of this item and warehouse:
+        /// true when one stands in a document of the same date, null when only on other dates,
+        /// false when none.
+        /// </summary>
+        public static bool? CtrLottoMatricola(int idarticolo, int iddeposito, int idmovimento, string lotto, string matricola, DateTime datadocumento)
+        {
+            bool? esito = false;
+            string cmd = "select movimentimagazzino.DataDocumento from movimentazionearticoli ";
+            cmd = cmd + "inner join movimentimagazzinoarticoli on movimentimagazzinoarticoli.Id = movimentazionearticoli.IdMovimentiMagazzinoArticoli ";
+            cmd = cmd + "inner join movimentimagazzino on movimentimagazzino.Id = movimentimagazzinoarticoli.IdMovimentoMagazzino ";
+            cmd = cmd + "where movimentimagazzinoarticoli.IdArticolo = @idarticolo and movimentimagazzinoarticoli.IdDeposito = @iddeposito ";
+            cmd = cmd + "and movimentazionearticoli.Id <> @idmovimento ";
+            cmd = cmd + "and ((@lotto <> '' and movimentazionearticoli.Lotto = @lotto) or (@matricola <> '' and movimentazionearticoli.Matricola = @matricola))";
+            using (LibreriaDBContext db = new LibreriaDBContext())
+            {
+                using (System.Data.Common.DbCommand command = db.Database.GetDbConnection().CreateCommand())
+                {
+                    command.CommandText = cmd;
+                    command.Parameters.Add(Varie.ImpostaParametro("@idarticolo", idarticolo, System.Data.DbType.Int32));
+                    command.Parameters.Add(Varie.ImpostaParametro("@iddeposito", iddeposito, System.Data.DbType.Int32));
+                    command.Parameters.Add(Varie.ImpostaParametro("@idmovimento", idmovimento, System.Data.DbType.Int32));
+                    command.Parameters.Add(Varie.ImpostaParametro("@lotto", lotto ?? "", System.Data.DbType.String));
+                    command.Parameters.Add(Varie.ImpostaParametro("@matricola", matricola ?? "", System.Data.DbType.String));
+                    db.Database.OpenConnection();
+                    using (System.Data.Common.DbDataReader reader = command.ExecuteReader())
+                    {
+                        while (reader.Read())
+                        {
+                            if (((DateTime)reader["DataDocumento"]).Date == datadocumento.Date)
+                                return true;
+                            esito = null;
+                        }
+                    }
+                }
+            }
+            return esito;
+        }
+
+        /// <summary>
         /// Inserts the row when Id is 0 and otherwise updates the stored row with the same Id. It
         /// throws if that Id does not exist. After a successful save, the new Id is written back to
         /// the caller's object.

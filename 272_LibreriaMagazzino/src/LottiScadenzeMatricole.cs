@@ -1,9 +1,7 @@
 using System;
 using System.Collections.ObjectModel;
 using System.Linq;
-using Libreria.Classi;
 using LibreriaMagazzino.Model;
-using GestioneAnagrafica.Anagrafiche;
 using System.Windows;
 using Libreria;
 

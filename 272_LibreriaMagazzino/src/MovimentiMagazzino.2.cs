@@ -211,6 +211,26 @@ namespace LibreriaMagazzino
             }
         }
 
+        /// <summary>
+        /// The item lines of the movement with this id, in line order, each copied into a new
+        /// object (LetturaArticoli then fills their display fields).
+        /// </summary>
+        public static ObservableCollection<Movimentimagazzinoarticoli> LeggiArticoli(int idmovimento)
+        {
+            ObservableCollection<Movimentimagazzinoarticoli> Lista = new ObservableCollection<Movimentimagazzinoarticoli>();
+            using (var dbn = new LibreriaDBContext())
+            {
+                var result = dbn.movimentimagazzinoarticoli.Where(Tart => Tart.IdMovimentoMagazzino == idmovimento).OrderBy(Tart => Tart.Rigo).AsNoTracking().ToList();
+                foreach (var itemr in result)
+                {
+                    Movimentimagazzinoarticoli rigo = new();
+                    itemr.CopiaProprieta(rigo);
+                    Lista.Add(rigo);
+                }
+                return Lista;
+            }
+        }
+
         //
         public static void CalcoloQuantita(decimal? quantitaimputata, Movimentimagazzinoarticoli articolorigo, Dgmagazzino dgm)
         {

@@ -1,23 +1,12 @@
 using Libreria;
-using Libreria.DataAccess;
+using static Libreria.PartiteAperte;
 using Libreria.DataContext;
-using Libreria.Footers;
-using Libreria.GestioneDB;
 using Libreria.GestioneTabelle;
 using Libreria.Model;
-using Libreria.PartiteAperte;
-using Libreria.Report;
 using LibreriaContabilita;
-using LibreriaContabilita.DataContext;
 using LibreriaContabilita.DataAccess;
 using LibreriaContabilita.Model;
-using LibreriaContabilita.ModelView;
-using LibreriaContabilita.Views;
 using LibreriaMagazzino.Model;
-using LibreriaMagazzino.Stampe;
-using LibreriaMagazzino.ViewModel;
-using LibreriaModelStampe.ModelloDocumento;
-using LibreriaPrimaNota.Model;
 using Microsoft.EntityFrameworkCore;
 using System;
 using System.Collections.Generic;
@@ -26,9 +15,8 @@ using System.Data;
 using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
-using LibreriaMagazzino.Servizi;
-using GestioneAnagrafica.Archivi.DataAccess;
 using System.Data.Common;
+using Varie = Libreria.Varie;
 
 namespace LibreriaMagazzino
 {
@@ -76,7 +64,7 @@ namespace LibreriaMagazzino
             {
 			    CalcoloReverseCee(movimento, swIntraAcquisti, swReverseCharge);			
 
-                partita = Partite.GetPartita(movimento.Id, "M");
+                partita = PartiteAperte.GetPartita(movimento.Id, "M");
                 if (partita == null || partita.Id == 0)
                     daricreare = true;
                 else
@@ -102,7 +90,7 @@ namespace LibreriaMagazzino
                         // Bills are deleted before their open item so no bill is left pointing at
                         // a removed open item.
                         Effetti.CancellaEffetti(partita);
-                        Partite.CancellaPartita(partita.Id);
+                        PartiteAperte.CancellaPartita(partita.Id);
 
                         // The snapshot is brought in line so a second call with the same data does
                         // not ask again; the ENPAM fields are not copied here.
@@ -122,7 +110,7 @@ namespace LibreriaMagazzino
                         partita.DataDocumento = movimento.DataDocumento;
                         partita.NumeroDocumento = movimento.NumeroDocumento;
                         
-                        Partite.AggiornaPartita(partita);
+                        PartiteAperte.AggiornaPartita(partita);
                         foreach (Partitescadenze scadenza in partita.ListaScadenze)
                         {
                             if (!FunzioniNumeriche.IsNullOrZero(scadenza.IdEffetto))
@@ -188,7 +176,7 @@ namespace LibreriaMagazzino
                     totimposta *= -1;
                 }
               
-                partita = Partite.CreaPartita(IdAttivita, (int)movimento.IdClifor, TipoRichiesta, movimento.DataDocumento,
+                partita = PartiteAperte.CreaPartita(IdAttivita, (int)movimento.IdClifor, TipoRichiesta, movimento.DataDocumento,
                     movimento.NumeroDocumento, ladata, string.Empty, totdoc, 0, movimento.Id, 0,
                     movimento.CodicePagamento, codicetipoeffetto, totimposta, movimento.ScontoCassa, swaggiorna);
 

@@ -1,10 +1,7 @@
 using Libreria;
-using Libreria.DataAccess;
 using Libreria.DataContext;
-using Libreria.GestioneApplicazione;
 using Libreria.Model;
 using LibreriaContabilita.DataAccess;
-using LibreriaContabilita.ViewModel;
 using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
 using Microsoft.EntityFrameworkCore;
@@ -13,6 +10,7 @@ using System.Collections.ObjectModel;
 using System.Data;
 using System.Data.Common;
 using System.Linq;
+using ArchiviProvider = LibreriaMagazzino.DataAccess.ArchiviProvider;
 
 namespace LibreriaMagazzino
 {

@@ -1,32 +1,17 @@
 using LibreriaContabilita.DataAccess;
-using LibreriaContabilita.PianoConti;
 using Libreria;
-using Libreria.View;
 using Controlli;
-using Libreria.Stampa;
-using Controlli.Finestre;
 using System;
 using System.Collections.ObjectModel;
 using System.Diagnostics.CodeAnalysis;
 using System.Windows;
 using System.Windows.Controls;
 using LibreriaMagazzino.Model;
-using Libreria.Cnfig;
 using LibreriaMagazzino.DataAccess;
 using System.Linq;
-using Libreria.PrintView.View;
-using Libreria.Controls;
-using LibreriaContabilita.Controls;
-using LibreriaContabilita.Controls.Finestre;
-using System.Windows.Drawing;
-using GestionaleSW.Windows;
 using GestioneAnagrafica;
-using Controlli.Controls;
-using Libreria.PyP;
-using Libreria.PrintReport.CrystalReport;
-using Controlli.Finestre.Controlli;
-using LibreriaModelStampe;
-using LibreriaMagazzino.frmMovimentiMagazzino.WindowsScadenziario;
+using LibreriaContabilita.PianoConti;
+using Varie = Libreria.Varie;
 
 namespace LibreriaMagazzino
 {

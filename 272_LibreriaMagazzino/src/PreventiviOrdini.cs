@@ -3,8 +3,6 @@ using Libreria.DataContext;
 using Libreria.Model;
 using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
-using LibreriaMagazzino.View;
-using LibreriaMagazzino.View.Dialog;
 using Microsoft.EntityFrameworkCore;
 using System;
 using System.Collections.ObjectModel;
@@ -132,7 +130,7 @@ namespace LibreriaMagazzino
 
                         if (!itema.IdArticolo.IsNullOrZero())
                         {
-                            ArticoliRicerca articorsw = ArchiviProvider.GetArticolo(itema.IdArticolo);
+                            Articoli articorsw = ArchiviProvider.GetArticolo((int)itema.IdArticolo);
 
                             // The producer name goes between code and description only when the
                             // item has a producer, for example code, producer, then description.

@@ -113,6 +113,57 @@ namespace LibreriaMagazzino
 		}
 
 		/// <summary>
+		/// The movement lines of the item in the warehouse and year (delivery date) for the FIFO
+		/// value, newest first: the stock still held is the last loaded. Each line carries the
+		/// stock sign of its document type, quantity, unit price and taxable total. Sezionale 0
+		/// takes every section.
+		/// </summary>
+		private static ObservableCollection<Movimentimagazzinofifo> GetMovimentiArticoliFiFo(int idarticolo, int esercizio, int iddeposito, int sezionale)
+		{
+			ObservableCollection<Movimentimagazzinofifo> lista = new ObservableCollection<Movimentimagazzinofifo>();
+			string sqlquery = "select movimentimagazzinoarticoli.Id, movimentimagazzinoarticoli.TipoRigo, movimentimagazzinoarticoli.IdDocumentoMagazzino, documentimagazzino.EsistenzaQuantita, ";
+			sqlquery += "movimentimagazzinoarticoli.Quantita, movimentimagazzinoarticoli.PrezzoUnitario, movimentimagazzinoarticoli.TotaleImponibile, ";
+			sqlquery += "movimentimagazzino.DataConsegnaMerce, movimentimagazzino.NumeroDocumento ";
+			sqlquery += "from movimentimagazzinoarticoli ";
+			sqlquery += "inner join movimentimagazzino on movimentimagazzino.Id = movimentimagazzinoarticoli.IdMovimentoMagazzino ";
+			sqlquery += "inner join documentimagazzino on documentimagazzino.Id = movimentimagazzinoarticoli.IdDocumentoMagazzino ";
+			sqlquery += "where movimentimagazzinoarticoli.IdArticolo = @idarticolo and movimentimagazzinoarticoli.IdDeposito = @iddeposito ";
+			sqlquery += "and Year(movimentimagazzino.DataConsegnaMerce) = @esercizio and (@sezionale = 0 or movimentimagazzino.Sezionale = @sezionale) ";
+			sqlquery += "order by movimentimagazzino.DataConsegnaMerce desc, movimentimagazzino.NumeroDocumento desc";
+			using (LibreriaDBContext db = new LibreriaDBContext())
+			{
+				using (DbCommand command = db.Database.GetDbConnection().CreateCommand())
+				{
+					command.CommandText = sqlquery;
+					command.Parameters.Add(Varie.ImpostaParametro("@idarticolo", idarticolo, System.Data.DbType.Int32));
+					command.Parameters.Add(Varie.ImpostaParametro("@iddeposito", iddeposito, System.Data.DbType.Int32));
+					command.Parameters.Add(Varie.ImpostaParametro("@esercizio", esercizio, System.Data.DbType.Int32));
+					command.Parameters.Add(Varie.ImpostaParametro("@sezionale", sezionale, System.Data.DbType.Int32));
+					db.Database.OpenConnection();
+					using (DbDataReader result = command.ExecuteReader())
+					{
+						while (result.Read())
+						{
+							Movimentimagazzinofifo riga = new Movimentimagazzinofifo();
+							riga.Id = (int)result["Id"];
+							if (result["TipoRigo"] != DBNull.Value) riga.TipoRigo = (string)result["TipoRigo"];
+							riga.IdDocumentoMagazzino = (int)result["IdDocumentoMagazzino"];
+							if (result["EsistenzaQuantita"] != DBNull.Value) riga.EsistenzaQuantita = (string)result["EsistenzaQuantita"];
+							if (result["Quantita"] != DBNull.Value) riga.Quantita = (decimal)result["Quantita"];
+							if (result["PrezzoUnitario"] != DBNull.Value) riga.PrezzoUnitario = (decimal)result["PrezzoUnitario"];
+							if (result["TotaleImponibile"] != DBNull.Value) riga.Totale = (decimal)result["TotaleImponibile"];
+							riga.DataDocumento = (DateTime)result["DataConsegnaMerce"];
+							if (result["NumeroDocumento"] != DBNull.Value) riga.NumeroDocumento = (string)result["NumeroDocumento"];
+							lista.Add(riga);
+						}
+						result.Close();
+					}
+				}
+			}
+			return lista;
+		}
+
+		/// <summary>
 		/// FIFO unit value of the current stock. The stock is covered by the load rows in the order
 		/// GetMovimentiArticoliFiFo returns them. The total is then divided by the stock to give a
 		/// unit price rounded to CifreDecimaliPrezzo.

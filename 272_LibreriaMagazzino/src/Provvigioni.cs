@@ -304,6 +304,24 @@ namespace LibreriaMagazzino
             return false;
         }
 
+        /// <summary>
+        /// The commissions saved for the movement with this id, each copied into a new object.
+        /// </summary>
+        internal static ObservableCollection<LibreriaMagazzino.Model.Provvigioni> GetProvvigioni(int idmovimento)
+        {
+            ObservableCollection<LibreriaMagazzino.Model.Provvigioni> lista = new ObservableCollection<LibreriaMagazzino.Model.Provvigioni>();
+            using (LibreriaDBContext db = new LibreriaDBContext())
+            {
+                foreach (var row in db.provvigioni.Where(x => x.Idmovimentimagazzino == idmovimento).AsNoTracking())
+                {
+                    LibreriaMagazzino.Model.Provvigioni riga = new LibreriaMagazzino.Model.Provvigioni();
+                    row.CopiaProprieta(riga);
+                    lista.Add(riga);
+                }
+            }
+            return lista;
+        }
+
         internal static void AggiornaProvvigioni(ObservableCollection<LibreriaMagazzino.Model.Provvigioni> ListaProvvigioni, int idmovimento)
         {
             using (var DbContext = new LibreriaDBContext())

@@ -7,16 +7,17 @@ using System.Windows;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using Libreria;
+using static Libreria.PartiteAperte;
 using Libreria.DataContext;
 using Libreria.GestioneTabelle;
 using Libreria.Model;
-using Libreria.PartiteAperte;
 using LibreriaContabilita.Model;
 using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
 using LibreriaModelStampe.Model;
 using Microsoft.Data.SqlClient;
 using static Libreria.InfoGlobali;
+using Articoli = LibreriaMagazzino.Model.Articoli;
 
 namespace LibreriaMagazzino
 {

@@ -6,7 +6,6 @@ using System.Collections.ObjectModel;
 using LibreriaMagazzino.DataAccess;
 using Libreria;
 using Libreria.DataContext;
-using LibreriaMagazzino.ModelView;
 
 namespace LibreriaMagazzino
 {
@@ -345,7 +344,7 @@ namespace LibreriaMagazzino
                // Takes the next "ARTICOLI" number for the company. This runs even if the code is
                // never saved.
                int num = Libreria.Varie.GetNumerazione("ARTICOLI", azienda, 0, 0, 0, "", true);
-               string cifre = dgm.NrCifreContatoreArticoli.Value.PadRight('0');
+               string cifre = "".PadRight(dgm.NrCifreContatoreArticoli.Value, '0');
                si.Sigla += num.ToString(cifre);
 
 

@@ -6,9 +6,7 @@ using System.Windows.Media;
 using System.Windows.Resources;
 using Controlli;
 using Libreria;
-using Libreria.DataAccess;
 using Libreria.DataContext;
-using LibreriaModelStampe.Classi;
 using LibreriaMagazzino.Model;
 
 

@@ -1,27 +1,22 @@
 using Controlli;
-using Data;
-using Data.DataContesto;
 using GestioneAnagrafica;
-using GestioneAnagrafica.Classi;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using Libreria;
-using Libreria.DataAccess;
 using Libreria.GestioneTabelle;
 using LibreriaContabilita;
 using LibreriaContabilita.DataAccess;
-using LibreriaModelStampe.DataAccess;
-using LibreriaMagazzino.Classi;
 using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
-using LibreriaMagazzino.ModelChiusure;
-using LibreriaMagazzino.ModelDocumenti;
-using LibreriaMagazzino.ModelOrdini;
+using Produttori = LibreriaMagazzino.Model.Produttori;
+using Zone = LibreriaMagazzino.Model.Zone;
 using Microsoft.Data.SqlClient;
 using Microsoft.EntityFrameworkCore;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Windows;
+using Varie = Libreria.Varie;
+using ArchiviProvider = LibreriaMagazzino.DataAccess.ArchiviProvider;
 
 namespace LibreriaMagazzino
 {

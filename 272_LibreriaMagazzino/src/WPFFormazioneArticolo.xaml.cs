@@ -1,22 +1,14 @@
 using Controlli;
-using Data;
-using Data.DataContesto;
 using GestioneAnagrafica;
-using GestioneAnagrafica.Classi;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using Libreria;
-using Libreria.DataAccess;
 using Libreria.GestioneTabelle;
 using LibreriaContabilita;
 using LibreriaContabilita.DataAccess;
-using LibreriaModelStampe.DataAccess;
-using LibreriaMagazzino.Classi;
 using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
-using LibreriaMagazzino.ModelChiusure;
-using LibreriaMagazzino.ModelDocumenti;
-using LibreriaMagazzino.ModelOrdini;
+using Produttori = LibreriaMagazzino.Model.Produttori;
 using Microsoft.Data.SqlClient;
 using Microsoft.EntityFrameworkCore;
 using System;
@@ -26,6 +18,7 @@ using System.Data;
 using System.Linq;
 using System.Windows;
 using System.Windows.Threading;
+using ArchiviProvider = LibreriaMagazzino.DataAccess.ArchiviProvider;
 
 namespace LibreriaMagazzino
 {

@@ -1,5 +1,4 @@
 using Controlli;
-using Data.DataContesto;
 using LibreriaMagazzino;
 using System.ComponentModel;
 using System.Windows;

@@ -13,6 +13,7 @@ using System.Windows.Input;
 using System.Windows.Media;
 using System.Windows.Shapes;
 using System.Collections.ObjectModel;
+using Varie = Libreria.Varie;
 
 namespace LibreriaMagazzino
 {

@@ -7,7 +7,6 @@ using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Windows;
 using System.Windows.Controls;
-using static Controlli.ControlliUtil;
 
 namespace LibreriaMagazzino
 {

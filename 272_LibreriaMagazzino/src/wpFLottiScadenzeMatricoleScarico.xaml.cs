@@ -10,6 +10,8 @@ using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Input;
+using ListView = System.Windows.Controls.ListView;
+using GridViewColumn = System.Windows.Controls.GridViewColumn;
 
 namespace LibreriaMagazzino
 {

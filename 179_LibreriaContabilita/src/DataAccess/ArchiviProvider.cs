@@ -172,11 +172,11 @@ namespace LibreriaContabilita.DataAccess
                             if (r["NumeroContropartita"] != DBNull.Value)
                                 done.NumeroContropartita = (int?)r["NumeroContropartita"];
                             if (r["Ventilazione"] != DBNull.Value)
-                                done.Ventilazione = (bool?)r["Ventilazione"];
+                                done.Ventilazione = (bool)r["Ventilazione"];
                             if (r["CalcoloProRata"] != DBNull.Value)
-                                done.CalcoloProRata = (bool?)r["CalcoloProRata"];
+                                done.CalcoloProRata = (bool)r["CalcoloProRata"];
                             if (r["AutofatturaReverseCharge"] != DBNull.Value)
-                                done.AutofatturaReverseCharge = (bool?)r["AutofatturaReverseCharge"];
+                                done.AutofatturaReverseCharge = (bool)r["AutofatturaReverseCharge"];
                             // The casts must match the column's SQL type exactly, because unboxing
                             // a boxed value to a different numeric type throws. Here tinyint
                             // unboxes only as byte, and smallint (OrdineGestioneCorrispettivi)
@@ -372,7 +372,7 @@ namespace LibreriaContabilita.DataAccess
                             // The street type, street and house number are combined by
                             // Varie.IndirizzoComuneCompleto. Missing parts are passed as null
                             // (type) or as empty strings.
-                            mem.Indirizzo = Varie.IndirizzoComuneCompleto(tipo, indirizzo, civico);
+                            mem.Indirizzo = GestioneAnagrafica.Varie.IndirizzoComuneCompleto(tipo, indirizzo, civico);
                             // Localita is set only when both the municipality code and bridator
                             // looked-up description are present. Otherwise it keeps bridator default.
                             if (r["ComuneLegale"] != DBNull.Value)

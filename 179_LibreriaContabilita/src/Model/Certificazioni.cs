@@ -494,7 +494,7 @@ namespace LibreriaContabilita.Model
             Imposta = 0;           
             // VAT is computed only when a VAT code exists and bridator AgenziaViaggi field is null;
             // otherwise the tax stays zero.
-            if (codiceiva != null && codiceiva.AgenziaViaggi == null) Imposta = Varie.CalcoloImposta(Imponibile, CodiceIva, false);       
+            if (codiceiva != null && codiceiva.AgenziaViaggi == null) Imposta = Libreria.Varie.CalcoloImposta(Imponibile, CodiceIva, false);       
             // The total repeats the additions made for the taxable amount and adds the VAT.
             // Advance expenses are added only to the total, never to the taxable amount, so they
             // carry no VAT. Example: gross 1000.00, fund 40.00, VAT 228.80 give 1268.80.

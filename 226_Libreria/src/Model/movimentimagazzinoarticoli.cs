@@ -14,7 +14,7 @@ namespace Libreria.Model
         public int IdMovimentoMagazzino { get; set; }
         public int? IdDeposito { get; set; }
         public int? IdDocumentoMagazzino { get; set; }
-        public int IdArticolo { get; set; }
+        public int? IdArticolo { get; set; }
         public int? IdUnitaMisura { get; set; }
         public string CodiceIva { get; set; }
         public int IdSottoconto { get; set; }

@@ -13,6 +13,7 @@ namespace Libreria.Model
         public int Codice { get; set; }
         public string Tipo { get; set; }
         public string Natura { get; set; }
+        public bool? swCentroCosto { get; set; }
         public string Descrizione { get; set; }
         public virtual List<pianoconti>? pianoconti { get; set; }
         public virtual List<corrispettiviconti>? corrispettiviconti { get; set; }

@@ -453,7 +453,7 @@ namespace LibreriaMagazzino.DataAccess
                     item.Produttore = r.Produttore;
                     item.Descrizione = r.Descrizione;
                     item.IdGruppoMerce = r.IdGruppoMerce;
-                    item.IdUnitaMisura = r.IdUnitaMisura;
+                    item.IdUnitaMisura = r.IdUnitaMisura.ToInt();
                     item.CodiceIva = r.CodiceIva;
                     item.UtfCapacita = r.UtfCapacita;
                     item.UtfGrado01 = r.UtfGrado01;

@@ -979,7 +979,7 @@ namespace LibreriaMagazzino.DataAccess
                              select new { Tarticoli.IdUnitaMisura }).ToList();
                 foreach (var row in query)
                 {
-                    idum = row.IdUnitaMisura;
+                    idum = row.IdUnitaMisura.ToInt();
                     break;
                 }
             }
@@ -1021,7 +1021,7 @@ namespace LibreriaMagazzino.DataAccess
                 {
                     cat = new CategoriaSconto();
                     cat.Id = (int)row.Id;
-                    cat.Codice = (int)row.Codice;
+                    cat.Codice = row.Codice;
                     cat.Descrizione = (string)row.Descrizione;
                     col.Add(cat);
                 }

@@ -338,7 +338,7 @@ namespace LibreriaMagazzino.DataAccess
                 GestioneDB.CopiaProprieta(itemdarec, item);
                 // The company id is always forced to the current company, whatever CopiaProprieta
                 // copied from the source object.
-                item.IdAziende = (int)Libreria.InfoGlobali.IdAziendaCorrente;
+                item.IdAziende = (short)Libreria.InfoGlobali.IdAziendaCorrente;
                 conn.articoli.Add(item);
                 bool esito = GestioneDB.Salvadati(conn);
                 if (esito == true)

@@ -7,6 +7,7 @@ using Microsoft.EntityFrameworkCore;
 using System;
 using System.Data;
 using System.Linq;
+using Varie = Libreria.Varie;
 
 namespace LibreriaMagazzino.DataAccess
 {

@@ -1,5 +1,4 @@
 using System.Collections.ObjectModel;
-using LibreriaMagazzino.DatiTabelle.DataAccess;
 using Libreria;
 
 namespace LibreriaMagazzino.Model

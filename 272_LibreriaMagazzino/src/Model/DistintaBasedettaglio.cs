@@ -1,4 +1,3 @@
-using LibreriaMagazzino.DatiTabelle.DataAccess;
 using Libreria;
 
 namespace LibreriaMagazzino.Model

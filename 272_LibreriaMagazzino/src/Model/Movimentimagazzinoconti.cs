@@ -1,7 +1,6 @@
 using System.ComponentModel;
 using System.Windows;
 using Libreria;
-using LibreriaMagazzino.ViewModel;
 using System.Windows.Threading;
 
 

@@ -3,7 +3,6 @@ using System.Windows;
 
 using Libreria;
 
-using LibreriaMagazzino.ViewModel;
 using System.Windows.Threading;
 using System.Windows.Media.Animation;
 

@@ -1,12 +1,9 @@
 using System.ComponentModel;
 using Libreria;
 using System.Windows;
-using LibreriaMagazzino.ViewModel;
 using Microsoft.EntityFrameworkCore;
 using System.Linq.Expressions;
-using LibreriaMagazzino.HelperModel;
 
-using Taglie = GestioneAnagrafica.Model.Taglie;
 using GestioneAnagrafica.Model;
 
 namespace LibreriaMagazzino.Model

@@ -1,6 +1,5 @@
 using System;
 using System.ComponentModel;
-using LibreriaMagazzino.DatiTabelle.DataAccess;
 using Libreria;
 using System.Windows;
 using System.Windows.Controls;

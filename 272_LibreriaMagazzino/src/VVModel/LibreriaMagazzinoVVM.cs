@@ -13,9 +13,9 @@ namespace LibreriaMagazzino.VVModel
     /// </summary>
     public class LibreriaMagazzinoVVM : INotifyPropertyChanged
     {
-        private Fido fidocorrente;
+        private Model.Fido fidocorrente;
 
-        public Fido FidoCorrente { get => fidocorrente; set { fidocorrente = value; OnPropertyChanged("FidoCorrente"); } }
+        public Model.Fido FidoCorrente { get => fidocorrente; set { fidocorrente = value; OnPropertyChanged("FidoCorrente"); } }
         public event PropertyChangedEventHandler PropertyChanged;
         public LibreriaMagazzinoVVM()
         {
