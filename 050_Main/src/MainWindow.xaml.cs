@@ -41,6 +41,10 @@ using MenuItem = Controlli.MenuItem;
 using Image = System.Windows.Controls.Image;
 using Label = System.Windows.Controls.Label;
 using Frame = Controlli.Frame;
+using StackPanel = System.Windows.Controls.StackPanel;
+using TextBlock = System.Windows.Controls.TextBlock;
+using Lock = Libreria.Lock;
+using Varie = Libreria.Varie;
 using Separator = System.Windows.Controls.Separator;
 using MessageBox = System.Windows.MessageBox;
 using Application = System.Windows.Application;
@@ -293,7 +297,7 @@ namespace Main
                     var nomeDemo = string.Empty;
                     var descDemo = string.Empty;
                     WSInterventiSoapClient ws = EndPoints.CreaIstanzaWSInterventi();
-                    var dataScadenza = ws.GetDataScadenzaDemo(tipoDemo, ref nomeDemo, ref descDemo);
+                    var dataScadenza = ws.GetDataScadenzaDemo(tipoDemo, out nomeDemo, out descDemo);
                     InfoGlobali.UtentePartenza = "DEMO";
                     if (dataScadenza != null && dataScadenza < DateTime.Today)
                     {
@@ -965,7 +969,7 @@ namespace Main
         {
             GestioneFtp gestioneFtp = new GestioneFtp();
             List<DateTime> arrayData = null;
-            string[] filelist = gestioneFtp.GetFileList("LibreriaStampe", "DLL", ref arrayData);
+            string[] filelist = gestioneFtp.GetFileList("LibreriaStampe", "DLL", out arrayData);
             string pathLocale = "LibreriaStampe" + InfoGlobali.LicenzaUso + ".DLL";
             if (filelist == null || filelist.Count() == 0)
                 return;

@@ -8,7 +8,8 @@ using System.Threading.Tasks;
 namespace LibreriaWS
 {
     /// <summary>
-    /// HTTP senders of the online payment services (Nexi pay-by-link, HotelPay, GestPay).
+    /// HTTP senders of the online payment services (Nexi pay-by-link, HotelPay, GestPay) and of
+    /// the usage-log service.
     /// Each call returns the body of the reply as text; a failure of the call itself comes back
     /// as text too, with the prefix the callers look for ("ERR - " for Nexi, "Errore" for the
     /// others), so the caller shows it instead of parsing it.
@@ -22,6 +23,9 @@ namespace LibreriaWS
 
         /// <summary>GestPay REST service: the payment is created with the shop's API key.</summary>
         public static string GestPayUrl = "https://ecomms2s.sella.it/api/v1/payment/create/";
+
+        /// <summary>Usage-log service: one record a call, posted as JSON.</summary>
+        public static string ContelaUrl = "";
 
         private static readonly HttpClient client = new HttpClient();
 
@@ -80,6 +84,12 @@ namespace LibreriaWS
         public static async Task<string> GestPaySendRequest(string json, string apikey)
         {
             return await PostAsync(GestPayUrl, json, new AuthenticationHeaderValue("apikey", apikey));
+        }
+
+        /// <summary>Posts a usage record to the usage-log service and returns its reply as text.</summary>
+        public static async Task<string> ContelaAddLog(Models.ContelaRequest request)
+        {
+            return await PostAsync(ContelaUrl, JsonSerializer.Serialize(request), null);
         }
 
         private static async Task<string> PostAsync(string url, string json, AuthenticationHeaderValue autorizzazione)

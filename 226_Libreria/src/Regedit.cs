@@ -13,7 +13,13 @@ namespace Libreria
             CurrentUser,
             ClassesRoot,
             CurrentConfig,
-            Users
+            Users,
+            /// <summary>The current user's hive, as CurrentUser.</summary>
+            chkcurrent = CurrentUser,
+            /// <summary>The current user's hive, as CurrentUser.</summary>
+            HKCU = CurrentUser,
+            /// <summary>The local machine's hive, as LocalMachine.</summary>
+            chklm = LocalMachine
         }
         /// <summary>
         /// Restituisce il valore del registro di sistema

@@ -8,7 +8,9 @@ namespace Libreria {
     {
         UnLocked,
         Locked,
-        SelfLocked
+        SelfLocked,
+        /// <summary>Locked by another user or terminal: the same as Locked.</summary>
+        LockedByOtherUser = Locked
 
     }
 

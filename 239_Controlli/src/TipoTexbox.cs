@@ -19,6 +19,8 @@ namespace Controlli
         /// <summary>Plain text, the same as Standard.</summary>
         TestoLibero = Standard,
         /// <summary>A password typed as plain text (the value is read from ValoreStringa), the same as Standard.</summary>
-        Password = Standard
+        Password = Standard,
+        /// <summary>A whole number, the same as Intero.</summary>
+        Numerico = Intero
     }
 }

@@ -4,6 +4,7 @@ using Libreria.Model;
 using LibreriaWS;
 using LibreriaWS.WSAttivazioni;
 using Main.Model;
+using Microsoft.EntityFrameworkCore;
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;

@@ -65,7 +65,7 @@ namespace Main.DataAccess
 
                 bool cod = true;
 
-                string nome = db.Name.Substring(4);
+                string nome = db.Name.Substring("ZENRELOR_".Length);
                 if (nome.ToUpper() == "SYSTEM" || nome.ToUpper() == "FILES")
                     cod = false;
 

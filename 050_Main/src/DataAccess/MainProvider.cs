@@ -13,6 +13,7 @@ using LibreriaWS.Models;
 using Libreria;
 using Libreria.Model;
 using Main.Model;
+using Aggiornamenti = Main.Model.Aggiornamenti;
 using Libreria.DataContext;
 
 namespace Main.DataAccess

@@ -177,6 +177,74 @@ namespace LibreriaHotel.DataAccess
         /// Both date and number bounds are inclusive, and only invoices (FT) and credit notes (NC)
         /// are included.
         /// </summary>
+        /// <summary>
+        /// A till document with its rows, VAT, payments, deposits, electronic-invoice data and its
+        /// holder and referent; services, departments, payment types and VAT codes come from the
+        /// lists read by the constructor.
+        /// </summary>
+        public Cassa CaricaDatiCassa(int idcassa)
+        {
+            var result = new Cassa();
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var record = DNROC.cassa
+                    .Include("cassadettaglio").Include("cassaiva").Include("cassaincassi").Include("cassaacconti")
+                    .Include("datife").Include("anagrafica").Include("anagrafica_IdAnagraficaReferente")
+                    .First(x => x.Id == idcassa);
+                GestioneDB.CopiaProprieta(record, result);
+
+                result.ListaDettaglio = new ObservableCollection<Cassadettaglio>();
+                foreach (var item in record.cassadettaglio.OrderBy(o => o.Ordine))
+                {
+                    var tmp = new Cassadettaglio();
+                    GestioneDB.CopiaProprieta(item, tmp);
+                    tmp.IdCassaAcconto = item.IdCassaAcconti;
+                    tmp.Servizio = listaservizi.FirstOrDefault(x => x.Id == item.IdServizi);
+                    tmp.Reparto = listareparti.FirstOrDefault(x => x.Id == item.IdReparto);
+                    result.ListaDettaglio.Add(tmp);
+                }
+                result.ListaIva = new ObservableCollection<Cassaiva>();
+                foreach (var item in record.cassaiva)
+                {
+                    var tmp = new Cassaiva();
+                    GestioneDB.CopiaProprieta(item, tmp);
+                    tmp.Codiva = listacodiciiva.FirstOrDefault(x => x.Codice == item.CodiceIva);
+                    result.ListaIva.Add(tmp);
+                }
+                result.ListaIncassi = new ObservableCollection<Cassaincassi>();
+                foreach (var item in record.cassaincassi)
+                {
+                    var tmp = new Cassaincassi();
+                    GestioneDB.CopiaProprieta(item, tmp);
+                    tmp.TipoIncasso = listatipiincasso.FirstOrDefault(x => x.Id == item.IdTipoIncasso);
+                    result.ListaIncassi.Add(tmp);
+                }
+                result.ListaAcconti = new ObservableCollection<Cassaacconti>();
+                foreach (var item in record.cassaacconti)
+                {
+                    var tmp = new Cassaacconti();
+                    GestioneDB.CopiaProprieta(item, tmp);
+                    result.ListaAcconti.Add(tmp);
+                }
+                if (record.datife != null)
+                {
+                    result.DatiFe = new Datife();
+                    GestioneDB.CopiaProprieta(record.datife, result.DatiFe);
+                }
+                if (record.anagrafica != null)
+                {
+                    result.Intestatario = new Anagrafica();
+                    GestioneDB.CopiaProprieta(record.anagrafica, result.Intestatario);
+                }
+                if (record.anagrafica_IdAnagraficaReferente != null)
+                {
+                    result.Referente = new Anagrafica();
+                    GestioneDB.CopiaProprieta(record.anagrafica_IdAnagraficaReferente, result.Referente);
+                }
+            }
+            return result;
+        }
+
         public ObservableCollection<Cassa> GetDocumentiFE(int idazienda, DateTime dallaData, DateTime allaData, int dalNumero, int alNumero)
         {
             var ret = new ObservableCollection<Cassa>();

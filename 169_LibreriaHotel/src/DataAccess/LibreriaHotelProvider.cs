@@ -140,6 +140,41 @@ namespace LibreriaHotel.DataAccess
             return GetEsenzioni(string.Empty);
         }
 
+        /// <summary>
+        /// Tourist-tax settings of a structure: its amounts and cap, its periods and the exemptions
+        /// with the reduction codes of the municipality of the structure's activity.
+        /// </summary>
+        public static Parametritassasoggiorno GetParametriTassaSoggiorno(int idstruttura)
+        {
+            var result = new Parametritassasoggiorno();
+
+            using (var ctx = new LibreriaDBContext())
+            {
+                var struttura = ctx.strutturericettive.FirstOrDefault(x => x.Id == idstruttura);
+                if (struttura == null)
+                    return result;
+
+                GestioneDB.CopiaProprieta(struttura, result);
+
+                result.CodiceComuneAttivita = (from Tatt in ctx.aziendeattivita
+                                               join Tsede in ctx.aziendesedi on Tatt.IdSede equals Tsede.Id
+                                               join Tanag in ctx.anagrafica on Tsede.IdAnagrafica equals Tanag.Id
+                                               where Tatt.Id == struttura.IdAttivita
+                                               select Tanag.ComuneLegale).FirstOrDefault();
+
+                result.ListaPeriodi = new ObservableCollection<Perioditassasoggiorno>();
+                foreach (var periodo in ctx.struttureperioditassa.Where(x => x.IdStrutturaRicettiva == idstruttura))
+                {
+                    var tmp = new Perioditassasoggiorno();
+                    GestioneDB.CopiaProprieta(periodo, tmp);
+                    result.ListaPeriodi.Add(tmp);
+                }
+            }
+
+            result.ListaEsenzioni = GetEsenzioni(result.CodiceComuneAttivita);
+            return result;
+        }
+
         #endregion
 
         #region PAR.C - Operazioni da DB

@@ -11,6 +11,7 @@ namespace Libreria.Model
     {
         public int Id { get; set; }
         public int LicenzaUso { get; set; }
+        public int? UltimaNotifica { get; set; }
         public byte? LunghezzaMinimaPassword { get; set; }
         public byte? PasswordLettereMaiuscole { get; set; }
         public byte? PasswordLettereMinuscole { get; set; }

@@ -98,7 +98,7 @@ namespace Aggiornamenti.DataAccess
             // The database changes are reverted only after the local records have been saved.
             Libreria.Aggiornamenti.CancellaAggiornamentoDB(ultimarelease);
 
-            WSAttivazioni.WSAttivazioniSoapClient wSAttivazione = EndPoints.CreaIstanzaWSAttivazioni();
+            LibreriaWS.WSAttivazioni.WSAttivazioniSoapClient wSAttivazione = EndPoints.CreaIstanzaWSAttivazioni();
             // "C" is sent along with the licence and the removed version. In debug mode the
             // licence number reported is 9999.
             wSAttivazione.RegistraAggiornamentiCliente(LicenzaUso, ultimarelease, "C");

@@ -1,0 +1,82 @@
+using System;
+using System.Linq;
+using Libreria;
+using Libreria.DataContext;
+using LibreriaWS;
+using Main.DataAccess;
+using Main.Model;
+
+namespace Main
+{
+    /// <summary>Esito del controllo dell'attivazione.</summary>
+    public enum TipoAttivazione
+    {
+        AttivazioneOk,
+        AttivazionePostazioni,
+        AttivazioneNumero
+    }
+
+    /// <summary>
+    /// Controllo dell'attivazione della licenza: il codice di attivazione registrato deve essere
+    /// quello che il servizio delle attivazioni dà per la licenza e il suo seriale, e il terminale deve
+    /// rientrare nelle postazioni acquistate. Registra il terminale tra gli accessi, li chiude all'uscita
+    /// e riporta i moduli attivi dell'anno dal servizio.
+    /// </summary>
+    public static class ControlloAttivazione
+    {
+        public static TipoAttivazione CtrAttivazione()
+        {
+            var provider = new AttivazioneProvider();
+            Attivazione attivazione = provider.GetAttivazione();
+            if (attivazione == null)
+                return TipoAttivazione.AttivazioneNumero;
+
+            int licenzauso = Convert.ToInt32(InfoGlobali.LicenzaUso);
+            Libreria.Model.cliente cliente;
+            using (var db = new LibreriaSystemContext())
+                cliente = db.cliente.First(x => x.LicenzaUso == licenzauso);
+
+            try
+            {
+                var ws = EndPoints.CreaIstanzaWSAttivazioni();
+                var risposta = ws.ScaricaAttivazioneSoftware(InfoGlobali.LicenzaUso, cliente.SerialeAttivazione);
+                if (!string.IsNullOrEmpty(risposta.Errore) || string.IsNullOrEmpty(risposta.Codice) || risposta.Codice != cliente.Attivazione)
+                    return TipoAttivazione.AttivazioneNumero;
+            }
+            catch (Exception)
+            {
+                return TipoAttivazione.AttivazioneNumero;
+            }
+
+            Accessi accesso = provider.GetAccessi();
+            if (accesso == null && attivazione.NrAccessi >= cliente.NrPostazioni)
+                return TipoAttivazione.AttivazionePostazioni;
+
+            provider.AggiornaAccessi(new Accessi { Id = InfoGlobali.NomeTerminale, Utente = InfoGlobali.CodiceUtente, UltimoAccesso = DateTime.Now });
+            return TipoAttivazione.AttivazioneOk;
+        }
+
+        /// <summary>Riporta dal servizio delle attivazioni i moduli attivi dell'anno corrente.</summary>
+        public static void CtrModuliAttivi()
+        {
+            int anno = DateTime.Today.Year;
+            try
+            {
+                var ws = EndPoints.CreaIstanzaWSAttivazioni();
+                var moduli = ws.ScaricaModuliAnno(Convert.ToInt32(InfoGlobali.LicenzaUso), anno);
+                if (moduli != null)
+                    new AttivazioneProvider().RegistraModuliAnno(anno, moduli.ToList());
+            }
+            catch (Exception)
+            {
+                // Senza risposta del servizio restano i moduli registrati, con le loro scadenze.
+            }
+        }
+
+        /// <summary>Libera il posto del terminale all'uscita.</summary>
+        public static void ChiudiAccessi()
+        {
+            new AttivazioneProvider().AggiornaAccessi();
+        }
+    }
+}
