@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.IO;
 using System.Linq;
 using System.Windows;
 using Libreria;
@@ -36,6 +37,135 @@ namespace LibreriaHotel
         public static int ChiusuraCamera(DataContextChiusura dcchiusura)
         {
             return LibreriaHotelProvider.ChiusuraCamera(dcchiusura);
+        }
+
+        /// <summary>Riapre la camera chiusa dalla data indicata in poi (il contrario di ChiusuraCamera).</summary>
+        public static void RiapriCamera(int idrisorsa, DateTime data)
+        {
+            LibreriaHotelProvider.RiapriCamera(idrisorsa, data);
+        }
+
+        /// <summary>
+        /// True se la risorsa è libera dal giorno di inizio al giorno di fine compresi: nessuna
+        /// prenotazione non annullata (comprese le chiusure), salvo quella indicata, la impegna in
+        /// quei giorni.
+        /// </summary>
+        public static bool ControlloRisorsa(int idprenotazione, int idrisorsa, DateTime datainizio, DateTime datafine)
+        {
+            return LibreriaHotelProvider.ControlloRisorsa(idprenotazione, idrisorsa, datainizio, datafine);
+        }
+
+        /// <summary>
+        /// Il codice alfanumerico della numerazione "CASSA" di un tipo documento: le note di credito
+        /// seguono la numerazione delle fatture, salvo che i dati generali chiedano per loro una
+        /// numerazione propria.
+        /// </summary>
+        public static string TipoDocumento(string tipodocumento, bool? swnumerazionenc)
+        {
+            if (tipodocumento == "NC" && swnumerazionenc != true)
+                return "FT";
+            return tipodocumento;
+        }
+
+        /// <summary>
+        /// Il numero del documento come si stampa: numero/suffisso, dove il suffisso è quello delle
+        /// ricevute della struttura o, se non c'è, il sezionale (il documento 45 del sezionale 2 è
+        /// "45/2"). In suffisso torna il suffisso usato.
+        /// </summary>
+        public static string FormaNumeroDocumento(int idstruttura, int numerodocumento, int sezionale, ref string suffisso)
+        {
+            return FormaNumero(numerodocumento, sezionale, LibreriaHotelProvider.GetSuffissoRicevute(idstruttura), ref suffisso);
+        }
+
+        internal static string FormaNumero(int numerodocumento, int sezionale, string suffissoricevute, ref string suffisso)
+        {
+            suffisso = string.IsNullOrEmpty(suffissoricevute) ? sezionale.ToString("0") : suffissoricevute;
+            return numerodocumento.ToString() + "/" + suffisso;
+        }
+
+        /// <summary>
+        /// Il numero del documento per la fattura elettronica: il sezionale davanti ("2/45") salvo
+        /// il sezionale 1, e dopo una barra il suffisso delle ricevute della struttura, se c'è. In
+        /// suffisso torna il suffisso delle ricevute.
+        /// </summary>
+        public static string FormaNumeroDocumentoFE(int idstruttura, int numerodocumento, int sezionale, ref string suffisso)
+        {
+            return FormaNumeroFE(numerodocumento, sezionale, LibreriaHotelProvider.GetSuffissoRicevute(idstruttura), ref suffisso);
+        }
+
+        internal static string FormaNumeroFE(int numerodocumento, int sezionale, string suffissoricevute, ref string suffisso)
+        {
+            suffisso = suffissoricevute ?? string.Empty;
+            var numero = string.Empty;
+            if (sezionale != 1)
+                numero += sezionale.ToString() + "/";
+            numero += numerodocumento.ToString();
+            if (!string.IsNullOrEmpty(suffisso))
+                numero += "/" + suffisso;
+            return numero;
+        }
+
+        /// <summary>
+        /// Il reparto del registratore di cassa del codice iva (0 se non ne ha), o quello fissato
+        /// per la matricola del registratore e la struttura.
+        /// </summary>
+        public static int GetRepartoIva(string codiceiva, int idstrutturaricettiva, string rtmatricola)
+        {
+            return LibreriaHotelProvider.GetRepartoIva(codiceiva, idstrutturaricettiva, rtmatricola);
+        }
+
+        /// <summary>
+        /// Salva una richiesta (JSON) per l'interfaccia HOAU nella cartella condivisa
+        /// Telematici\HOAU, da cui il collegamento la consegna.
+        /// </summary>
+        public static void HoauSaveRequest(string json)
+        {
+            SalvaRichiesta("HOAU", json, ".json");
+        }
+
+        /// <summary>
+        /// Salva una richiesta per l'interfaccia Tiger nella cartella condivisa Telematici\TIGER, da
+        /// cui il collegamento la consegna.
+        /// </summary>
+        public static void TigerSaveRequest(string richiesta)
+        {
+            SalvaRichiesta("TIGER", richiesta, ".txt");
+        }
+
+        private static void SalvaRichiesta(string interfaccia, string richiesta, string estensione)
+        {
+            var cartella = @"\\" + InfoGlobali.NomeServer + @"\" + InfoGlobali.NomeCartellaCondivisa + @"\Telematici\" + interfaccia + @"\";
+            SalvaRichiesta(cartella, richiesta, estensione, DateTime.Now);
+        }
+
+        internal static string SalvaRichiesta(string cartella, string richiesta, string estensione, DateTime momento)
+        {
+            if (!Directory.Exists(cartella))
+                Directory.CreateDirectory(cartella);
+            // Il nome porta data, ora e millesimi, con un contatore se nello stesso istante c'è già
+            // una richiesta: ogni richiesta resta in un file suo.
+            var nome = "request" + momento.ToString("yyyyMMddHHmmssfff");
+            var file = Path.Combine(cartella, nome + estensione);
+            for (int i = 1; File.Exists(file); i++)
+                file = Path.Combine(cartella, nome + "_" + i.ToString() + estensione);
+            File.WriteAllText(file, richiesta ?? string.Empty);
+            return file;
+        }
+
+        /// <summary>
+        /// I permessi della cassa automatica indicata nei dati generali: si impostano sul
+        /// dispositivo; senza cassa automatica, o se il dispositivo non risponde, lo dice.
+        /// </summary>
+        public static void PermessiCassaAutomatica()
+        {
+            var tipo = GetObviTix().TipoCassaAutomatica;
+            if (string.IsNullOrEmpty(tipo))
+            {
+                MessageBox.Show("Nessuna cassa automatica impostata", InfoGlobali.TitoloMessaggio, MessageBoxButton.OK, MessageBoxImage.Information);
+                return;
+            }
+            if (!CassaAutomatica.Dispositivo.Permessi(tipo, out string errore))
+                MessageBox.Show(errore, InfoGlobali.TitoloMessaggio, MessageBoxButton.OK, MessageBoxImage.Error);
         }
 
         /// <summary>

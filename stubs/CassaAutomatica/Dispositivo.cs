@@ -23,6 +23,13 @@ namespace CassaAutomatica
             TipoAperto = null;
         }
 
+        /// <summary>Sets the operators' permissions on the device: refused, there is no device.</summary>
+        public static bool Permessi(string tipo, out string errore)
+        {
+            errore = NonCollegato;
+            return false;
+        }
+
         /// <summary>Collects the amount: refused, there is no device.</summary>
         public static bool Pagamento(decimal importo, out string errore)
         {

@@ -323,7 +323,7 @@ namespace LibreriaHotel.DataAccess
                     // The key is the 11-character serial, the structure Id padded to three digits,
                     // and the VAT code. For example, structure 7 with code "22" gives serial +
                     // "007" + "22". Ids above 999 produce more than three digits.
-                    var chiave = rtmatricola.PadRight(11) + idstrutturaricettiva.ToString("000") + codiceIva;
+                    var chiave = ChiaveRepartoRegistratore(rtmatricola, idstrutturaricettiva, codiceIva);
                     var tabpar = ctx.tabellaparametri.FirstOrDefault(x => x.TipoTabella == "RTREPSTR" && x.Codice == chiave);
 
                     // Valori must hold an integer. Otherwise Convert.ToInt32 throws.
@@ -353,7 +353,7 @@ namespace LibreriaHotel.DataAccess
 
                         if (!string.IsNullOrEmpty(rtmatricola) && rtmatricola.Length == 11)
                         {
-                            var chiave = rtmatricola.PadRight(11) + idstruttura.ToString("000") + codiceiva.Codice;
+                            var chiave = ChiaveRepartoRegistratore(rtmatricola, idstruttura, codiceiva.Codice);
                             var tabpar = ctx.tabellaparametri.FirstOrDefault(x => x.TipoTabella == "RTREPSTR" && x.Codice == chiave);
 
                             if (tabpar != null && !string.IsNullOrEmpty(tabpar.Valori))
@@ -364,6 +364,12 @@ namespace LibreriaHotel.DataAccess
 
             }
             return reparto;
+        }
+
+        /// <summary>The tabellaparametri "RTREPSTR" key of a register serial, structure and VAT code.</summary>
+        internal static string ChiaveRepartoRegistratore(string rtmatricola, int idstruttura, string codiceiva)
+        {
+            return rtmatricola.PadRight(11) + idstruttura.ToString("000") + codiceiva;
         }
 
         /// <summary>
@@ -550,6 +556,179 @@ namespace LibreriaHotel.DataAccess
                 var datalav = dg!.DataLavoro;
                 return datalav == data;
             }
+        }
+
+        /// <summary>
+        /// Reopens a closed room from the given day on, the reverse of ChiusuraCamera: each closure
+        /// row of the room (bookings in state "CC") that starts on or after that day is removed,
+        /// one that runs past it now ends the day before. The reopening is written to the booking
+        /// history.
+        /// </summary>
+        public static void RiapriCamera(int idrisorsa, DateTime data)
+        {
+            var giorno = data.Date;
+            using (var ctx = new LibreriaDBContext())
+            {
+                var righe = ctx.prenotazionirisorse
+                    .Include("prenotazionidettaglio")
+                    .Include("prenotazionidettaglio.prenotazioni")
+                    .Where(x => x.IdRisorsa == idrisorsa && x.prenotazionidettaglio.prenotazioni.Stato == "CC" && x.DataFine >= giorno)
+                    .ToList();
+                if (righe.Count == 0)
+                    return;
+
+                var prenotazione = righe.First().prenotazionidettaglio.prenotazioni;
+                var finechiusura = righe.Max(x => x.DataFine);
+                foreach (var riga in righe)
+                {
+                    if (riga.DataInizio == null || riga.DataInizio >= giorno)
+                        ctx.prenotazionirisorse.Remove(riga);
+                    else
+                        riga.DataFine = giorno.AddDays(-1);
+                }
+                GestioneDB.Salvadati(ctx);
+
+                //Storico
+                var storicoprenotazione = new storicoprenotazioni();
+                ctx.storicoprenotazioni.Add(storicoprenotazione);
+                storicoprenotazione.IdPrentotazione = prenotazione.Id;
+                storicoprenotazione.DataModifica = DateTime.Now;
+                storicoprenotazione.Utente = InfoGlobali.CodiceUtente;
+                storicoprenotazione.Annotazioni = "Riapertura";
+                storicoprenotazione.DataInizio = giorno;
+                storicoprenotazione.Datafine = finechiusura;
+                storicoprenotazione.IdRisorsaChiusuraRiapertura = idrisorsa;
+                GestioneDB.Salvadati(ctx);
+            }
+        }
+
+        /// <summary>
+        /// True when no booking but the given one holds the resource on any day from datainizio to
+        /// datafine (both included). Cancelled bookings ("CA") don't count; closures ("CC") do. A
+        /// resource row without dates holds the resource for its detail's stay, from the arrival
+        /// to the night before the departure.
+        /// </summary>
+        public static bool ControlloRisorsa(int idprenotazione, int idrisorsa, DateTime datainizio, DateTime datafine)
+        {
+            var inizio = datainizio.Date;
+            var fine = datafine.Date;
+            using (var ctx = new LibreriaDBContext())
+            {
+                var righe = ctx.prenotazionirisorse
+                    .Where(x => x.IdRisorsa == idrisorsa
+                                && x.prenotazionidettaglio.IdPrenotazione != idprenotazione
+                                && x.prenotazionidettaglio.prenotazioni.Stato != "CA"
+                                && (x.DataInizio ?? x.prenotazionidettaglio.DataArrivo) <= fine
+                                && (x.DataFine ?? x.prenotazionidettaglio.DataPartenza) >= inizio)
+                    .Select(x => new { x.DataInizio, x.DataFine, x.prenotazionidettaglio.DataArrivo, x.prenotazionidettaglio.DataPartenza })
+                    .ToList();
+                return !righe.Any(x => PeriodoImpegnato(x.DataInizio ?? x.DataArrivo, x.DataFine ?? x.DataPartenza.AddDays(-1), inizio, fine));
+            }
+        }
+
+        /// <summary>True when the days from inizio to fine meet the days from datainizio to datafine.</summary>
+        internal static bool PeriodoImpegnato(DateTime inizio, DateTime fine, DateTime datainizio, DateTime datafine)
+        {
+            return inizio.Date <= datafine.Date && fine.Date >= datainizio.Date;
+        }
+
+        /// <summary>
+        /// Checks a document number of the "CASSA" numbering before it is used: "D" when a document
+        /// of the same series (year, sectional and type, credit notes with the invoices unless
+        /// they have their own numbering) of the company and activity already has it, "S" when
+        /// the number before it is missing, "" when it is right.
+        /// </summary>
+        public static string ControlloNumerazione(int codiceazienda, int codiceattivita, int anno, int sezionale, string tipodocumento, int numerodocumento, bool? swnumerazionenc)
+        {
+            var tipi = TipiSerie(tipodocumento, swnumerazionenc);
+            List<int> numeri;
+            using (var ctx = new LibreriaDBContext())
+            {
+                var idstrutture = (from s in ctx.strutturericettive
+                                   join a in ctx.aziende on s.IdAzienda equals a.Id
+                                   where a.Codice == codiceazienda
+                                   select new { s.Id, s.IdAttivita }).ToList()
+                    .Where(s => CodiceAttivita(ctx, s.IdAttivita) == codiceattivita)
+                    .Select(s => s.Id)
+                    .ToList();
+
+                numeri = ctx.cassa
+                    .Where(x => idstrutture.Contains(x.IdStrutturaRicettiva) && x.DataDocumento.Year == anno && x.Sezionale == sezionale
+                                && tipi.Contains(x.TipoDocumento)
+                                && (x.NumeroDocumento == numerodocumento || x.NumeroDocumento == numerodocumento - 1))
+                    .Select(x => x.NumeroDocumento)
+                    .ToList();
+            }
+            return EsitoNumerazione(numerodocumento, numeri);
+        }
+
+        private static int CodiceAttivita(LibreriaDBContext ctx, int? idattivita)
+        {
+            if (idattivita == null)
+                return 0;
+            var attivita = ctx.aziendeattivita.FirstOrDefault(x => x.Id == idattivita);
+            return attivita == null ? 0 : attivita.Codice;
+        }
+
+        /// <summary>The document types that share the numbering series of the given type.</summary>
+        internal static List<string> TipiSerie(string tipodocumento, bool? swnumerazionenc)
+        {
+            var serie = VarieHotel.TipoDocumento(tipodocumento, swnumerazionenc);
+            var tipi = new List<string> { tipodocumento };
+            if (serie != tipodocumento)
+                tipi.Add(serie);
+            else if (VarieHotel.TipoDocumento("NC", swnumerazionenc) == serie && tipodocumento != "NC")
+                tipi.Add("NC");
+            return tipi;
+        }
+
+        /// <summary>"D" when the number is among those already used, "S" when the one before it (from 2 on) is not, else "".</summary>
+        internal static string EsitoNumerazione(int numerodocumento, ICollection<int> numeriusati)
+        {
+            if (numeriusati.Contains(numerodocumento))
+                return "D";
+            if (numerodocumento > 1 && !numeriusati.Contains(numerodocumento - 1))
+                return "S";
+            return string.Empty;
+        }
+
+        /// <summary>
+        /// True when the guest (booking component) is in the house: checked in and not yet gone.
+        /// </summary>
+        public static bool VerificaPresenzaOspiteInCasa(int idcomponente)
+        {
+            using (var ctx = new LibreriaDBContext())
+            {
+                var componente = ctx.prenotazionicomponenti.FirstOrDefault(x => x.Id == idcomponente);
+                return componente != null && componente.swPresente == true;
+            }
+        }
+
+        /// <summary>
+        /// The invoice header's report parameters of the current structure: its header and footer
+        /// logos (as file addresses, for the report's external images) and whether the company
+        /// data are left out of the invoice.
+        /// </summary>
+        public static List<ParametriIntestazioneFattura> GetParametriIntestazioneFattura()
+        {
+            var result = new List<ParametriIntestazioneFattura>();
+            using (var ctx = new LibreriaDBContext())
+            {
+                var struttura = InfoGlobali.IdStrutturaRicettivaCorrente.HasValue
+                    ? ctx.strutturericettive.FirstOrDefault(x => x.Id == InfoGlobali.IdStrutturaRicettivaCorrente.Value)
+                    : ctx.strutturericettive.OrderBy(x => x.Id).FirstOrDefault();
+                result.Add(new ParametriIntestazioneFattura { Nome = "LogoIntestazioneFattura", Valore = IndirizzoImmagine(struttura?.LogoIntestazioneFattura) });
+                result.Add(new ParametriIntestazioneFattura { Nome = "LogoPiedeFattura", Valore = IndirizzoImmagine(struttura?.LogoPiedeFattura) });
+                result.Add(new ParametriIntestazioneFattura { Nome = "swEsclusioneDatiAziendaFattura", Valore = (struttura?.swEsclusioneDatiAziendaFattura == true).ToString() });
+            }
+            return result;
+        }
+
+        internal static string IndirizzoImmagine(string percorso)
+        {
+            if (string.IsNullOrEmpty(percorso))
+                return string.Empty;
+            return new Uri(Path.GetFullPath(percorso)).AbsoluteUri;
         }
 
         #endregion

@@ -602,6 +602,25 @@ namespace LibreriaHotel.Model
             set { datifedoc = value; OnPropertyChanged("DatiFeDoc"); }
         }
 
+        // Columns of the till document that the cash screens read and write.
+        public Nullable<decimal> ImportoBonus { get; set; }
+        public string MatricolaRegCassa { get; set; }
+        public Nullable<int> NumeroChiusuraRegCassa { get; set; }
+        public Nullable<int> NumeroScontrino { get; set; }
+        public string NumeroFiscaleAnnullato { get; set; }
+        public Nullable<bool> swAnnullato { get; set; }
+        public string NumeroDocumentoFornitore { get; set; }
+        public string Note1 { get; set; }
+        public string Note2 { get; set; }
+        public string Note3 { get; set; }
+        public string Note4 { get; set; }
+
+        /// <summary>Set by the cash screen when the deposit used by this document must be zeroed on cancellation.</summary>
+        public bool swAccontoDaAzzerare { get; set; }
+
+        /// <summary>Set when the fiscal register prints the document to PDF.</summary>
+        public bool swPdf { get; set; }
+
 
 
         /// <summary>
