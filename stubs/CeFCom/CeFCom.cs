@@ -45,15 +45,13 @@ namespace Custom.CeFCom.Enums
     {
         Custom,
         Ascol,
-        Tcp,
-        PROTOCOL_CUSTOM
+        Tcp
     }
 
     public enum LogLevelEnum
     {
         NoLog,
-        None,
-        LOG_LEVEL_OFF
+        None
     }
 
     public enum ErrorListEnum
@@ -71,8 +69,7 @@ namespace Custom.CeFCom
         public enum EncodingTypeEnum
         {
             ASCII,
-            Windows,
-            multilingual
+            Windows
         }
     }
 }

@@ -1,4 +1,7 @@
+using GestioneAnagrafica.Controlli.UserControls;
+using GestioneAnagrafica.Windows;
 using Libreria.DataContext;
+using Libreria.Enums;
 using Microsoft.EntityFrameworkCore;
 using System;
 using System.Collections.Generic;

@@ -19,9 +19,21 @@ namespace LibreriaStampe.RegistratoreCassa
     {
 
         private static ObservableCollection<string> ComandiRegistratore = new ObservableCollection<string>();
+        private static Font printFont;
         private static ObservableCollection<Scontrini> RigheScontrino = new ObservableCollection<Scontrini>();
+        private static String TipoMovimentoRT;
+        private static decimal TotaleDocumento;
+        private static decimal ScontoCassa;
+        private static bool swSoloContanti;
+        private static decimal? Arrotondamento;
 
+        private static String RTMatricola;
+        private static String RTIndirizzoIP;
+        private static String RTPercorsoFile;
+        private static Boolean swRTCore;
 
+        private static RT RegistratoreTelematico;
+        private static RispostaRT RispostaRT;
 
         private static decimal? CalcoloArrotondamento()
         {

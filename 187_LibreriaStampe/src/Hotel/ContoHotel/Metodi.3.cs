@@ -7,9 +7,10 @@ using System.IO.Ports;
 using static System.Net.Mime.MediaTypeNames;
 using Libreria.Model;
 using System.Runtime.CompilerServices;
+using Libreria.BancheDati;
 
 namespace LibreriaStampe.Hotel.ContoHotel {
-    public static partial class Metodi {
+    public static class Metodi {
 
         /// <summary>
         /// Validates a hotel bill before printing on the fiscal register. An empty Risposta means

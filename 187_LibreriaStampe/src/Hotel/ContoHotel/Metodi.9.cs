@@ -1,5 +1,6 @@
 using System.Windows;
 using Libreria;
+using Libreria.Hotel;
 using Libreria.Model;
 using LibreriaModelStampe.Model;
 

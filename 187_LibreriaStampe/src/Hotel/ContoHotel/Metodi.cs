@@ -131,7 +131,7 @@ namespace LibreriaStampe.Hotel.ContoHotel
             }
             else
             {
-                LibreriaModelStampe.Model.RegistratoreCassa rc = PreparaScontrinoRidotto(record, sr);
+                RegistratoreCassa rc = PreparaScontrino(record, sr);
                 risposta = StampaScontrino(rc, sr, risposta);
                 return risposta;
             }

@@ -1,4 +1,7 @@
+using Controlli.InputBox;
 using Libreria;
+using Libreria.Hotel;
+using LibreriaModelHotel;
 using LibreriaModelStampe.Model;
 using System.Windows.Controls;
 
