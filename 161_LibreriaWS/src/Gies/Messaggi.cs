@@ -505,7 +505,15 @@ namespace LibreriaWS.Gies {
     [System.ServiceModel.MessageContractAttribute(WrapperName="inviaMovimentazioneResponse", WrapperNamespace="http://checkin.ws.service.turismo5.gies.it/", IsWrapped=true)]
     public partial class inviaMovimentazioneResponse {
         
+        [System.ServiceModel.MessageBodyMemberAttribute(Namespace="http://checkin.ws.service.turismo5.gies.it/", Order=0)]
+        [System.Xml.Serialization.XmlElementAttribute("return", Form=System.Xml.Schema.XmlSchemaForm.Unqualified)]
+        public LibreriaWS.Gies.ricevutaBean[] @return;
+        
         public inviaMovimentazioneResponse() {
+        }
+        
+        public inviaMovimentazioneResponse(LibreriaWS.Gies.ricevutaBean[] @return) {
+            this.@return = @return;
         }
     }
 
@@ -526,6 +534,96 @@ namespace LibreriaWS.Gies {
     public partial class inviaMovimentazioneListResponse {
         
         public inviaMovimentazioneListResponse() {
+        }
+    }
+    /// <summary>The receipt of one day sent: the outcome of each arrival and departure.</summary>
+    [System.Serializable]
+    [System.CodeDom.Compiler.GeneratedCode("System.Xml", "4.8.3752.0")]
+    [System.Diagnostics.DebuggerStepThrough]
+    [System.ComponentModel.DesignerCategory("code")]
+    [System.Xml.Serialization.XmlType(Namespace = "http://checkin.ws.service.turismo5.gies.it/")]
+    public partial class ricevutaBean : System.ComponentModel.INotifyPropertyChanged {
+        private esitoBean[] arriviField;
+        private esitoBean[] partenzeField;
+        [System.Xml.Serialization.XmlElement("arrivi", Form = System.Xml.Schema.XmlSchemaForm.Unqualified, Order = 0)]
+        public esitoBean[] arrivi {
+            get {
+                return arriviField;
+            }
+            set {
+                arriviField = value;
+                RaisePropertyChanged("arrivi");
+            }
+        }
+        [System.Xml.Serialization.XmlElement("partenze", Form = System.Xml.Schema.XmlSchemaForm.Unqualified, Order = 1)]
+        public esitoBean[] partenze {
+            get {
+                return partenzeField;
+            }
+            set {
+                partenzeField = value;
+                RaisePropertyChanged("partenze");
+            }
+        }
+        public event System.ComponentModel.PropertyChangedEventHandler PropertyChanged;
+        protected void RaisePropertyChanged(string propertyName) {
+            System.ComponentModel.PropertyChangedEventHandler propertyChanged = PropertyChanged;
+            if ((propertyChanged != null)) {
+                propertyChanged(this, new System.ComponentModel.PropertyChangedEventArgs(propertyName));
+            }
+        }
+        public ricevutaBean() {
+        }
+    }
+
+    /// <summary>Outcome of one guest record (idswh: the program's id of the record), with the error when refused.</summary>
+    [System.Serializable]
+    [System.CodeDom.Compiler.GeneratedCode("System.Xml", "4.8.3752.0")]
+    [System.Diagnostics.DebuggerStepThrough]
+    [System.ComponentModel.DesignerCategory("code")]
+    [System.Xml.Serialization.XmlType(Namespace = "http://checkin.ws.service.turismo5.gies.it/")]
+    public partial class esitoBean : System.ComponentModel.INotifyPropertyChanged {
+        private string idswhField;
+        private bool successoField;
+        private string erroreField;
+        [System.Xml.Serialization.XmlElement("idswh", Form = System.Xml.Schema.XmlSchemaForm.Unqualified, Order = 0)]
+        public string idswh {
+            get {
+                return idswhField;
+            }
+            set {
+                idswhField = value;
+                RaisePropertyChanged("idswh");
+            }
+        }
+        [System.Xml.Serialization.XmlElement("successo", Form = System.Xml.Schema.XmlSchemaForm.Unqualified, Order = 1)]
+        public bool successo {
+            get {
+                return successoField;
+            }
+            set {
+                successoField = value;
+                RaisePropertyChanged("successo");
+            }
+        }
+        [System.Xml.Serialization.XmlElement("errore", Form = System.Xml.Schema.XmlSchemaForm.Unqualified, Order = 2)]
+        public string errore {
+            get {
+                return erroreField;
+            }
+            set {
+                erroreField = value;
+                RaisePropertyChanged("errore");
+            }
+        }
+        public event System.ComponentModel.PropertyChangedEventHandler PropertyChanged;
+        protected void RaisePropertyChanged(string propertyName) {
+            System.ComponentModel.PropertyChangedEventHandler propertyChanged = PropertyChanged;
+            if ((propertyChanged != null)) {
+                propertyChanged(this, new System.ComponentModel.PropertyChangedEventArgs(propertyName));
+            }
+        }
+        public esitoBean() {
         }
     }
 }

@@ -37,6 +37,70 @@ namespace LibreriaWS.wssoltourism {
                 base(binding, remoteAddress) {
         }
         
+        public LibreriaWS.wssoltourism.xsdService Tipologia(int IDFornitoreOspite, string Token) {
+            return base.Channel.Tipologia(IDFornitoreOspite, Token);
+        }
+        
+        public System.Threading.Tasks.Task<LibreriaWS.wssoltourism.xsdService> TipologiaAsync(int IDFornitoreOspite, string Token) {
+            return base.Channel.TipologiaAsync(IDFornitoreOspite, Token);
+        }
+        
+        public LibreriaWS.wssoltourism.xsdService ElencoPrenotazioni(int IDFornitoreOspite, string DataInizio, string DataFine, string Token) {
+            return base.Channel.ElencoPrenotazioni(IDFornitoreOspite, DataInizio, DataFine, Token);
+        }
+        
+        public System.Threading.Tasks.Task<LibreriaWS.wssoltourism.xsdService> ElencoPrenotazioniAsync(int IDFornitoreOspite, string DataInizio, string DataFine, string Token) {
+            return base.Channel.ElencoPrenotazioniAsync(IDFornitoreOspite, DataInizio, DataFine, Token);
+        }
+        
+        public LibreriaWS.wssoltourism.xsdService ElencoPrenotazioniSingola(int IDFornitoreOspite, decimal IDPrenotazione, string Token) {
+            return base.Channel.ElencoPrenotazioniSingola(IDFornitoreOspite, IDPrenotazione, Token);
+        }
+        
+        public System.Threading.Tasks.Task<LibreriaWS.wssoltourism.xsdService> ElencoPrenotazioniSingolaAsync(int IDFornitoreOspite, decimal IDPrenotazione, string Token) {
+            return base.Channel.ElencoPrenotazioniSingolaAsync(IDFornitoreOspite, IDPrenotazione, Token);
+        }
+        
+        public LibreriaWS.wssoltourism.xsdService DettaglioPrenotazione(int IDPrenotazione, string Token) {
+            return base.Channel.DettaglioPrenotazione(IDPrenotazione, Token);
+        }
+        
+        public System.Threading.Tasks.Task<LibreriaWS.wssoltourism.xsdService> DettaglioPrenotazioneAsync(int IDPrenotazione, string Token) {
+            return base.Channel.DettaglioPrenotazioneAsync(IDPrenotazione, Token);
+        }
+        
+        public LibreriaWS.wssoltourism.xsdService InfoPrenotazione(int IDPrenotazione, string Token) {
+            return base.Channel.InfoPrenotazione(IDPrenotazione, Token);
+        }
+        
+        public System.Threading.Tasks.Task<LibreriaWS.wssoltourism.xsdService> InfoPrenotazioneAsync(int IDPrenotazione, string Token) {
+            return base.Channel.InfoPrenotazioneAsync(IDPrenotazione, Token);
+        }
+        
+        public string SetPrenotazioneImportata(int IDPrenotazione, string Token) {
+            return base.Channel.SetPrenotazioneImportata(IDPrenotazione, Token);
+        }
+        
+        public System.Threading.Tasks.Task<string> SetPrenotazioneImportataAsync(int IDPrenotazione, string Token) {
+            return base.Channel.SetPrenotazioneImportataAsync(IDPrenotazione, Token);
+        }
+        
+        public string SetPrezzi(int IDFornitoreOspite, string Token, int IDTipologia, decimal Prezzo, System.DateTime DataInizio, System.DateTime DataFine) {
+            return base.Channel.SetPrezzi(IDFornitoreOspite, Token, IDTipologia, Prezzo, DataInizio, DataFine);
+        }
+        
+        public System.Threading.Tasks.Task<string> SetPrezziAsync(int IDFornitoreOspite, string Token, int IDTipologia, decimal Prezzo, System.DateTime DataInizio, System.DateTime DataFine) {
+            return base.Channel.SetPrezziAsync(IDFornitoreOspite, Token, IDTipologia, Prezzo, DataInizio, DataFine);
+        }
+        
+        public string SetDisponibilità(int IDFornitoreOspite, string Token, int IDTipologia, int NumeroCamere, System.DateTime DataInizio, System.DateTime DataFine) {
+            return base.Channel.SetDisponibilità(IDFornitoreOspite, Token, IDTipologia, NumeroCamere, DataInizio, DataFine);
+        }
+        
+        public System.Threading.Tasks.Task<string> SetDisponibilitàAsync(int IDFornitoreOspite, string Token, int IDTipologia, int NumeroCamere, System.DateTime DataInizio, System.DateTime DataFine) {
+            return base.Channel.SetDisponibilitàAsync(IDFornitoreOspite, Token, IDTipologia, NumeroCamere, DataInizio, DataFine);
+        }
+        
         public virtual System.Threading.Tasks.Task OpenAsync() {
             return System.Threading.Tasks.Task.Factory.FromAsync(((System.ServiceModel.ICommunicationObject)(this)).BeginOpen(null, null), new System.Action<System.IAsyncResult>(((System.ServiceModel.ICommunicationObject)(this)).EndOpen));
         }
