@@ -24,7 +24,7 @@ public static class LibreriaTerminaliBarcode
             TabellaParametri.LetturaTabella<Terminale>("TBC", new Terminale());
         var postazioni =
             TabellaParametri.LetturaTabella<Postazioni>("ABC", new Postazioni());
-        var utente = Varie.GetAccessiCorrente();
+        var utente = GestioneAnagrafica.Varie.GetAccessiCorrente();
         // The workstation is matched by comparing bridator terminal name with the current user's Id,
         // ignoring case.
         var postazione = postazioni.FirstOrDefault(x => x.NomeTerminale != null && x.NomeTerminale.ToUpper() == utente.Id.ToUpper());
@@ -124,7 +124,7 @@ public static class LibreriaTerminaliBarcode
             TabellaParametri.LetturaTabella<Terminale>("TBC", new Terminale());
         var postazioni =
             TabellaParametri.LetturaTabella<Postazioni>("ABC", new Postazioni());
-        var utente = Varie.GetAccessiCorrente();
+        var utente = GestioneAnagrafica.Varie.GetAccessiCorrente();
         var postazione = postazioni.FirstOrDefault(x => x.NomeTerminale != null && x.NomeTerminale.ToUpper() == utente.Id.ToUpper());
         if (postazione != null && !string.IsNullOrEmpty(postazione.NomeTerminale))
         {

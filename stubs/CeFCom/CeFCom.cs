@@ -45,13 +45,15 @@ namespace Custom.CeFCom.Enums
     {
         Custom,
         Ascol,
-        Tcp
+        Tcp,
+        PROTOCOL_CUSTOM
     }
 
     public enum LogLevelEnum
     {
         NoLog,
-        None
+        None,
+        LOG_LEVEL_OFF
     }
 
     public enum ErrorListEnum
@@ -69,7 +71,8 @@ namespace Custom.CeFCom
         public enum EncodingTypeEnum
         {
             ASCII,
-            Windows
+            Windows,
+            multilingual
         }
     }
 }

@@ -37,8 +37,8 @@ namespace LibreriaStampe.Etichette
             //Recupero dati del modulo dalle variabili passate
             ModuliStampa moduloetichetta = new();
             // Fills moduloetichetta with the module row, which holds the type, the interface, the
-            // grid size, the serial settings and the client path. The return value is not used.
-            _ = Libreria.TabellaParametri.LetturaTabella( etichettainiziale.IdModulo, moduloetichetta);
+            // grid size, the serial settings and the client path.
+            Libreria.TabellaParametri.LetturaTabella( etichettainiziale.IdModulo, moduloetichetta);
             // Keeps only the detail rows of this module. Each row places one field, identified by
             // IdSegnalibro, with bridator position, size, font and maximum text length.
             ObservableCollection<ModuliStampaDettaglio> dettaglimodulo = new(Libreria.TabellaParametri.LetturaTabella("ETICHDETT", new ModuliStampaDettaglio()).Where(z => z.IdModulo == etichettainiziale.IdModulo));

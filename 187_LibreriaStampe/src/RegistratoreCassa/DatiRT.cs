@@ -1,7 +1,4 @@
-using GestioneAnagrafica.Controlli.UserControls;
-using GestioneAnagrafica.Windows;
 using Libreria.DataContext;
-using Libreria.Enums;
 using Microsoft.EntityFrameworkCore;
 using System;
 using System.Collections.Generic;

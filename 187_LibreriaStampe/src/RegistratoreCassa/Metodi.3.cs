@@ -5,7 +5,6 @@ using System.Windows.Forms;
 using System.Collections.ObjectModel;
 using System.Collections.Generic;
 using Libreria;
-using LibreriaHotel.Domain.Entities;
 using LibreriaModelStampe.Model;
 using System.Windows.Controls.Primitives;
 using System.Net.NetworkInformation;

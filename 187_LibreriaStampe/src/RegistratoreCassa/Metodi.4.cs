@@ -5,20 +5,13 @@ using System.IO.Ports;
 using System.Collections.ObjectModel;
 using System.Windows;
 using System.Windows.Threading;
-using CeFComDriver;
 using System.Net.Http;
 using Libreria.DataContext;
-using Libreria.DataContext.Ruoli;
-using Libreria.Model.PresentationModel;
 using Libreria.Model;
-using CustomEngineering.CeFCom;
 namespace LibreriaStampe.RegistratoreCassa
 {
     public static partial class Metodi
     {
-        private static string RTMatricola;
-        private static string RTIndirizzoIP;
-        private static RispostaRT RispostaRT;
         public static RispostaRT RegistratoreCassaFunzioni(string operazione,DateTime datalavoro,dynamic stampantiruoli,string rt)
         {
 

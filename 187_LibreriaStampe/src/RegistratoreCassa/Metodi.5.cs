@@ -19,21 +19,9 @@ namespace LibreriaStampe.RegistratoreCassa
     {
 
         private static ObservableCollection<string> ComandiRegistratore = new ObservableCollection<string>();
-        private static Font printFont;
         private static ObservableCollection<Scontrini> RigheScontrino = new ObservableCollection<Scontrini>();
-        private static String TipoMovimentoRT;
-        private static decimal TotaleDocumento;
-        private static decimal ScontoCassa;
-        private static bool swSoloContanti;
-        private static decimal? Arrotondamento;
 
-        private static String RTMatricola;
-        private static String RTIndirizzoIP;
-        private static String RTPercorsoFile;
-        private static Boolean swRTCore;
 
-        private static RT RegistratoreTelematico;
-        private static RispostaRT RispostaRT;
 
         private static decimal? CalcoloArrotondamento()
         {
@@ -445,9 +433,25 @@ namespace LibreriaStampe.RegistratoreCassa
             printFont = new Font("Courier NEW", 8, System.Drawing.FontStyle.Bold);
 
             PrintDocument pd2 = new PrintDocument();
-            pd2.PrintPage += new PrintPageEventHandler(LibreriaStampe.DocumentiMagazzino.Metodi.PrintTextFileHandler);
+            pd2.PrintPage += new PrintPageEventHandler(PrintTextFileHandler);
             pd2.PrinterSettings.Copies = 1;
             pd2.Print();
         }
-    }
+    
+        /// <summary>
+        /// Draws the lines of ComandiRegistratore, one under the other, in printFont on one page.
+        /// </summary>
+        private static void PrintTextFileHandler(object sender, PrintPageEventArgs ppeArgs)
+        {
+            Graphics g = ppeArgs.Graphics;
+            float yPos = 0;
+            int riga = 0;
+            foreach (string row in ComandiRegistratore)
+            {
+                yPos = riga * printFont.GetHeight(g);
+                g.DrawString(row, printFont, Brushes.Black, 0, yPos, new StringFormat());
+                riga++;
+            }
+        }
+}
 }

@@ -1,8 +1,4 @@
-using ControlloResistenze;
-using CustomEngineering.CeDispositivo;
 using LibreriaModelStampe.Model;
-using Pdf;
-using Service;
 using System.ComponentModel.DataAnnotations;
 using System.Data.Common;
 using System.Drawing;
@@ -13,11 +9,6 @@ using System.Reflection.Emit;
 using System.Runtime.Intrinsics.Arm;
 using System.Security.Policy;
 using System.Windows.Forms;
-using static ControlloResistenze.ControlloResistenze;
-using static LibreriaModelStampe.LibreriaModelStampe;
-using static Pdf.LibreriaStampePdf;
-using static Service.LibreriaSampaService;
-using static Service.TraceDiagnostic;
 using Image = System.Drawing.Image;
 
 namespace LibreriaStampe.RegistratoreCassa

@@ -838,7 +838,7 @@ namespace LibreriaStampe.RegistratoreCassa
                 fase = "Errore - Comando Write : ";
                 if (errore == 0)
                 {
-                    errore = CUSRT.CEFRead(comando[..4], ref retDataString);
+                    errore = CUSRT.CEFRead(comando[..4], out retDataString);
                     fase = "Errore - Read : ";
                     if (errore == 0)
                     {

@@ -7,10 +7,9 @@ using System.IO.Ports;
 using static System.Net.Mime.MediaTypeNames;
 using Libreria.Model;
 using System.Runtime.CompilerServices;
-using Libreria.BancheDati;
 
 namespace LibreriaStampe.Hotel.ContoHotel {
-    public static class Metodi {
+    public static partial class Metodi {
 
         /// <summary>
         /// Validates a hotel bill before printing on the fiscal register. An empty Risposta means

@@ -20,7 +20,7 @@ namespace LibreriaStampe.Hotel.ContoHotel
             RispostaRT rispostaRT;
             // The precheck runs before any row is built; a non-empty Risposta aborts the whole
             // print, so nothing reaches the register.
-            rispostaRT = Stampante.ControlloScontrino(typeof(Metodi), record, ruolo);
+            rispostaRT = ControlloScontrino(record, ruolo);
             if (!string.IsNullOrEmpty(rispostaRT.Risposta)) { MessageBox.Show(rispostaRT.Risposta, InfoGlobali.TitoloMessaggio, MessageBoxButton.OK, MessageBoxImage.Error); return; }
 
             LibreriaModelStampe.Model.RegistratoreCassa registratoreCassa = new LibreriaModelStampe.Model.RegistratoreCassa();

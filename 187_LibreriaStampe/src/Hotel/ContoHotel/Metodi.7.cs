@@ -20,7 +20,7 @@ namespace LibreriaStampe.Hotel.ContoHotel
                 record.swPdf = false;
 
             #region Prepara i dati dell'oggetto
-            var registratore = new RegistratoreCassa();
+            var registratore = new LibreriaModelStampe.Model.RegistratoreCassa();
             registratore.swPdf = (bool)record.swPdf;
 
             stampantiruoli config = null;
@@ -35,7 +35,7 @@ namespace LibreriaStampe.Hotel.ContoHotel
             // Falls back to the facility id and sectional on the record when the fiscal number
             // gives no register.
             if (config == null)
-                config = Stampante.ImpostaRegistratore(new RegistratoreCassa(), record.IdStrutturaRicettiva, record.Sezionale);
+                config = Stampante.ImpostaRegistratore(new LibreriaModelStampe.Model.RegistratoreCassa(), record.IdStrutturaRicettiva, record.Sezionale);
             RispostaRT rispostaRT = new RispostaRT();
 
             if (config == null)
@@ -88,7 +88,7 @@ namespace LibreriaStampe.Hotel.ContoHotel
                 // For OLIRT the void is described by prefixing "AN" and the date to the fiscal
                 // number.
                 record.NumeroFiscale = "AN" + @data.ToShortDateString() + record.NumeroFiscale;
-                registratore = (RegistratoreCassa)PreparaScontrino(record, config);
+                registratore = PreparaScontrinoRidotto(record, config);
             }
             #endregion
             // Only prints when no error text has been set so far.

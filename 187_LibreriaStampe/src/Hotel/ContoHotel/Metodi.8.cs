@@ -19,7 +19,7 @@ namespace LibreriaStampe.Hotel.ContoHotel
         /// </summary>
         private static Obvitix DatiGeneraliHotel = VarieHotel.GetObviTix();
 
-        private static void DetrazioneIvaAcconto(RegistratoreCassa rg, string alq, decimal valore, string descrizione,
+        private static void DetrazioneIvaAcconto(LibreriaModelStampe.Model.RegistratoreCassa rg, string alq, decimal valore, string descrizione,
             int idstrutturaricettiva, string rtmatricola)
         {
             // A zero amount adds no line to the register.

@@ -1,6 +1,5 @@
 using System.Windows;
 using Libreria;
-using Libreria.Hotel;
 using Libreria.Model;
 using LibreriaModelStampe.Model;
 

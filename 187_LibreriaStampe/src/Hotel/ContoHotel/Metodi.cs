@@ -131,7 +131,7 @@ namespace LibreriaStampe.Hotel.ContoHotel
             }
             else
             {
-                RegistratoreCassa rc = PreparaScontrino(record, sr);
+                LibreriaModelStampe.Model.RegistratoreCassa rc = PreparaScontrinoRidotto(record, sr);
                 risposta = StampaScontrino(rc, sr, risposta);
                 return risposta;
             }

@@ -1,7 +1,4 @@
-using Controlli.InputBox;
 using Libreria;
-using Libreria.Hotel;
-using LibreriaModelHotel;
 using LibreriaModelStampe.Model;
 using System.Windows;
 using System.Windows.Controls;

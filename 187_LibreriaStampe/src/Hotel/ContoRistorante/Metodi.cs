@@ -23,7 +23,7 @@ namespace LibreriaStampe.Hotel.ContoRistorante
         public static void StampaDocumento(ObservableCollection<ContiHotel> listaconti)
         {
             string nomeDocumento = "CONTORISTO";
-            var nomeStampante = Libreria.Stampante.ImpostaStampante(nomeDocumento, null,null,null,InfoGlobali.NomeTerminale);
+            var nomeStampante = Libreria.Stampante.ImpostaStampante(nomeDocumento, null,null,null,InfoGlobali.NomeTerminale, null);
                
             
             // Unset margins fall back to fixed defaults; they are written back, so later calls see
@@ -75,7 +75,7 @@ namespace LibreriaStampe.Hotel.ContoRistorante
                 if (!string.IsNullOrEmpty(item.CodiceFiscale))
                     item.CodiceFiscale = item.CodiceFiscale.Replace("C.F. ", "");
             }
-            var nomeStampante = Libreria.Stampante.ImpostaStampante( "FATTURAHTL",null,null,null,InfoGlobali.NomeTerminale);
+            var nomeStampante = Libreria.Stampante.ImpostaStampante( "FATTURAHTL",null,null,null,InfoGlobali.NomeTerminale, null);
                
             var reportName = "Hotel.ContoRistorante.Fattura.rdlc";
 

@@ -16,7 +16,7 @@ namespace LibreriaStampe.Hotel.SchedaPS
         /// <param name="listaschede"></param>
         public static void StampaScheda(ObservableCollection<Schedearrivo> listaschede)
         {
-            var NomeStampante = Stampante.ImpostaStampante("SCHEDAPS", null, null, null, InfoGlobali.NomeTerminale);
+            var NomeStampante = Stampante.ImpostaStampante("SCHEDAPS", null, null, null, InfoGlobali.NomeTerminale, null);
             // For licence "616" and the Windows user "CHECK-OUT", the printer name is cleared and
             // the empty name is passed to direct printing.
             if (InfoGlobali.LicenzaUso == "616" && Environment.UserName.ToUpper() == "CHECK-OUT")
@@ -35,7 +35,7 @@ namespace LibreriaStampe.Hotel.SchedaPS
         /// <param name="listaschede"></param>
         public static void StampaSchedaPS(ObservableCollection<Schedearrivo> listaschede)
         {
-            var NomeStampante = Stampante.ImpostaStampante("SCHEDAPS", null, null, null, InfoGlobali.NomeTerminale);
+            var NomeStampante = Stampante.ImpostaStampante("SCHEDAPS", null, null, null, InfoGlobali.NomeTerminale, null);
             // Same licence and user rule as the client card.
             if (InfoGlobali.LicenzaUso == "616" && Environment.UserName.ToUpper() == "CHECK-OUT")
                 NomeStampante = string.Empty;

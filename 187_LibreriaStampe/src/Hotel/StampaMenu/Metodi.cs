@@ -57,7 +57,7 @@ namespace LibreriaStampe.Hotel.StampaMenu
             listamenu = new ObservableCollection<MenuHotel>();
             for (int j = 0; j < menubase.NumeroCopie; j++)
                 listamenu.Add(menustampa);
-            var NomeStampante = Libreria.Stampante.ImpostaStampante("STAMPAMENU", null, null, null, Libreria.InfoGlobali.NomeTerminale);
+            var NomeStampante = Libreria.Stampante.ImpostaStampante("STAMPAMENU", null, null, null, Libreria.InfoGlobali.NomeTerminale, null);
             var st = new Main.ElsatixXPS(listamenu, new UCStampaMenuMonoLingua());
             if (menubase.swFinestra)
                 st.ShowDialog();
@@ -105,7 +105,7 @@ namespace LibreriaStampe.Hotel.StampaMenu
             listamenu = new ObservableCollection<MenuHotel>();
             for (int j = 0; j < menubase.NumeroCopie; j++)
                 listamenu.Add(menustampa);
-            var NomeStampante = Libreria.Stampante.ImpostaStampante("STAMPAMENU", null, null, null, Libreria.InfoGlobali.NomeTerminale);
+            var NomeStampante = Libreria.Stampante.ImpostaStampante("STAMPAMENU", null, null, null, Libreria.InfoGlobali.NomeTerminale, null);
             var st = new Main.ElsatixXPS(listamenu, new UCStampaMenuDueLingue());
             if (menubase.swFinestra)
                 st.ShowDialog();
@@ -175,7 +175,7 @@ namespace LibreriaStampe.Hotel.StampaMenu
             listamenu = new ObservableCollection<MenuHotel>();
             for (int j = 0; j < menubase.NumeroCopie; j++)
                 listamenu.Add(menustampa);
-            var NomeStampante = Libreria.Stampante.ImpostaStampante("STAMPAMENU", null, null, null, Libreria.InfoGlobali.NomeTerminale);
+            var NomeStampante = Libreria.Stampante.ImpostaStampante("STAMPAMENU", null, null, null, Libreria.InfoGlobali.NomeTerminale, null);
             var st = new Main.ElsatixXPS(listamenu, new UCStampaMenuQuattroLingue());
             if (menubase.swFinestra)
                 st.ShowDialog();
