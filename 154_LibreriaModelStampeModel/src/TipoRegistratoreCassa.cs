@@ -13,19 +13,21 @@ namespace LibreriaModelStampe.Model
         EPSRT = 4,
         CWSRT = 5,
         HWSRT = 6,
-        NONE = 7,
-        EPSON = 8,
-        BRT = 9,
-        CUSTOM_WS = 10,
-        RCHNETTIS100 = 11,
-        OLIVETTICD600 = 12,
-        UDP = 13,
-        CustomP25 = 14,
-        EpsonFP81 = 15,
-        StarBSC = 16,
-        Custom = 17,
-        CustomV25 = 18,
-        StarBSCFTDI = 19,
-        RT_Stampante_FPrinterTM = 20
+        // The names the receipt code uses for the same registers: their stored and exchanged name
+        // (ToString, Enum.Parse of RTTipo) stays the short code above, declared first.
+        NONE = DNRRT,
+        OLIVETTICD600 = OLIRT,
+        UDP = HYDRT,
+        EPSON = EPSRT,
+        CUSTOM_WS = CWSRT,
+        BRT = 7,
+        RCHNETTIS100 = 8,
+        CustomP25 = 9,
+        EpsonFP81 = 10,
+        StarBSC = 11,
+        Custom = 12,
+        CustomV25 = 13,
+        StarBSCFTDI = 14,
+        RT_Stampante_FPrinterTM = 15
     }
 }

@@ -80,7 +80,7 @@ namespace LibreriaStampe.Tests
 
             string[] righe = { ">////", "3/S/Caffe//2.00/1.50/2////", "7/1/1/Grazie-arrivederci/", "3/S/Pranzo//1.00/10.00/1////", "5/1/0///////" };
             Assert.Equal(righe, RigheScontrino());
-            const string intestazione = "UDP,V,30/06/2022,TCP,127.0.0.1,9100,,1," + Matricola + ",N,N";
+            const string intestazione = "HYDRT,V,30/06/2022,TCP,127.0.0.1,9100,,1," + Matricola + ",N,N";
             Assert.Equal(new[] { intestazione.Replace(",V,", ",FC,"), intestazione + "|" + string.Join("|", righe) }, Argomenti());
             Assert.True(string.IsNullOrEmpty(risposta.Risposta));
             Assert.Equal("0034", risposta.NrScontrino);
@@ -98,7 +98,7 @@ namespace LibreriaStampe.Tests
 
             string[] argomenti = Argomenti();
             Assert.Equal(4, argomenti.Length);
-            Assert.StartsWith("UDP,CC,30/06/2022,", argomenti[3]);
+            Assert.StartsWith("HYDRT,CC,30/06/2022,", argomenti[3]);
             Assert.EndsWith("|7/1/1/SCONTRINO DI CORTESIA/|7/1/1/Rif.DOC 0012-0034   del 30-06-2022/|7/1/1/Caffe/|m/", argomenti[3]);
             Assert.Equal("0034", risposta.NrScontrino);
         }
@@ -106,13 +106,13 @@ namespace LibreriaStampe.Tests
         [Fact]
         public void Annullo_DalRiferimentoDelloScontrino()
         {
-            var stampante = new Libreria.Model.stampantiruoli { RTTipo = "UDP" };
+            var stampante = new Libreria.Model.stampantiruoli { RTTipo = "HYDRT" };
 
             RispostaRT risposta = Rt.RegistratoreCassaFunzioni("AN", stampante, "0012003410/06/2022" + Matricola, Data);
 
             Assert.Equal(new[] { "+/1/10062022/0012/0034/", Matricola }, RigheScontrino());
             Assert.Equal(2, Argomenti().Length);
-            Assert.StartsWith("UDP,AN,30/06/2022,", Argomenti()[1]);
+            Assert.StartsWith("HYDRT,AN,30/06/2022,", Argomenti()[1]);
             Assert.EndsWith("|+/1/10062022/0012/0034/|" + Matricola, Argomenti()[1]);
             Assert.Equal("0034", risposta.NrScontrino);
         }
