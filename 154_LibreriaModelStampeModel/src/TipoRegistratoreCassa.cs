@@ -6,28 +6,29 @@ namespace LibreriaModelStampe.Model
     /// </summary>
     public enum TipoRegistratoreCassa
     {
+        // Each short code is followed by the names the receipt code uses for the same register.
+        // Kept in value order with the short code first, so that ToString (the stored RTTipo and
+        // the type sent to RegistratoriCassaRT) gives the short code.
         DNRRT = 0,
-        CUSRT = 1,
-        OLIRT = 2,
-        HYDRT = 3,
-        EPSRT = 4,
-        CWSRT = 5,
-        HWSRT = 6,
-        // The names the receipt code uses for the same registers: their stored and exchanged name
-        // (ToString, Enum.Parse of RTTipo) stays the short code above, declared first.
         NONE = DNRRT,
+        CUSRT = 1,
+        BRT = CUSRT,
+        OLIRT = 2,
         OLIVETTICD600 = OLIRT,
+        HYDRT = 3,
         UDP = HYDRT,
+        RT_Stampante_FPrinterTM = HYDRT,
+        EPSRT = 4,
         EPSON = EPSRT,
+        CWSRT = 5,
         CUSTOM_WS = CWSRT,
-        BRT = 7,
-        RCHNETTIS100 = 8,
+        HWSRT = 6,
+        RCHNETTIS100 = HWSRT,
         CustomP25 = 9,
         EpsonFP81 = 10,
         StarBSC = 11,
         Custom = 12,
         CustomV25 = 13,
-        StarBSCFTDI = 14,
-        RT_Stampante_FPrinterTM = 15
+        StarBSCFTDI = 14
     }
 }
