@@ -236,7 +236,7 @@ namespace LibreriaMagazzino
         /// The two flags are passed by value, so the values written to them are not seen by the
         /// caller.
         /// </summary>
-        public static void LeggiArticolo(Movimentimagazzino movimento,Movimentimagazzinoarticoli movimentoarticolo, Articoli articolo, Documentimagazzino documento, bool swCoefficiente, bool swMisura, decimal? importointento)
+        public static void LeggiArticolo(Movimentimagazzino movimento,Movimentimagazzinoarticoli movimentoarticolo, Articoli articolo, Documentimagazzino documento, bool swCoefficiente, bool swMisura, decimal? importointento = null)
         {
             if (movimentoarticolo.IdUnitaMisura.IsNullOrZero())
             {

@@ -137,7 +137,7 @@ namespace HACCP.VVModel
                 }
                 if ((!string.IsNullOrEmpty(documentomagazzinocorrente.GestioneLotti) && articolo.swLotti) || publica || !string.IsNullOrEmpty(articolo.GestioneMatricole))
                 {
-                    ObservableCollection<Movimentazionearticoli> listamov = MovimentiMagazzino.LeggiMovimentiArticoli(movimentoarticolo.Id);
+                    ObservableCollection<Movimentazionearticoli> listamov = MovimentiMagazzino.GetMovimentiArticoli(movimentoarticolo.Id);
                     LottiScadenzeMatricole.GestioneLottiScadenzeMatricole(documentomagazzinocorrente.EsistenzaQuantita, documentomagazzinocorrente.GestioneLotti, articolo.swLotti, articolo.GestioneScadenze,
                             articolo.GestioneMatricole, movimentoarticolo.Id, movimento.DataDocumento, articolo, movimentoarticolo.IdDeposito.ToInt(), movimentoarticolo.Quantita.ToDecimal(), movimentoarticolo.IdArticoloSian, movimentoarticolo.LottoSian, documentomagazzinocorrente.swScaricoLottiAutomatico, DGMagazzino);
 

@@ -456,7 +456,7 @@ namespace MovimentiMagazzino.VVModel
                 ArticoloCorrente = ArchiviProvider.GetArticolo(ItemArticoloCorrente.IdArticolo ?? 0);
                 bool sw1 = false;
                 bool sw2 = false;
-                VarieMagazzino.coefficienteUnitaMisura(ArticoloCorrente, DocumentoMagazzinoCorrente, ItemArticoloCorrente, ref sw1, ref sw2);
+                LibreriaMagazzino.MovimentiMagazzino.coefficienteUnitaMisura(ArticoloCorrente, DocumentoMagazzinoCorrente, ItemArticoloCorrente, ref sw1, ref sw2);
                 swCoefficiente = sw1;
                 swMisura = sw2;
             }

@@ -270,7 +270,7 @@ namespace MovimentiMagazzino.VVModel
             {
                 if (swmatricolelotti)
                 {
-                    ObservableCollection<LibreriaMagazzino.Model.Movimentazionearticoli> ListaArtMov = LibreriaMagazzino.MovimentiMagazzino.LeggiMovimentiArticoli(rigomovimento.Id);
+                    ObservableCollection<LibreriaMagazzino.Model.Movimentazionearticoli> ListaArtMov = LibreriaMagazzino.MovimentiMagazzino.GetMovimentiArticoli(rigomovimento.Id);
                     // swMatricole is kept false while the allocation dialog runs and restored
                     // afterwards.
                     swMatricole = false;

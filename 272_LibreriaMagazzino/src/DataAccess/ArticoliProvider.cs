@@ -167,7 +167,7 @@ namespace LibreriaMagazzino.DataAccess
         /// article code. "B" looks up a barcode across all companies. Any other type, or no match,
         /// returns 0.
         /// </summary>
-        public static int LeggiIdArticolo(string tiporicerca, string codice, Int32? idclifor)
+        public static int LeggiIdArticolo(string tiporicerca, string codice, Int32? idclifor = null)
         {
             int idarticolo = 0;
             string sql = string.Empty;

@@ -14,7 +14,7 @@ namespace LibreriaMagazzino.DataAccess
         /// Lists every table row of one tipo ordered by Codice, optionally led by a blank entry for
         /// an empty choice. The idproduttore argument is not used in the query.
         /// </summary>
-        public static ObservableCollection<Tagliecoloritb> GetTabelleTaglieColori(string tipo, bool vuoto, int? idproduttore)
+        public static ObservableCollection<Tagliecoloritb> GetTabelleTaglieColori(string tipo, bool vuoto, int? idproduttore = null)
         {
             ObservableCollection<Tagliecoloritb> listataglie = new ObservableCollection<Tagliecoloritb>();
             Tagliecoloritb tabella = new Tagliecoloritb();
