@@ -5,6 +5,14 @@ using ZXing.Common;
 
 namespace LibreriaStampe
 {
+    /// <summary>The barcode types whose check digit Encodectr works out.</summary>
+    public enum TYPE
+    {
+        UNSPECIFIED = 0,
+        EAN13,
+        EAN8
+    }
+
     /// <summary>
     /// Draws a barcode into an image file and returns its path. The type is the code the items
     /// store: "13" EAN-13, "8" EAN-8, "39" Code 39, "128" Code 128.
@@ -48,6 +56,23 @@ namespace LibreriaStampe
                 // The code doesn't fit the type (wrong length or characters).
                 return string.Empty;
             }
+        }
+
+        /// <summary>
+        /// Completes an EAN-13 or EAN-8 code with its check digit: the first 12 (or 7) digits are
+        /// kept and the check digit is put after them. A code of another type, shorter, or with
+        /// other characters than digits is returned as it is.
+        /// </summary>
+        public string Encodectr(TYPE tipo, string codice)
+        {
+            int cifre = tipo == TYPE.EAN13 ? 12 : tipo == TYPE.EAN8 ? 7 : 0;
+            if (cifre == 0 || codice == null || codice.Length < cifre || codice.Length > cifre + 1 || !codice.All(char.IsAsciiDigit))
+                return codice;
+            int somma = 0;
+            // From the right, the digits weigh 3 and 1 in turn.
+            for (int i = 0; i < cifre; i++)
+                somma += (codice[cifre - 1 - i] - '0') * (i % 2 == 0 ? 3 : 1);
+            return codice.Substring(0, cifre) + ((10 - somma % 10) % 10).ToString();
         }
 
         /// <summary>Writes 32-bit BGRA pixels as a bottom-up BMP file.</summary>

@@ -45,6 +45,11 @@ namespace System.Windows
             System.Console.WriteLine(messageBoxText);
             return MessageBoxResult.None;
         }
+
+        public static MessageBoxResult Show(string messageBoxText, string caption, MessageBoxButton button, MessageBoxImage icon, MessageBoxResult defaultResult)
+        {
+            return Show(messageBoxText, caption, button, icon);
+        }
     }
 
     public class Window

@@ -14,6 +14,7 @@ namespace LibreriaStampe.Tests
     /// from the Scontrino.txt that 187 writes. The document date comes before July 2022, when the
     /// RT module's activation (read from SQL Server) is not asked for.
     /// </summary>
+    [Collection("Registratore")]
     public class RegistratoreCassaTests : IDisposable
     {
         private const string Matricola = "99MEX000123";
@@ -80,7 +81,7 @@ namespace LibreriaStampe.Tests
 
             string[] righe = { ">////", "3/S/Caffe//2.00/1.50/2////", "7/1/1/Grazie-arrivederci/", "3/S/Pranzo//1.00/10.00/1////", "5/1/0///////" };
             Assert.Equal(righe, RigheScontrino());
-            const string intestazione = "HYDRT,V,30/06/2022,TCP,127.0.0.1,9100,,1," + Matricola + ",N,N";
+            const string intestazione = "HYDRT,V,30/06/2022,TCP,127.0.0.1,9100,UDP,1," + Matricola + ",N,N";
             Assert.Equal(new[] { intestazione.Replace(",V,", ",FC,"), intestazione + "|" + string.Join("|", righe) }, Argomenti());
             Assert.True(string.IsNullOrEmpty(risposta.Risposta));
             Assert.Equal("0034", risposta.NrScontrino);
@@ -101,6 +102,29 @@ namespace LibreriaStampe.Tests
             Assert.StartsWith("HYDRT,CC,30/06/2022,", argomenti[3]);
             Assert.EndsWith("|7/1/1/SCONTRINO DI CORTESIA/|7/1/1/Rif.DOC 0012-0034   del 30-06-2022/|7/1/1/Caffe/|m/", argomenti[3]);
             Assert.Equal("0034", risposta.NrScontrino);
+        }
+
+        [Fact]
+        public void ChiusuraGiornalieraDalleFunzioni_IntestazioneConLIndirizzoDelRegistratore()
+        {
+            var stampante = new Libreria.Model.stampantiruoli { RTTipo = "HYDRT", RTIndirizzoIP = "127.0.0.1", RTPorta = "9100", RTMatricola = Matricola };
+
+            Rt.RegistratoreCassaFunzioni("CG", Data, stampante);
+
+            Assert.Equal(new[] { "x/7//////" }, RigheScontrino());
+            Assert.Equal("HYDRT,CG,30/06/2022,TCP,127.0.0.1,9100,UDP,1," + Matricola + ",N,N|x/7//////", Argomenti()[1]);
+        }
+
+        [Fact]
+        public void DocumentoPdf_RichiestaPrimaDellaVenditaEFlagNellIntestazione()
+        {
+            var scontrino = Scontrino("V", Riga("Caffe", 1, 1.20m, 1));
+            scontrino.swPdf = true;
+
+            Rt.RegistratoreCassaRT(scontrino);
+
+            Assert.Equal(new[] { "I/123456789/0", ">////", "3/S/Caffe//1.00/1.20/1////", "5/1/0///////" }, RigheScontrino());
+            Assert.EndsWith("," + Matricola + ",N,S|I/123456789/0|>////|3/S/Caffe//1.00/1.20/1////|5/1/0///////", Argomenti()[1]);
         }
 
         [Fact]

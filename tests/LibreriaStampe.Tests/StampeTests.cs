@@ -30,11 +30,28 @@ namespace LibreriaStampe.Tests
         [InlineData("4006381333931", "99")]
         [InlineData("ABC", "13")]
         [InlineData("12345", "8")]
+        [InlineData("4006381333932", "13")]
+        [InlineData("96385075", "8")]
         public void Barcode_CodiceOTipoNonValido_NonDisegnaNulla(string codice, string tipo)
         {
             using var barcode = new LibreriaBarcode();
 
             Assert.Equal(string.Empty, barcode.ConverterCodeBar(codice, tipo, 60, 190, "BMP"));
+        }
+
+        [Theory]
+        [InlineData("400638133393", "4006381333931", "13")]
+        [InlineData("9638507", "96385074", "8")]
+        public void Barcode_SenzaCifraDiControllo_DisegnaLaStessaDelCodiceCompleto(string senza, string completo, string tipo)
+        {
+            using var barcode = new LibreriaBarcode();
+
+            string primo = barcode.ConverterCodeBar(senza, tipo, 40, 190, "BMP");
+            string secondo = barcode.ConverterCodeBar(completo, tipo, 40, 190, "BMP");
+
+            Assert.Equal(File.ReadAllBytes(secondo), File.ReadAllBytes(primo));
+            File.Delete(primo);
+            File.Delete(secondo);
         }
 
         [Fact]

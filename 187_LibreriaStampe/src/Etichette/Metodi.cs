@@ -62,10 +62,7 @@ namespace LibreriaStampe.Etichette
                     {
                         // Adds the fixed captions of this module (detail rows with segment 367) to
                         // each cell, before the variable fields.
-                        foreach (var dettaglio in dettaglimodulo.Where(z => z.IdSegnalibro == 367))
-                        {
-                            modulostampa.AggiungiLabel(dettaglio.Id, 0, colonna, riga);
-                        }
+                        modulostampa.AggiungiLabel(367, 0, colonna, riga);
                         modulostampa.AggiungiOggetto(WPFControlModuloStampa.Tipologia366RagionprineVane, etichetta.RagionprineVane, 0, colonna, riga);
                         modulostampa.AggiungiOggetto(WPFControlModuloStampa.Tipologia368Indirizzo, etichetta.Indirizzo, 0, colonna, riga);
                         modulostampa.AggiungiOggetto(WPFControlModuloStampa.Tipologia369Localita, etichetta.Localita, 0, colonna, riga);
@@ -486,10 +483,10 @@ namespace LibreriaStampe.Etichette
                                     lunghezzatesto = dettaglio3.LunghezzaDescrizione;
                                     if (dettaglio3.LunghezzaDescrizione != 0)
                                     {
-                                        if (etichetta.Descrizione.Length >= dettaglio3.LunghezzaDescrizione)
-                                            articolonome = etichetta.Descrizione.Substring(0, dettaglio3.LunghezzaDescrizione);
+                                        if (etichetta.Articolo.Length >= dettaglio3.LunghezzaDescrizione)
+                                            articolonome = etichetta.Articolo.Substring(0, dettaglio3.LunghezzaDescrizione);
                                         else
-                                            articolonome = etichetta.Descrizione;
+                                            articolonome = etichetta.Articolo;
                                     }
                                     comando = "{PV" + x.ToString("00") + ";" + dettaglio3.PosizioneX.ToString("0000") + "," + dettaglio3.PosizioneY.ToString("0000") + "," + dettaglio3.DimensioneFont.ToString("0000") + "," + dettaglio3.DimensioneFont.ToString("0000") + ",B,00,B=" + articolonome.Trim() + "|}";
                                     ListaComandiBarcode.Add(comando);
@@ -689,6 +686,7 @@ namespace LibreriaStampe.Etichette
                                 if (Libreria.InfoGlobali.LicenzaUso == "84") dataenameset = "I";
                                 // Fields are emitted in the order of the module's detail rows.
                                 // Rows whose segment has no case here are skipped.
+                                int lunghezzatesto = 0;
                                 foreach (var dettaglioetichetta in dettaglimodulo)
                                 {
                                     switch (dettaglioetichetta.IdSegnalibro)
@@ -704,7 +702,6 @@ namespace LibreriaStampe.Etichette
                                             break;
                                         case WPFControlModuloStampa.Tipologia377RagionprineVane:
                                             string ragionprinevane = etichetta.RagionprineVane;
-                                            int lunghezzatesto = dettaglioetichetta.LunghezzaDescrizione;
                                             // Cuts the company name to the row's maximum length.
                                             // Zero keeps the full name.
                                             if (dettaglioetichetta.LunghezzaDescrizione != 0)
@@ -759,8 +756,7 @@ namespace LibreriaStampe.Etichette
                                         case WPFControlModuloStampa.Tipologia383Descrizione:
                                             string articolodescrizione = etichetta.Descrizione;
                                             // Stores this row's length in lunghezzatesto, which
-                                            // the second-line case reads if it comes later in the
-                                            // loop.
+                                            // the second-line case reads as its starting offset.
                                             lunghezzatesto = dettaglioetichetta.LunghezzaDescrizione;
                                             if (dettaglioetichetta.LunghezzaDescrizione != 0)
                                             {
@@ -773,11 +769,7 @@ namespace LibreriaStampe.Etichette
                                             ListaComandiBarcode.Add(comando);
                                             break;
                                         case WPFControlModuloStampa.Tipologia384Descrizione2:
-                                            // This line sets lunghezzatesto to the second line's
-                                            // own length, so the offset used below is that length,
-                                            // not the first line's.
-                                            lunghezzatesto = dettaglioetichetta.LunghezzaDescrizione;
-                                            if (dettaglioetichetta != null && dettaglioetichetta.LunghezzaDescrizione != 0 && etichetta.Descrizione.Length > dettaglioetichetta.LunghezzaDescrizione)
+                                            if (dettaglioetichetta != null && dettaglioetichetta.LunghezzaDescrizione != 0 && etichetta.Descrizione.Length > dettaglioetichetta.LunghezzaDescrizione && etichetta.Descrizione.Length > lunghezzatesto)
                                             {
                                                 // With length 20 and a 50-character description,
                                                 // this prints characters 20–39. With 30 characters,
@@ -900,7 +892,7 @@ namespace LibreriaStampe.Etichette
                     break;
             }
             dataBits = Libreria.FunzioniNumeriche.ToInt(etichetta.SerialeDataBits);
-            switch (etichetta.SerialeDataBits)
+            switch (etichetta.SerialeStopBits)
             {
                 case 0:
                     stopBits = StopBits.None;

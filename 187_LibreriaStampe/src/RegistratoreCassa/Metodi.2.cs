@@ -1162,7 +1162,7 @@ namespace LibreriaStampe.RegistratoreCassa
 										if(item.RepartoIva != 0)
 											RigaScontrino = RigaScontrino + " department=\"" + item.RepartoIva.ToString("0") + "\"";
 										else
-											RigaScontrino = RigaScontrino + "department=\"1\"";
+											RigaScontrino = RigaScontrino + " department=\"1\"";
 										// Adjustment type 3 for every H row.
 										RigaScontrino = RigaScontrino + " adjustmentType=\"3\"";
 										if(reparto != 0)
@@ -1626,7 +1626,7 @@ namespace LibreriaStampe.RegistratoreCassa
 											ComandiRegistratore.Add("<DISCOUNT>");
 											ComandiRegistratore.Add("<AMOUNT>" + (item.PrezzoUnitario * item.Quantita).ToString("#####0.00") + "</AMOUNT>");
 											ComandiRegistratore.Add("<DESCRIPTION>SCONTO</DESCRIPTION>");
-											ComandiRegistratore.Add("<TYPE>3</P_TYPE>");
+											ComandiRegistratore.Add("<TYPE>3</TYPE>");
 											ComandiRegistratore.Add("</DISCOUNT>");
 											ComandiRegistratore.Add("</CMD>");
 										}
@@ -2578,7 +2578,7 @@ namespace LibreriaStampe.RegistratoreCassa
 										if(item.RepartoIva != 0)
 											RigaScontrino = RigaScontrino + " Dep=\"" + item.RepartoIva.ToString("0") + "\"";
 										else
-											RigaScontrino = RigaScontrino + "Dep=\"1\"";
+											RigaScontrino = RigaScontrino + " Dep=\"1\"";
 										// Adjustment type 10 for TipoServizio "B", otherwise 3.
 										if(item.TipoServizio == "B")
 											RigaScontrino = RigaScontrino + " adjustmentType=\"10\"/>";
@@ -2601,7 +2601,7 @@ namespace LibreriaStampe.RegistratoreCassa
 										if(item.Quantita == 0)
 											item.Quantita = 1;
 										if(scontrino.swStampaQuantita == true) {
-											RigaScontrino = "<printRecMessage Ope=\"1\" Text=\"" + (item.Quantita.ToString().Trim() + " x " + item.PrezzoUnitario.ToString().Trim()).Trim() + "\"";
+											RigaScontrino = "<printRecMessage Ope=\"1\" message=\"" + (item.Quantita.ToString().Trim() + " x " + item.PrezzoUnitario.ToString().Trim()).Trim() + "\"";
 											RigaScontrino = RigaScontrino + " Type=\"4\" Index=\"1\" Font=\"1\"/>";
 											ComandiRegistratore.Add(RigaScontrino);
 										}
@@ -2638,7 +2638,7 @@ namespace LibreriaStampe.RegistratoreCassa
 											if(item.RepartoIva != 0)
 												RigaScontrino = RigaScontrino + " Dep=\"" + item.RepartoIva.ToString("0") + "\"";
 											else
-												RigaScontrino = RigaScontrino + "Dep=\"1\"";
+												RigaScontrino = RigaScontrino + " Dep=\"1\"";
 											RigaScontrino = RigaScontrino + " adjustmentType=\"11\"/>";
 											ComandiRegistratore.Add(RigaScontrino);
 										}

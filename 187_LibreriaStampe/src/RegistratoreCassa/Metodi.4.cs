@@ -28,6 +28,12 @@ namespace LibreriaStampe.RegistratoreCassa
                 case TipoRegistratoreCassa.Custom:
                 case TipoRegistratoreCassa.CustomV25:
                 case TipoRegistratoreCassa.StarBSCFTDI:
+                case TipoRegistratoreCassa.BRT:
+                case TipoRegistratoreCassa.CUSTOM_WS:
+                case TipoRegistratoreCassa.EPSON:
+                case TipoRegistratoreCassa.RCHNETTIS100:
+                case TipoRegistratoreCassa.OLIVETTICD600:
+                case TipoRegistratoreCassa.UDP:
                     registratorecassa.IndirizzoIP = stampantiruoli.RTIndirizzoIP;
                     // A blank or single-space port leaves PortaIndirizzoIP at bridator default.
                     if (stampantiruoli.RTPorta != null && stampantiruoli.RTPorta != "" && stampantiruoli.RTPorta != " ")

@@ -3545,8 +3545,8 @@ namespace LibreriaStampe.RegistratoreCassa
                 RispostaRT.NrChiusura = System.Convert.ToInt32(arrayrisposta[4]).ToString("0000");
                 string giorno = System.Convert.ToInt32(arrayrisposta[6]).ToString("000000");
                 string tempo = System.Convert.ToInt32(arrayrisposta[7]).ToString("000000");
-                // Day is DDMMYY and time is hhmm after zero padding. For example, 150324 and 1030
-                // give "2024-03-15T10:30:00".
+                // Day is DDMMYY and time is hhmmss after zero padding; the seconds are dropped. For
+                // example, 150324 and 103000 give "2024-03-15T10:30:00".
                 RispostaRT.DataScontrino = "20" + giorno.Substring(4, 2) + "-" + giorno.Substring(2, 2) + "-" + giorno.Substring(0, 2) + "T" + tempo.Substring(0, 2) + ":" + tempo.Substring(2, 2) + ":00";
             }
         }

@@ -40,7 +40,7 @@ namespace LibreriaStampe.Hotel.ContoHotel {
 
                 // Lines with a price but zero quantity are rejected unless linked to a service.
                 if (FunzioniNumeriche.ToDecimal(RigoDettaglio.ValoreUnitario) != 0 && RigoDettaglio.Quantita == 0 && RigoDettaglio.IdServizi == null) {
-                    risposta.Risposta = "Errore - Servizio con quantità a zero "+RigoDettaglio.DescrizioneRigo;
+                    risposta.Risposta = "Errore - Servizio con quantità a zero "+RigoDettaglio.Descrizione;
                     return risposta;
                 }
             }

@@ -18,12 +18,12 @@ namespace LibreriaStampe.Hotel.ContoHotel
 
             if (record.NumeroFiscale != null)
             {
-                // An "RS" fiscal number is parsed by fixed position: the date is characters 2–11,
-                // the receipt number 12–15, the closure number 17–20 and the serial from 22 on. A
-                // shorter or differently laid out string throws here.
-                if (record.NumeroFiscale.StartsWith("RS"))
+                // An "RS" (refund) or "AN" (void) fiscal number is parsed by fixed position: the
+                // date is characters 2–11, the receipt number 12–15, the closure number 17–20 and
+                // the serial from 22 on. A shorter or differently laid out string throws here.
+                if (record.NumeroFiscale.StartsWith("RS") || record.NumeroFiscale.StartsWith("AN"))
                 {
-                    cassa.TipoMovimento = "RS";
+                    cassa.TipoMovimento = record.NumeroFiscale.Substring(0, 2);
                     cassa.DataScontrino = Convert.ToDateTime(record.NumeroFiscale.Substring(2, 10));
                     cassa.NumeroScontrino = Convert.ToInt32(record.NumeroFiscale.Substring(12, 4));
                     cassa.ChiusuraScontrino = Convert.ToInt32(record.NumeroFiscale.Substring(17, 4));
