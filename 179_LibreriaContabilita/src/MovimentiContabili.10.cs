@@ -213,6 +213,139 @@ namespace LibreriaContabilita
         }
 
         /// <summary>
+        /// The balances of every account moved in the year esercizio of the current company, one
+        /// SaldiContabili a TipoConto and IdConto, from the journal lines (with an account) of the
+        /// entries dated from dataInizio to dataFine; each line moves its balance as in the
+        /// one-account form (AggiornaSaldi). idattivita null or 0 takes every activity. confermatoProvvisorio picks
+        /// the date that places an entry in the period: "R" the registration date, "D" the
+        /// document date (the registration date where the entry has none); with criterioCassa the
+        /// collection or payment date wins where the entry has one. idCentroCosto,
+        /// idAppaltoCommessa and idCantiere, when given, keep only the amounts allocated to them
+        /// (movimenticosti); aggiornaScadenze true gives one balance an account and allocation
+        /// (the part of a line allocated to none stays with no centre), so that the year's closing
+        /// can close them centre by centre. A general-ledger account (G) carries its card's Tipo
+        /// (E, P, O) in TipoSottoconto.
+        /// </summary>
+        public static ObservableCollection<SaldiContabili> CalcoloSaldi(int? idattivita = null, int esercizio = 0, DateTime dataInizio = default, DateTime dataFine = default,
+            int? idCentroCosto = null, int? idAppaltoCommessa = null, int? idCantiere = null, string confermatoProvvisorio = "R", bool aggiornaScadenze = false, bool criterioCassa = false)
+        {
+            ObservableCollection<SaldiContabili> lista = new ObservableCollection<SaldiContabili>();
+            Dictionary<string, SaldiContabili> perchiave = new Dictionary<string, SaldiContabili>();
+            bool swfiltrocosti = !idCentroCosto.IsNullOrZero() || !idAppaltoCommessa.IsNullOrZero() || !idCantiere.IsNullOrZero();
+            int? attivita = idattivita.IsNullOrZero() ? null : idattivita;
+
+            string datacalcolo = confermatoProvvisorio == "D" ? "isnull(primanota.DataDocumento, primanota.DataRegistrazione)" : "primanota.DataRegistrazione";
+            if (criterioCassa)
+                datacalcolo = "isnull(primanota.DataIncassoPagamento, " + datacalcolo + ")";
+
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                // The allocations are read only when a filter or the split asks for them.
+                ILookup<int, movimenticosti> costi = null;
+                if (swfiltrocosti || aggiornaScadenze)
+                    costi = (from Tcosti in DNROC.movimenticosti
+                             join Tpnc in DNROC.primanotaconti on Tcosti.IdPrimaNotaConti equals Tpnc.Id
+                             join Tpn in DNROC.primanota on Tpnc.IdPrimaNota equals Tpn.Id
+                             where Tpn.IdAzienda == InfoGlobali.IdAziendaCorrente && Tpn.Esercizio == esercizio && (attivita == null || Tpn.IdAttivita == attivita)
+                             select Tcosti).ToList().ToLookup(x => x.IdPrimaNotaConti);
+
+                string sqlquery = "select primanotaconti.Id, primanotaconti.TipoConto, primanotaconti.IdScheda, primanotaconti.ImportoDare, primanotaconti.ImportoAvere, ";
+                sqlquery += "primanota.DataRegistrazione, modellicontabili.AggiornamentoPco, modellicontabili.TipoModello, schedecontabili.Tipo as TipoSottoconto ";
+                sqlquery += "from primanotaconti ";
+                sqlquery += "inner join primanota on primanota.Id = primanotaconti.IdPrimaNota ";
+                sqlquery += "inner join causalicontabili on causalicontabili.Id = primanota.IdCausaleContabile ";
+                sqlquery += "inner join modellicontabili on modellicontabili.Id = causalicontabili.IdModellicontabili ";
+                sqlquery += "left outer join schedecontabili on primanotaconti.TipoConto = 'G' and schedecontabili.Id = primanotaconti.IdScheda ";
+                sqlquery += "where primanota.IdAzienda = @idazienda and primanota.Esercizio = @esercizio and primanotaconti.IdScheda <> 0 and ";
+                if (attivita != null)
+                    sqlquery += "primanota.IdAttivita = @idattivita and ";
+                sqlquery += datacalcolo + " >= @datainizio and " + datacalcolo + " <= @datafine";
+
+                using (var cmd = DNROC.Database.GetDbConnection().CreateCommand())
+                {
+                    cmd.CommandText = sqlquery;
+                    cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@idazienda", InfoGlobali.IdAziendaCorrente, System.Data.DbType.Int16));
+                    cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@esercizio", esercizio, System.Data.DbType.Int32));
+                    if (attivita != null)
+                        cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@idattivita", attivita, System.Data.DbType.Int32));
+                    cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@datainizio", dataInizio, System.Data.DbType.DateTime));
+                    cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@datafine", dataFine, System.Data.DbType.DateTime));
+                    cmd.CommandTimeout = 600;
+                    DNROC.Database.OpenConnection();
+                    using (var reader = cmd.ExecuteReader())
+                    {
+                        while (reader.Read())
+                        {
+                            decimal? dare = reader["ImportoDare"] != DBNull.Value ? (decimal?)reader["ImportoDare"] : null;
+                            decimal? avere = reader["ImportoAvere"] != DBNull.Value ? (decimal?)reader["ImportoAvere"] : null;
+                            string tipoconto = (string)reader["TipoConto"];
+                            int idconto = (int)reader["IdScheda"];
+
+                            // The line in pieces: one for each allocation of the line, on the
+                            // line's side (debit when it has a debit, as AggiornaCosti stores it),
+                            // and what no allocation covers with no centre.
+                            var pezzi = new List<(int? cc, int? ac, int? cant, decimal? dare, decimal? avere)>();
+                            if (costi == null)
+                                pezzi.Add((null, null, null, dare, avere));
+                            else
+                            {
+                                bool latodare = !FunzioniNumeriche.IsNullOrZero(dare);
+                                decimal allocato = 0;
+                                foreach (var costo in costi[(int)reader["Id"]])
+                                {
+                                    decimal importo = costo.Importo ?? 0;
+                                    allocato += importo;
+                                    pezzi.Add((costo.IdCentroCosto, costo.IdAppaltoCommessa, costo.IdCantiere, latodare ? importo : null, latodare ? null : importo));
+                                }
+                                decimal restodare = (dare ?? 0) - (latodare ? allocato : 0);
+                                decimal restoavere = (avere ?? 0) - (latodare ? 0 : allocato);
+                                if (restodare != 0 || restoavere != 0)
+                                    pezzi.Add((null, null, null, restodare, restoavere));
+                            }
+
+                            foreach (var pezzo in pezzi)
+                            {
+                                if (swfiltrocosti && ((!idCentroCosto.IsNullOrZero() && pezzo.cc != idCentroCosto)
+                                    || (!idAppaltoCommessa.IsNullOrZero() && pezzo.ac != idAppaltoCommessa)
+                                    || (!idCantiere.IsNullOrZero() && pezzo.cant != idCantiere)))
+                                    continue;
+
+                                string chiave = tipoconto + "|" + idconto;
+                                if (aggiornaScadenze)
+                                    chiave += "|" + pezzo.cc + "|" + pezzo.ac + "|" + pezzo.cant;
+                                if (!perchiave.TryGetValue(chiave, out SaldiContabili saldoconto))
+                                {
+                                    saldoconto = new SaldiContabili();
+                                    saldoconto.IdAzienda = InfoGlobali.IdAziendaCorrente ?? 0;
+                                    saldoconto.IdAttivita = attivita;
+                                    saldoconto.Esercizio = esercizio;
+                                    saldoconto.TipoConto = tipoconto;
+                                    saldoconto.IdConto = idconto;
+                                    if (reader["TipoSottoconto"] != DBNull.Value)
+                                        saldoconto.TipoSottoconto = (string)reader["TipoSottoconto"];
+                                    saldoconto.IdCentroCosto = aggiornaScadenze ? pezzo.cc : idCentroCosto;
+                                    saldoconto.IdAppaltoCommessa = aggiornaScadenze ? pezzo.ac : idAppaltoCommessa;
+                                    saldoconto.IdCantiere = aggiornaScadenze ? pezzo.cant : idCantiere;
+                                    perchiave.Add(chiave, saldoconto);
+                                    lista.Add(saldoconto);
+                                }
+
+                                string aggiornamentopco = reader["AggiornamentoPco"] != DBNull.Value ? (string)reader["AggiornamentoPco"] : null;
+                                string tipomodello = reader["TipoModello"] != DBNull.Value ? (string)reader["TipoModello"] : null;
+                                AggiornaSaldi(saldoconto, aggiornamentopco, tipomodello, pezzo.dare, pezzo.avere);
+                                DateTime dataregistrazione = (DateTime)reader["DataRegistrazione"];
+                                if (dataregistrazione > saldoconto.UltimaRegistrazione)
+                                    saldoconto.UltimaRegistrazione = dataregistrazione;
+                            }
+                        }
+                        reader.Close();
+                    }
+                }
+            }
+            return lista;
+        }
+
+        /// <summary>
         /// The Enasarco already booked in the certifications of this company, Enasarco year and
         /// counterpart, leaving out the certification idcertificazione (the one being saved).
         /// </summary>

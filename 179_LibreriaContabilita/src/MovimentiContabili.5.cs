@@ -9,6 +9,7 @@ using System.Data.SqlClient;
 using GestioneAnagrafica;
 using System.Data;
 using Libreria;
+using Microsoft.EntityFrameworkCore;
 
 namespace LibreriaContabilita
 {
@@ -54,6 +55,82 @@ namespace LibreriaContabilita
                 }
             }
             return ObsErSI;
+        }
+
+        /// <summary>
+        /// The account lines of the entry idprimanota in line order, as the entry screen shows
+        /// them: besides the stored columns, the kind of account (DescrizioneTipo) and the code and
+        /// description of the ledger card (G lines) or of the customer or supplier (the others).
+        /// </summary>
+        public static ObservableCollection<Primanotaconti> GetPNConti(int idprimanota)
+        {
+            var lista = new ObservableCollection<Primanotaconti>();
+            using (var dbc = new Libreria.DataContext.LibreriaDBContext())
+            {
+                string query = "select primanotaconti.*, ";
+                query += "anagrafica.RagionprineVane as DescrizioneClifor, clifor.Codice as ContoClifor, ";
+                query += "schedecontabili.Descrizione as DescrizioneSchedaContabile, schedecontabili.Codice as ContoScheda ";
+                query += "from primanotaconti ";
+                query += "LEFT OUTER join schedecontabili on schedecontabili.id = primanotaconti.IdScheda and primanotaconti.TipoConto = 'G' ";
+                query += "LEFT OUTER join clifor on clifor.id = primanotaconti.IdScheda and primanotaconti.TipoConto <> 'G' ";
+                query += "LEFT OUTER join anagrafica on anagrafica.id = clifor.IdAnagrafica ";
+                query += "where primanotaconti.IdPrimaNota = @idprimanota ";
+                query += "order by primanotaconti.Rigo, primanotaconti.Id";
+                using (var cmd = dbc.Database.GetDbConnection().CreateCommand())
+                {
+                    cmd.CommandText = query;
+                    cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@idprimanota", idprimanota, DbType.Int32));
+                    dbc.Database.OpenConnection();
+                    using (var dr = cmd.ExecuteReader())
+                    {
+                        while (dr.Read())
+                        {
+                            Primanotaconti primanotaconti = new Primanotaconti();
+                            primanotaconti.Id = (Int32)dr["Id"];
+                            primanotaconti.IdPrimaNota = (Int32)dr["IdPrimaNota"];
+                            primanotaconti.Rigo = (Int32)dr["Rigo"];
+                            primanotaconti.TipoConto = (String)dr["TipoConto"];
+                            primanotaconti.DescrizioneTipo = DescrizioneTipoConto(primanotaconti.TipoConto);
+                            primanotaconti.IdScheda = (Int32)dr["IdScheda"];
+                            if (!(dr["DescrizioneRigo"] == DBNull.Value))
+                                primanotaconti.DescrizioneRigo = (String)dr["DescrizioneRigo"];
+                            if (!(dr["ImportoDare"] == DBNull.Value))
+                                primanotaconti.ImportoDare = (decimal)dr["ImportoDare"];
+                            if (!(dr["ImportoAvere"] == DBNull.Value))
+                                primanotaconti.ImportoAvere = (decimal)dr["ImportoAvere"];
+                            if (!(dr["swAnnullabile"] == DBNull.Value))
+                                primanotaconti.swAnnullabile = (bool)dr["swAnnullabile"];
+                            if (!(dr["DataInizioRateo"] == DBNull.Value))
+                                primanotaconti.DataInizioRateo = (DateTime)dr["DataInizioRateo"];
+                            if (!(dr["DataFineRateo"] == DBNull.Value))
+                                primanotaconti.DataFineRateo = (DateTime)dr["DataFineRateo"];
+                            if (!(dr["NumeroGiornaleBollato"] == DBNull.Value))
+                                primanotaconti.NumeroGiornaleBollato = (Int32)dr["NumeroGiornaleBollato"];
+                            if (!(dr["SegnoCausale"] == DBNull.Value))
+                                primanotaconti.SegnoCausale = (String)dr["SegnoCausale"];
+                            if (!(dr["CalcoloDateRateiRisconti"] == DBNull.Value))
+                                primanotaconti.CalcoloDateRateiRisconti = (String)dr["CalcoloDateRateiRisconti"];
+                            if (!(dr["swRateoRiscontoNoContabilita"] == DBNull.Value))
+                                primanotaconti.swRateoRiscontoNoContabilita = (bool)dr["swRateoRiscontoNoContabilita"];
+                            if (!(dr["IdSchedaSchedaContabile"] == DBNull.Value))
+                                primanotaconti.IdSchedaSchedaContabile = (int)dr["IdSchedaSchedaContabile"];
+                            if (!(dr["IdSchedaClifor"] == DBNull.Value))
+                                primanotaconti.IdSchedaClifor = (int)dr["IdSchedaClifor"];
+                            if (!(dr["DescrizioneSchedaContabile"] == DBNull.Value))
+                                primanotaconti.DescrizioneSchedaContabile = (string)dr["DescrizioneSchedaContabile"];
+                            if (!(dr["DescrizioneClifor"] == DBNull.Value))
+                                primanotaconti.DescrizioneClifor = (string)dr["DescrizioneClifor"];
+                            if (!(dr["ContoScheda"] == DBNull.Value))
+                                primanotaconti.ContoScheda = (int)dr["ContoScheda"];
+                            if (!(dr["ContoClifor"] == DBNull.Value))
+                                primanotaconti.ContoClifor = (int)dr["ContoClifor"];
+                            lista.Add(primanotaconti);
+                        }
+                        dr.Close();
+                    }
+                }
+            }
+            return lista;
         }
 
         public static bool AggiornaPN(Primanota itemdarec)
@@ -174,7 +251,7 @@ namespace LibreriaContabilita
         /// end. Partite, certificazione and tributo deletions are issued before that save by their
         /// own calls, so they are not rolled back if the final save fails.
         /// </summary>
-        public static bool CancellaPN(int id, bool swpartite, int idpartita, int idcertificazione, string tipocespite)
+        public static bool CancellaPN(int id, bool swpartite = false, int idpartita = 0, int idcertificazione = 0, string tipocespite = null)
         {
             using (var _DbContext = new Libreria.DataContext.LibreriaDBContext())
             {

@@ -256,6 +256,12 @@ namespace LibreriaContabilita
         }
 
         /// <summary>
+        /// The form without the year: the year takes no part in the read (see below).
+        /// </summary>
+        public static ObservableCollection<LibreriaContabilita.Model.Primanota> ListaPNLiquidazione(DateTime DallaDataFiltro, DateTime AllaDataFiltro)
+            => ListaPNLiquidazione(0, DallaDataFiltro, AllaDataFiltro);
+
+        /// <summary>
         /// Loads every VAT line whose entry's competence date falls in the range, inclusive at both
         /// ends. Each entry appears once and carries bridator VAT lines in ListaIva. ListaConti is left
         /// empty.
@@ -404,6 +410,197 @@ namespace LibreriaContabilita
                 }
             }
             return listaPNIva;
+        }
+
+        /// <summary>
+        /// The VAT register of the year: every entry of the current company with VAT lines whose
+        /// VAT-register date (tipo "RI", DataRegistroIva) or competence date (tipo "CO",
+        /// DataCompetenza) falls in esercizio, each with its VAT lines in ListaIva and the
+        /// register, section and VAT flags of its reason; idattivita 0 takes every activity.
+        /// ListaConti is left empty. Ordered by registration date and number.
+        /// </summary>
+        public static ObservableCollection<LibreriaContabilita.Model.Primanota> GetListaRegiva(int esercizio, int idattivita, string tipo)
+        {
+            ObservableCollection<LibreriaContabilita.Model.Primanota> listaPN = new ObservableCollection<LibreriaContabilita.Model.Primanota>();
+            string datacalcolo = tipo == "CO" ? "primanota.DataCompetenza" : "primanota.DataRegistroIva";
+            using (LibreriaDBContext db = new LibreriaDBContext())
+            {
+                string SelectString;
+                SelectString = "select primanotaiva.Id, primanotaiva.IdPrimaNota, primanotaiva.CodiceIva, primanotaiva.Imponibile, primanotaiva.Imposta, primanotaiva.IndetraibilitaIva, primanotaiva.IndetraibilitaCosti, primanotaiva.swOmaggio, primanotaiva.swStampaBollato, ";
+                SelectString += "primanota.Id as idpn, primanota.IdAzienda, primanota.IdAttivita, primanota.Esercizio, primanota.DataRegistrazione, primanota.NumeroRegistrazione, primanota.IdCausaleContabile, primanota.DescrizioneRegistrazione, ";
+                SelectString += "primanota.DataDocumento, primanota.NumeroDocumento, primanota.ProtocolloIva, primanota.ProtocolloIvaBis, primanota.ProtocolloCEEIva, primanota.ProtocolloCEEIvaBis, primanota.DataCompetenza, ";
+                SelectString += "primanota.DataRegistroIva, primanota.DataIncassoPagamento, primanota.TotaleRegistrazione, primanota.CodicePagamento, primanota.TipoContropartita, primanota.Contropartita, ";
+                SelectString += "causalicontabili.SezionaleIVA, causalicontabili.swReverseCharge, ";
+                SelectString += "causalicontabili.swIvaDifferita, causalicontabili.CompetenzaIVA, causalicontabili.swAcquistiVentilazione, ";
+                SelectString += "modellicontabili.RegistroIVA, modellicontabili.AggiornamentoIva, ";
+                SelectString += "codiciiva.Aliquota as Aliquota ";
+                SelectString += "FROM primanotaiva ";
+                SelectString += "inner join primanota on primanota.id = primanotaiva.IdPrimaNota ";
+                SelectString += "inner join causalicontabili on causalicontabili.id = primanota.IdCausaleContabile ";
+                SelectString += "inner join modellicontabili on modellicontabili.id = causalicontabili.IdModellicontabili ";
+                SelectString += "LEFT OUTER join codiciiva on codiciiva.Codice = primanotaiva.CodiceIva ";
+                SelectString += "where primanota.IdAzienda = @idazienda and ";
+                if (idattivita != 0)
+                    SelectString += "primanota.IdAttivita = @idattivita and ";
+                SelectString += datacalcolo + " >= @datainizio and " + datacalcolo + " < @datafine ";
+                // The lines of one entry must come together: a new entry starts when idpn changes.
+                SelectString += "order by primanota.DataRegistrazione, primanota.NumeroRegistrazione, primanota.Id, primanotaiva.Id";
+                using (var cmd = db.Database.GetDbConnection().CreateCommand())
+                {
+                    cmd.CommandText = SelectString;
+                    cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@idazienda", InfoGlobali.IdAziendaCorrente, System.Data.DbType.Int32));
+                    if (idattivita != 0)
+                        cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@idattivita", idattivita, System.Data.DbType.Int32));
+                    cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@datainizio", new DateTime(esercizio, 1, 1), System.Data.DbType.DateTime));
+                    cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@datafine", new DateTime(esercizio + 1, 1, 1), System.Data.DbType.DateTime));
+                    db.Database.OpenConnection();
+                    using (var reader = cmd.ExecuteReader())
+                    {
+                        int idpn = 0;
+                        LibreriaContabilita.Model.Primanota pn = new LibreriaContabilita.Model.Primanota();
+                        while (reader.Read())
+                        {
+                            int newidpn = (int)reader["idpn"];
+                            if (newidpn != idpn)
+                            {
+                                pn = new LibreriaContabilita.Model.Primanota();
+                                pn.ListaConti = new ObservableCollection<Primanotaconti>();
+                                pn.ListaIva = new ObservableCollection<Primanotaiva>();
+                                pn.Id = newidpn;
+                                idpn = newidpn;
+                                pn.IdAzienda = ((Int16)reader["IdAzienda"]);
+                                pn.IdAttivita = (int)reader["IdAttivita"];
+                                pn.Esercizio = (int)reader["Esercizio"];
+                                pn.DataRegistrazione = (DateTime)reader["DataRegistrazione"];
+                                pn.NumeroRegistrazione = (int)reader["NumeroRegistrazione"];
+                                pn.IdCausaleContabile = (int)reader["IdCausaleContabile"];
+                                if (reader["DescrizioneRegistrazione"] != DBNull.Value) pn.DescrizioneRegistrazione = (String)reader["DescrizioneRegistrazione"];
+                                if (reader["DataDocumento"] != DBNull.Value) pn.DataDocumento = (DateTime)reader["DataDocumento"];
+                                if (reader["NumeroDocumento"] != DBNull.Value) pn.NumeroDocumento = (String)reader["NumeroDocumento"];
+                                if (reader["ProtocolloIva"] != DBNull.Value) pn.ProtocolloIva = (int)reader["ProtocolloIva"];
+                                if (reader["ProtocolloIvaBis"] != DBNull.Value) pn.ProtocolloIvaBis = (int)reader["ProtocolloIvaBis"];
+                                if (reader["ProtocolloCEEIva"] != DBNull.Value) pn.ProtocolloCEEIva = (int)reader["ProtocolloCEEIva"];
+                                if (reader["ProtocolloCEEIvaBis"] != DBNull.Value) pn.ProtocolloCEEIvaBis = (int)reader["ProtocolloCEEIvaBis"];
+                                if (reader["DataCompetenza"] != DBNull.Value) pn.DataCompetenza = (DateTime)reader["DataCompetenza"];
+                                if (reader["DataRegistroIva"] != DBNull.Value) pn.DataRegistroIva = (DateTime)reader["DataRegistroIva"];
+                                if (reader["DataIncassoPagamento"] != DBNull.Value) pn.DataIncassoPagamento = (DateTime)reader["DataIncassoPagamento"];
+                                if (reader["TotaleRegistrazione"] != DBNull.Value) pn.TotaleRegistrazione = (decimal)reader["TotaleRegistrazione"];
+                                if (reader["CodicePagamento"] != DBNull.Value) pn.CodicePagamento = (String)reader["CodicePagamento"];
+                                if (reader["TipoContropartita"] != DBNull.Value) pn.TipoContropartita = (String)reader["TipoContropartita"];
+                                if (reader["Contropartita"] != DBNull.Value) pn.Contropartita = (int)reader["Contropartita"];
+                                if (reader["RegistroIva"] != DBNull.Value) pn.RegistroIva = (String)reader["RegistroIva"];
+                                if (reader["swReverseCharge"] != DBNull.Value) pn.swReverseCharge = (bool)reader["swReverseCharge"];
+                                if (reader["AggiornamentoIva"] != DBNull.Value) pn.AggiornamentoIva = (String)reader["AggiornamentoIva"];
+                                if (reader["swIvaDifferita"] != DBNull.Value) pn.swIvaDifferita = (bool)reader["swIvaDifferita"];
+                                if (reader["CompetenzaIVA"] != DBNull.Value) pn.CompetenzaIVA = (String)reader["CompetenzaIVA"];
+                                if (reader["swAcquistiVentilazione"] != DBNull.Value) pn.swAcquistiVentilazione = (bool)reader["swAcquistiVentilazione"];
+                                if (reader["SezionaleIVA"] != DBNull.Value) pn.SezionaleIVA = (int)reader["SezionaleIVA"];
+                                listaPN.Add(pn);
+                            }
+                            var pniva = new LibreriaContabilita.Model.Primanotaiva();
+                            pniva.Id = (int)reader["Id"];
+                            pniva.IdPrimaNota = (int)reader["IdPrimaNota"];
+                            if (reader["CodiceIva"] != DBNull.Value) pniva.CodiceIva = ((string)reader["CodiceIva"]).ToUpper();
+                            if (reader["Imponibile"] != DBNull.Value) pniva.Imponibile = (decimal)reader["Imponibile"];
+                            if (reader["Imposta"] != DBNull.Value) pniva.Imposta = (decimal)reader["Imposta"];
+                            if (reader["IndetraibilitaIva"] != DBNull.Value) pniva.IndetraibilitaIva = (decimal)reader["IndetraibilitaIva"];
+                            if (reader["IndetraibilitaCosti"] != DBNull.Value) pniva.IndetraibilitaCosti = (decimal)reader["IndetraibilitaCosti"];
+                            if (reader["swStampaBollato"] != DBNull.Value) pniva.swStampaBollato = (bool)reader["swStampaBollato"];
+                            pniva.swOmaggio = reader["swOmaggio"] != DBNull.Value && (bool)reader["swOmaggio"];
+                            if (reader["Aliquota"] != DBNull.Value) pniva.Aliquota = (decimal)reader["Aliquota"];
+                            pn.ListaIva.Add(pniva);
+                        }
+                        reader.Close();
+                    }
+                }
+            }
+            return listaPN;
+        }
+
+        /// <summary>
+        /// The purchase plafond of the year, month by month: ImportoUtilizzato is the taxable
+        /// amount of the month's purchase-register VAT lines whose VAT code uses the plafond
+        /// (PlafondAcquisti), by VAT-register date, credit notes (update "-", or TD04 with no
+        /// update) subtracting. tipocalcoloplafond "S" (calendar) starts January from
+        /// plafondannuo and each month from the residue of the one before; "M" (monthly) gives
+        /// each month the plafond-building sales (PlafondVendite) of the twelve months before it
+        /// less the purchases on the plafond in those months. ImportoResiduo is ImportoBudget less
+        /// ImportoUtilizzato. Any other type (plafond not managed) gives an empty list.
+        /// idattivita 0 takes every activity of the company.
+        /// </summary>
+        public static ObservableCollection<ListaPafond> GetPlafond(int esercizio, int idazienda, int idattivita, string tipocalcoloplafond, decimal? plafondannuo)
+        {
+            ObservableCollection<ListaPafond> lista = new ObservableCollection<ListaPafond>();
+            if (tipocalcoloplafond != "S" && tipocalcoloplafond != "M")
+                return lista;
+
+            // Signed taxable amounts by register ("A" purchases, "V" sales) and month.
+            Dictionary<(string registro, DateTime mese), decimal> importi = new Dictionary<(string, DateTime), decimal>();
+            using (LibreriaDBContext db = new LibreriaDBContext())
+            {
+                string SelectString;
+                SelectString = "select year(primanota.DataRegistroIva) as anno, month(primanota.DataRegistroIva) as mese, modellicontabili.RegistroIVA, modellicontabili.AggiornamentoIva, causalicontabili.TipoDocumento, ";
+                SelectString += "sum(primanotaiva.Imponibile) as Imponibile ";
+                SelectString += "FROM primanotaiva ";
+                SelectString += "inner join primanota on primanota.id = primanotaiva.IdPrimaNota ";
+                SelectString += "inner join causalicontabili on causalicontabili.id = primanota.IdCausaleContabile ";
+                SelectString += "inner join modellicontabili on modellicontabili.id = causalicontabili.IdModellicontabili ";
+                SelectString += "inner join codiciiva on codiciiva.Codice = primanotaiva.CodiceIva ";
+                SelectString += "where primanota.IdAzienda = @idazienda and ";
+                if (idattivita != 0)
+                    SelectString += "primanota.IdAttivita = @idattivita and ";
+                SelectString += "primanota.DataRegistroIva >= @datainizio and primanota.DataRegistroIva < @datafine and ";
+                SelectString += "((modellicontabili.RegistroIVA = 'A' and codiciiva.PlafondAcquisti > 0) or (modellicontabili.RegistroIVA = 'V' and codiciiva.PlafondVendite > 0)) ";
+                SelectString += "group by year(primanota.DataRegistroIva), month(primanota.DataRegistroIva), modellicontabili.RegistroIVA, modellicontabili.AggiornamentoIva, causalicontabili.TipoDocumento";
+                using (var cmd = db.Database.GetDbConnection().CreateCommand())
+                {
+                    cmd.CommandText = SelectString;
+                    cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@idazienda", idazienda, System.Data.DbType.Int32));
+                    if (idattivita != 0)
+                        cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@idattivita", idattivita, System.Data.DbType.Int32));
+                    // The monthly plafond looks back twelve months, into the year before.
+                    cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@datainizio", new DateTime(esercizio - 1, 1, 1), System.Data.DbType.DateTime));
+                    cmd.Parameters.Add(Libreria.Varie.ImpostaParametro("@datafine", new DateTime(esercizio + 1, 1, 1), System.Data.DbType.DateTime));
+                    db.Database.OpenConnection();
+                    using (var reader = cmd.ExecuteReader())
+                    {
+                        while (reader.Read())
+                        {
+                            if (reader["Imponibile"] == DBNull.Value)
+                                continue;
+                            string aggiornamentoiva = reader["AggiornamentoIva"] != DBNull.Value ? (string)reader["AggiornamentoIva"] : null;
+                            string tipodocumento = reader["TipoDocumento"] != DBNull.Value ? (string)reader["TipoDocumento"] : null;
+                            int segno = 1;
+                            if (aggiornamentoiva == "-" || (tipodocumento == "TD04" && aggiornamentoiva == null))
+                                segno = -1;
+                            var chiave = ((string)reader["RegistroIVA"], new DateTime((int)reader["anno"], (int)reader["mese"], 1));
+                            importi.TryGetValue(chiave, out decimal importo);
+                            importi[chiave] = importo + (decimal)reader["Imponibile"] * segno;
+                        }
+                        reader.Close();
+                    }
+                }
+            }
+
+            decimal residuo = plafondannuo ?? 0;
+            for (int mese = 1; mese <= 12; mese++)
+            {
+                DateTime iniziomese = new DateTime(esercizio, mese, 1);
+                ListaPafond plafond = new ListaPafond();
+                plafond.Mese = mese;
+                plafond.DescrizioneMese = InfoGlobali.DescrizioneMese(mese);
+                if (tipocalcoloplafond == "S")
+                    plafond.ImportoBudget = residuo;
+                else
+                    plafond.ImportoBudget = importi.Where(x => x.Key.registro == "V" && x.Key.mese >= iniziomese.AddMonths(-12) && x.Key.mese < iniziomese).Sum(x => x.Value)
+                                          - importi.Where(x => x.Key.registro == "A" && x.Key.mese >= iniziomese.AddMonths(-12) && x.Key.mese < iniziomese).Sum(x => x.Value);
+                importi.TryGetValue(("A", iniziomese), out decimal utilizzato);
+                plafond.ImportoUtilizzato = utilizzato;
+                plafond.ImportoResiduo = plafond.ImportoBudget - plafond.ImportoUtilizzato;
+                residuo = plafond.ImportoResiduo;
+                lista.Add(plafond);
+            }
+            return lista;
         }
 
         /// <summary>

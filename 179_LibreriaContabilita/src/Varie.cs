@@ -39,7 +39,7 @@ namespace LibreriaContabilita
         /// copied into the caller's ref arguments. If the database lookup throws, the caller's
         /// dates are left as they were.
         /// </summary>
-        public static void CalcoloPeriodoSolare(int esercizio, ref DateTime DallaDataFiltro, ref DateTime AllaDataFiltro, bool swanno)
+        public static void CalcoloPeriodoSolare(int esercizio, ref DateTime DallaDataFiltro, ref DateTime AllaDataFiltro, bool swanno = false)
         {
             DateTime dallaData = default;
             DateTime allaData = default;

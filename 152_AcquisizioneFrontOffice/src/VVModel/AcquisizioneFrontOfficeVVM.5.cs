@@ -36,8 +36,8 @@ public partial class AcquisizioneFrontOfficeVVM : INotifyPropertyChanged
 
         // Entries are read from the day after the last accounting run up to DataPassaggio, within
         // the year of that last run; DataUltimoPassaggioContabilita must have a value.
-        ListaPN = MovimentiContabili.LeggiListaPN(RaccordoCorrente.DataUltimoPassaggioContabilita.Value.Year, AttivitaCorrente.Id,
-            RaccordoCorrente.DataUltimoPassaggioContabilita.Value.AddDays(1), DataPassaggio);
+        ListaPN = MovimentiContabili.GetListaPN(RaccordoCorrente.DataUltimoPassaggioContabilita.Value.Year, AttivitaCorrente.Id,
+            RaccordoCorrente.DataUltimoPassaggioContabilita.Value.AddDays(1), DataPassaggio, null, null, null, null, 0, 999999);
         foreach (var pn in ListaPN)
         {
             DocumentoCorrente = RaccordoCorrente.ListaDocumenti.FirstOrDefault(x => x.IdCausaleContabile == pn.IdCausaleContabile);

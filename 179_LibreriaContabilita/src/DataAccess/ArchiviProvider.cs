@@ -398,7 +398,7 @@ namespace LibreriaContabilita.DataAccess
         /// choice. Bridator Descrizione is null, and the default string ordering puts null first, so it
         /// stays at the top after the sort by Descrizione.
         /// </summary>
-        public static ObservableCollection<Causalicontabili> GetCausali(bool swvuoto)
+        public static ObservableCollection<Causalicontabili> GetCausali(bool swvuoto = false)
         {
             ObservableCollection<Causalicontabili> done = new ObservableCollection<Causalicontabili>();
 

@@ -1,0 +1,44 @@
+// Stands for WPF's PresentationCore, which the Windows Desktop runtime holds and Linux lacks, so
+// that the tests can load and copy the accounting models (LibreriaContabilita.Model.Primanota):
+// the runtime needs Visibility to lay the class out, and copying an entry (GestioneDB.CopiaProprieta)
+// reads its colour properties (Brushes.Red, Brushes.White) and its image. Only these types are here,
+// with WPF's names and values; a brush only knows its colour's name and draws nothing. Only the
+// tests reference it; the program itself uses the real WPF.
+namespace System.Windows
+{
+    public enum Visibility
+    {
+        Visible = 0,
+        Hidden = 1,
+        Collapsed = 2
+    }
+}
+
+namespace System.Windows.Media
+{
+    public abstract class Brush
+    {
+    }
+
+    public sealed class SolidColorBrush : Brush
+    {
+        public SolidColorBrush(string colore)
+        {
+            Colore = colore;
+        }
+
+        public string Colore { get; }
+
+        public override string ToString() => Colore;
+    }
+
+    public static class Brushes
+    {
+        public static SolidColorBrush Red { get; } = new SolidColorBrush("Red");
+        public static SolidColorBrush White { get; } = new SolidColorBrush("White");
+    }
+
+    public abstract class ImageSource
+    {
+    }
+}
