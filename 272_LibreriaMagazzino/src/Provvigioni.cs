@@ -307,7 +307,7 @@ namespace LibreriaMagazzino
         /// <summary>
         /// The commissions saved for the movement with this id, each copied into a new object.
         /// </summary>
-        internal static ObservableCollection<LibreriaMagazzino.Model.Provvigioni> GetProvvigioni(int idmovimento)
+        public static ObservableCollection<LibreriaMagazzino.Model.Provvigioni> GetProvvigioni(int idmovimento)
         {
             ObservableCollection<LibreriaMagazzino.Model.Provvigioni> lista = new ObservableCollection<LibreriaMagazzino.Model.Provvigioni>();
             using (LibreriaDBContext db = new LibreriaDBContext())

@@ -234,6 +234,16 @@ namespace LibreriaMagazzino.DataAccess
                     oCollection.HaccpProcedura = row.deposito.HaccpProcedura;
                     oCollection.HaccpScheda = row.deposito.HaccpScheda;
                     oCollection.DataFineUtilizzo = row.deposito.DataFineUtilizzo;
+                    oCollection.Reparto01 = row.deposito.Reparto01;
+                    oCollection.Reparto02 = row.deposito.Reparto02;
+                    oCollection.Reparto03 = row.deposito.Reparto03;
+                    oCollection.Reparto04 = row.deposito.Reparto04;
+                    oCollection.Reparto05 = row.deposito.Reparto05;
+                    oCollection.Reparto06 = row.deposito.Reparto06;
+                    oCollection.Reparto07 = row.deposito.Reparto07;
+                    oCollection.Reparto08 = row.deposito.Reparto08;
+                    oCollection.Reparto09 = row.deposito.Reparto09;
+                    oCollection.Reparto10 = row.deposito.Reparto10;
                     collection.Add(oCollection);
                 }
             }

@@ -1,4 +1,5 @@
 using System;
+using System.Collections.ObjectModel;
 
 namespace LibreriaMagazzino.Model
 {
@@ -16,5 +17,9 @@ namespace LibreriaMagazzino.Model
         public string CodiceCommessaConvenzione { get; set; }
         public string CodiceCUP { get; set; }
         public string CodiceCIG { get; set; }
+        /// <summary>
+        /// The movement rows this document reference covers.
+        /// </summary>
+        public ObservableCollection<Datiferighimovimenti> ListaRighi { get; set; }
     }
 }

@@ -30,6 +30,19 @@ namespace LibreriaMagazzino.Model
         /// </summary>
         public DateTime? DataFineUtilizzo { get; set; }
         /// <summary>
+        /// Names of the depot's ten departments, printed on the inventory by department.
+        /// </summary>
+        public string Reparto01 { get; set; }
+        public string Reparto02 { get; set; }
+        public string Reparto03 { get; set; }
+        public string Reparto04 { get; set; }
+        public string Reparto05 { get; set; }
+        public string Reparto06 { get; set; }
+        public string Reparto07 { get; set; }
+        public string Reparto08 { get; set; }
+        public string Reparto09 { get; set; }
+        public string Reparto10 { get; set; }
+        /// <summary>
         /// IsSelected is a UI-only flag that raises change notification, so checkbox lists can bind
         /// to it.
         /// </summary>

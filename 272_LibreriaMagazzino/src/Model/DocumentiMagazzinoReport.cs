@@ -27,6 +27,7 @@ namespace LibreriaMagazzino.Model
         public string CliforIntestazione3 { get; set; }
         public string CliforIntestazione4 { get; set; }
         public int CodiceAgente { get; set; }
+        public int CodiceAzienda { get; set; }
         public int CodiceClifor { get; set; }
         public string CodiceFiscale { get; set; }
         public string CodiceFiscaleClifor { get; set; }
@@ -42,10 +43,13 @@ namespace LibreriaMagazzino.Model
         public DateTime? DataEsenzioneIva { get; set; }
         public DateTime? DataTrasporto { get; set; }
         public string DescrizioneCondizionePagamento { get; set; }
+        public string DescrizioneControSCatoli { get; set; }
         public string DescrizioneDeposito { get; set; }
         public string DescrizioneDepositoCollegato { get; set; }
         public string DescrizioneDocumento { get; set; }
         public string DescrizionePorto { get; set; }
+        public string DescrizioneScatoli { get; set; }
+        public string DescrizioneTotale { get; set; }
         public string DestinazioneIntestazione1 { get; set; }
         public string DestinazioneIntestazione2 { get; set; }
         public string DestinazioneIntestazione3 { get; set; }
@@ -128,6 +132,7 @@ namespace LibreriaMagazzino.Model
         public decimal TotaleImposta { get; set; }
         public decimal? TotaleMerce { get; set; }
         public decimal? TotaleSconto { get; set; }
+        public int TotaleScatoli { get; set; }
         public string TrasportoCura { get; set; }
         public string UltimaFattura { get; set; }
         public string Utente { get; set; }
@@ -146,6 +151,7 @@ namespace LibreriaMagazzino.Model
         public bool swSoloImmagine { get; set; }
         public bool swStampaDiretta { get; set; }
         public bool swStampaDirettaDialog { get; set; }
+        public bool swStampaPdf { get; set; }
 
         public string Descrizione_01 { get; set; }
         public string Descrizione_02 { get; set; }

@@ -9,7 +9,7 @@ namespace LibreriaMagazzino.Model
     /// A warehouse document type. Bridator settings drive numbering, how quantity and value affect each
     /// stock column, printing, and accounting postings.
     /// </summary>
-    public class Documentimagazzino
+    public class Documentimagazzino : ZENRELORModel
     {
         public int Id { get; set; }
         public string Codice { get; set; }

@@ -1,4 +1,6 @@
 using Libreria;
+using System;
+using System.Collections.ObjectModel;
 
 namespace LibreriaMagazzino.Model
 {
@@ -20,5 +22,22 @@ namespace LibreriaMagazzino.Model
         public string TipoArticolo { get; set; }
         public string htlTipoServizio { get; set; }
         public string UnitaMisura { get; set; }
+        public int? IdUnitaMisura { get; set; }
+        public string GruppoMerceologico { get; set; }
+        public int? IdCategoriaScontoAcquisti { get; set; }
+        public int? IdCategoriaScontoVendita { get; set; }
+        public int? IdFornitoreAbituale { get; set; }
+        public decimal? Capacita { get; set; }
+        public string AreaGeografica { get; set; }
+        public int? AnnoProduzione { get; set; }
+        public DateTime? DataFineUtilizzo { get; set; }
+        /// <summary>
+        /// One barcode of the article: a list read by barcode holds one row for each.
+        /// </summary>
+        public string CodiceBarre { get; set; }
+        /// <summary>
+        /// The article's other units of measure; null until the reader fills it.
+        /// </summary>
+        public ObservableCollection<Articoliunitamisure> ListaUnitaMisure { get; set; }
     }
 }
