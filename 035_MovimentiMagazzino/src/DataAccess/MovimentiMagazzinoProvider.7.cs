@@ -310,7 +310,7 @@ namespace MovimentiMagazzino.DataAccess
                             GestioneDB.CopiaProprieta(inserimento, daeseguire);
                             if (inserimento.IdArticolo.IsNullOrZero() == false)
                             {
-                                var articolo = ArchiviProvider.GetArticolo(inserimento.IdArticolo);
+                                var articolo = ArchiviProvider.GetArticolo(inserimento.IdArticolo.Value);
                                 // The description joins code, producer and description, trimmed;
                                 // the producer is added only when the article has IdProduttore.
                                 if (articolo.IdProduttore != null) daeseguire.DescrizioneMovimento = articolo.Codice.Trim() + " " + articolo.Produttore.Trim() + " " + articolo.Descrizione.Trim();

@@ -132,9 +132,9 @@ namespace MovimentiMagazzino.VVModel
                 if ((Libreria.FunzioniNumeriche.IsNullOrZero(DocumentoMagazzinoCorrente.SezionaleStampaBuono) || ItemCorrente.Sezionale == DocumentoMagazzinoCorrente.SezionaleStampaBuono) && !string.IsNullOrEmpty(DocumentoMagazzinoCorrente.ModelloBuono)) swstampatracciato = true;
                 // No articles to send means there is no receipt to issue.
                 if (regcassa.ListaArticoli.Count() == 0) swstamparegistratore = false;
-                // With a generic register model, a voucher print replaces the register receipt, so
-                // the two are never both produced.
-                if (regcassa.TipoRegistratore == TipoRegistratoreCassa.MODELLO_GENERICO && swstampatracciato) swstamparegistratore = false;
+                // With no register (NONE), a voucher print replaces the register receipt, so the
+                // two are never both produced.
+                if (regcassa.TipoRegistratore == TipoRegistratoreCassa.NONE && swstampatracciato) swstamparegistratore = false;
                 if (swstamparegistratore)
                 {
                     if (ItemCorrente.Sezionale != 99 && !Libreria.FunzioniNumeriche.IsNullOrZero(DocumentoMagazzinoCorrente.IdRegistratoreCassa))
@@ -145,7 +145,7 @@ namespace MovimentiMagazzino.VVModel
                         // The custom method is expected to fill rispostaRT; the next line reads it
                         // without a null check, so a custom method that leaves it null ends in an
                         // exception.
-                        ControlloPersonalizzazioni.RichiamoMetodo((object)this, (object)regcassa, "RegistratoreCassa", "RegistratoreCassaRT", ref rispostaRT);
+                        ControlloPersonalizzazioni.RichiamoMetodo((object)this, (object)regcassa, "RegistratoreCassa", "RegistratoreCassaRT", out rispostaRT);
                         // A non-empty reply from the register is treated as an error: the method
                         // stops here, so the RT data, receipt numbers and the non-HACCP print
                         // below are never reached.

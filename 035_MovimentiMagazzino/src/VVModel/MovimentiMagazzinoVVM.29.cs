@@ -131,12 +131,12 @@ namespace MovimentiMagazzino.VVModel
                     // Id keeps it and is not matched by code.
                     if (!FunzioniNumeriche.IsNullOrZero(articolomag.IdArticolo))
                     {
-                        if (ArticoliRicerca.FirstOrDefault(x => x.Codicearticolo == itema.CodiceArticolo) == null)
+                        if (ArticoliRicerca.FirstOrDefault(x => x.Codice == itema.CodiceArticolo) == null)
                         {
                             MessageBox.Show("Manca codice articolo " + itema.CodiceArticolo, InfoGlobali.TitoloMessaggio, MessageBoxButton.OK, MessageBoxImage.Error);
                             continue;
                         }
-                        else articolomag.IdArticolo = ArticoliRicerca.First(x => x.Codicearticolo == itema.CodiceArticolo).Id;
+                        else articolomag.IdArticolo = ArticoliRicerca.First(x => x.Codice == itema.CodiceArticolo).Id;
                     }
                     if (!FunzioniNumeriche.IsNullOrZero(articolomag.IdUnitaMisura))
                     {

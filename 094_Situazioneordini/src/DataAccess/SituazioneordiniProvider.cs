@@ -127,7 +127,7 @@ namespace Situazioneordini.DataAccess
                     _UM_Articolo_Principale.Codice = o.CodiceUm;
                     _UM_Articolo_Principale.TipoCarico = o.TipoCarico;
                     _UM_Articolo_Principale.CoefficienteCarico = o.CoefficienteCarico;
-                    _UM_Articolo_Principale.TipoScarico = o.TipoScarico;
+                    _UM_Articolo_Principale.TipoSCarico = o.TipoScarico;
                     _UM_Articolo_Principale.CoefficienteScarico = o.CoefficienteScarico;
                     _UnitaMisureArticolo.Add(_UM_Articolo_Principale);
 

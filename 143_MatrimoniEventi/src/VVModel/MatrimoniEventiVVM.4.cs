@@ -464,7 +464,7 @@ namespace MatrimoniEventi.VVModel
                             paramstampa[0].Descrizione40 = "Modalità di pagamento: " + incassocorrente.Descrizione;
                     }
 
-                    LibreriaStampe.StampaExcel.StampaDocumento("Hotel.ContoHotel", paramstampa);
+                    LibreriaStampe.ControlloPersonalizzazioni.RichiamoMetodo(this, paramstampa, "Hotel.ContoHotel", "StampaDocumento");
                     break;
             }
         }

@@ -121,17 +121,17 @@ namespace Venditabanco.VVModel
 				string dato = String.Empty;
 				switch (stampa.TipoRegistratore)
 				{
-					case TipoRegistratoreCassa.epson:
+					case TipoRegistratoreCassa.BRT:
 						// Both halves are padded to 20 characters so the text fills a 40-character
 						// display line.
 						dato = FunzioniStringhe.PadRight("TOTALE SCONTRINO - ", 20) + FunzioniStringhe.PadLeft("&#128; " + ScontrinoCorrente.TotaleDocumento.ToString("####0.00"), 20);
 						rigo.DescrizioneRigo = "7007" + dato;
 						break;
-					case TipoRegistratoreCassa.scarlett:
+					case TipoRegistratoreCassa.CUSTOM_WS:
 						dato = FunzioniStringhe.PadRight("TOTALE SCONTRINO - ", 20) + FunzioniStringhe.PadLeft("&#128; " + ScontrinoCorrente.TotaleDocumento.ToString("####0.00"), 20);
 						rigo.DescrizioneRigo = "<displayText data=\"" + dato + "\"/>";
 						break;
-					case TipoRegistratoreCassa.olivetti:
+					case TipoRegistratoreCassa.EPSON:
 						// This register type takes the euro sign as entity 8364 instead of 128.
 						dato = FunzioniStringhe.PadRight("TOTALE SCONTRINO - ", 20) + FunzioniStringhe.PadLeft("&#8364; " + ScontrinoCorrente.TotaleDocumento.ToString("####0.00"), 20);
 						rigo.DescrizioneRigo = "<displayText operator=\"1\" data=\"" + dato + "\"/>";

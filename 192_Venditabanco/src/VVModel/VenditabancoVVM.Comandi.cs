@@ -159,7 +159,7 @@ namespace Venditabanco.VVModel
                 if (lstRighe.ListaArticoli.Count == 0) swStampaDoc = false;
                 // With no register type, a receipt that also gets a voucher is not printed as a
                 // receipt, so only the voucher comes out.
-                if (lstRighe.TipoRegistratore == TipoRegistratoreCassa.Nessuno && swStampaBuono) swStampaDoc = false;
+                if (lstRighe.TipoRegistratore == TipoRegistratoreCassa.NONE && swStampaBuono) swStampaDoc = false;
                 // PDF receipts need an email address. Without one the method stops here, after the
                 // receipt has already been numbered and saved, and before anything is printed.
                 if (swStampaDoc && !swEscludiEcr && ScontrinoCorrente.Sezionale != 99 && !DocumentoMagazzinoCorrente.IdRegistratoreCassa.IsNullOrZero() && DatiRT.swStampaPdf.GetValueOrDefault()
@@ -324,7 +324,7 @@ namespace Venditabanco.VVModel
             RispostaRT dati = null;
             // dati is filled only through the custom method. Bridator Risposta is read straight after
             // the call.
-            ControlloPersonalizzazioni.RichiamoMetodo(this, Scontrino, "RegistratoreCassa", "RegistratoreCassaRT",ref dati);
+            ControlloPersonalizzazioni.RichiamoMetodo(this, Scontrino, "RegistratoreCassa", "RegistratoreCassaRT",out dati);
             // An error text on a movement of type "D" shows no message. It falls to the else
             // branch, but only type "V" updates the stored data, so "D" just returns the reply.
             if (!string.IsNullOrEmpty(dati.Risposta) && Scontrino.TipoMovimento != "D")

@@ -651,7 +651,7 @@ namespace MenuHotel.VVModel
                     //
                     // Verifico che la lingua sia presente
                     string lingua = "";
-                    if (modulo.EsisteOggettoLingua(segnalibro, ref lingua) == true)
+                    if (modulo.EsisteOggettoLingua(segnalibro, out lingua) == true)
                     {
                         // The line counter is shared by the main and additional descriptions, so a
                         // dish with an additional description takes two lines. For example, dishes

@@ -463,7 +463,7 @@ namespace GestionePuntiAddebito.VVModel
                                 {
                                     foreach (ComandaRistorante record1 in record.Value)
                                     {
-                                        if (record1.ComandaRistoranteDettaglio.FirstOrDefault(x => x.ComandaOrdine == ordine) != null)
+                                        if (record1.ComandaRistoranteDettaglio.FirstOrDefault(x => x.Ordine == ordine) != null)
                                         {
                                             if (listatemp.FirstOrDefault(x => x.NomeStampante == record.Key) == null)
                                                 listatemp.Add(new ComandaStampantiDiverse() { NomeStampante = record.Key, Ordine = ordine });
@@ -492,7 +492,7 @@ namespace GestionePuntiAddebito.VVModel
 
                                             if (comanda1 != null)
                                             {
-                                                ComandaRistoranteDettaglio lastrow = comanda1.ComandaRistoranteDettaglio.Where(x => x.ComandaOrdine == ordine).LastOrDefault();
+                                                ComandaRistoranteDettaglio lastrow = comanda1.ComandaRistoranteDettaglio.Where(x => x.Ordine == ordine).LastOrDefault();
 
                                                 // The note goes after the last line of the course,
                                                 // or in place of bridator trailing separator. Because
