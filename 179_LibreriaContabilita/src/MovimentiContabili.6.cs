@@ -299,66 +299,7 @@ namespace LibreriaContabilita
                     db.Database.OpenConnection();
                     using (var reader = cmd.ExecuteReader())
                     {
-                        int idpn = 0;
-                        LibreriaContabilita.Model.Primanota pn = new LibreriaContabilita.Model.Primanota();
-                        // A new entry is started whenever idpn differs from the previous row. Rows
-                        // of one entry must therefore arrive next to each other, or the entry is
-                        // split into several objects.
-                        while (reader.Read())
-                        {
-                            int newidpn = (int)reader["idpn"];
-                            if (newidpn != idpn)
-                            {
-                                pn = new LibreriaContabilita.Model.Primanota();
-                                pn.ListaConti = new ObservableCollection<Primanotaconti>();
-                                pn.ListaIva = new ObservableCollection<Primanotaiva>();
-                                pn.Id = newidpn;
-                                idpn = newidpn;
-                                // IdAzienda is stored as a 16-bit integer, so it must be unboxed
-                                // as Int16. Casting it straight to int throws.
-                                pn.IdAzienda = ((Int16)reader["IdAzienda"]);
-                                pn.IdAttivita = (int)reader["IdAttivita"];
-                                pn.Esercizio = (int)reader["Esercizio"];
-                                pn.DataRegistrazione = (DateTime)reader["DataRegistrazione"];
-                                pn.NumeroRegistrazione = (int)reader["NumeroRegistrazione"];
-                                pn.IdCausaleContabile = (int)reader["IdCausaleContabile"];
-                                if (reader["DataDocumento"] != DBNull.Value) pn.DataDocumento = (DateTime)reader["DataDocumento"];
-                                if (reader["NumeroDocumento"] != DBNull.Value) pn.NumeroDocumento = (String)reader["NumeroDocumento"];
-                                if (reader["ProtocolloIva"] != DBNull.Value) pn.ProtocolloIva = (int)reader["ProtocolloIva"];
-                                if (reader["ProtocolloIvaBis"] != DBNull.Value) pn.ProtocolloIvaBis = (int)reader["ProtocolloIvaBis"];
-                                if (reader["ProtocolloCEEIva"] != DBNull.Value) pn.ProtocolloCEEIva = (int)reader["ProtocolloCEEIva"];
-                                if (reader["ProtocolloCEEIvaBis"] != DBNull.Value) pn.ProtocolloCEEIvaBis = (int)reader["ProtocolloCEEIvaBis"];
-                                if (reader["DataCompetenza"] != DBNull.Value) pn.DataCompetenza = (DateTime)reader["DataCompetenza"];
-                                if (reader["TotaleRegistrazione"] != DBNull.Value) pn.TotaleRegistrazione = (decimal)reader["TotaleRegistrazione"];
-                                if (reader["CodicePagamento"] != DBNull.Value) pn.CodicePagamento = (String)reader["CodicePagamento"];
-                                if (reader["TipoContropartita"] != DBNull.Value) pn.TipoContropartita = (String)reader["TipoContropartita"];
-                                if (reader["Contropartita"] != DBNull.Value) pn.Contropartita = (int)reader["Contropartita"];
-                                if (reader["RegistroIva"] != DBNull.Value) pn.RegistroIva = (String)reader["RegistroIva"];
-                                if (reader["swReverseCharge"] != DBNull.Value) pn.swReverseCharge = (bool)reader["swReverseCharge"];
-                                if (reader["AggiornamentoIva"] != DBNull.Value) pn.AggiornamentoIva = (String)reader["AggiornamentoIva"];
-                                if (reader["swIvaDifferita"] != DBNull.Value) pn.swIvaDifferita = (bool)reader["swIvaDifferita"];
-                                if (reader["CompetenzaIVA"] != DBNull.Value) pn.CompetenzaIVA = (String)reader["CompetenzaIVA"];
-                                if (reader["swAcquistiVentilazione"] != DBNull.Value) pn.swAcquistiVentilazione = (bool)reader["swAcquistiVentilazione"];
-                                if (reader["SezionaleIVA"] != DBNull.Value) pn.SezionaleIVA = (int)reader["SezionaleIVA"];
-                                listaPN.Add(pn);
-                            }
-                            var pniva = new LibreriaContabilita.Model.Primanotaiva();
-                            pniva.Id = (int)reader["Id"];
-                            pniva.IdPrimaNota = (int)reader["IdPrimaNota"];
-                            // Codes are upper-cased so later lookups and comparisons do not depend
-                            // on how the code was typed.
-                            if (reader["CodiceIva"] != DBNull.Value) pniva.CodiceIva = ((string)reader["CodiceIva"]).ToUpper();
-                            if (reader["Imponibile"] != DBNull.Value) pniva.Imponibile = (decimal)reader["Imponibile"];
-                            if (reader["Imposta"] != DBNull.Value) pniva.Imposta = (decimal)reader["Imposta"];
-                            if (reader["IndetraibilitaIva"] != DBNull.Value) pniva.IndetraibilitaIva = (decimal)reader["IndetraibilitaIva"];
-                            if (reader["IndetraibilitaCosti"] != DBNull.Value) pniva.IndetraibilitaCosti = (decimal)reader["IndetraibilitaCosti"];
-                            if (reader["swOmaggio"] != DBNull.Value) pniva.swOmaggio = (bool)reader["swOmaggio"];
-                            // A missing gift flag is treated as false, so later code can test the
-                            // value without checking for null.
-                            if (!pniva.swOmaggio.HasValue) pniva.swOmaggio = false;
-                            if (reader["Aliquota"] != DBNull.Value) pniva.Aliquota = (decimal)reader["Aliquota"];
-                            pn.ListaIva.Add(pniva);
-                        }
+                        LeggiRighePNIva(reader, listaPN, false);
                         reader.Close();
                     }
                 }
@@ -413,6 +354,83 @@ namespace LibreriaContabilita
         }
 
         /// <summary>
+        /// Reads the rows of a primanotaiva query joined to its entry (idpn), reason and model, as
+        /// ListaPNLiquidazione and GetListaRegiva select them, into one Primanota an entry with its
+        /// VAT lines in ListaIva. swregistro also reads the VAT-register columns that only
+        /// GetListaRegiva selects.
+        /// </summary>
+        private static void LeggiRighePNIva(System.Data.Common.DbDataReader reader, ObservableCollection<LibreriaContabilita.Model.Primanota> listaPN, bool swregistro)
+        {
+            int idpn = 0;
+            LibreriaContabilita.Model.Primanota pn = new LibreriaContabilita.Model.Primanota();
+            // A new entry is started whenever idpn differs from the previous row. Rows
+            // of one entry must therefore arrive next to each other, or the entry is
+            // split into several objects.
+            while (reader.Read())
+            {
+                int newidpn = (int)reader["idpn"];
+                if (newidpn != idpn)
+                {
+                    pn = new LibreriaContabilita.Model.Primanota();
+                    pn.ListaConti = new ObservableCollection<Primanotaconti>();
+                    pn.ListaIva = new ObservableCollection<Primanotaiva>();
+                    pn.Id = newidpn;
+                    idpn = newidpn;
+                    // IdAzienda is stored as a 16-bit integer, so it must be unboxed
+                    // as Int16. Casting it straight to int throws.
+                    pn.IdAzienda = ((Int16)reader["IdAzienda"]);
+                    pn.IdAttivita = (int)reader["IdAttivita"];
+                    pn.Esercizio = (int)reader["Esercizio"];
+                    pn.DataRegistrazione = (DateTime)reader["DataRegistrazione"];
+                    pn.NumeroRegistrazione = (int)reader["NumeroRegistrazione"];
+                    pn.IdCausaleContabile = (int)reader["IdCausaleContabile"];
+                    if (reader["DataDocumento"] != DBNull.Value) pn.DataDocumento = (DateTime)reader["DataDocumento"];
+                    if (reader["NumeroDocumento"] != DBNull.Value) pn.NumeroDocumento = (String)reader["NumeroDocumento"];
+                    if (reader["ProtocolloIva"] != DBNull.Value) pn.ProtocolloIva = (int)reader["ProtocolloIva"];
+                    if (reader["ProtocolloIvaBis"] != DBNull.Value) pn.ProtocolloIvaBis = (int)reader["ProtocolloIvaBis"];
+                    if (reader["ProtocolloCEEIva"] != DBNull.Value) pn.ProtocolloCEEIva = (int)reader["ProtocolloCEEIva"];
+                    if (reader["ProtocolloCEEIvaBis"] != DBNull.Value) pn.ProtocolloCEEIvaBis = (int)reader["ProtocolloCEEIvaBis"];
+                    if (reader["DataCompetenza"] != DBNull.Value) pn.DataCompetenza = (DateTime)reader["DataCompetenza"];
+                    if (reader["TotaleRegistrazione"] != DBNull.Value) pn.TotaleRegistrazione = (decimal)reader["TotaleRegistrazione"];
+                    if (reader["CodicePagamento"] != DBNull.Value) pn.CodicePagamento = (String)reader["CodicePagamento"];
+                    if (reader["TipoContropartita"] != DBNull.Value) pn.TipoContropartita = (String)reader["TipoContropartita"];
+                    if (reader["Contropartita"] != DBNull.Value) pn.Contropartita = (int)reader["Contropartita"];
+                    if (reader["RegistroIva"] != DBNull.Value) pn.RegistroIva = (String)reader["RegistroIva"];
+                    if (reader["swReverseCharge"] != DBNull.Value) pn.swReverseCharge = (bool)reader["swReverseCharge"];
+                    if (reader["AggiornamentoIva"] != DBNull.Value) pn.AggiornamentoIva = (String)reader["AggiornamentoIva"];
+                    if (reader["swIvaDifferita"] != DBNull.Value) pn.swIvaDifferita = (bool)reader["swIvaDifferita"];
+                    if (reader["CompetenzaIVA"] != DBNull.Value) pn.CompetenzaIVA = (String)reader["CompetenzaIVA"];
+                    if (reader["swAcquistiVentilazione"] != DBNull.Value) pn.swAcquistiVentilazione = (bool)reader["swAcquistiVentilazione"];
+                    if (reader["SezionaleIVA"] != DBNull.Value) pn.SezionaleIVA = (int)reader["SezionaleIVA"];
+                    if (swregistro)
+                    {
+                        if (reader["DescrizioneRegistrazione"] != DBNull.Value) pn.DescrizioneRegistrazione = (String)reader["DescrizioneRegistrazione"];
+                        if (reader["DataRegistroIva"] != DBNull.Value) pn.DataRegistroIva = (DateTime)reader["DataRegistroIva"];
+                        if (reader["DataIncassoPagamento"] != DBNull.Value) pn.DataIncassoPagamento = (DateTime)reader["DataIncassoPagamento"];
+                    }
+                    listaPN.Add(pn);
+                }
+                var pniva = new LibreriaContabilita.Model.Primanotaiva();
+                pniva.Id = (int)reader["Id"];
+                pniva.IdPrimaNota = (int)reader["IdPrimaNota"];
+                // Codes are upper-cased so later lookups and comparisons do not depend
+                // on how the code was typed.
+                if (reader["CodiceIva"] != DBNull.Value) pniva.CodiceIva = ((string)reader["CodiceIva"]).ToUpper();
+                if (reader["Imponibile"] != DBNull.Value) pniva.Imponibile = (decimal)reader["Imponibile"];
+                if (reader["Imposta"] != DBNull.Value) pniva.Imposta = (decimal)reader["Imposta"];
+                if (reader["IndetraibilitaIva"] != DBNull.Value) pniva.IndetraibilitaIva = (decimal)reader["IndetraibilitaIva"];
+                if (reader["IndetraibilitaCosti"] != DBNull.Value) pniva.IndetraibilitaCosti = (decimal)reader["IndetraibilitaCosti"];
+                if (reader["swOmaggio"] != DBNull.Value) pniva.swOmaggio = (bool)reader["swOmaggio"];
+                if (swregistro && reader["swStampaBollato"] != DBNull.Value) pniva.swStampaBollato = (bool)reader["swStampaBollato"];
+                // A missing gift flag is treated as false, so later code can test the
+                // value without checking for null.
+                if (!pniva.swOmaggio.HasValue) pniva.swOmaggio = false;
+                if (reader["Aliquota"] != DBNull.Value) pniva.Aliquota = (decimal)reader["Aliquota"];
+                pn.ListaIva.Add(pniva);
+            }
+        }
+
+        /// <summary>
         /// The VAT register of the year: every entry of the current company with VAT lines whose
         /// VAT-register date (tipo "RI", DataRegistroIva) or competence date (tipo "CO",
         /// DataCompetenza) falls in esercizio, each with its VAT lines in ListaIva and the
@@ -456,60 +474,7 @@ namespace LibreriaContabilita
                     db.Database.OpenConnection();
                     using (var reader = cmd.ExecuteReader())
                     {
-                        int idpn = 0;
-                        LibreriaContabilita.Model.Primanota pn = new LibreriaContabilita.Model.Primanota();
-                        while (reader.Read())
-                        {
-                            int newidpn = (int)reader["idpn"];
-                            if (newidpn != idpn)
-                            {
-                                pn = new LibreriaContabilita.Model.Primanota();
-                                pn.ListaConti = new ObservableCollection<Primanotaconti>();
-                                pn.ListaIva = new ObservableCollection<Primanotaiva>();
-                                pn.Id = newidpn;
-                                idpn = newidpn;
-                                pn.IdAzienda = ((Int16)reader["IdAzienda"]);
-                                pn.IdAttivita = (int)reader["IdAttivita"];
-                                pn.Esercizio = (int)reader["Esercizio"];
-                                pn.DataRegistrazione = (DateTime)reader["DataRegistrazione"];
-                                pn.NumeroRegistrazione = (int)reader["NumeroRegistrazione"];
-                                pn.IdCausaleContabile = (int)reader["IdCausaleContabile"];
-                                if (reader["DescrizioneRegistrazione"] != DBNull.Value) pn.DescrizioneRegistrazione = (String)reader["DescrizioneRegistrazione"];
-                                if (reader["DataDocumento"] != DBNull.Value) pn.DataDocumento = (DateTime)reader["DataDocumento"];
-                                if (reader["NumeroDocumento"] != DBNull.Value) pn.NumeroDocumento = (String)reader["NumeroDocumento"];
-                                if (reader["ProtocolloIva"] != DBNull.Value) pn.ProtocolloIva = (int)reader["ProtocolloIva"];
-                                if (reader["ProtocolloIvaBis"] != DBNull.Value) pn.ProtocolloIvaBis = (int)reader["ProtocolloIvaBis"];
-                                if (reader["ProtocolloCEEIva"] != DBNull.Value) pn.ProtocolloCEEIva = (int)reader["ProtocolloCEEIva"];
-                                if (reader["ProtocolloCEEIvaBis"] != DBNull.Value) pn.ProtocolloCEEIvaBis = (int)reader["ProtocolloCEEIvaBis"];
-                                if (reader["DataCompetenza"] != DBNull.Value) pn.DataCompetenza = (DateTime)reader["DataCompetenza"];
-                                if (reader["DataRegistroIva"] != DBNull.Value) pn.DataRegistroIva = (DateTime)reader["DataRegistroIva"];
-                                if (reader["DataIncassoPagamento"] != DBNull.Value) pn.DataIncassoPagamento = (DateTime)reader["DataIncassoPagamento"];
-                                if (reader["TotaleRegistrazione"] != DBNull.Value) pn.TotaleRegistrazione = (decimal)reader["TotaleRegistrazione"];
-                                if (reader["CodicePagamento"] != DBNull.Value) pn.CodicePagamento = (String)reader["CodicePagamento"];
-                                if (reader["TipoContropartita"] != DBNull.Value) pn.TipoContropartita = (String)reader["TipoContropartita"];
-                                if (reader["Contropartita"] != DBNull.Value) pn.Contropartita = (int)reader["Contropartita"];
-                                if (reader["RegistroIva"] != DBNull.Value) pn.RegistroIva = (String)reader["RegistroIva"];
-                                if (reader["swReverseCharge"] != DBNull.Value) pn.swReverseCharge = (bool)reader["swReverseCharge"];
-                                if (reader["AggiornamentoIva"] != DBNull.Value) pn.AggiornamentoIva = (String)reader["AggiornamentoIva"];
-                                if (reader["swIvaDifferita"] != DBNull.Value) pn.swIvaDifferita = (bool)reader["swIvaDifferita"];
-                                if (reader["CompetenzaIVA"] != DBNull.Value) pn.CompetenzaIVA = (String)reader["CompetenzaIVA"];
-                                if (reader["swAcquistiVentilazione"] != DBNull.Value) pn.swAcquistiVentilazione = (bool)reader["swAcquistiVentilazione"];
-                                if (reader["SezionaleIVA"] != DBNull.Value) pn.SezionaleIVA = (int)reader["SezionaleIVA"];
-                                listaPN.Add(pn);
-                            }
-                            var pniva = new LibreriaContabilita.Model.Primanotaiva();
-                            pniva.Id = (int)reader["Id"];
-                            pniva.IdPrimaNota = (int)reader["IdPrimaNota"];
-                            if (reader["CodiceIva"] != DBNull.Value) pniva.CodiceIva = ((string)reader["CodiceIva"]).ToUpper();
-                            if (reader["Imponibile"] != DBNull.Value) pniva.Imponibile = (decimal)reader["Imponibile"];
-                            if (reader["Imposta"] != DBNull.Value) pniva.Imposta = (decimal)reader["Imposta"];
-                            if (reader["IndetraibilitaIva"] != DBNull.Value) pniva.IndetraibilitaIva = (decimal)reader["IndetraibilitaIva"];
-                            if (reader["IndetraibilitaCosti"] != DBNull.Value) pniva.IndetraibilitaCosti = (decimal)reader["IndetraibilitaCosti"];
-                            if (reader["swStampaBollato"] != DBNull.Value) pniva.swStampaBollato = (bool)reader["swStampaBollato"];
-                            pniva.swOmaggio = reader["swOmaggio"] != DBNull.Value && (bool)reader["swOmaggio"];
-                            if (reader["Aliquota"] != DBNull.Value) pniva.Aliquota = (decimal)reader["Aliquota"];
-                            pn.ListaIva.Add(pniva);
-                        }
+                        LeggiRighePNIva(reader, listaPN, true);
                         reader.Close();
                     }
                 }
