@@ -4,9 +4,20 @@ using Libreria;
 using LibreriaModelStampe.Model;
 using Documento = LibreriaModelStampe.Model.RegistratoreCassa;
 using Rt = LibreriaStampe.RegistratoreCassa.Metodi;
+using static LibreriaStampe.Tests.Scontrini;
 
 namespace LibreriaStampe.Tests
 {
+    /// <summary>The serial, date and receipt rows the register tests share.</summary>
+    internal static class Scontrini
+    {
+        public const string Matricola = "99MEX000123";
+        public static readonly DateTime Data = new DateTime(2022, 6, 30);
+
+        public static RegistratoreCassaDettaglio Riga(string descrizione, decimal quantita, decimal prezzo, int reparto, string tipo = null) =>
+            new RegistratoreCassaDettaglio { TipoRigo = tipo, DescrizioneRigo = descrizione, Quantita = quantita, PrezzoUnitario = prezzo, Totale = quantita * prezzo, RepartoIva = reparto };
+    }
+
     /// <summary>
     /// 187: the receipts built for a fiscal register and handed to 138's program. In its place, in
     /// the folder where 187 looks for it, stands a small script: it records the argument it gets
@@ -17,8 +28,6 @@ namespace LibreriaStampe.Tests
     [Collection("Registratore")]
     public class RegistratoreCassaTests : IDisposable
     {
-        private const string Matricola = "99MEX000123";
-        private static readonly DateTime Data = new DateTime(2022, 6, 30);
         private readonly string cartella;
         private readonly CultureInfo culturaPrima = CultureInfo.CurrentCulture;
 
@@ -67,9 +76,6 @@ namespace LibreriaStampe.Tests
             ListaArticoli = new ObservableCollection<RegistratoreCassaDettaglio>(righe),
             TotaleDocumento = righe.Sum(x => x.Totale),
         };
-
-        private static RegistratoreCassaDettaglio Riga(string descrizione, decimal quantita, decimal prezzo, int reparto, string tipo = null) =>
-            new RegistratoreCassaDettaglio { TipoRigo = tipo, DescrizioneRigo = descrizione, Quantita = quantita, PrezzoUnitario = prezzo, Totale = quantita * prezzo, RepartoIva = reparto };
 
         [Fact]
         public void Vendita_MandaIntestazioneERigheEDaIlNumeroDelloScontrino()

@@ -7,6 +7,7 @@ using Libreria;
 using LibreriaModelStampe.Model;
 using Documento = LibreriaModelStampe.Model.RegistratoreCassa;
 using Rt = LibreriaStampe.RegistratoreCassa.Metodi;
+using static LibreriaStampe.Tests.Scontrini;
 
 namespace LibreriaStampe.Tests
 {
@@ -73,8 +74,6 @@ namespace LibreriaStampe.Tests
     [Collection("Registratore")]
     public class RegistratoriDiReteTests : IDisposable
     {
-        private const string Matricola = "99MEX000123";
-        private static readonly DateTime Data = new DateTime(2022, 6, 30);
         private readonly Dispositivo dispositivo;
         private readonly CultureInfo culturaPrima = CultureInfo.CurrentCulture;
 
@@ -106,9 +105,6 @@ namespace LibreriaStampe.Tests
             ListaArticoli = new ObservableCollection<RegistratoreCassaDettaglio>(righe),
             TotaleDocumento = righe.Sum(x => x.Totale),
         };
-
-        private static RegistratoreCassaDettaglio Riga(string descrizione, decimal quantita, decimal prezzo, int reparto, string tipo = null) =>
-            new RegistratoreCassaDettaglio { TipoRigo = tipo, DescrizioneRigo = descrizione, Quantita = quantita, PrezzoUnitario = prezzo, Totale = quantita * prezzo, RepartoIva = reparto };
 
         private static Libreria.Model.stampantiruoli Stampante(string tipo) => new Libreria.Model.stampantiruoli { RTTipo = tipo, RTIndirizzoIP = "127.0.0.1", RTMatricola = Matricola, RTModello = "KUBE" };
 
