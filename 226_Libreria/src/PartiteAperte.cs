@@ -2117,16 +2117,42 @@ namespace Libreria
         /// <returns></returns>
         public static ObservableCollection<Partite> LeggiPartite(int idclifor, int idattivita, string tipo)
         {
-            ObservableCollection<Partite> Result = new ObservableCollection<Partite>();
             using (DataContext.LibreriaDBContext DNROC = new DataContext.LibreriaDBContext())
             {
                 var query = DNROC.partite.AsQueryable();
                 if (idclifor != 0) query = query.Where(Tpa => Tpa.IdClifor == idclifor);
                 if (idattivita != 0) query = query.Where(Tpa => Tpa.IdAziendaAttivita == idattivita);
                 if (!string.IsNullOrEmpty(tipo)) query = query.Where(Tpa => Tpa.Tipo == tipo);
-                var grouped = query
-            .Select(Tpa => new { pa = Tpa, scadenze = DNROC.partitescadenze.Where(Tscadenze => Tscadenze.IdPartite == Tpa.Id).Select(Tscadenze => new { scadenza = Tscadenze, incpag = DNROC.partiteincassi.Where(Tincpag => Tincpag.IdScadenza == Tscadenze.Id).ToList() }).ToList() }).ToList();
-                foreach (var itemspartite in grouped)
+                return LeggiPartiteScadenzeIncassi(DNROC, query);
+            }
+        }
+
+        /// <summary>
+        /// Restituisce le partite di anticipo del cliente / fornitore
+        /// </summary>
+        /// <param name="tipoContropartita"></param>
+        /// <param name="contropartita"></param>
+        /// <returns></returns>
+        public static ObservableCollection<Partite> LeggiAnticipi(string tipoContropartita, int? contropartita)
+        {
+            using (DataContext.LibreriaDBContext DNROC = new DataContext.LibreriaDBContext())
+            {
+                return LeggiPartiteScadenzeIncassi(DNROC, DNROC.partite
+                .Where(Tpa => Tpa.Tipo == tipoContropartita && Tpa.IdClifor == contropartita && Tpa.TipoPagamento == "AN"));
+            }
+        }
+
+        /// <summary>
+        /// The partite of the query, each with its due dates and their collections and payments
+        /// (those of type "N" left out), and its totals.
+        /// </summary>
+        private static ObservableCollection<Partite> LeggiPartiteScadenzeIncassi(DataContext.LibreriaDBContext DNROC, IQueryable<Model.partite> query)
+        {
+            ObservableCollection<Partite> Result = new ObservableCollection<Partite>();
+            var grouped = query
+                .Select(Tpa => new { pa = Tpa, scadenze = DNROC.partitescadenze.Where(Tscadenze => Tscadenze.IdPartite == Tpa.Id).Select(Tscadenze => new { scadenza = Tscadenze, incpag = DNROC.partiteincassi.Where(Tincpag => Tincpag.IdScadenza == Tscadenze.Id).ToList() }).ToList() }).ToList();
+            foreach (var itemspartite in grouped)
+            {
                 {
                     PartiteAperte.Partite Partita = new PartiteAperte.Partite();
                     GestioneDB.CopiaProprieta(itemspartite.pa, Partita);
@@ -2148,50 +2174,6 @@ namespace Libreria
                     Partita = PartiteAperte.CalcoloTotaliScadenze(Partita);
                     if (Partita.TipoPagamento == null) Partita.TipoPagamento = "CO";
                     Result.Add(Partita);
-                }
-            }
-            return Result;
-        }
-
-        /// <summary>
-        /// Restituisce le partite di anticipo del cliente / fornitore
-        /// </summary>
-        /// <param name="tipoContropartita"></param>
-        /// <param name="contropartita"></param>
-        /// <returns></returns>
-        public static ObservableCollection<Partite> LeggiAnticipi(string tipoContropartita, int? contropartita)
-        {
-            ObservableCollection<Partite> Result = new ObservableCollection<Partite>();
-            using (DataContext.LibreriaDBContext DNROC = new DataContext.LibreriaDBContext())
-            {
-                var grouped =
-             DNROC.partite
-                .Where(Tpa => Tpa.Tipo == tipoContropartita && Tpa.IdClifor == contropartita && Tpa.TipoPagamento == "AN")
-            .Select(Tpa => new { pa = Tpa, scadenze = DNROC.partitescadenze.Where(Tscadenze => Tscadenze.IdPartite == Tpa.Id).Select(Tscadenze => new { scadenza = Tscadenze, incpag = DNROC.partiteincassi.Where(Tincpag => Tincpag.IdScadenza == Tscadenze.Id).ToList() }).ToList() }).ToList();
-                foreach (var itemspartite in grouped)
-                {
-                    {
-                        PartiteAperte.Partite Partita = new PartiteAperte.Partite();
-                        GestioneDB.CopiaProprieta(itemspartite.pa, Partita);
-                        Partita.ListaScadenze = new ObservableCollection<PartiteAperte.Partitescadenze>();
-                        foreach (var items in itemspartite.scadenze)
-                        {
-                            PartiteAperte.Partitescadenze rec = new PartiteAperte.Partitescadenze();
-                            GestioneDB.CopiaProprieta(items.scadenza, rec);
-                            rec.ListaIncassi = new ObservableCollection<PartiteAperte.Partiteincassi>();
-                            foreach (var itemsn in items.incpag)
-                                if (itemsn.Tipo != "N")
-                                {
-                                    Partiteincassi NewElen = new Partiteincassi();
-                                    GestioneDB.CopiaProprieta(itemsn, NewElen);
-                                    rec.ListaIncassi.Add(NewElen);
-                                }
-                            Partita.ListaScadenze.Add(rec);
-                        }
-                        Partita = PartiteAperte.CalcoloTotaliScadenze(Partita);
-                        if (Partita.TipoPagamento == null) Partita.TipoPagamento = "CO";
-                        Result.Add(Partita);
-                    }
                 }
             }
             return Result;
