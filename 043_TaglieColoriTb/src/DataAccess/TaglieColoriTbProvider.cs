@@ -1,3 +1,4 @@
+using Libreria;
 using Libreria.DataContext;
 using Libreria.GestioneTabelle;
 using Libreria.Model;

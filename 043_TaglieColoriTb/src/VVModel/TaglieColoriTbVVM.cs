@@ -397,7 +397,6 @@ namespace TaglieColoriTb.VVModel
             if (TipitagliecoloritbCorrente.Codice == "RC")
                 ListaTaglieColoriRaggr = this.provider.GetTaglieColoriTb(ListaTipitagliecoloritb.First(x => x.Codice == "C"));
 
-            InfoPage.VediPage<UCTaglieColoriTbGestione>(ListaUC, this);
             CancellaCommand = new DelegateCommand(o => Cancella(),
                     o => AbilitaCancellaCommand());
             AggiornaCommand = new DelegateCommand(o => Aggiorna(),
@@ -408,6 +407,7 @@ namespace TaglieColoriTb.VVModel
     o => AbilitaAggiornaCommandRaggr());
             CancellaCommandRaggr = new DelegateCommand(o => CancellaRaggr(),
                  o => AbilitaCancellaCommandRaggr());
+            InfoPage.VediPage<UCTaglieColoriTbGestione>(ListaUC, this);
         }
 
         internal void GetTaglieColoriTb()
