@@ -1,11 +1,8 @@
 using Libreria;
 using Libreria.GestioneTabelle;
-using Libreria.ORM;
 using LibreriaWeb;
 using LibreriaWS;
 using LibreriaWS.WSInterventi;
-using Main;
-using Main.Model;
 using System;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
@@ -16,6 +13,7 @@ using System.Windows.Media.Animation;
 using Attivazioni.Model;
 using System.Windows.Controls.Primitives;
 using System.CodeDom;
+using LicenzeDemo = Attivazioni.Model.LicenzeDemo;
 
 namespace Attivazioni
 {

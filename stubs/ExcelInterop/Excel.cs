@@ -1,6 +1,7 @@
 // Stand-in for the Office Excel interop (Microsoft.Office.Interop.Excel and the MsoTriState of
 // Microsoft.Office.Core), which is not served here. It holds only the members that the suite
-// calls, and does the work on .xlsx files through ClosedXML instead of driving Excel: no Excel
+// calls, and does the work on .xlsx files through ClosedXML instead of driving Excel (a template
+// named .xls is read and written as the same Open XML workbook): no Excel
 // process, no window (Visible is kept but shows nothing). Saving as PDF needs Excel itself and
 // is refused with NotSupportedException.
 using System.Globalization;
@@ -36,7 +37,7 @@ namespace Microsoft.Office.Interop.Excel
             object WriteResPassword = null, object IgnoreReadOnlyRecommended = null, object Origin = null, object Delimiter = null,
             object Editable = null, object Notify = null, object Converter = null, object AddToMru = null)
         {
-            return new Workbook(new XLWorkbook(Filename), Filename, ReadOnly is bool sololettura && sololettura);
+            return new Workbook(new XLWorkbook(new MemoryStream(File.ReadAllBytes(Filename))), Filename, ReadOnly is bool sololettura && sololettura);
         }
 
         public Workbook Add(object Template = null)
@@ -68,7 +69,7 @@ namespace Microsoft.Office.Interop.Excel
         {
             if (percorso == null) throw new InvalidOperationException("La cartella non ha ancora un nome: usare SaveAs.");
             if (sololettura) throw new InvalidOperationException("La cartella è aperta in sola lettura: " + percorso);
-            Xl.SaveAs(percorso);
+            Scrivi(percorso);
         }
 
         public void SaveAs(object Filename, object FileFormat = null, object Password = null, object WriteResPassword = null,
@@ -98,8 +99,14 @@ namespace Microsoft.Office.Interop.Excel
                 File.WriteAllText(file, sb.ToString(), Encoding.Default);
                 return;
             }
-            Xl.SaveAs(file);
+            Scrivi(file);
             percorso = file;
+        }
+
+        // Through a stream, as ClosedXML refuses a path whose extension is not an Open XML one.
+        void Scrivi(string file)
+        {
+            using (var fs = File.Create(file)) Xl.SaveAs(fs);
         }
 
         public void Close(object SaveChanges = null, object Filename = null, object RouteWorkbook = null)

@@ -82,6 +82,7 @@ namespace Libreria.Model
         public bool? swPrezzoPezzi { get; set; }
         public string NomeScientifico { get; set; }
         public string sianMacroArea { get; set; }
+        public string ModuliCollegati { get; set; }
         public virtual List<movimentimagazzinodistinta>? movimentimagazzinodistinta { get; set; }
         public virtual List<movimentimagazzinodistinta>? movimentimagazzinodistinta_IdArticoloSostitutivo { get; set; }
         public virtual List<dafatturare>? dafatturare { get; set; }

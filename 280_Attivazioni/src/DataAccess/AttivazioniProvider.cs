@@ -14,6 +14,8 @@ using LibreriaWeb;
 using LibreriaWS;
 using LibreriaWS.WSAttivazioni;
 using Microsoft.EntityFrameworkCore;
+using Cliente = Attivazioni.Model.Cliente;
+using Moduli = Attivazioni.Model.Moduli;
 
 namespace Attivazioni.DataAccess
 {

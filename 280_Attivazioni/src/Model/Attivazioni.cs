@@ -1,7 +1,7 @@
 using System;
 using Libreria;
 using Microsoft.EntityFrameworkCore.ValueGeneration;
-using static Libreria.GestioneTabelle;
+using Libreria.GestioneTabelle;
 
 namespace Attivazioni.Model
 {

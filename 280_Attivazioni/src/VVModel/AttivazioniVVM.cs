@@ -17,9 +17,11 @@ using System.Collections.ObjectModel;
 using Libreria.GestioneTabelle;
 using Attivazioni.Model;
 using System.Reflection;
-using Libreria.Printer;
-using GestioneAnagrafica.WPFPages;
 using Moduli = Attivazioni.Model.Moduli;
+using Cliente = Attivazioni.Model.Cliente;
+using LicenzeDemo = Attivazioni.Model.LicenzeDemo;
+using DatiClienteFE = LibreriaWS.WSAttivazioni.DatiClienteFE;
+using ModuliAnno = LibreriaWS.WSAttivazioni.ModuliAnno;
 
 namespace Attivazioni.VVModel
 {
@@ -364,6 +366,19 @@ namespace Attivazioni.VVModel
             AggiungiBottonePannello("Licenze DEMO");
             AggiungiBottonePannello("Travasi CP");
 
+        }
+        /// <summary>
+        /// Adds a panel button: its click records the caption (btn_Click), then its command opens
+        /// that panel (RichiamoPannello).
+        /// </summary>
+        private void AggiungiBottonePannello(string testo)
+        {
+            Controlli.Button btn = new Controlli.Button();
+            btn.Content = testo;
+            btn.HorizontalAlignment = HorizontalAlignment.Stretch;
+            btn.Click += btn_Click;
+            btn.Command = PannelloCommand;
+            Pannello.Children.Add(btn);
         }
         private void AbilitaDisabilitaBottoniPannello(bool valore)
         {
