@@ -36,17 +36,8 @@ namespace Main
             using (var db = new LibreriaSystemContext())
                 cliente = db.cliente.First(x => x.LicenzaUso == licenzauso);
 
-            try
-            {
-                var ws = EndPoints.CreaIstanzaWSAttivazioni();
-                var risposta = ws.ScaricaAttivazioneSoftware(InfoGlobali.LicenzaUso, cliente.SerialeAttivazione);
-                if (!string.IsNullOrEmpty(risposta.Errore) || string.IsNullOrEmpty(risposta.Codice) || risposta.Codice != cliente.Attivazione)
-                    return TipoAttivazione.AttivazioneNumero;
-            }
-            catch (Exception)
-            {
+            if (!CodiceConfermato(EndPoints.CreaIstanzaWSAttivazioni(), InfoGlobali.LicenzaUso, cliente.SerialeAttivazione, cliente.Attivazione))
                 return TipoAttivazione.AttivazioneNumero;
-            }
 
             Accessi accesso = provider.GetAccessi();
             if (accesso == null && attivazione.NrAccessi >= cliente.NrPostazioni)
@@ -54,6 +45,23 @@ namespace Main
 
             provider.AggiornaAccessi(new Accessi { Id = InfoGlobali.NomeTerminale, Utente = InfoGlobali.CodiceUtente, UltimoAccesso = DateTime.Now });
             return TipoAttivazione.AttivazioneOk;
+        }
+
+        /// <summary>
+        /// Il codice di attivazione registrato è quello che il servizio delle attivazioni dà per la licenza e il
+        /// suo seriale; un rifiuto, una risposta senza codice o nessuna risposta non lo confermano.
+        /// </summary>
+        public static bool CodiceConfermato(LibreriaWS.WSAttivazioni.WSAttivazioniSoapClient ws, string licenzauso, string seriale, string attivazione)
+        {
+            try
+            {
+                var risposta = ws.ScaricaAttivazioneSoftware(licenzauso, seriale);
+                return string.IsNullOrEmpty(risposta.Errore) && !string.IsNullOrEmpty(risposta.Codice) && risposta.Codice == attivazione;
+            }
+            catch (Exception)
+            {
+                return false;
+            }
         }
 
         /// <summary>Riporta dal servizio delle attivazioni i moduli attivi dell'anno corrente.</summary>

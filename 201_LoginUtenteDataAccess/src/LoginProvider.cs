@@ -10,7 +10,7 @@ namespace LoginUtente.DataAccess
 {
     public class LoginProvider
     {
-        int LicenzaUso = Convert.ToInt32(InfoGlobali.LicenzaUso);
+        int? LicenzaUso = Convert.ToInt32(InfoGlobali.LicenzaUso);
         List<Utenti> lUtenti = new List<Utenti>();
 
         public LoginProvider()
@@ -33,11 +33,12 @@ namespace LoginUtente.DataAccess
                     lUtenti.Add(PrendiDatiUtenti(item));
                 }
 
-                //Se non presente attribuisco a ADMIN il profilo di amministratore
+                //Se non presente attribuisco a ADMIN il profilo di amministratore (senza licenza: l'utente corrente si rilegge lì)
                 if (lUtenti.Count() == 0)
                 {
                     var item = db.utenti.Include(x => x.profili).Include(x => x.profili.moduli).Where(x => x.LicenzaUso == null && x.Codice.ToLower() == "admin").First();
                     lUtenti.Add(PrendiDatiUtenti(item));
+                    LicenzaUso = null;
                 }
             }
         }

@@ -64,6 +64,7 @@ namespace LoginUtente
             InfoGlobali.ProfiloUtente = utente.Profilo;
             InfoGlobali.ModuloUtente = utente.Modulo ?? 0;
             InfoGlobali.ModuloUtente = provider.GetModuloAvvio();
+            InfoGlobali.TecnicoUtente = utente.IdTecnico;
             InfoGlobali.TipoRicercaAnagrafica = utente.TipoRicercaAnagrafica;
             InfoGlobali.GruppoCorrente = utente.GruppoCorrente;
             InfoGlobali.IdAziendaCorrente = utente.IdAziendaCorrente;

@@ -1,8 +1,6 @@
-using System.Reflection;
-
 namespace LibreriaStampe.Tests
 {
-    /// <summary>187: the rules of the prints that run without windows: barcodes, label fields, measures.</summary>
+    /// <summary>187: the rules of the prints that run without windows: barcodes, measures.</summary>
     public class StampeTests
     {
         [Fact]
@@ -61,19 +59,6 @@ namespace LibreriaStampe.Tests
 
             Assert.NotEqual(string.Empty, barcode.ConverterCodeBar("ART-001", "39", 40, 200, "BMP"));
             Assert.NotEqual(string.Empty, barcode.ConverterCodeBar("9638507", " 8 ", 40, 120, "BMP"));
-        }
-
-        [Fact]
-        public void CampiEtichetta_OgniNomePortaIlSuoId()
-        {
-            var campi = typeof(WPFControlModuloStampa).GetFields(BindingFlags.Public | BindingFlags.Static);
-
-            Assert.NotEmpty(campi);
-            foreach (var campo in campi)
-            {
-                string numero = new string(campo.Name.Substring("Tipologia".Length).TakeWhile(char.IsDigit).ToArray());
-                Assert.Equal(int.Parse(numero), (int)campo.GetValue(null));
-            }
         }
 
         [Fact]

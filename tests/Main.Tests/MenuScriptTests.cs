@@ -7,9 +7,10 @@ using System.Text.RegularExpressions;
 namespace Main.Tests
 {
     /// <summary>
-    /// Main's menu script (050_Main/src/Database/Menu.sql) against the repository's own folders: each
-    /// menu row names a program whose assembly is a part with its entry page (Page.xaml at the root of
-    /// its src/, x:Class &lt;Namespace&gt;.Page1), and each such part has its row.
+    /// Main's menu script (050_Main/src/Database/Menu.sql) against the repository's own folders and Main's
+    /// code: each menu row names a program whose assembly is a part with its entry page (Page.xaml at the
+    /// root of its src/, x:Class &lt;Namespace&gt;.Page1) or one of Main's internal commands, each such part
+    /// has its row, and each name that Main looks up has its program.
     /// </summary>
     public class MenuScriptTests
     {
@@ -38,6 +39,21 @@ namespace Main.Tests
             return result;
         }
 
+        /// <summary>
+        /// The names that Main looks up among the programs: the commands of MainWindow.ZENRELORRichiamoInterno,
+        /// which a menu row or a name typed in Esegui reaches, and the names its code asks for by name.
+        /// </summary>
+        private static HashSet<string> NomiCercatiDaMain(string radice)
+        {
+            var src = Path.Combine(radice, "050_Main", "src");
+            var finestra = File.ReadAllText(Path.Combine(src, "MainWindow.xaml.cs"));
+            var richiamo = Regex.Match(finestra, @"void ZENRELORRichiamoInterno\(.*?\n        }\r?\n", RegexOptions.Singleline).Value;
+            var codice = finestra + File.ReadAllText(Path.Combine(src, "DataAccess", "MainProvider.cs"));
+            return Regex.Matches(richiamo, "case \"([a-z]+)\":").Select(m => m.Groups[1].Value)
+                .Concat(Regex.Matches(codice, "(?:NomeAssembly == |GetProgramma\\()\"(\\w+)\"").Select(m => m.Groups[1].Value.ToLowerInvariant()))
+                .ToHashSet();
+        }
+
         private static (Dictionary<int, string> programmi, List<int> righe) LeggiScript(string radice)
         {
             var sql = File.ReadAllText(Path.Combine(radice, "050_Main", "src", "Database", "Menu.sql"));
@@ -49,18 +65,32 @@ namespace Main.Tests
         }
 
         [Fact]
-        public void Ogni_riga_del_menu_apre_una_parte_con_la_sua_pagina()
+        public void Ogni_riga_del_menu_apre_una_parte_o_un_comando_di_Main()
         {
             var radice = Radice();
             var pagine = PagineIngresso(radice);
+            var comandi = NomiCercatiDaMain(radice);
             var (programmi, righe) = LeggiScript(radice);
 
             Assert.NotEmpty(righe);
             foreach (var idprogramma in righe)
             {
                 Assert.True(programmi.ContainsKey(idprogramma), "programma " + idprogramma + " senza riga in programmi");
-                Assert.Contains(programmi[idprogramma], pagine.Values);
+                Assert.True(pagine.ContainsValue(programmi[idprogramma]) || comandi.Contains(programmi[idprogramma]), programmi[idprogramma] + ": né una parte né un comando di Main");
             }
+        }
+
+        [Fact]
+        public void Ogni_nome_che_Main_cerca_ha_il_suo_programma()
+        {
+            var radice = Radice();
+            var cercati = NomiCercatiDaMain(radice);
+            // SQL Server's default collation ignores case, as Main's switch does.
+            var programmi = LeggiScript(radice).programmi.Values.Select(n => n.ToLowerInvariant()).ToHashSet();
+
+            var mancanti = cercati.Where(n => !programmi.Contains(n)).ToList();
+            Assert.Contains("clu", cercati);
+            Assert.Empty(mancanti);
         }
 
         [Fact]

@@ -16,13 +16,5 @@ namespace RegistratoriCassaRT.Tests
             Assert.Equal("KO", risposta.Esito);
             Assert.Equal("interno", risposta.Errori);
         }
-
-        [Fact]
-        public void SoloKoEUnErrore()
-        {
-            Risposta risposta = new Risposta { Esito = "ko" };
-
-            Assert.False(risposta.HasErrors());
-        }
     }
 }

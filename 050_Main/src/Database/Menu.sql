@@ -1,10 +1,13 @@
 -- The system database that Main reads at its start, and its menu.
 -- Run it once on an empty database: the system connection of Main (InfoGlobali.StringaConnessioneSystem).
 -- Tables: as Libreria's LibreriaSystemContext maps them. Rows: the modules, one administrator profile and
--- its user ADMIN (no password: the login asks for a new one when the password is mandatory), and the menu:
--- one group row for each hundred of part folders and one row for each part with an entry page, whose
--- programma names the part's assembly (= its root namespace). With no Cartella, Main loads
--- <NomeAssembly>.dll from its own folder and opens its Page.xaml.
+-- its user ADMIN (no licence: the login takes it while the licence has no users; no password: the login
+-- asks for a new one when the password is mandatory), and the menu: one group row for each hundred of part
+-- folders and one row for each part with an entry page, whose programma names the part's assembly (= its
+-- root namespace). With no Cartella, Main loads <NomeAssembly>.dll from its own folder and opens its
+-- Page.xaml. Main's internal commands (the names of MainWindow.ZENRELORRichiamoInterno) have a programma
+-- with no DLL, so that Main runs them itself: those of the menu under 'Generale', the others (clu...) by
+-- name through Esegui.
 
 CREATE TABLE [abilitazionistampe] (
     [Id] int NOT NULL IDENTITY,
@@ -619,6 +622,28 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (269, N'Zone'); -- 339_Zon
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (270, N'UnitaMisure'); -- 340_UnitaMisure
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (271, N'Enpals'); -- 341_Enpals
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (272, N'GestioneVoli'); -- 342_GestioneVoli
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (273, N'cambioutente'); -- comando interno di Main, dal menu
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (274, N'cambiopassword'); -- comando interno di Main, dal menu
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (275, N'cambiogruppo'); -- comando interno di Main, dal menu
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (276, N'cambiomese'); -- comando interno di Main, dal menu
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (277, N'cambioazienda'); -- comando interno di Main, dal menu
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (278, N'visualizzatreemenu'); -- comando interno di Main, dal menu
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (279, N'extempor'); -- comando interno di Main, dal menu
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (280, N'informazioni'); -- comando interno di Main, dal menu
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (281, N'help'); -- comando interno di Main, dal menu
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (282, N'calcolatrice'); -- comando interno di Main, dal menu
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (283, N'teleassistenza'); -- comando interno di Main, dal menu
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (284, N'finanza'); -- comando interno di Main, dal menu
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (285, N'chiuditutto'); -- comando interno di Main, dal menu
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (286, N'clu'); -- comando interno di Main, per nome (Esegui)
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (287, N'eseguiscript'); -- comando interno di Main, per nome (Esegui)
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (288, N'sbloccalock'); -- comando interno di Main, per nome (Esegui)
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (289, N'db'); -- comando interno di Main, per nome (Esegui)
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (290, N'ppp'); -- comando interno di Main, per nome (Esegui)
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (291, N'toglisfondo'); -- comando interno di Main, per nome (Esegui)
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (292, N'cambiaclu'); -- comando interno di Main, per nome (Esegui)
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (293, N'tele'); -- comando interno di Main, per nome (Esegui)
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (294, N'mac'); -- comando interno di Main, per nome (Esegui)
 SET IDENTITY_INSERT [programmi] OFF;
 GO
 SET IDENTITY_INSERT [tabmenu] ON;
@@ -898,6 +923,20 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (274, 100, 239, 270, 35, N'UnitaMisure'); -- 340_UnitaMisure
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (275, 100, 239, 271, 36, N'Enpals'); -- 341_Enpals
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (276, 100, 239, 272, 37, N'GestioneVoli'); -- 342_GestioneVoli
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (277, 100, 0, NULL, 0, N'Generale');
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (278, 100, 277, 273, 1, N'Cambio utente'); -- cambioutente
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (279, 100, 277, 274, 2, N'Cambio password'); -- cambiopassword
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (280, 100, 277, 275, 3, N'Cambio gruppo'); -- cambiogruppo
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (281, 100, 277, 276, 4, N'Cambio mese'); -- cambiomese
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (282, 100, 277, 277, 5, N'Cambio azienda'); -- cambioazienda
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (283, 100, 277, 278, 6, N'Visualizza menu ad albero'); -- visualizzatreemenu
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (284, 100, 277, 279, 7, N'Esegui'); -- extempor
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (285, 100, 277, 280, 8, N'Informazioni'); -- informazioni
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (286, 100, 277, 281, 9, N'Guida'); -- help
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (287, 100, 277, 282, 10, N'Calcolatrice'); -- calcolatrice
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (288, 100, 277, 283, 11, N'Teleassistenza'); -- teleassistenza
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (289, 100, 277, 284, 12, N'Gestioni finanziarie'); -- finanza
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (290, 100, 277, 285, 13, N'Esci'); -- chiuditutto
 SET IDENTITY_INSERT [tabmenu] OFF;
 GO
 INSERT INTO [menuprofili] ([IdProfilo], [IdMenu], [Status]) SELECT 1, [Id], 1 FROM [tabmenu];
