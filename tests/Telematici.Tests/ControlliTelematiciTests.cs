@@ -131,6 +131,30 @@ public class ControlliTelematiciTests : IDisposable
     }
 
     [Fact]
+    public void An_Entratel_check_starts_java_with_the_control_classes_in_the_prog_folder_and_returns_the_report()
+    {
+        // The registry values (JavaHome, Entratel's InstallLocation), which Regedit can't read here, are
+        // handed as ControlloEntratel's caller hands them; the java it completes from JavaHome is a
+        // script that logs its folder and arguments and writes what each step writes.
+        string entratel = Path.Combine(cartella, "Entratel"), javahome = Path.Combine(cartella, "jre"), log = Path.Combine(cartella, "log");
+        Directory.CreateDirectory(Path.Combine(entratel, "prog"));
+        File.WriteAllText(javahome + @"\bin\java.exe", "#!/bin/sh\nprintf '%s|%s\\n' \"$(pwd -P)\" \"$*\" >> " + log
+            + "\nif [ $# = 8 ]; then printf d > \"$7\"; printf c > \"$8\"; else printf esito > \"${6%.dgn}.wri\"; fi\n");
+        File.SetUnixFileMode(javahome + @"\bin\java.exe", UnixFileMode.UserRead | UnixFileMode.UserWrite | UnixFileMode.UserExecute);
+        string file = Path.Combine(cartella, "00122024A00.cur"), corrente = Directory.GetCurrentDirectory();
+        File.WriteAllText(file, "");
+        var controllo = new ControlliTelematici.Model.ControlliTelematici { ClasseControllo = "a.Ctrl", ClasseDiagnostico = "a.Visual" };
+
+        string esito = ControlliTelematiciVVM.ControlloEntratel(controllo, file, false, javahome, entratel);
+
+        string dgn = entratel + @"\documenti\esito\00122024A00.dgn", java = Path.Combine(entratel, "prog") + "|-ms30M -mx800M -cp .;" + entratel + "/prog/; ";
+        Assert.Equal(new[] { java + "a.Ctrl " + file + " " + dgn + " " + entratel + @"\documenti\controllati\00122024A00.dcm", java + "a.Visual " + dgn }, File.ReadAllLines(log));
+        Assert.Equal(entratel + @"\documenti\esito\00122024A00.wri", esito);
+        Assert.Equal("esito", File.ReadAllText(esito));
+        Assert.Equal(corrente, Directory.GetCurrentDirectory());
+    }
+
+    [Fact]
     public void LeggiJson_reads_the_published_list_of_check_programs()
     {
         const string json = """

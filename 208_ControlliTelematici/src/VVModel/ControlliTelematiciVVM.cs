@@ -279,34 +279,40 @@ namespace ControlliTelematici.VVModel
             finestra.ShowDialog();
         }
 
-        /// <summary>
-        /// The two Entratel steps, as Entratel.Controllo runs them, with the class names of the
-        /// stored program: the control class writes the diagnostics (.dgn) and the checked copy
-        /// (.dcm), the diagnostic class turns the diagnostics into the report (.wri).
-        /// </summary>
+        /// <summary>Java's and Entratel's folders from the registry, as Entratel.Controllo reads them.</summary>
         private string ControlloEntratel(Model.ControlliTelematici controllo, string nomefilecompleto, bool swcontrollodiprova)
         {
-            FileInfo fileinfo = new FileInfo(nomefilecompleto);
-            if (!fileinfo.Exists) return null;
-            string nomefilebase = Path.GetFileNameWithoutExtension(fileinfo.Name);
             object versione = Regedit.LeggiChiave(Regedit.TipoRegistro.LocalMachine, @"SOFTWARE\JavaSoft\Java Runtime Environment\", "BrowserJavaVersion");
             if (versione == null) return null;
             object javahome = Regedit.LeggiChiave(Regedit.TipoRegistro.LocalMachine, @"SOFTWARE\JavaSoft\Java Plug-in\" + versione.ToString(), "JavaHome");
             if (javahome == null) return null;
             object entratel = Regedit.LeggiChiave(Regedit.TipoRegistro.LocalMachine, @"SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall\Entratel", "InstallLocation");
             if (entratel == null) return null;
-            string java = javahome.ToString() + @"\bin\java.exe";
-            string cartellaentratel = entratel.ToString();
+            return ControlloEntratel(controllo, nomefilecompleto, swcontrollodiprova, javahome.ToString(), entratel.ToString());
+        }
+
+        /// <summary>
+        /// The two Entratel steps, as Entratel.Controllo runs them, with the class names of the
+        /// stored program: the control class writes the diagnostics (.dgn) and the checked copy
+        /// (.dcm), the diagnostic class turns the diagnostics into the report (.wri).
+        /// </summary>
+        public static string ControlloEntratel(Model.ControlliTelematici controllo, string nomefilecompleto, bool swcontrollodiprova, string javahome, string cartellaentratel)
+        {
+            FileInfo fileinfo = new FileInfo(nomefilecompleto);
+            if (!fileinfo.Exists) return null;
+            string nomefilebase = Path.GetFileNameWithoutExtension(fileinfo.Name);
+            string java = javahome + @"\bin\java.exe";
             string parametri = " -ms30M -mx800M -cp .;" + cartellaentratel + "/prog/;";
             string filedgn = cartellaentratel + @"\documenti\esito\" + nomefilebase + ".dgn";
             string filedcm = cartellaentratel + @"\documenti\controllati\" + nomefilebase + ".dcm";
             string filewri = cartellaentratel + @"\documenti\esito\" + nomefilebase + ".wri";
-            // The classpath starts with ".", so both steps run in Entratel's prog folder.
-            string cartellaprog = cartellaentratel + "/prog/";
-            if (!Varie.EseguiComandoDos(cartellaprog, "\"" + java + "\"" + parametri + " " + controllo.ClasseControllo + " " + nomefilecompleto + " " + filedgn + " " + filedcm))
-                return null;
-            if (!Varie.EseguiComandoDos(cartellaprog, "\"" + java + "\"" + parametri + " " + controllo.ClasseDiagnostico + " " + filedgn))
-                return null;
+            // The classpath starts with ".", so both steps run in Entratel's prog folder; the current directory is restored after.
+            string cartellacorrente = Directory.GetCurrentDirectory();
+            Directory.SetCurrentDirectory(cartellaentratel + "/prog/");
+            bool eseguito = Varie.EseguiComandoDos(java, parametri + " " + controllo.ClasseControllo + " " + nomefilecompleto + " " + filedgn + " " + filedcm)
+                && Varie.EseguiComandoDos(java, parametri + " " + controllo.ClasseDiagnostico + " " + filedgn);
+            Directory.SetCurrentDirectory(cartellacorrente);
+            if (!eseguito) return null;
             // The checked copy is kept beside the file, in Controllati, unless the check is a trial.
             if (File.Exists(filedcm))
             {
