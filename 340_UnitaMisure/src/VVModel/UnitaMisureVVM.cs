@@ -175,6 +175,7 @@ namespace UnitaMisure.VVModel
 
             ListaUnitaMisureView = CollectionViewSource.GetDefaultView(ListaUnitaMisure);
             ListaUnitaMisureView.Filter = ListaUnitaMisureViewFiltro;
+            AggiornaStato();
         }
 
         public void VediPageGestione()
