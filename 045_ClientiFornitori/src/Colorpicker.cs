@@ -1,20 +1,14 @@
 using LibreriaMagazzino;
-using LibreriaMagazzino.Import.XMLRiepilogo;
 using Microsoft.Win32;
 using System.Windows;
 using System.Windows.Media;
 using System.Windows.Controls;
 using System.ComponentModel.DataAnnotations;
 using GestioneAnagrafica;
-using LibreriaContabilita.Import;
 using LibreriaContabilita;
 using Libreria;
-using LibreriaMagazzino.PianeteDb;
-using LibreriaMagazzino.Import;
-using GestioneAnagrafica.ModelBase;
 using GestioneAnagrafica.Model;
 using System.Windows.Controls.Primitives;
-using LibreriaMagazzino.ModelBase;
 using LibreriaMagazzino.Model;
 
 namespace ClientiFornitori

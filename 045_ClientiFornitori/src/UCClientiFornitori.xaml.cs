@@ -5,7 +5,6 @@ using System.Windows.Controls;
 using System.Windows.Input;
 using Controlli;
 using ClientiFornitori.VVModel;
-using GestioneAnagrafica.ModelBase;
 using GestioneAnagrafica.Model;
 using System.Collections.ObjectModel;
 using Libreria;

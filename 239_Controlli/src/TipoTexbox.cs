@@ -20,6 +20,8 @@ namespace Controlli
         TestoLibero = Standard,
         /// <summary>A password typed as plain text (the value is read from ValoreStringa), the same as Standard.</summary>
         Password = Standard,
+        /// <summary>Text shown in clear as it is typed, the same as Standard.</summary>
+        Chiaro = Standard,
         /// <summary>A whole number, the same as Intero.</summary>
         Numerico = Intero
     }

@@ -1,9 +1,10 @@
 using ClientiFornitori.Model;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
+using Agenti = ClientiFornitori.Model.Agenti;
+using Zone = ClientiFornitori.Model.Zone;
 using Libreria;
 using Libreria.DataContext;
-using Libreria.GestioneDB;
 using Libreria.GestioneTabelle;
 using Libreria.Model;
 using LibreriaMagazzino.DataAccess;
@@ -1024,7 +1025,7 @@ namespace ClientiFornitori.DataAccess
             //clifor            
             //IdClienteFatturaGiroTre
             //IdClienteContabilizzazioneFatture
-            //IdCliforAccorpaQuanenex
+            //IdCliforAccorpaStames
 
             // anagraficadati770
             // anagrafica
@@ -1083,8 +1084,8 @@ namespace ClientiFornitori.DataAccess
                     if (item.IdClienteFatturaGiroTre == idelementodaaccorpare)
                         item.IdClienteFatturaGiroTre = idelementonuovo;
 
-                    if (item.IdCliforAccorpaQuanenex == idelementodaaccorpare)
-                        item.IdCliforAccorpaQuanenex = idelementonuovo;
+                    if (item.IdCliforAccorpaStames == idelementodaaccorpare)
+                        item.IdCliforAccorpaStames = idelementonuovo;
                 }
 
                 // Cancello elem.

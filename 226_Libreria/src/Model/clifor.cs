@@ -62,6 +62,20 @@ namespace Libreria.Model
         public bool? htlswDocumentoRF { get; set; }
         public bool? swSplitPayment { get; set; }
         public bool? swFattureVenditaRA { get; set; }
+        public string htlColoreTableau { get; set; }
+        public int? GiornoSettimanaChiusura { get; set; }
+        public int? GiornoSettimanaChiusura02 { get; set; }
+        public bool? swInvioDocumentiPdf { get; set; }
+        public string TipologiaRid { get; set; }
+        public DateTime? DataEsenzioneIva { get; set; }
+        public byte? NumeroCopieFatture { get; set; }
+        public string AvvisoEmissioneDocumenti { get; set; }
+        public int? acciseTipoOperatore { get; set; }
+        public string acciseStatoProvenienzaDestinazione { get; set; }
+        public string acciseCodice { get; set; }
+        public int? sianCodice { get; set; }
+        public bool? htlswInvoiceJet2 { get; set; }
+        public string htlTipoInvoiceJet2 { get; set; }
         public virtual List<cassa>? cassa { get; set; }
         public virtual List<agenticlifor>? agenticlifor { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }
