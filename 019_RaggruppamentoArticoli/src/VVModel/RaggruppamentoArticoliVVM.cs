@@ -130,7 +130,7 @@ namespace RaggruppamentoArticoli.VVModel
                 OnPropertyChanged("ListaColori");
             }
         }
-        public ObservableCollection<Produttori> ListaProduttori { get; set; }
+        public ObservableCollection<LibreriaMagazzino.Model.Produttori> ListaProduttori { get; set; }
         public ObservableCollection<GruppiMerceologici> ListaGruppiMerceologici { get; set; }
         public ObservableCollection<Tabelle> ListaTipoRaggruppamento { get; set; }
         public ObservableCollection<RaggruppamentoArticoli.Model.ListaBarcode> ElencoBarCode { get; set; }
@@ -151,7 +151,7 @@ namespace RaggruppamentoArticoli.VVModel
             this.provider = provider;
 
             AziendaCorrente = GA.RicercaAziendaProvider.GetAzienda((int)InfoGlobali.IdAziendaCorrente);
-            ListaArticoli = new ObservableCollection<ListaArticoli>(this.provider.GetListaArticoli());
+            ListaArticoli = new ObservableCollection<RaggruppamentoArticoli.Model.ListaArticoli>(this.provider.GetListaArticoli());
             ElencoBarCode = provider.GetBarcode();
             ListaProduttori = LM.ArchiviProvider.GetProduttori();
             ListaGruppiMerceologici = LM.ArchiviProvider.GetGruppiMerceologici();
@@ -284,17 +284,17 @@ namespace RaggruppamentoArticoli.VVModel
         #endregion
         #region Vedi Page
         /// <summary>
-        /// The page is pushed before the commands are built; UCG is used afterwards by
-        /// LeggiDettaglio and the detail methods.
+        /// The commands are built before the page is pushed, so that its buttons bind to them;
+        /// UCG is used afterwards by LeggiDettaglio and the detail methods.
         /// </summary>
         public void VediPageGestione()
         {
-            InfoPage.VediPage<UCRaggruppamentoArticoliGestione>(ListaUC, this);
              AggiornaCommand = new DelegateCommand(o => Aggiorna(), o => AbilitaAggiornaCommand());
              CancellaCommand = new DelegateCommand(o => Cancella(), o => AbilitaCancellaCommand());
              NuovoDtCommand = new DelegateCommand(o => AggiungiDt(), o => AbilitaAggiungiDtCommand());
              AggiornaDtCommand = new DelegateCommand(o => AggiornaDt(), o => AbilitaAggiornaDtCommand());
              CancellaDtCommand = new DelegateCommand(o => CancellaDt(), o => AbilitaCancellaDtCommand()); ;
+            InfoPage.VediPage<UCRaggruppamentoArticoliGestione>(ListaUC, this);
         }
         #endregion
 

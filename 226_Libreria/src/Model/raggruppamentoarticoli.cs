@@ -11,6 +11,11 @@ namespace Libreria.Model
     {
         public int Id { get; set; }
         public string Descrizione { get; set; }
+        public bool? swRaggruppamentoDefault { get; set; }
+        public string Colore { get; set; }
+        public string Immagine { get; set; }
+        public bool? swRaggruppamentoTastiRapidi { get; set; }
+        public int? OrdineVenditaBanco { get; set; }
         public virtual List<agenti>? agenti { get; set; }
         public virtual List<raggruppamentoarticolidettaglio>? raggruppamentoarticolidettaglio { get; set; }
 

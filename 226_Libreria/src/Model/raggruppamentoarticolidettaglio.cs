@@ -11,7 +11,7 @@ namespace Libreria.Model
     {
         public int Id { get; set; }
         public int IdRaggruppamento { get; set; }
-        public int IdArticolo { get; set; }
+        public int? IdArticolo { get; set; }
         public int? IdGruppoMerceologico { get; set; }
         public string tipoDettaglio { get; set; }
         public virtual raggruppamentoarticoli raggruppamentoarticoli { get; set; }
