@@ -1,7 +1,6 @@
 using Caaf.DataAccess;
 using Caaf.Model;
 using Controlli.Command;
-using GestioneAnagrafica.Controls.GestioneToponomasticaGr;
 using Libreria;
 using Libreria.GestioneTabelle;
 using System.Collections.Generic;
