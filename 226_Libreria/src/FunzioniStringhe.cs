@@ -20,6 +20,14 @@ namespace Libreria
         }
 
         /// <summary>
+        /// Un campo vuoto di lunghezza fissa: la lunghezza data del carattere dato (spazio se non dato).
+        /// </summary>
+        public static string PadRight(int lunghezza, char carattere = ' ')
+        {
+            return PadRight(string.Empty, lunghezza, carattere);
+        }
+
+        /// <summary>
         /// Il valore allineato a destra in un campo di lunghezza fissa: tagliato (tenendo i primi
         /// caratteri) se più lungo, completato a sinistra con il carattere dato (spazio se non dato).
         /// </summary>

@@ -144,6 +144,9 @@ namespace LibreriaPDF
         public void AggiuntiTesto(int colonna, int riga, string testo, bool swallineaadestra)
         { AggiuntiTesto(colonna, riga, testo, 0, 0, swallineaadestra); }
 
+        public void AggiuntiTesto(int colonna, int riga, string testo, float spostax, float spostay)
+        { AggiuntiTesto(colonna, riga, testo, spostax, spostay, false); }
+
         public void AggiuntiTesto(int colonna, int riga, string testo, float spostax, float spostay, bool swallineaadestra)
         {
             // Base y is the top text row in points: 832 on a 70-row page, 581 on a 49-row page;

@@ -1,6 +1,5 @@
 using System;
 using Libreria;
-using Controlli.Database;
 
 namespace Comunicazioni730.Model
 {

@@ -1,6 +1,7 @@
 using Comunicazioni730.DataAccess;
 using Comunicazioni730.Model;
 using ControlliTelematici.VVModel;
+using Varie = Libreria.Varie;
 using Controlli.Command;
 using LibreriaPDF;
 using Libreria;
@@ -14,8 +15,6 @@ using System.Windows;
 using System.Windows.Controls;
 using System.Xml;
 using System.Xml.Linq;
-using ControlliTelematici.EntityDataModel;
-using ControlliTelematici.LogicheTelematici;
 
 
 namespace Comunicazioni730.VVModel

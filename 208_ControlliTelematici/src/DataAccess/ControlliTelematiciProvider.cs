@@ -90,5 +90,12 @@ namespace ControlliTelematici.DataAccess
                 context.SaveChanges();
             }
         }
+
+        /// <summary>The studio's token for the InvioFacile platform (null when none is stored).</summary>
+        internal string GetTokenInvioFacile(int idstudio)
+        {
+            using (var context = new LibreriaDBContext())
+                return context.studio.Where(x => x.Id == idstudio).Select(x => x.tokenInvioFacile).FirstOrDefault();
+        }
     }
 }

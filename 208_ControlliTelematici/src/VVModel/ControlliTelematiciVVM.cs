@@ -9,6 +9,7 @@ using System.ComponentModel;
 using System.Diagnostics;
 using System.IO;
 using System.Linq;
+using System.Net.Http;
 using System.Windows;
 using System.Windows.Controls;
 
@@ -350,6 +351,55 @@ namespace ControlliTelematici.VVModel
         public void AggiornaCaratteristiche(string matricola, string csc, string ca)
         {
             provider.AggiornaCaratteristiche(matricola, csc, ca);
+        }
+
+        /// <summary>
+        /// Ids of the 730-4 files that the InvioFacile platform holds for the studio and the year
+        /// (a JSON array of strings); on failure one item, "ERR - " and the reason.
+        /// </summary>
+        public async Task<List<string>> Get730InvioFacile(int anno)
+        {
+            string risposta = await RichiestaInvioFacile("730/" + anno.ToString());
+            if (risposta.StartsWith("ERR - "))
+                return new List<string> { risposta };
+            return JsonConvert.DeserializeObject<List<string>>(risposta) ?? new List<string>();
+        }
+
+        /// <summary>The XML of one file of the platform; on failure "ERR - " and the reason.</summary>
+        public Task<string> GetAllegatoInvioFacile(string idfile)
+        {
+            return RichiestaInvioFacile("allegati/" + Uri.EscapeDataString(idfile));
+        }
+
+        /// <summary>
+        /// GET of a resource of the platform, whose address is the registry value
+        /// IndirizzoInvioFacile under the program's key, with the studio's token as bearer.
+        /// </summary>
+        private async Task<string> RichiestaInvioFacile(string risorsa)
+        {
+            string token = provider.GetTokenInvioFacile(IdStudio);
+            if (string.IsNullOrEmpty(token))
+                return "ERR - Token della piattaforma InvioFacile non impostato per lo studio";
+            object indirizzo = Regedit.LeggiChiave(Regedit.TipoRegistro.CurrentUser, Regedit.ChiaveRegistro(), "IndirizzoInvioFacile")
+                ?? Regedit.LeggiChiave(Regedit.TipoRegistro.LocalMachine, Regedit.ChiaveRegistro(), "IndirizzoInvioFacile");
+            if (indirizzo == null)
+                return "ERR - Indirizzo della piattaforma InvioFacile non impostato";
+            try
+            {
+                using (HttpClient client = new HttpClient())
+                {
+                    client.DefaultRequestHeaders.Authorization = new System.Net.Http.Headers.AuthenticationHeaderValue("Bearer", token);
+                    using (HttpResponseMessage risposta = await client.GetAsync(indirizzo.ToString().TrimEnd('/') + "/" + risorsa))
+                    {
+                        string testo = await risposta.Content.ReadAsStringAsync();
+                        return risposta.IsSuccessStatusCode ? testo : "ERR - " + (int)risposta.StatusCode + " " + testo;
+                    }
+                }
+            }
+            catch (Exception ex)
+            {
+                return "ERR - " + ex.Message;
+            }
         }
 
         /// <summary>Prints the report of the last check with the program the system associates with it.</summary>

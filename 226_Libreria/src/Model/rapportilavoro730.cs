@@ -64,6 +64,25 @@ namespace Libreria.Model
         public int? PrimoAccontoCedolareSecca { get; set; }
         public int? PrimoAccontoCedolareSeccaConiuge { get; set; }
         public int? SecondaRataAcconto { get; set; }
+        public int? SecondaRataAccontoConiuge { get; set; }
+        public int? SecondoAccontoCedolareSecca { get; set; }
+        public int? SecondoAccontoCedolareSeccaConiuge { get; set; }
+        public int? ImpostaSostStraordinario { get; set; }
+        public int? ImpostaSostStraordinarioConiuge { get; set; }
+        public int? IrpefDaRimborsare { get; set; }
+        public int? IrpefDaRimborsareConiuge { get; set; }
+        public int? AddizRegionaleDaRimborsare { get; set; }
+        public int? AddizRegionaleDaRimborsareConiuge { get; set; }
+        public int? AddizComunaleDaRimborsare { get; set; }
+        public int? AddizComunaleDaRimborsareConiuge { get; set; }
+        public int? AccontoTassazioneSeparata { get; set; }
+        public int? AccontoTassazioneSeparataConiuge { get; set; }
+        public int? CedolareSeccaDaRimborsare { get; set; }
+        public int? CedolareSeccaDaRimborsareConiuge { get; set; }
+        public int? ContributoSolidarieta { get; set; }
+        public int? ContributoSolidarietaConiuge { get; set; }
+        public int? ContributoSolidarietaO { get; set; }
+        public int? ContributoSolidarietaConiugeO { get; set; }
         public virtual aziende aziende { get; set; }
         public virtual anagrafica anagrafica { get; set; }
     }
