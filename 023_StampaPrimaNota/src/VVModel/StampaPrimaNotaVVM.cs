@@ -376,7 +376,7 @@ namespace StampaPrimaNota.VVModel
         {
             DateTime datainizio = new DateTime();
             DateTime datafine = new DateTime();
-            Varie.CalcoloPeriodoSolare(StampaEsercizio, ref datainizio, ref datafine);
+            LibreriaContabilita.Varie.CalcoloPeriodoSolare(StampaEsercizio, ref datainizio, ref datafine);
             StampaDataInizio = datainizio;
             StampaDataFine = datafine;
         }

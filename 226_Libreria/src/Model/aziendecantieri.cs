@@ -11,6 +11,7 @@ namespace Libreria.Model
     {
         public int Id { get; set; }
         public short IdAzienda { get; set; }
+        public string Descrizione { get; set; }
         public virtual List<corrispettiviconti>? corrispettiviconti { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }
         public virtual List<sezionaliiva>? sezionaliiva { get; set; }
