@@ -51,10 +51,10 @@ namespace PianoConti
                 // An "as" cast yields null for a selected item that is not a TreeViewItem, and the
                 // Tag read that follows would then throw.
                 var tvi = treePco.SelectedItem as TreeViewItem;
-                var item = tvi.Tag as Pianoconti;
+                var item = tvi.Tag as Model.Pianoconti;
                 if (item != null)
                 {
-                    model.ItemCorrente = item.Clone() as Pianoconti;
+                    model.ItemCorrente = item.Clone() as Model.Pianoconti;
                     model.selezionatreeview(model.ItemCorrente.TipoLivello );
                 }
             }
@@ -62,7 +62,7 @@ namespace PianoConti
         private void cboStruttura_PreviewLostKeyboardFocus(object sender, KeyboardFocusChangedEventArgs e)
         {
             if (cboStruttura.SelectedItem != null)
-                model.StrutturaCorrente = cboStruttura.SelectedItem as Pianoconti;
+                model.StrutturaCorrente = cboStruttura.SelectedItem as Model.Pianoconti;
             // The structure is redisplayed even when nothing is selected, so it stays in step with
             // the current structure.
             model.VisualizzaStruttura();
@@ -72,8 +72,8 @@ namespace PianoConti
         {
             if (cmbSchedaContabile.SelectedItem != null)
             {
-                var item = cmbSchedaContabile.SelectedItem as Pianoconti;
-                model.ItemCorrente = item.Clone() as Pianoconti;
+                var item = cmbSchedaContabile.SelectedItem as Model.Pianoconti;
+                model.ItemCorrente = item.Clone() as Model.Pianoconti;
                 model.selezionatreeview(model.ItemCorrente.TipoLivello);
             }
         }

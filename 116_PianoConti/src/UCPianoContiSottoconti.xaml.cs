@@ -59,7 +59,7 @@ namespace PianoConti
         /// </summary>
         private void LeggiSottoconto()
         {
-            model.SchedaContabiliCorrente = new Schedecontabili();
+            model.SchedaContabiliCorrente = new LibreriaContabilita.Model.Schedecontabili();
             if (model.ItemCorrente != null && Libreria.FunzioniNumeriche.IsNullOrZero(model.ItemCorrente.IdSchedeContabili) == false)
             {
                 // First throws if the linked card id is not in ListaSottoconti.

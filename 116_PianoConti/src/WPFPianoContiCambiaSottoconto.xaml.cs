@@ -27,9 +27,6 @@ namespace PianoConti
             cmbConto.Focus();
         }
 
-        /// <summary>
-        /// This handler is not wired in the markup, so the exit button does not trigger it.
-        /// </summary>
         private void btnEsci_Click(object sender, RoutedEventArgs e)
         {
             Close();

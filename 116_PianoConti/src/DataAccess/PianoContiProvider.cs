@@ -237,6 +237,24 @@ namespace PianoConti.DataAccess
         }
 
         /// <summary>
+        /// Links the sub-accounts of the structure (level "S", under its accounts, under its
+        /// ledgers) that point to the old card to the new one.
+        /// </summary>
+        internal bool AggiornaCambioSottoconto(int idstruttura, int? idsottoconto, int idnuovosottoconto)
+        {
+            using (LibreriaDBContext db = new LibreriaDBContext())
+            {
+                var mastri = (from x in db.pianoconti where x.IdParent == idstruttura select (int?)x.Id).ToList();
+                var conti = (from x in db.pianoconti where mastri.Contains(x.IdParent) select (int?)x.Id).ToList();
+                foreach (var item in (from x in db.pianoconti
+                                      where conti.Contains(x.IdParent) && x.TipoLivello == "S" && x.IdSchedeContabili == idsottoconto
+                                      select x).ToList())
+                    item.IdSchedeContabili = idnuovosottoconto;
+                return GestioneDB.Salvadati(db);
+            }
+        }
+
+        /// <summary>
         /// Returns true when no journal line references the card, meaning it may still be changed
         /// or removed; false as soon as one reference exists.
         /// </summary>

@@ -541,6 +541,8 @@ namespace PianoConti.VVModel
             this.NuovoStrutturaCommand = new Controlli.Command.DelegateCommand(o => NuovoStruttura(), o => this.AbilitaNuovoCommand());
             this.AggiornaStrutturaCommand = new Controlli.Command.DelegateCommand(o => AggiornaStruttura(), o => this.AbilitaAggiornaCommand(null));
             this.CancellaStrutturaCommand = new Controlli.Command.DelegateCommand(o => CancellaPianoConti(), o => this.AbilitaCancellaCommand());
+            // The level's view is made before its commands: every binding reads them again.
+            this.OnPropertyChanged(null);
         }
 
         public void NuovoStruttura()
@@ -653,6 +655,7 @@ namespace PianoConti.VVModel
             this.NuovoMastroCommand = new Controlli.Command.DelegateCommand(o => NuovoMastro(), o => this.AbilitaNuovoCommand());
             this.AggiornaMastroCommand = new Controlli.Command.DelegateCommand(o => AggiornaMastro(), o => this.AbilitaAggiornaCommand("M"));
             this.CancellaMastroCommand = new Controlli.Command.DelegateCommand(o => CancellaPianoContiLivello(), o => this.AbilitaCancellaCommand());
+            this.OnPropertyChanged(null);
 
         }
         public bool AbilitaAggiornaM()
@@ -726,6 +729,7 @@ namespace PianoConti.VVModel
             this.AggiornaContoCommand = new Controlli.Command.DelegateCommand(o => AggiornaConto(), o => this.AbilitaAggiornaCommand("C"));
             this.CancellaContoCommand = new Controlli.Command.DelegateCommand(o => CancellaPianoContiLivello(), o => this.AbilitaCancellaCommand());
             this.SpostaContoCommand = new Controlli.Command.DelegateCommand(o => SpostaConto(), o => this.AbilitaSpostaContoCommand());
+            this.OnPropertyChanged(null);
         }
         public void SottocontoConto()
         {
@@ -782,6 +786,7 @@ namespace PianoConti.VVModel
             this.CancellaSottocontoCommand = new Controlli.Command.DelegateCommand(o => CancellaPianoContiLivello(), o => this.AbilitaCancellaCommand());
             this.SpostaSottocontoCommand = new Controlli.Command.DelegateCommand(o => SpostaSottoconto(), o => this.AbilitaSpostaCommand());
             this.CambiaSottocontoCommand = new Controlli.Command.DelegateCommand(o => CambiaSottoconto(), o => this.AbilitaCambiaCommand());
+            this.OnPropertyChanged(null);
         }
         public void NuovoSottoconto()
         {

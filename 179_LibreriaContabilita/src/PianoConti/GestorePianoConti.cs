@@ -12,7 +12,7 @@ namespace LibreriaContabilita.PianoConti
     /// the ledgers "M", accounts "C" and sub-accounts "S" below them, and the account cards. A
     /// sub-account takes its code and description from its card.
     /// </summary>
-    public static class GestorePianoConti
+    public class GestorePianoConti
     {
         /// <summary>
         /// The account cards ordered by code; tipo, when given, keeps only the cards of that type.
