@@ -1,14 +1,11 @@
 using Controlli;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
-using GestioneAnagrafica.ViewModel;
 using GiornaleBollato.DataAccess;
 using GiornaleBollato.Model;
-using GiornaleBollato.UserControl;
 using LibreriaContabilita.DataAccess;
 using LibreriaContabilita.Model;
 using LibreriaContabilita.PianoConti;
-using LibreriaContabilita.ViewModel;
 using Main;
 using System;
 using System.Collections.Generic;

@@ -14,6 +14,9 @@ namespace Libreria.Model
         public int? SezionaleIVA { get; set; }
         public int IdModellicontabili { get; set; }
         public bool? swEsportaPN { get; set; }
+        public string Descrizione { get; set; }
+        public bool? swStampaRiferimentiBollato { get; set; }
+        public bool? swStampaBollato { get; set; }
         public virtual List<sezionaliiva>? sezionaliiva_IdCausaleCorrispettivi { get; set; }
         public virtual List<sezionaliiva>? sezionaliiva_IdCausaleIncassoCorrispettivi { get; set; }
         public virtual List<raccordihoteldocumenti>? raccordihoteldocumenti { get; set; }

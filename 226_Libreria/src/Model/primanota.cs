@@ -26,6 +26,7 @@ namespace Libreria.Model
         public int Esercizio { get; set; }
         public DateTime? DataDocumento { get; set; }
         public string NumeroDocumento { get; set; }
+        public string DescrizioneRegistrazione { get; set; }
         public int? ProtocolloIva { get; set; }
         public int NumeroRegistrazione { get; set; }
         public string swAperturaChiusura { get; set; }
