@@ -4,7 +4,6 @@ using System.Windows.Controls;
 using System.Windows.Input;
 using Model = ComunicazionePolivalente.Model;
 using VVM = ComunicazionePolivalente.VVModel;
-using LibSettings = ComunicazionePolivalente.Properties.Settings;
 using Microsoft.Win32;
 
 #endregion

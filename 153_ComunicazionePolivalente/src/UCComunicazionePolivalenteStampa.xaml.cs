@@ -3,7 +3,6 @@ using System.Windows;
 using System.Windows.Controls;
 using Model = ComunicazionePolivalente.Model;
 using VVM = ComunicazionePolivalente.VVModel;
-using LibSettings = ComunicazionePolivalente.Properties.Settings;
 using Microsoft.Win32;
 
 using System;

@@ -30,6 +30,7 @@ namespace Libreria
         public static bool IsNullOrZero(this decimal? valore) => FunzioniNumeriche.IsNullOrZero(valore);
         public static bool IsNullOrZero(this double? valore) => FunzioniNumeriche.IsNullOrZero(valore);
         public static bool IsNullOrZero(this DateTime? valore) => FunzioniNumeriche.IsNullOrZero(valore);
+        public static bool IsNullOrZero(this DateTime valore) => FunzioniNumeriche.IsNullOrZero(valore);
         public static bool IsNullOrZero(this string valore) => FunzioniNumeriche.IsNullOrZero(valore);
 
         public static decimal ToDecimal(this decimal? valore) => FunzioniNumeriche.ToDecimal(valore);

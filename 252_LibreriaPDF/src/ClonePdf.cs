@@ -144,6 +144,12 @@ namespace LibreriaPDF
         public void AggiuntiTesto(int colonna, int riga, string testo, bool swallineaadestra)
         { AggiuntiTesto(colonna, riga, testo, 0, 0, swallineaadestra); }
 
+        /// <summary>
+        /// Left-aligned text at a row and column, moved across by the given offset in points.
+        /// </summary>
+        public void AggiuntiTesto(int colonna, int riga, string testo, float spostax)
+        { AggiuntiTesto(colonna, riga, testo, spostax, 0, false); }
+
         public void AggiuntiTesto(int colonna, int riga, string testo, float spostax, float spostay)
         { AggiuntiTesto(colonna, riga, testo, spostax, spostay, false); }
 

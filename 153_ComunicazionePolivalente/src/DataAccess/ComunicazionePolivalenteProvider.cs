@@ -11,8 +11,8 @@ using Microsoft.EntityFrameworkCore;
 using System.Linq;
 using System.Windows;
 using GestioneAnagrafica.Model;
-using LibreriaPDF.Standard;
 using LibreriaContabilita.DataAccess;
+using ClientiFornitori = ComunicazionePolivalente.Model.ClientiFornitori;
 
 namespace ComunicazionePolivalente.DataAccess
 {

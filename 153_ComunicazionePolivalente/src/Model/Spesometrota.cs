@@ -2,11 +2,8 @@ using System.Windows;
 using System.ComponentModel;
 using System.Linq.Expressions;
 using Microsoft.EntityFrameworkCore;
-using LibreriaContabilita.Entita;
 using Libreria;
 using ControlliTelematici;
-using GestioneAnagrafica.Entita;
-using ControlliTelematici.Controls;
 using System.ComponentModel.DataAnnotations;
 
 namespace ComunicazionePolivalente.Model

@@ -3,11 +3,8 @@ using System;
 using System.ComponentModel;
 using System.Linq.Expressions;
 using Microsoft.EntityFrameworkCore;
-using LibreriaContabilita.Entita;
 using Libreria;
 using ControlliTelematici;
-using GestioneAnagrafica.Entita;
-using ControlliTelematici.Controls;
 using System.ComponentModel.DataAnnotations;
 
 namespace ComunicazionePolivalente.Model

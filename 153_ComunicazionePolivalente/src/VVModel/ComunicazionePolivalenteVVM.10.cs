@@ -12,6 +12,7 @@ using System.ComponentModel;
 using System.Linq;
 using System.Runtime.CompilerServices;
 using System.Windows;
+using ClientiFornitori = ComunicazionePolivalente.Model.ClientiFornitori;
 
 namespace ComunicazionePolivalente.VVModel;
 

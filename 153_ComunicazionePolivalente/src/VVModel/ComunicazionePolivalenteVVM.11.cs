@@ -607,7 +607,7 @@ namespace ComunicazionePolivalente.VVModel
                 sp = (riga - 1) * 19 + 7;
 
                 // First throws if a row refers to a customer or supplier not in the list.
-                CliforCorrente = ListaClientiFornitori.First(x => x.Id == fa.IdClienteFornitore);
+                CliforCorrente = ListaClientiFornitori.First(x => x.Id == fa.IdClifor);
                 // Code and name are printed just above the block as a reference.
                 Pdf.AggiuntiTesto(19, sp - 2, CliforCorrente.Codice.ToString("000000") + " " + CliforCorrente.RagionprineVane, 0, 2);
 
@@ -681,7 +681,7 @@ namespace ComunicazionePolivalente.VVModel
                 sp = (riga - 1) * 3 + 7;
 
                 // First throws if a row refers to a customer or supplier not in the list.
-                CliforCorrente = ListaClientiFornitori.First(x => x.Id == sa.IdClienteFornitore);
+                CliforCorrente = ListaClientiFornitori.First(x => x.Id == sa.IdClifor);
                 Pdf.AggiuntiTesto(19, sp - 2, CliforCorrente.Codice.ToString("000000") + " " + CliforCorrente.RagionprineVane, 0, 2);
                 
                 if (!string.IsNullOrEmpty(CliforCorrente.CodiceFiscale))

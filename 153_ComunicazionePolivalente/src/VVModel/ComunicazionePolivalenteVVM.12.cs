@@ -23,7 +23,7 @@ namespace ComunicazionePolivalente.VVModel
         private void StampaQuadroBL(int modulo)
         {
             //significa che non c'è un quadro BL
-            if (SpesometroCorrente.ListaQuadroBL.Count(p => p.Stampabile == true) == 0) return;
+            if (SpesometroCorrente.ListaQuadroBL.Count(p => p.NumeroModulo == modulo) == 0) return;
 
             // The template is cloned only after the check above, so an empty section adds no page
             // to the merged document.
@@ -42,15 +42,14 @@ namespace ComunicazionePolivalente.VVModel
             
 
             // Unlike the SE and TU sections, i is never used for position here: every BL record
-            // writes to the same fixed rows. With more than one printable record, each one is
-            // drawn over the previous one on the single page.
+            // writes to the same fixed rows, as each form holds a single BL record.
             int i = 0;
-            foreach (Spesometrobl blck in SpesometroCorrente.ListaQuadroBL.Where(p => p.Stampabile == true))
+            foreach (Spesometrobl blck in SpesometroCorrente.ListaQuadroBL.Where(p => p.NumeroModulo == modulo))
             {
                 i++;
                 // First throws when the counterparty is not in ListaClientiFornitori, which stops
                 // the whole print instead of skipping the record.
-                CliforCorrente = ListaClientiFornitori.First(p => p.IdClienteFornitore == blck.IdClienteFornitore);
+                CliforCorrente = ListaClientiFornitori.First(p => p.Id == blck.IdClifor);
 
                 //carico l'anagrafica completa e i dati sui comuni  
                 Anagrafica anagraficabl = GestioneAnagraficaProvider.GetAnagrafica(CliforCorrente.IdAnagrafica);
@@ -61,16 +60,16 @@ namespace ComunicazionePolivalente.VVModel
                 // Natural persons fill surname, name, birth date and birth town; any other subject
                 // fills company name, town and address lower down. The two branches never write to
                 // the same rows.
-                if (Varie.PersonaFisica(anagraficabl.TipoSoggetto))
+                if (GestioneAnagrafica.Varie.PersonaFisica(anagraficabl.TipoSoggetto))
                 {
                     stb.AggiuntiTesto(18, 7, anagraficabl.Cognome, 2, 2);
                     stb.AggiuntiTesto(39, 7, anagraficabl.Nome, 0, 2);
                     // Slashes become spaces so each date part lands in bridator own boxes on the form.
                     // The date is written only when present and not zero.
                     if (!anagraficabl.DataNascita.IsNullOrZero()) stb.AggiuntiTesto(58, 7, anagraficabl.DataNascita.Value.ToShortDateString().Replace('/', ' '));
-                    // FirstOrDefault returns null when IdComuneLegale matches no town, and the
+                    // FirstOrDefault returns null when ComuneLegale matches no town, and the
                     // next line then dereferences it.
-                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.IdComune == anagraficabl.IdComuneLegale);
+                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.CodiceCatastale == anagraficabl.ComuneLegale);
                     stb.AggiuntiTesto(18, 9, comune.Descrizione);
                     stb.AggiuntiTesto(55, 9, comune.CodiceAuto);
                     stb.AggiuntiTesto(65, 9, comune.CodiceErario.ToString("000"));
@@ -81,7 +80,7 @@ namespace ComunicazionePolivalente.VVModel
 
                     // The town is looked up even when LocalitaLegale is set, because bridator tax code
                     // is still printed below. Without a match, that line needs a non-null comune.
-                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.IdComune == anagraficabl.IdComuneLegale);
+                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.CodiceCatastale == anagraficabl.ComuneLegale);
                     //caso di località estera
 
                     if(!string.IsNullOrEmpty(anagraficabl.LocalitaLegale))stb.AggiuntiTesto(44, 12,anagraficabl.LocalitaLegale);
@@ -141,7 +140,7 @@ namespace ComunicazionePolivalente.VVModel
         {
 
             //significa che non c'è un quadro SE
-            if (SpesometroCorrente.ListaQuadroSE.Count(p => p.Stampabile == true) == 0) return;
+            if (SpesometroCorrente.ListaQuadroSE.Count(p => p.NumeroModulo == modulo) == 0) return;
 
             // The SE template is used once for all records, so the record count must fit the rows
             // of this page.
@@ -159,10 +158,10 @@ namespace ComunicazionePolivalente.VVModel
 
 
             int i = 0;
-            foreach (Spesometrose se in SpesometroCorrente.ListaQuadroSE.Where(p => p.Stampabile == true))
+            foreach (Spesometrose se in SpesometroCorrente.ListaQuadroSE.Where(p => p.NumeroModulo == modulo))
             {
                 i++;
-                CliforCorrente = ListaClientiFornitori.First(p => p.IdClienteFornitore == se.IdClienteFornitore);
+                CliforCorrente = ListaClientiFornitori.First(p => p.Id == se.IdClifor);
                 //carico l'anagrafica completa   
                 Anagrafica anagraficase = GestioneAnagraficaProvider.GetAnagrafica(CliforCorrente.IdAnagrafica);
 
@@ -175,13 +174,13 @@ namespace ComunicazionePolivalente.VVModel
                 //intestazione contribuente
                 cnl.AggiuntiTesto(19, riga - 2, CliforCorrente.Codice.ToString("000000") + " " + CliforCorrente.RagionprineVane, 0, 2);
 
-                if (Varie.PersonaFisica(anagraficase.TipoSoggetto))
+                if (GestioneAnagrafica.Varie.PersonaFisica(anagraficase.TipoSoggetto))
                 {
 
                     cnl.AggiuntiTesto(18, riga, anagraficase.Cognome, 2, 2);
                     cnl.AggiuntiTesto(39, riga, anagraficase.Nome, 0, 2);
                     if (!anagraficase.DataNascita.IsNullOrZero()) cnl.AggiuntiTesto(58, riga, anagraficase.DataNascita.Value.ToShortDateString().Replace('/', ' '));
-                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.IdComune == anagraficase.IdComuneLegale);
+                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.CodiceCatastale == anagraficase.ComuneLegale);
                     cnl.AggiuntiTesto(18, riga + 2, comune.Descrizione);
                     cnl.AggiuntiTesto(55, riga + 2, comune.CodiceAuto);
                     cnl.AggiuntiTesto(65, riga + 2, comune.CodiceErario.ToString("000"));
@@ -189,7 +188,7 @@ namespace ComunicazionePolivalente.VVModel
                 else
                 {
                     cnl.AggiuntiTesto(18, riga + 5, CliforCorrente.RagionprineVane, 2, 2);
-                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.IdComune == anagraficase.IdComuneLegale);
+                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.CodiceCatastale == anagraficase.ComuneLegale);
                     cnl.AggiuntiTesto(44, riga + 5, comune.Descrizione);
                     cnl.AggiuntiTesto(19, riga + 7, comune.CodiceErario.ToString("000"));
                     cnl.AggiuntiTesto(26, riga + 7, anagraficase.IndirizzoLegaleCompleto, 2, 2);
@@ -221,7 +220,7 @@ namespace ComunicazionePolivalente.VVModel
         private void StampaQuadroTU(int modulo)
         {
             //significa che non c'è un quadro TU
-            if (SpesometroCorrente.ListaQuadroTU.Count(p => p.Stampabile == true) == 0) return;
+            if (SpesometroCorrente.ListaQuadroTU.Count(p => p.NumeroModulo == modulo) == 0) return;
 
             // The TU section follows the same flow as SE, but the natural-person branch prints no
             // town tax code, and the legal-entity branch prints neither the tax code nor the
@@ -240,10 +239,10 @@ namespace ComunicazionePolivalente.VVModel
 
 
             int i = 0;
-            foreach (Spesometrotu tu in SpesometroCorrente.ListaQuadroTU.Where(p => p.Stampabile == true))
+            foreach (Spesometrotu tu in SpesometroCorrente.ListaQuadroTU.Where(p => p.NumeroModulo == modulo))
             {
                 i++;
-                CliforCorrente = ListaClientiFornitori.First(p => p.IdClienteFornitore == tu.IdClienteFornitore);
+                CliforCorrente = ListaClientiFornitori.First(p => p.Id == tu.IdClifor);
                 //carico l'anagrafica completa 
                 Anagrafica anagraficase = GestioneAnagraficaProvider.GetAnagrafica(CliforCorrente.IdAnagrafica);
 
@@ -256,19 +255,19 @@ namespace ComunicazionePolivalente.VVModel
                 fo.AggiuntiTesto(19, riga - 2, CliforCorrente.Codice.ToString("000000") + " " + CliforCorrente.RagionprineVane, 0, 2);
 
 
-                if (Varie.PersonaFisica(anagraficase.TipoSoggetto))
+                if (GestioneAnagrafica.Varie.PersonaFisica(anagraficase.TipoSoggetto))
                 {
                     fo.AggiuntiTesto(18, riga, anagraficase.Cognome, 2, 2);
                     fo.AggiuntiTesto(39, riga, anagraficase.Nome, 0, 2);
                     if (!anagraficase.DataNascita.IsNullOrZero()) fo.AggiuntiTesto(58, riga, anagraficase.DataNascita.Value.ToShortDateString().Replace('/', ' '));
-                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.IdComune == anagraficase.IdComuneLegale);
+                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.CodiceCatastale == anagraficase.ComuneLegale);
                     fo.AggiuntiTesto(18, riga + 2, comune.Descrizione);
                     fo.AggiuntiTesto(55, riga + 2, comune.CodiceAuto);
                 }
                 else
                 {
                     fo.AggiuntiTesto(18, riga + 5, CliforCorrente.RagionprineVane, 2, 2);
-                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.IdComune == anagraficase.IdComuneLegale);
+                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.CodiceCatastale == anagraficase.ComuneLegale);
                     fo.AggiuntiTesto(44, riga + 5, comune.Descrizione);
                     fo.AggiuntiTesto(26, riga + 7, anagraficase.IndirizzoLegaleCompleto, 2, 2);
                 }

@@ -1,9 +1,6 @@
 using ComunicazionePolivalente.Model;
-using GestioneAnagrafica.Collections;
 using GestioneAnagrafica.DataAccess;
-using GestioneAnagrafica.Forms;
 using GestioneAnagrafica.Model;
-using GestioneAnagrafica.User_Control;
 using Libreria;
 using LibreriaPDF;
 using System;
@@ -24,7 +21,7 @@ namespace ComunicazionePolivalente.VVModel
         void StampaQuadroFE(int modulo)
         {
             #region query
-            if (SpesometroCorrente.ListaQuadroFE.Count(p => p.Modulo == modulo) == 0) return;
+            if (SpesometroCorrente.ListaQuadroFE.Count(p => p.NumeroModulo == modulo) == 0) return;
             #endregion
             ClonePdf te = new ClonePdf("COMUNICAZIONEPOLIVALENTE06");
             if (!string.IsNullOrEmpty(AziendaCorrente.CodiceFiscale)) te.AggiuntiTesto(15, 4, AziendaCorrente.CodiceFiscale.ToUpper(), 0, 7);
@@ -33,17 +30,16 @@ namespace ComunicazionePolivalente.VVModel
             te.AggiuntiTesto(57, 4, FunzioniStringhe.StringaAlternata(modulo.ToString("00000000")), 0, 7);
             int progressivo = 0;
             int riga = 0;
-            foreach (var fe in SpesometroCorrente.ListaQuadroFE.Where(p => p.Modulo == modulo))
+            foreach (var fe in SpesometroCorrente.ListaQuadroFE.Where(p => p.NumeroModulo == modulo))
             {
                 progressivo++;
                 // Each FE row takes 7 template lines, starting at line 6. Row 1 is at 6 and row 2
                 // at 13. The client name goes one line above the row.
                 riga = (progressivo - 1) * 7 + 6;
                 #region recupero correntezza cliente
-                // First throws when no client has the code, and Convert.ToInt32 throws on a
-                // non-numeric code. CliforCorrente is a shared field and is overwritten for every
-                // row.
-                CliforCorrente = ListaClientiFornitori.First(p => p.Codice == Convert.ToInt32(fe.CodiceClienteFornitore));
+                // First throws when no client has the Id. CliforCorrente is a shared field and is
+                // overwritten for every row.
+                CliforCorrente = ListaClientiFornitori.First(p => p.Id == fe.IdClifor);
                 te.AggiuntiTesto(19, riga - 1, CliforCorrente.Codice.ToString("000000") + " " + CliforCorrente.RagionprineVane, 0f, 2f, false);
                 #endregion
                 // A summary document only gets bridator box ticked. Otherwise the partita IVA is
@@ -81,21 +77,21 @@ namespace ComunicazionePolivalente.VVModel
         void StampaQuadroFR(int modulo)
         {
             #region query
-            if (SpesometroCorrente.ListaQuadroFR.Count(p => p.Modulo == modulo) == 0) return;
+            if (SpesometroCorrente.ListaQuadroFR.Count(p => p.NumeroModulo == modulo) == 0) return;
             #endregion
             ClonePdf te = new ClonePdf("COMUNICAZIONEPOLIVALENTE07");
             if (!string.IsNullOrEmpty(AziendaCorrente.CodiceFiscale)) te.AggiuntiTesto(15, 4, AziendaCorrente.CodiceFiscale.ToUpper(), 0, 7);
             te.AggiuntiTesto(57, 4, FunzioniStringhe.StringaAlternata(modulo.ToString("00000000")), 0, 7);
             int progressivo = 0;
             int riga = 0;
-            foreach (var fr in SpesometroCorrente.ListaQuadroFR.Where(p => p.Modulo == modulo))
+            foreach (var fr in SpesometroCorrente.ListaQuadroFR.Where(p => p.NumeroModulo == modulo))
             {
                 progressivo++;
                 // FR rows are 6 lines apart, starting at 7: row 1 is at 7 and row 2 at 13. The
                 // name line is two lines above.
                 riga = (progressivo - 1) * 6 + 7;
                 #region recupero correntezza cliente
-                CliforCorrente = ListaClientiFornitori.First(p => p.Codice == Convert.ToInt32(fr.CodiceClienteFornitore));
+                CliforCorrente = ListaClientiFornitori.First(p => p.Id == fr.IdClifor);
                 te.AggiuntiTesto(19, riga - 2, CliforCorrente.Codice.ToString("000000") + " " + CliforCorrente.RagionprineVane, 0f, 2f, false);
 
                 #endregion
@@ -128,7 +124,7 @@ namespace ComunicazionePolivalente.VVModel
         void StampaQuadroNE(int modulo)
         {
             #region query
-            if (SpesometroCorrente.ListaQuadroNE.Count(p => p.Modulo == modulo) == 0) return;
+            if (SpesometroCorrente.ListaQuadroNE.Count(p => p.NumeroModulo == modulo) == 0) return;
             #endregion
             ClonePdf te = new ClonePdf("COMUNICAZIONEPOLIVALENTE08");
             if (!string.IsNullOrEmpty(AziendaCorrente.CodiceFiscale)) te.AggiuntiTesto(15, 4, AziendaCorrente.CodiceFiscale.ToUpper(), 0, 7);
@@ -137,7 +133,7 @@ namespace ComunicazionePolivalente.VVModel
             int progressivo = 0;
             int riga = 0;
 
-            foreach (var ne in SpesometroCorrente.ListaQuadroNE.Where(p => p.Modulo == modulo))
+            foreach (var ne in SpesometroCorrente.ListaQuadroNE.Where(p => p.NumeroModulo == modulo))
             {
 
                 progressivo++;
@@ -146,7 +142,7 @@ namespace ComunicazionePolivalente.VVModel
                 {
                     riga = (progressivo - 1) * 7 + 7;
                     #region recupero correntezza cliente
-                    CliforCorrente = ListaClientiFornitori.First(p => p.Codice == Convert.ToInt32(ne.CodiceClienteFornitore));
+                    CliforCorrente = ListaClientiFornitori.First(p => p.Id == ne.IdClifor);
                     te.AggiuntiTesto(19, riga - 2, CliforCorrente.Codice.ToString("000000") + " " + CliforCorrente.RagionprineVane, 0f, 2f, false);
 
                     if (!string.IsNullOrEmpty(CliforCorrente.PartitaIva)) te.AggiuntiTesto(19, riga, FunzioniStringhe.StringaAlternata(CliforCorrente.PartitaIva), -5f);
@@ -175,7 +171,7 @@ namespace ComunicazionePolivalente.VVModel
                     progressivo = 1;
                     riga = 7;
                     #region recupero correntezza cliente
-                    CliforCorrente = ListaClientiFornitori.First(p => p.Codice == Convert.ToInt32(ne.CodiceClienteFornitore));
+                    CliforCorrente = ListaClientiFornitori.First(p => p.Id == ne.IdClifor);
                     te.AggiuntiTesto(19, riga - 2, CliforCorrente.Codice.ToString("000000") + " " + CliforCorrente.RagionprineVane, 0f, 2f, false);
                     #endregion
                     if (!string.IsNullOrEmpty(CliforCorrente.PartitaIva)) te.AggiuntiTesto(19, riga, FunzioniStringhe.StringaAlternata(CliforCorrente.PartitaIva), -5f);
@@ -203,20 +199,20 @@ namespace ComunicazionePolivalente.VVModel
         void StampaQuadroNR(int modulo)
         {
             #region query
-            if (SpesometroCorrente.ListaQuadroNR.Count(p => p.Modulo == modulo) == 0) return;
+            if (SpesometroCorrente.ListaQuadroNR.Count(p => p.NumeroModulo == modulo) == 0) return;
             #endregion
             ClonePdf te = new ClonePdf("COMUNICAZIONEPOLIVALENTE10");
             if (!string.IsNullOrEmpty(AziendaCorrente.CodiceFiscale)) te.AggiuntiTesto(15, 4, AziendaCorrente.CodiceFiscale.ToUpper(), 0, 7);
             te.AggiuntiTesto(57, 4, FunzioniStringhe.StringaAlternata(modulo.ToString("00000000")), 0, 7);
             int progressivo = 0;
             int riga = 0;
-            foreach (var nr in SpesometroCorrente.ListaQuadroNR.Where(p => p.Modulo == modulo))
+            foreach (var nr in SpesometroCorrente.ListaQuadroNR.Where(p => p.NumeroModulo == modulo))
             {
                 progressivo++;
                 // NR rows are 5 lines apart, starting at 7, so row 2 is at 12.
                 riga = (progressivo - 1) * 5 + 7;
                 #region recupero correntezza cliente
-                CliforCorrente = ListaClientiFornitori.First(p => p.Codice == Convert.ToInt32(nr.CodiceClienteFornitore));
+                CliforCorrente = ListaClientiFornitori.First(p => p.Id == nr.IdClifor);
                 te.AggiuntiTesto(19, riga - 2, CliforCorrente.Codice.ToString("000000") + " " + CliforCorrente.RagionprineVane, 0f, 2f, false);
 
                 #endregion
@@ -244,20 +240,20 @@ namespace ComunicazionePolivalente.VVModel
         void StampaQuadroDF(int modulo)
         {
             #region query
-            if (SpesometroCorrente.ListaQuadroDF.Count(p => p.Modulo == modulo) == 0) return;
+            if (SpesometroCorrente.ListaQuadroDF.Count(p => p.NumeroModulo == modulo) == 0) return;
             #endregion
             ClonePdf te = new ClonePdf("COMUNICAZIONEPOLIVALENTE11");
             if (!string.IsNullOrEmpty(AziendaCorrente.CodiceFiscale)) te.AggiuntiTesto(15, 4, AziendaCorrente.CodiceFiscale.ToUpper(), 0, 7);
             te.AggiuntiTesto(57, 4, FunzioniStringhe.StringaAlternata(modulo.ToString("00000000")), 0, 7);
             int progressivo = 0;
             int riga = 0;
-            foreach (var df in SpesometroCorrente.ListaQuadroDF.Where(p => p.Modulo == modulo))
+            foreach (var df in SpesometroCorrente.ListaQuadroDF.Where(p => p.NumeroModulo == modulo))
             {
                 progressivo++;
                 // DF rows are 3 lines apart, starting at 7, so row 2 is at 10.
                 riga = (progressivo - 1) * 3 + 7;
                 #region recupero correntezza cliente
-                CliforCorrente = ListaClientiFornitori.First(p => p.Codice == Convert.ToInt32(df.CodiceClienteFornitore));
+                CliforCorrente = ListaClientiFornitori.First(p => p.Id == df.IdClifor);
                 te.AggiuntiTesto(19, riga - 2, CliforCorrente.Codice.ToString("000000") + " " + CliforCorrente.RagionprineVane, 0f, 2f, false);
 
                 #endregion
@@ -286,20 +282,20 @@ namespace ComunicazionePolivalente.VVModel
         void StampaQuadroFN(int modulo)
         {
             #region query
-            if (SpesometroCorrente.ListaQuadroFN.Count(p => p.Modulo == modulo) == 0) return;
+            if (SpesometroCorrente.ListaQuadroFN.Count(p => p.NumeroModulo == modulo) == 0) return;
             #endregion
             ClonePdf te = new ClonePdf("COMUNICAZIONEPOLIVALENTE12");
             if (!string.IsNullOrEmpty(AziendaCorrente.CodiceFiscale)) te.AggiuntiTesto(15, 4, AziendaCorrente.CodiceFiscale.ToUpper(), 0, 7);
             te.AggiuntiTesto(57, 4, FunzioniStringhe.StringaAlternata(modulo.ToString("00000000")), 0, 7);
             int progressivo = 0;
             int riga = 0;
-            foreach (var fn in SpesometroCorrente.ListaQuadroFN.Where(p => p.Modulo == modulo))
+            foreach (var fn in SpesometroCorrente.ListaQuadroFN.Where(p => p.NumeroModulo == modulo))
             {
                 progressivo++;
                 // FN rows are 16 lines apart, starting at 7, so row 2 is at 23.
                 riga = (progressivo - 1) * 16 + 7;
                 #region recupero correntezza cliente
-                CliforCorrente = ListaClientiFornitori.First(p => p.Codice == Convert.ToInt32(fn.CodiceClienteFornitore));
+                CliforCorrente = ListaClientiFornitori.First(p => p.Id == fn.IdClifor);
                 Anagrafica anagraficafn = GestioneAnagraficaProvider.GetAnagrafica(CliforCorrente.IdAnagrafica);
                 te.AggiuntiTesto(19, riga - 2, CliforCorrente.Codice.ToString("000000") + " " + CliforCorrente.RagionprineVane, 0f, 2f, false);
                 // A natural person gets surname, name, birth date and place. Any other subject
@@ -316,9 +312,8 @@ namespace ComunicazionePolivalente.VVModel
                     // code is matched against the comune list.
                     if (!ctrEstero(anagraficafn)) codicecomune = anagraficafn.ComuneLegale;
                     else codicecomune = anagraficafn.LuogoNascita;
-                    // The comune is matched by CodiceAuto, the same code printed in the box beside
-                    // bridator name.
-                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.CodiceAuto == codicecomune);
+                    // The comune is matched by its cadastral code.
+                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.CodiceCatastale == codicecomune);
 
 
 
@@ -330,7 +325,7 @@ namespace ComunicazionePolivalente.VVModel
                 else
                 {
                     te.AggiuntiTesto(18, riga + 5, CliforCorrente.RagionprineVane, 2f);
-                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.CodiceAuto == anagraficafn.ComuneLegale);
+                    Comuni comune = RicercaComuneProvider.ListaComuni.FirstOrDefault(p => p.CodiceCatastale == anagraficafn.ComuneLegale);
                     te.AggiuntiTesto(44, riga + 5, comune.Descrizione);
 
                     te.AggiuntiTesto(19, riga + 7, comune.CodiceErario.ToString("000"));

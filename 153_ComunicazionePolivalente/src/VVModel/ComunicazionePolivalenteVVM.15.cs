@@ -17,21 +17,21 @@ namespace ComunicazionePolivalente.VVModel
     {
         private void CreaQuadroFA(StreamWriter sw, int modulo, string tiporecord)
         {
-            // With no FA row for this module that has an invoice number, the method returns before
-            // writing anything, so a module without FA data leaves no FA records in the file.
-            if (SpesometroCorrente.ListaQuadroFA.Count(item => (string.IsNullOrEmpty(item.NumeroFattura) == false) && item.Modulo == modulo) == 0) return;
+            // With no FA row for this module, the method returns before writing anything, so a
+            // module without FA data leaves no FA records in the file.
+            if (SpesometroCorrente.ListaQuadroFA.Count(item => item.NumeroModulo == modulo) == 0) return;
 
             // The progressive number restarts at 1 for each module and each section, and is
             // increased once per written row, so rows are numbered 1, 2, 3 in the order the list
             // yields them.
             int progressivo = 0;
-            foreach (var fa in SpesometroCorrente.ListaQuadroFA.Where(item => string.IsNullOrEmpty(item.NumeroFattura) == false && item.Modulo == modulo))
+            foreach (var fa in SpesometroCorrente.ListaQuadroFA.Where(item => item.NumeroModulo == modulo))
             {
                 progressivo++;
                 // First throws InvalidOperationException when no customer or supplier has this
-                // IdAnagrafica, which stops the whole file. CliforCorrente is shared state and is
+                // Id, which stops the whole file. CliforCorrente is shared state and is
                 // left pointing at the last row processed.
-                CliforCorrente = ListaClientiFornitori.First(item => item.IdAnagrafica == fa.IdAnagrafica);
+                CliforCorrente = ListaClientiFornitori.First(item => item.Id == fa.IdClifor);
 
 
                 // A summary document writes only the flag in field 3 and no counterpart
@@ -103,13 +103,13 @@ namespace ComunicazionePolivalente.VVModel
         {
             // Only rows for the requested module are written. When none exist, nothing is emitted
             // for SA.
-            if (SpesometroCorrente.ListaQuadroSA.Count(item => (string.IsNullOrEmpty(item.NumeroOperazioni.ToString()) == false) && item.Modulo == modulo) == 0) return;
+            if (SpesometroCorrente.ListaQuadroSA.Count(item => (string.IsNullOrEmpty(item.NumeroOperazioni.ToString()) == false) && item.NumeroModulo == modulo) == 0) return;
 
             int progressivo = 0;
-            foreach (var sa in SpesometroCorrente.ListaQuadroSA.Where(item => string.IsNullOrEmpty(item.NumeroOperazioni.ToString()) == false && item.Modulo == modulo))
+            foreach (var sa in SpesometroCorrente.ListaQuadroSA.Where(item => string.IsNullOrEmpty(item.NumeroOperazioni.ToString()) == false && item.NumeroModulo == modulo))
             {
                 progressivo++;
-                CliforCorrente = ListaClientiFornitori.First(item => item.IdAnagrafica == sa.IdAnagrafica);
+                CliforCorrente = ListaClientiFornitori.First(item => item.Id == sa.IdClifor);
 
                 if (!string.IsNullOrEmpty(CliforCorrente.CodiceFiscale))
                     Componirigo(sw, CliforCorrente.CodiceFiscale.ToUpper(), modulo, tiporecord, "SA", progressivo, 1, "S");
@@ -132,19 +132,19 @@ namespace ComunicazionePolivalente.VVModel
         /// </summary>
         private void CreaQuadroBL(StreamWriter sw, int modulo, string tiporecord)
         {
-            if (SpesometroCorrente.ListaQuadroBL.Count(item => item.Modulo == modulo) == 0) return;
+            if (SpesometroCorrente.ListaQuadroBL.Count(item => item.NumeroModulo == modulo) == 0) return;
 
             int progressivo = 0;
-            foreach (var bl in SpesometroCorrente.ListaQuadroBL.Where(item => item.Modulo == modulo))
+            foreach (var bl in SpesometroCorrente.ListaQuadroBL.Where(item => item.NumeroModulo == modulo))
             {
                 progressivo++;
-                CliforCorrente = ListaClientiFornitori.First(item => item.IdAnagrafica == bl.IdAnagrafica);
+                CliforCorrente = ListaClientiFornitori.First(item => item.Id == bl.IdClifor);
                 var anagraficabl = GestioneAnagraficaProvider.GetAnagrafica(CliforCorrente.IdAnagrafica);
 
                 // A natural person is written in fields 1 to 6: surname, name, birth date,
                 // birthplace, province and municipality code. A company uses fields 7 to 10 of the
                 // same progressive number instead.
-                if (Varie.PersonaFisica(anagraficabl.TipoSoggetto))
+                if (GestioneAnagrafica.Varie.PersonaFisica(anagraficabl.TipoSoggetto))
                 {
                     Componirigo(sw, anagraficabl.Cognome.ToUpper(), modulo, tiporecord, "BL", progressivo, 1, "S");
 
@@ -158,9 +158,9 @@ namespace ComunicazionePolivalente.VVModel
                         Componirigo(sw, mydati, modulo, tiporecord, "BL", progressivo, 3, "D");
                     }
 
-                    // FirstOrDefault yields null when no municipality has this internal code, and
+                    // FirstOrDefault yields null when no municipality has this cadastral code, and
                     // the next line then dereferences it.
-                    Comuni mioc = RicercaComuneProvider.ListaComuni.FirstOrDefault(item => item.CodiceInterno == anagraficabl.ComuneNascita);
+                    Comuni mioc = RicercaComuneProvider.ListaComuni.FirstOrDefault(item => item.CodiceCatastale == anagraficabl.LuogoNascita);
                     Componirigo(sw, mioc.Descrizione.ToUpper(), modulo, tiporecord, "BL", progressivo, 4, "S");
                     // A cadastral code starting with "Z" writes "EE" as the province. Any other
                     // code writes the municipality's own upper-cased code.
@@ -174,7 +174,7 @@ namespace ComunicazionePolivalente.VVModel
                     // "007".
                     if (!string.IsNullOrEmpty(anagraficabl.ComuneLegale))
                     {
-                        Comuni miocr = RicercaComuneProvider.ListaComuni.FirstOrDefault(item => item.CodiceInterno == anagraficabl.ComuneLegale);
+                        Comuni miocr = RicercaComuneProvider.ListaComuni.FirstOrDefault(item => item.CodiceCatastale == anagraficabl.ComuneLegale);
                         Componirigo(sw, miocr.CodiceErario.ToString("000"), modulo, tiporecord, "BL", progressivo, 6, "D");
                     }
                     else
@@ -186,7 +186,7 @@ namespace ComunicazionePolivalente.VVModel
                 else
                 {
                     Componirigo(sw, CliforCorrente.RagionprineVane.ToUpper(), modulo, tiporecord, "BL", progressivo, 7, "S");
-                    Comuni myco = RicercaComuneProvider.ListaComuni.FirstOrDefault(item => item.CodiceInterno == anagraficabl.ComuneLegale);
+                    Comuni myco = RicercaComuneProvider.ListaComuni.FirstOrDefault(item => item.CodiceCatastale == anagraficabl.ComuneLegale);
                     // The free-text legal locality takes precedence over the description of the
                     // legal municipality.
                     if(! string.IsNullOrEmpty(anagraficabl.LocalitaLegale))
@@ -243,13 +243,13 @@ namespace ComunicazionePolivalente.VVModel
             // untruncated amount, so 999999.50 does not set the flag, while 1000000 does.
             Int32 max_importo_fattura_senza_nominativi = 999999; // superata questa registrazione deve riportare i dati obbilgatori
 
-            if (SpesometroCorrente.ListaQuadroFE.Count(item => (string.IsNullOrEmpty(item.NumeroFattura) == false) && item.Modulo == modulo) == 0) return;
+            if (SpesometroCorrente.ListaQuadroFE.Count(item => (string.IsNullOrEmpty(item.NumeroFattura) == false) && item.NumeroModulo == modulo) == 0) return;
 
             int progressivo = 0;
-            foreach (var fe in SpesometroCorrente.ListaQuadroFE.Where(item => (string.IsNullOrEmpty(item.NumeroFattura) == false) && item.Modulo == modulo))
+            foreach (var fe in SpesometroCorrente.ListaQuadroFE.Where(item => (string.IsNullOrEmpty(item.NumeroFattura) == false) && item.NumeroModulo == modulo))
             {
                 progressivo++;
-                CliforCorrente = ListaClientiFornitori.First(item => item.IdAnagrafica == fe.IdAnagrafica);
+                CliforCorrente = ListaClientiFornitori.First(item => item.Id == fe.IdClifor);
 
                 // FE has no summary branch for the identifier: the VAT number goes in field 1,
                 // else the upper-cased tax code goes in field 2.
@@ -317,13 +317,13 @@ namespace ComunicazionePolivalente.VVModel
         {
             Int32 max_importo_fattura_senza_nominativi = 999999;
 
-            if (SpesometroCorrente.ListaQuadroFR.Count(item => (string.IsNullOrEmpty(item.NumeroFattura) == false) && item.Modulo == modulo) == 0) return;
+            if (SpesometroCorrente.ListaQuadroFR.Count(item => item.NumeroModulo == modulo) == 0) return;
 
             int progressivo = 0;
-            foreach (var fr in SpesometroCorrente.ListaQuadroFR.Where(item => (string.IsNullOrEmpty(item.NumeroFattura) == false) && item.Modulo == modulo))
+            foreach (var fr in SpesometroCorrente.ListaQuadroFR.Where(item => item.NumeroModulo == modulo))
             {
                 progressivo++;
-                CliforCorrente = ListaClientiFornitori.First(item => item.IdAnagrafica == fr.IdAnagrafica);
+                CliforCorrente = ListaClientiFornitori.First(item => item.Id == fr.IdClifor);
                 // For FR, a summary document writes bridator flag in field 2 and no VAT number. A
                 // supplier with only a tax code gets no identifier at all.
                 if (fr.swDocumentoRiepilogativo == true)

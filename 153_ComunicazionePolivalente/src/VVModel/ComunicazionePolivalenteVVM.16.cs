@@ -26,16 +26,16 @@ namespace ComunicazionePolivalente.VVModel
             // truncation.
             decimal CodiceSpesometroSemplificato = 999999;
             //PARTE VI
-            if (this.SpesometroCorrente.ListaQuadroNE.Where(x => x.Modulo == modulo).Count() == 0) return;
+            if (this.SpesometroCorrente.ListaQuadroNE.Where(x => x.NumeroModulo == modulo).Count() == 0) return;
             // The counter restarts for each section and modulo, so the first record of every
             // section is 1. It counts records, not fields.
             int progressivo = 0;
-            foreach (Spesometrone ne in this.SpesometroCorrente.ListaQuadroNE.Where(x => x.Modulo == modulo).AsEnumerable())
+            foreach (Spesometrone ne in this.SpesometroCorrente.ListaQuadroNE.Where(x => x.NumeroModulo == modulo).AsEnumerable())
             {
                 progressivo++;
                 // First() throws when no party matches IdClifor, which stops the whole export.
                 // CliforCorrente is a shared field and is overwritten on every record.
-                CliforCorrente = this.ListaClientiFornitori.Where(x => x.IdClifor == ne.IdClifor).First();
+                CliforCorrente = this.ListaClientiFornitori.Where(x => x.Id == ne.IdClifor).First();
                 //1 P IVA
                 if (!string.IsNullOrEmpty(CliforCorrente.PartitaIva))
                     Componirigo(sw, CliforCorrente.PartitaIva, modulo, tiporecord, "NE", progressivo, 1, "S");
@@ -89,14 +89,14 @@ namespace ComunicazionePolivalente.VVModel
             // Same threshold as the other sections: the flag goes out only above 999999.
             decimal CodiceSpesometroSemplificato = 999999;
             //PARTE VI
-            if (this.SpesometroCorrente.ListaQuadroNR.Where(x => x.Modulo == modulo).Count() == 0) return;
+            if (this.SpesometroCorrente.ListaQuadroNR.Where(x => x.NumeroModulo == modulo).Count() == 0) return;
             // Counter per section and modulo, starting at 1.
             int progressivo = 0;
-            foreach (Spesometronr nr in this.SpesometroCorrente.ListaQuadroNR.Where(x => x.Modulo == modulo).AsEnumerable())
+            foreach (Spesometronr nr in this.SpesometroCorrente.ListaQuadroNR.Where(x => x.NumeroModulo == modulo).AsEnumerable())
             {
                 progressivo++;
                 // Throws when the party is missing from ListaClientiFornitori.
-                CliforCorrente = this.ListaClientiFornitori.Where(x => x.IdClifor == nr.IdClifor).First();
+                CliforCorrente = this.ListaClientiFornitori.Where(x => x.Id == nr.IdClifor).First();
                 //1 P IVA
                 if (!string.IsNullOrEmpty(CliforCorrente.PartitaIva))   
                     Componirigo(sw, CliforCorrente.PartitaIva, modulo, tiporecord, "NR", progressivo, 1, "S");
@@ -144,13 +144,13 @@ namespace ComunicazionePolivalente.VVModel
             // The flag threshold is exclusive: the amount must be greater than 999999.
             decimal CodiceSpesometroSemplificato = 999999;
             //PARTE VI
-             if (this.SpesometroCorrente.ListaQuadroDF.Where(x => x.Modulo == modulo).Count() == 0) return;
+             if (this.SpesometroCorrente.ListaQuadroDF.Where(x => x.NumeroModulo == modulo).Count() == 0) return;
             // Counter per section and modulo, starting at 1.
             int progressivo = 0;
-            foreach (Spesometrodf df in this.SpesometroCorrente.ListaQuadroDF.Where(x => x.Modulo == modulo).AsEnumerable())
+            foreach (Spesometrodf df in this.SpesometroCorrente.ListaQuadroDF.Where(x => x.NumeroModulo == modulo).AsEnumerable())
             {
                 progressivo++;
-                CliforCorrente = this.ListaClientiFornitori.Where(x => x.IdClifor == df.IdClifor).First();
+                CliforCorrente = this.ListaClientiFornitori.Where(x => x.Id == df.IdClifor).First();
                
                 //1C.F. 
                 if (!string.IsNullOrEmpty(CliforCorrente.CodiceFiscale.ToUpper()))
@@ -186,12 +186,12 @@ namespace ComunicazionePolivalente.VVModel
             // The flag goes out only for amounts above 999999.
             decimal CodiceSpesometroSemplificato = 999999;
             //PARTE VI
-            if (this.SpesometroCorrente.ListaQuadroFN.Where(x => x.Modulo == modulo).Count() == 0) return;
+            if (this.SpesometroCorrente.ListaQuadroFN.Where(x => x.NumeroModulo == modulo).Count() == 0) return;
             int progressivo = 0;
-            foreach (Spesometrofn fn in this.SpesometroCorrente.ListaQuadroFN.Where(x => x.Modulo == modulo).AsEnumerable())
+            foreach (Spesometrofn fn in this.SpesometroCorrente.ListaQuadroFN.Where(x => x.NumeroModulo == modulo).AsEnumerable())
             {
                 progressivo++;
-                CliforCorrente = this.ListaClientiFornitori.Where(x => x.IdClifor == fn.IdClifor).First();
+                CliforCorrente = this.ListaClientiFornitori.Where(x => x.Id == fn.IdClifor).First();
                 // The full registry record supplies the person or company details that the party
                 // row lacks.
                 Anagrafica anagraficaclifor = GestioneAnagrafica.DataAccess.GestioneAnagraficaProvider.GetAnagrafica(CliforCorrente.IdAnagrafica);
@@ -203,8 +203,8 @@ namespace ComunicazionePolivalente.VVModel
                     // Parties treated as foreign by ctrEstero are located by birthplace, and the
                     // others by legal municipality.
                     if (!ctrEstero(anagraficaclifor)) codicecomune = anagraficaclifor.ComuneLegale; else codicecomune = anagraficaclifor.LuogoNascita;
-                    // The match is case-insensitive on CodiceAuto.
-                    Comuni cmpp = GestioneAnagrafica.DataAccess.RicercaComuneProvider.ListaComuni.FirstOrDefault(x => x.CodiceAuto.ToUpper() == codicecomune.ToUpper());
+                    // The match is on the cadastral code.
+                    Comuni cmpp = GestioneAnagrafica.DataAccess.RicercaComuneProvider.ListaComuni.FirstOrDefault(x => x.CodiceCatastale == codicecomune);
                     Componirigo(sw, anagraficaclifor.Cognome.ToUpper(), modulo, tiporecord, "FN", progressivo, 1, "S");
                     //2 Nome
                     Componirigo(sw, anagraficaclifor.Nome.ToUpper(), modulo, tiporecord, "FN", progressivo, 2, "S");
@@ -229,8 +229,8 @@ namespace ComunicazionePolivalente.VVModel
                     //7 Ragione
                     Componirigo(sw, CliforCorrente.RagionprineVane.ToUpper(), modulo, tiporecord, "FN", progressivo, 7, "S");
                     //8 Comune
-                    Comuni cmpp = GestioneAnagrafica.DataAccess.RicercaComuneProvider.ListaComuni.FirstOrDefault(x => x.CodiceAuto.ToUpper() == anagraficaclifor.ComuneLegale.ToUpper());
-                    // The municipality is looked up from the legal seat, case-insensitively.
+                    Comuni cmpp = GestioneAnagrafica.DataAccess.RicercaComuneProvider.ListaComuni.FirstOrDefault(x => x.CodiceCatastale == anagraficaclifor.ComuneLegale);
+                    // The municipality is looked up from the legal seat.
                     Componirigo(sw, cmpp.Descrizione.ToUpper(), modulo, tiporecord, "FN", progressivo, 8, "S");
                     Componirigo(sw, cmpp.CodiceErario.ToString("000"), modulo, tiporecord, "FN", progressivo, 9, "D");
                     //10 Indirizzo
@@ -277,13 +277,13 @@ namespace ComunicazionePolivalente.VVModel
             // The flag is written only for amounts strictly above 999999.
             decimal CodiceSpesometroSemplificato = 999999;
             //PARTE IX
-            if (this.SpesometroCorrente.ListaQuadroSE.Where(x => x.Modulo == modulo).Count() == 0) return;
+            if (this.SpesometroCorrente.ListaQuadroSE.Where(x => x.NumeroModulo == modulo).Count() == 0) return;
             // Counter per section and modulo, starting at 1.
             int progressivo = 0;
-            foreach (Spesometrose se in this.SpesometroCorrente.ListaQuadroSE.Where(x => x.Modulo == modulo).AsEnumerable())
+            foreach (Spesometrose se in this.SpesometroCorrente.ListaQuadroSE.Where(x => x.NumeroModulo == modulo).AsEnumerable())
             {
                 progressivo++;
-                CliforCorrente = this.ListaClientiFornitori.Where(x => x.IdClifor == se.IdClifor).First();
+                CliforCorrente = this.ListaClientiFornitori.Where(x => x.Id == se.IdClifor).First();
                 //Anagrafica clifor
                 Anagrafica anagraficaclifor = GestioneAnagrafica.DataAccess.GestioneAnagraficaProvider.GetAnagrafica(CliforCorrente.IdAnagrafica);
                 // The empty default is replaced by either lookup result. It is tested for null
@@ -293,7 +293,7 @@ namespace ComunicazionePolivalente.VVModel
                 if (GestioneAnagrafica.Varie.PersonaFisica(anagraficaclifor.TipoSoggetto))
                 {
                     //Comune Clifor (residenza)
-                    cmpp = GestioneAnagrafica.DataAccess.RicercaComuneProvider.ListaComuni.FirstOrDefault(x => x.CodiceAuto.ToUpper() == anagraficaclifor.ComuneLegale);
+                    cmpp = GestioneAnagrafica.DataAccess.RicercaComuneProvider.ListaComuni.FirstOrDefault(x => x.CodiceCatastale == anagraficaclifor.ComuneLegale);
                     //1 Cognome
                     Componirigo(sw, anagraficaclifor.Cognome.ToUpper(), modulo, tiporecord, "SE", progressivo, 1, "S");
                     //2 Nome
@@ -302,8 +302,8 @@ namespace ComunicazionePolivalente.VVModel
                     if (!anagraficaclifor.DataNascita.IsNullOrZero())
                     {
                         // Date format is eight spaces plus ddMMyyyy, a 16-character value.
-                        string datadocdefkx = "        " + anagraficaclifor.DataNascita.Value.Day.ToString("00") + anagraficaclifor.DataNascita.Value.Month.ToString("00") + anagraficaclifor.DataNascita.Value.Year.ToString("0000");
-                        Componirigo(sw, datadocdefkx, modulo, tiporecord, "SE", progressivo, 3, "D");
+                        string datanascitakx = "        " + anagraficaclifor.DataNascita.Value.Day.ToString("00") + anagraficaclifor.DataNascita.Value.Month.ToString("00") + anagraficaclifor.DataNascita.Value.Year.ToString("0000");
+                        Componirigo(sw, datanascitakx, modulo, tiporecord, "SE", progressivo, 3, "D");
                     }
                     //4 Comune
                     Componirigo(sw, cmpp.Descrizione.ToUpper(), modulo, tiporecord, "SE", progressivo, 4, "S");
@@ -320,9 +320,8 @@ namespace ComunicazionePolivalente.VVModel
                     //7 Ragione
                     Componirigo(sw, CliforCorrente.RagionprineVane.ToUpper(), modulo, tiporecord, "SE", progressivo, 7, "S");
                     //8 Comune
-                    cmpp = GestioneAnagrafica.DataAccess.RicercaComuneProvider.ListaComuni.FirstOrDefault(x => x.CodiceAuto.ToUpper() == anagraficaclifor.ComuneLegale.ToUpper());
-                    // The company location comes from the legal municipality, matched
-                    // case-insensitively.
+                    cmpp = GestioneAnagrafica.DataAccess.RicercaComuneProvider.ListaComuni.FirstOrDefault(x => x.CodiceCatastale == anagraficaclifor.ComuneLegale);
+                    // The company location comes from the legal municipality.
                     Componirigo(sw, cmpp.Descrizione.ToUpper(), modulo, tiporecord, "SE", progressivo, 8, "S");
                     Componirigo(sw, cmpp.CodiceErario.ToString("000"), modulo, tiporecord, "SE", progressivo, 9, "D");
                     Componirigo(sw, anagraficaclifor.IndirizzoLegaleCompleto.ToUpper(), modulo, tiporecord, "SE", progressivo, 10, "S");

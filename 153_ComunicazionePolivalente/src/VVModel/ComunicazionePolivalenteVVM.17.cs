@@ -1,12 +1,10 @@
 using Controlli;
 using ComunicazionePolivalente.DataAccess;
 using ComunicazionePolivalente.Model;
-using ComunicazionePolivalente.View;
 using ControlliTelematici.VVModel;
 using GestioneAnagrafica;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
-using GestioneAnagrafica.Pages;
 using LibreriaContabilita.DataAccess;
 using LibreriaContabilita.Model;
 using Main;
@@ -32,11 +30,11 @@ namespace ComunicazionePolivalente.VVModel
 
 			limite = 999999;
 
-			if (SpesometroCorrente.ListaQuadroTU.Count(x => x.Modulo == modulo) == 0)
+			if (SpesometroCorrente.ListaQuadroTU.Count(x => x.NumeroModulo == modulo) == 0)
 				return;
 
 			int rigoquadro = 0;
-			foreach (Spesometrotu tu in SpesometroCorrente.ListaQuadroTU.Where(x => x.Modulo == modulo))
+			foreach (Spesometrotu tu in SpesometroCorrente.ListaQuadroTU.Where(x => x.NumeroModulo == modulo))
 			{
 				rigoquadro++;
 				// First throws if the client or supplier is not in the loaded list.
@@ -44,7 +42,7 @@ namespace ComunicazionePolivalente.VVModel
 				Anagrafica anagraficaclifor = GestioneAnagraficaProvider.GetAnagrafica(CliforCorrente.IdAnagrafica);
 				if (Varie.PersonaFisica(anagraficaclifor.TipoSoggetto))
 				{
-					Comuni c = RicercaComuneProvider.ListaComuni.FirstOrDefault(x => x.CodiceFiscale == anagraficaclifor.LuogoNascita);
+					Comuni c = RicercaComuneProvider.ListaComuni.FirstOrDefault(x => x.CodiceCatastale == anagraficaclifor.LuogoNascita);
 
 					Componirigo(sw, anagraficaclifor.Cognome.ToUpper(), modulo, tiporecord, "TU", rigoquadro, 1, "S");
 					Componirigo(sw, anagraficaclifor.Nome.ToUpper(), modulo, tiporecord, "TU", rigoquadro, 2, "S");
@@ -64,7 +62,7 @@ namespace ComunicazionePolivalente.VVModel
 						Componirigo(sw, "EE", modulo, tiporecord, "TU", rigoquadro, 5, "S");
 					else
 						Componirigo(sw, c.CodiceAuto.ToUpper(), modulo, tiporecord, "TU", rigoquadro, 5, "S");
-					Comuni d = RicercaComuneProvider.ListaComuni.FirstOrDefault(x => x.CodiceFiscale == anagraficaclifor.LuogoResidenza);
+					Comuni d = RicercaComuneProvider.ListaComuni.FirstOrDefault(x => x.CodiceCatastale == anagraficaclifor.ComuneLegale);
 
 					Componirigo(sw, d.Descrizione.ToUpper(), modulo, tiporecord, "TU", rigoquadro, 6, "S");
 					Componirigo(sw, d.CodiceErario.ToString("000"), modulo, tiporecord, "TU", rigoquadro, 7, "D");
@@ -269,7 +267,7 @@ namespace ComunicazionePolivalente.VVModel
 			// The data is reloaded before the page closes. Each command created in AttivaCommand
 			// is then disposed; a command added there must also be disposed here.
 			LetturaSpesometro();
-			Libreria.InfoPage.EsciPage(ListaUC);
+			Libreria.InfoPage.CambiaPage<UCComunicazionePolivalente>(ListaUC, this);
 			ElencoFrontespizioCommand.Dispose();
 			ControlliFrontespizioCommand.Dispose();
 			AggiornaFrontespizioCommand.Dispose();
@@ -450,18 +448,17 @@ namespace ComunicazionePolivalente.VVModel
 
 		private void RichiamoFrontespizio()
         {
+			AttivaCommand();
 			UCCPF = new UCComunicazionePolivalenteFrontespizio();
 			Libreria.InfoPage.CambiaPage<UCComunicazionePolivalenteFrontespizio>(ListaUC, this);
 
 			// A saved report (Id not 0) keeps bridator acquisition type locked.
 			if (SpesometroCorrente.Id != 0)
 				UCCPF.cmbTipoAcquisizione.IsEnabled = false;
-
-			AttivaCommand();
 		}
 		/// <summary>
-		/// Every call replaces all commands. This runs each time the front page is shown, and the
-		/// previous instances are not disposed here.
+		/// Every call replaces all commands. This runs each time the front page is shown, before
+		/// its view binds them, and the previous instances are not disposed here.
 		/// </summary>
 		private void AttivaCommand()
 		{

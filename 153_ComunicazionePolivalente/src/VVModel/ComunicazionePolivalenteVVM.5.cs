@@ -652,7 +652,7 @@ namespace ComunicazionePolivalente.VVModel
             SpesometroFACorrente = new Spesometrofa();
             SpesometroFACorrente.IdSpesometro = SpesometroCorrente.Id;
             // A blank subject replaces the previous one so that the new row does not inherit it.
-            CliforCorrente = new ClientiFornitori();
+            CliforCorrente = new ComunicazionePolivalente.Model.ClientiFornitori();
             swModificaQuadro = true;
             // UCCPFA must already be loaded, otherwise cbxDocRiep is not available to take the
             // focus.

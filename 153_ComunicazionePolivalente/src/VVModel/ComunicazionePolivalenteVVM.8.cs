@@ -6,28 +6,18 @@ using GestioneAnagrafica.Model;
 using GestioneAnagrafica.DataAccess;
 using Controlli;
 using System.Windows;
-using LibreriaPDF.ExportPDF;
 using Libreria;
 using System.Windows.Controls;
 using LibreriaContabilita.DataAccess;
-using ComunicazionePolivalente.View;
-using ControlliTelematici.Telematici.Poste;
 using System.Windows.Media.Media3D;
-using ControlliTelematici.Telematici;
 using System.IO.Compression;
-using ControlliTelematici.Telematici.F24;
-using ControlliTelematici.Telematici.Cca;
-using ControlliTelematici.Telematici.Unico;
 using ComunicazionePolivalente.Model;
 using ComunicazionePolivalente.DataAccess;
 using System.Linq;
 using GestioneAnagrafica;
-using ControlliTelematici.Telematici.ComunicazioneEconomica;
 using LibreriaPDF;
 using System.Windows.Controls.Primitives;
 using Microsoft.Win32;
-using ControlliTelematici.Telematici.Iva;
-using ControlliTelematici.Telematici.Spesometro;
 
 namespace ComunicazionePolivalente.VVModel
 {	
@@ -82,7 +72,7 @@ namespace ComunicazionePolivalente.VVModel
                 // A natural person flagged as foreign by ctrEstero is located by place of birth.
                 // Everyone else is located by legal seat. The code found is matched on
                 // CodiceCatastale.
-                if (Varie.PersonaFisica(anag.TipoSoggetto))
+                if (GestioneAnagrafica.Varie.PersonaFisica(anag.TipoSoggetto))
                 {
                     if (!ctrEstero(anag))
                         codicecomune = anag.ComuneLegale;

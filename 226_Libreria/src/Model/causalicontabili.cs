@@ -10,6 +10,8 @@ namespace Libreria.Model
     public class causalicontabili
     {
         public int Id { get; set; }
+        public string Codice { get; set; }
+        public string Descrizione { get; set; }
         public string RegistroIncassoPagamento { get; set; }
         public int? SezionaleIVA { get; set; }
         public int IdModellicontabili { get; set; }

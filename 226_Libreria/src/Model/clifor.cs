@@ -76,6 +76,8 @@ namespace Libreria.Model
         public int? sianCodice { get; set; }
         public bool? htlswInvoiceJet2 { get; set; }
         public string htlTipoInvoiceJet2 { get; set; }
+        public bool? swSpesometro { get; set; }
+        public bool? swSchedaRiepilogativa { get; set; }
         public virtual List<cassa>? cassa { get; set; }
         public virtual List<agenticlifor>? agenticlifor { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }

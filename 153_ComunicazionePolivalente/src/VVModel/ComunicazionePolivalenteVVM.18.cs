@@ -1,7 +1,0 @@
-using System.ComponentModel;
-
-namespace ComunicazionePolivalente.VVModel;
-
-public partial class ComunicazionePolivalenteVVM : INotifyPropertyChanged
-{
-}
