@@ -16,7 +16,6 @@ namespace Libreria.Model
         public int? SezionaleIVA { get; set; }
         public int IdModellicontabili { get; set; }
         public bool? swEsportaPN { get; set; }
-        public string Descrizione { get; set; }
         public bool? swStampaRiferimentiBollato { get; set; }
         public bool? swStampaBollato { get; set; }
         public virtual List<sezionaliiva>? sezionaliiva_IdCausaleCorrispettivi { get; set; }
