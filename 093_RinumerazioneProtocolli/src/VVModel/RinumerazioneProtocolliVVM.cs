@@ -212,13 +212,11 @@ namespace RinumerazioneProtocolli.VVModel
             stopWatch.Start();
 
             int ProtocolloPartenza;
-            int? ProtocolloPartenzaBis = null;
-            int numero, t;
             string CodiceNumero;
 
             if (RinumeraRegistroIva != "IP")
             {
-                Varie.RegistraLogOperazione("protocolloiva", "Azienda " + AziendaCorrente.RagionprineVane +
+                Libreria.Varie.RegistraLogOperazione("protocolloiva", "Azienda " + AziendaCorrente.RagionprineVane +
                     " - Esercizio " + RinumeraEsercizio.ToString("0000") +
                     " - Registro " + RinumeraRegistroIva +
                     " - Sezionale " + RinumeraSezionale.ToString() +
@@ -242,119 +240,7 @@ namespace RinumerazioneProtocolli.VVModel
                 this.NumeroPN = ListaPrimaNota.Count();
                 // Kept one below the start number because each free slot is searched from the next
                 // value, so a start of 1 gives 1 to the first unlocked entry.
-                ProtocolloPartenza = RinumeraProtocolloPartenza - 1;
-
-                #region Primanote bloccate
-                // First pass: clears the number of every unlocked entry, so the free-number search
-                // in the second pass sees only the locked ones.
-                foreach (Primanota item in ListaPrimaNota)
-                {
-                    DataRegistrazione = item.DataRegistrazione;
-                    NumeroRegistrazione = item.NumeroRegistrazione;
-                    CausaleRegistrazione = item.CodiceCausale;
-                    // In single-section mode, purchase entries with a CEE section use the CEE
-                    // number fields and all others use the normal ones, decided entry by entry.
-                    if (swUnicoSezionale == true)
-                    { if (item.RegistroIVA == "A" && item.sezionaleCee != null) swRinumeraSezionaleCEE = true; else swRinumeraSezionaleCEE = false; }
-                    if (swRinumeraSezionaleCEE == false)
-                    {
-                        if (item.swProtocolloBloccato != true)
-                            item.ProtocolloIva = null;
-                    }
-                    else
-                    {
-                        if (item.swProtocolloBloccato != true)
-                            item.ProtocolloCEEIva = null;
-                    }
-                }
-                int progressivo = ProtocolloPartenza;
-                #endregion
-
-                #region Aggiornamento primanote nuove
-                foreach (Primanota item in ListaPrimaNota)
-                {
-                    // Saves the running counter so that a locked entry, which takes bridator own
-                    // number, does not move the sequence; it is restored at the end of the loop
-                    // body.
-                    progressivo = ProtocolloPartenza;
-                    DataRegistrazione = item.DataRegistrazione;
-                    NumeroRegistrazione = item.NumeroRegistrazione;
-                    CausaleRegistrazione = item.CodiceCausale;
-                    if (swUnicoSezionale == true)
-                    { if (item.RegistroIVA == "A" && item.sezionaleCee != null) swRinumeraSezionaleCEE = true; else swRinumeraSezionaleCEE = false; }
-                    if (swRinumeraSezionaleCEE == false)
-                    {
-                        ProtocolloPartenzaBis = item.ProtocolloIvaBis;
-                        if (item.swProtocolloBloccato == true)
-                        {
-                            ProtocolloPartenza = (int)item.ProtocolloIva;
-                        }
-                        else
-                        {
-                            if (swRinumeraDocumento == true)
-                            {
-                                // Takes the leading digits of the document number, for example
-                                // "125/A" gives 125; the bis suffix is dropped.
-                                ProtocolloPartenza = EstraiNumero(item.NumeroDocumento);
-                                ProtocolloPartenzaBis = null;
-                            }
-                            else
-                            {
-                                numero = ProtocolloPartenza;
-                                bool trovato = false;
-                                while (trovato == false)
-                                {
-                                    // Steps past every number already taken by another entry in
-                                    // this register, so unlocked entries never repeat the number
-                                    // of a locked one; for example, locked 3 and counter 2 give 4.
-                                    t = numero++;
-                                    if (ListaPrimaNota.Where(x => x.ProtocolloIva == numero && x.Id != item.Id && x.RegistroIVA == RinumeraRegistroIva).Count() == 0)
-                                        trovato = true;
-                                }
-                                ProtocolloPartenza = numero;
-                            }
-                        }
-                        if (swRinumeraBis == true) ProtocolloPartenzaBis = null;
-                        item.ProtocolloIva = ProtocolloPartenza;
-                        item.ProtocolloIvaBis = ProtocolloPartenzaBis;
-                    }
-                    else
-                    {
-                        ProtocolloPartenzaBis = item.ProtocolloCEEIvaBis;
-                        if (item.swProtocolloBloccato == true)
-                        {
-                            ProtocolloPartenza = (int)item.ProtocolloCEEIva;
-                        }
-                        else
-                        {
-                            if (swRinumeraDocumento == true)
-                            {
-                                ProtocolloPartenza = EstraiNumero(item.NumeroDocumento);
-                                ProtocolloPartenzaBis = null;
-                            }
-                            else
-                            {
-                                numero = ProtocolloPartenza;
-                                bool trovato = false;
-                                while (trovato == false)
-                                {
-                                    t = numero++;
-                                    // The CEE search does not filter by register, unlike the
-                                    // normal one.
-                                    if (ListaPrimaNota.Where(x => x.ProtocolloCEEIva == numero && x.Id != item.Id).Count() == 0)
-                                        trovato = true;
-                                }
-                                ProtocolloPartenza = numero;
-                            }
-                        }
-                        if (swRinumeraBis == true) ProtocolloPartenzaBis = null;
-                        item.ProtocolloCEEIva = ProtocolloPartenza;
-                        item.ProtocolloCEEIvaBis = ProtocolloPartenzaBis;
-                    }
-                    // After a locked entry the counter goes back to bridator value before that entry.
-                    if (item.swProtocolloBloccato == true) ProtocolloPartenza = progressivo;
-                }
-                #endregion
+                ProtocolloPartenza = RinumeraProtocolli(RinumeraProtocolloPartenza - 1);
                 provider.AggiornaProtocolli(ListaPrimaNota);
 
                 CodiceNumero = string.Empty;
@@ -372,11 +258,11 @@ namespace RinumerazioneProtocolli.VVModel
                 }
                 // Saves the last assigned number as the register counter, so the next new entry
                 // continues from it. Registers outside A, V and C get an empty code.
-                Varie.PutNumerazione(CodiceNumero, (int)AziendaCorrente.Codice, (int)AttivitaCorrente.Codice, RinumeraEsercizio, RinumeraSezionale, "", ProtocolloPartenza);
+                Libreria.Varie.PutNumerazione(CodiceNumero, (int)AziendaCorrente.Codice, (int)AttivitaCorrente.Codice, RinumeraEsercizio, RinumeraSezionale, "", ProtocolloPartenza);
             }
             else
             {
-                Varie.RegistraLogOperazione("protocolloiva", "Azienda " + AziendaCorrente.RagionprineVane +
+                Libreria.Varie.RegistraLogOperazione("protocolloiva", "Azienda " + AziendaCorrente.RagionprineVane +
                     " - Esercizio " + RinumeraEsercizio.ToString("0000") +
                     " - Registro " + RinumeraRegistroIva +
                     " - Sezionale " + RinumeraSezionale.ToString() +
@@ -400,12 +286,134 @@ namespace RinumerazioneProtocolli.VVModel
                     }
                 }
                 // Collections and payments use one counter with section 0.
-                Varie.PutNumerazione("PROTIP", (int)AziendaCorrente.Codice, (int)AttivitaCorrente.Codice, RinumeraEsercizio, 0, "", ProtocolloPartenza);
+                Libreria.Varie.PutNumerazione("PROTIP", (int)AziendaCorrente.Codice, (int)AttivitaCorrente.Codice, RinumeraEsercizio, 0, "", ProtocolloPartenza);
             }
             // Read before Stop, but Elapsed is the same either way; only the hours, minutes and
             // seconds are shown.
             TempoEsecuzione = (String.Format("{0:D2}:{1:D2}:{2:D2}", stopWatch.Elapsed.Hours, stopWatch.Elapsed.Minutes, stopWatch.Elapsed.Seconds));
             stopWatch.Stop();
+        }
+
+        /// <summary>
+        /// The renumbering rule on ListaPrimaNota, from the number before the first one to give;
+        /// returns the last number given, the register's new counter.
+        /// </summary>
+        internal int RinumeraProtocolli(int ProtocolloPartenza)
+        {
+            int? ProtocolloPartenzaBis = null;
+            int numero, t;
+            #region Primanote bloccate
+            // First pass: clears the number of every unlocked entry, so the free-number search
+            // in the second pass sees only the locked ones.
+            foreach (Primanota item in ListaPrimaNota)
+            {
+                DataRegistrazione = item.DataRegistrazione;
+                NumeroRegistrazione = item.NumeroRegistrazione;
+                CausaleRegistrazione = item.CodiceCausale;
+                // In single-section mode, purchase entries with a CEE section use the CEE
+                // number fields and all others use the normal ones, decided entry by entry.
+                if (swUnicoSezionale == true)
+                { if (item.RegistroIVA == "A" && item.sezionaleCee != null) swRinumeraSezionaleCEE = true; else swRinumeraSezionaleCEE = false; }
+                if (swRinumeraSezionaleCEE == false)
+                {
+                    if (item.swProtocolloBloccato != true)
+                        item.ProtocolloIva = null;
+                }
+                else
+                {
+                    if (item.swProtocolloBloccato != true)
+                        item.ProtocolloCEEIva = null;
+                }
+            }
+            int progressivo = ProtocolloPartenza;
+            #endregion
+
+            #region Aggiornamento primanote nuove
+            foreach (Primanota item in ListaPrimaNota)
+            {
+                // Saves the running counter so that a locked entry, which takes bridator own
+                // number, does not move the sequence; it is restored at the end of the loop
+                // body.
+                progressivo = ProtocolloPartenza;
+                DataRegistrazione = item.DataRegistrazione;
+                NumeroRegistrazione = item.NumeroRegistrazione;
+                CausaleRegistrazione = item.CodiceCausale;
+                if (swUnicoSezionale == true)
+                { if (item.RegistroIVA == "A" && item.sezionaleCee != null) swRinumeraSezionaleCEE = true; else swRinumeraSezionaleCEE = false; }
+                if (swRinumeraSezionaleCEE == false)
+                {
+                    ProtocolloPartenzaBis = item.ProtocolloIvaBis;
+                    if (item.swProtocolloBloccato == true)
+                    {
+                        ProtocolloPartenza = (int)item.ProtocolloIva;
+                    }
+                    else
+                    {
+                        if (swRinumeraDocumento == true)
+                        {
+                            // Takes the leading digits of the document number, for example
+                            // "125/A" gives 125; the bis suffix is dropped.
+                            ProtocolloPartenza = EstraiNumero(item.NumeroDocumento);
+                            ProtocolloPartenzaBis = null;
+                        }
+                        else
+                        {
+                            numero = ProtocolloPartenza;
+                            bool trovato = false;
+                            while (trovato == false)
+                            {
+                                // Steps past every number already taken by another entry in
+                                // this register, so unlocked entries never repeat the number
+                                // of a locked one; for example, locked 3 and counter 2 give 4.
+                                t = numero++;
+                                if (ListaPrimaNota.Where(x => x.ProtocolloIva == numero && x.Id != item.Id && x.RegistroIVA == RinumeraRegistroIva).Count() == 0)
+                                    trovato = true;
+                            }
+                            ProtocolloPartenza = numero;
+                        }
+                    }
+                    if (swRinumeraBis == true) ProtocolloPartenzaBis = null;
+                    item.ProtocolloIva = ProtocolloPartenza;
+                    item.ProtocolloIvaBis = ProtocolloPartenzaBis;
+                }
+                else
+                {
+                    ProtocolloPartenzaBis = item.ProtocolloCEEIvaBis;
+                    if (item.swProtocolloBloccato == true)
+                    {
+                        ProtocolloPartenza = (int)item.ProtocolloCEEIva;
+                    }
+                    else
+                    {
+                        if (swRinumeraDocumento == true)
+                        {
+                            ProtocolloPartenza = EstraiNumero(item.NumeroDocumento);
+                            ProtocolloPartenzaBis = null;
+                        }
+                        else
+                        {
+                            numero = ProtocolloPartenza;
+                            bool trovato = false;
+                            while (trovato == false)
+                            {
+                                t = numero++;
+                                // The CEE search does not filter by register, unlike the
+                                // normal one.
+                                if (ListaPrimaNota.Where(x => x.ProtocolloCEEIva == numero && x.Id != item.Id).Count() == 0)
+                                    trovato = true;
+                            }
+                            ProtocolloPartenza = numero;
+                        }
+                    }
+                    if (swRinumeraBis == true) ProtocolloPartenzaBis = null;
+                    item.ProtocolloCEEIva = ProtocolloPartenza;
+                    item.ProtocolloCEEIvaBis = ProtocolloPartenzaBis;
+                }
+                // After a locked entry the counter goes back to bridator value before that entry.
+                if (item.swProtocolloBloccato == true) ProtocolloPartenza = progressivo;
+            }
+            #endregion
+            return ProtocolloPartenza;
         }
 
         /// <summary>

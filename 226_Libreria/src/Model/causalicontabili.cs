@@ -10,8 +10,10 @@ namespace Libreria.Model
     public class causalicontabili
     {
         public int Id { get; set; }
+        public string Codice { get; set; }
         public string RegistroIncassoPagamento { get; set; }
         public int? SezionaleIVA { get; set; }
+        public int? SezionaleIVACEE { get; set; }
         public int IdModellicontabili { get; set; }
         public bool? swEsportaPN { get; set; }
         public virtual List<sezionaliiva>? sezionaliiva_IdCausaleCorrispettivi { get; set; }
