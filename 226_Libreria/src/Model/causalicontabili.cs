@@ -14,6 +14,7 @@ namespace Libreria.Model
         public string Descrizione { get; set; }
         public string RegistroIncassoPagamento { get; set; }
         public int? SezionaleIVA { get; set; }
+        public int? SezionaleIVACEE { get; set; }
         public int IdModellicontabili { get; set; }
         public bool? swEsportaPN { get; set; }
         public bool? swStampaRiferimentiBollato { get; set; }
