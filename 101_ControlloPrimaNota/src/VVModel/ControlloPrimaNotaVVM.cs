@@ -298,7 +298,7 @@ namespace ControlloPrimaNota.VVModel
         public ObservableCollection<Pianoconti> ListaSottoconti { get; set; }
         public ObservableCollection<Sezionaliiva> ListaSezionali { get; set; }
         public ObservableCollection<Modellicontabili> ListaModelli { get; set; }
-        public ObservableCollection<Settoriattivita> ListaSettoriAttivita { get; set; }
+        public ObservableCollection<LibreriaContabilita.Model.Settoriattivita> ListaSettoriAttivita { get; set; }
 
 
         private ObservableCollection<ListaErrori> listaerrori;

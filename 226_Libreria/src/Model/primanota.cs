@@ -30,6 +30,9 @@ namespace Libreria.Model
         public int NumeroRegistrazione { get; set; }
         public string swAperturaChiusura { get; set; }
         public int? ProtocolloIvaBis { get; set; }
+        public int? ProtocolloCEEIva { get; set; }
+        public int? ProtocolloCEEIvaBis { get; set; }
+        public DateTime? DataRegistroIva { get; set; }
         public int? ProtocolloIncassiPagamenti { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino_IdPrimaNotaIncassoPagamento { get; set; }
