@@ -34,6 +34,7 @@ namespace Libreria.Model
         public int? ProtocolloCEEIva { get; set; }
         public int? ProtocolloCEEIvaBis { get; set; }
         public bool? swProtocolloBloccato { get; set; }
+        public DateTime? DataRegistroIva { get; set; }
         public int? ProtocolloIncassiPagamenti { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino_IdPrimaNotaIncassoPagamento { get; set; }
