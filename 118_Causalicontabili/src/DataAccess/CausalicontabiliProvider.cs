@@ -107,6 +107,30 @@ namespace Causalicontabili.DataAccess
         }
 
         /// <summary>
+        /// Where the reason is used: one row for each company, year and counterpart of the journal
+        /// entries that name it, ordered by company and year; Contropartita is left for the caller.
+        /// </summary>
+        internal ObservableCollection<Model.Utilizzo> LeggiUtilizzo(int idcausale)
+        {
+            using (var contesto = new Libreria.DataContext.LibreriaDBContext())
+            {
+                var righe = contesto.primanota.Where(Tpn => Tpn.IdCausaleContabile == idcausale)
+                    .Join(contesto.aziende, Tpn => Tpn.IdAzienda, azienda => azienda.Id, (Tpn, azienda) => new { Tpn, azienda })
+                    .Join(contesto.anagrafica, h => h.azienda.IdAnagrafica, anagrafica => anagrafica.Id, (h, anagrafica) => new
+                    {
+                        Codice = (int)h.azienda.Codice,
+                        anagrafica.RagionprineVane,
+                        h.Tpn.Esercizio,
+                        h.Tpn.TipoContropartita,
+                        IdContropartita = h.Tpn.Contropartita
+                    })
+                    .Distinct().ToList();
+                return new ObservableCollection<Model.Utilizzo>(righe.OrderBy(x => x.Codice).ThenBy(x => x.Esercizio)
+                    .Select(x => new Model.Utilizzo { Codice = x.Codice, RagionprineVane = x.RagionprineVane, Esercizio = x.Esercizio, TipoContropartita = x.TipoContropartita, IdContropartita = x.IdContropartita }));
+            }
+        }
+
+        /// <summary>
         /// Id 0 means a new record is inserted; any other id updates the stored row.
         /// </summary>
         public bool Aggiorna(Model.Causalicontabili itemdarec)

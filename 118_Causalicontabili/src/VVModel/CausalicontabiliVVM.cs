@@ -1,9 +1,7 @@
 using Causalicontabili.DataAccess;
-using GestioneAnagrafica.UserControls;
 using Causalicontabili.Model;
 using Controlli;
 using Controlli.Command;
-using LibreriaContabilita.GestioneTabelle;
 using Main;
 using System;
 using System.Collections.ObjectModel;
@@ -14,7 +12,6 @@ using System.Windows.Controls;
 using System.Windows.Data;
 using GestioneAnagrafica.Model;
 using Libreria;
-using Causalicontabili.UserControls;
 using Libreria.GestioneTabelle;
 using System.Collections.Generic;
 using LibreriaContabilita.Model;
@@ -736,7 +733,7 @@ namespace Causalicontabili.VVModel
                 }
 
             }
-            var inputbox = new InputBox("Scegli l'anno (0 x tutti)", TipoTexbox.intero, 4);
+            var inputbox = new InputBox("Scegli l'anno (0 x tutti)", TipoTexbox.Intero, 4);
             inputbox.ShowDialog();
 
             // A year of 0 or an empty entry keeps all years; otherwise only rows of that financial

@@ -14,9 +14,43 @@ namespace Libreria.Model
         public int? SezionaleIVA { get; set; }
         public int IdModellicontabili { get; set; }
         public bool? swEsportaPN { get; set; }
+        public string Codice { get; set; }
         public string Descrizione { get; set; }
+        public string DescrizioneAggiuntivaTipo { get; set; }
+        public string DescrizioneAggiuntivaDescrizione { get; set; }
+        public string DescrizioneAggiuntivaDescr1 { get; set; }
+        public string DescrizioneAggiuntivaTipo1 { get; set; }
+        public string DescrizioneAggiuntivaDescr2 { get; set; }
+        public string DescrizioneAggiuntivaTipo2 { get; set; }
+        public string DescrizioneAggiuntivaRigoTipo { get; set; }
+        public string DescrizioneAggiuntivaRigoDescrizione { get; set; }
+        public string DescrizioneAggiuntivaRigoDescr1 { get; set; }
+        public string DescrizioneAggiuntivaRigoTipo1 { get; set; }
+        public string DescrizioneAggiuntivaRigoDescr2 { get; set; }
+        public string DescrizioneAggiuntivaRigoTipo2 { get; set; }
+        public int? SezionaleIVACEE { get; set; }
+        public string CompetenzaIVA { get; set; }
+        public string GestionePartite { get; set; }
+        public string GestioneCespiti { get; set; }
+        public string Causalecollegata { get; set; }
+        public string CausaleIncassoPagamento { get; set; }
         public bool? swStampaRiferimentiBollato { get; set; }
+        public bool? swAcquistiVentilazione { get; set; }
+        public bool? swGestionePlafond { get; set; }
         public bool? swStampaBollato { get; set; }
+        public bool? swIvaDifferita { get; set; }
+        public bool? swRateiRisconti { get; set; }
+        public bool? swFatturaZero { get; set; }
+        public bool? swCentroCosti { get; set; }
+        public bool? swReverseCharge { get; set; }
+        public bool? swRegistrazioneNonModificabile { get; set; }
+        public bool? swRichiestaTipoBlackList { get; set; }
+        public bool? swRichiestaInvioSpesometro { get; set; }
+        public bool? swBloccoProtocollo { get; set; }
+        public string CondizionePagamento { get; set; }
+        public bool? swCausaleSemplificati { get; set; }
+        public string TipoDocumento { get; set; }
+        public bool? swNoScorporoCorrispettivi { get; set; }
         public virtual List<sezionaliiva>? sezionaliiva_IdCausaleCorrispettivi { get; set; }
         public virtual List<sezionaliiva>? sezionaliiva_IdCausaleIncassoCorrispettivi { get; set; }
         public virtual List<raccordihoteldocumenti>? raccordihoteldocumenti { get; set; }

@@ -1,0 +1,17 @@
+namespace Libreria
+{
+    /// <summary>
+    /// Numeri che i programmi danno per nome: TipiTabelle sono gli Id (IdTipiTabelle) delle tabelle
+    /// che GestoreTabelle.GetTabelle legge, gli stessi che le altre parti passano come numero.
+    /// </summary>
+    public static class Enumerators
+    {
+        public enum TipiTabelle
+        {
+            /// <summary>Registri IVA (A acquisti, V vendite, C corrispettivi).</summary>
+            RegistroIVA = 107,
+            /// <summary>Tipi documento della fattura elettronica (TD01...).</summary>
+            TipoDocumento2 = 138
+        }
+    }
+}
