@@ -1,7 +1,6 @@
 using System.Windows;
 using System.Windows.Controls;
 using FatturazioneElettronica.VVModel;
-using LibHotel;
 using Newtonsoft.Json.Linq;
 
 namespace FatturazioneElettronica {

@@ -2,7 +2,6 @@ using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Input;
 using FatturazioneElettronica.VVModel;
-using LibHotel;
 using Newtonsoft.Json.Linq;
 
 namespace FatturazioneElettronica {

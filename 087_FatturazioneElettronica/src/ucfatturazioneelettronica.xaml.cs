@@ -1,4 +1,3 @@
-using FatturazioneElettronica.Elementi;
 using FatturazioneElettronica.VVModel;
 using Libreria;
 using System.Windows;

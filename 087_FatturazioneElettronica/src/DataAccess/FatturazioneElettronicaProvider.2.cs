@@ -9,7 +9,6 @@ using System.Data;
 using System.Data.Common;
 using System.Linq;
 using LibreriaMagazzino.Model;
-using EntityState = Libreria.Model.EntityState;
 using Microsoft.Data.SqlClient;
 
 namespace FatturazioneElettronica.DataAccess
@@ -393,7 +392,7 @@ namespace FatturazioneElettronica.DataAccess
         /// JOIN, a warehouse with a NULL or unmatched IdAziendeAttivita is left out, so the DBNull
         /// check on IdAziendeAttivita never fires for rows that are returned.
         /// </summary>
-        public ObservableCollection<Deposito> GetDepositi()
+        public ObservableCollection<Model.Deposito> GetDepositi()
         {
             ObservableCollection<Deposito> depositiRecords = new ObservableCollection<Deposito>();
 

@@ -2,7 +2,6 @@ using Libreria;
 using Libreria.Model;
 using LibreriaMagazzino;
 using LibreriaMagazzino.Model;
-using LibreriaWS.SDI.FormatoFatture.v1._1;
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
@@ -13,10 +12,8 @@ using FatturazioneElettronica.Model;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using Microsoft.EntityFrameworkCore;
-using Libreria.Database;
 using System.Windows;
 using Controlli;
-using Documento = FatturazioneElettronica.Model.Documento;
 
 namespace FatturazioneElettronica.DataAccess
 {
@@ -87,7 +84,7 @@ namespace FatturazioneElettronica.DataAccess
 
             return Id;
         }
-        internal ObservableCollection<Settoriattivita> LeggiSettoriAttivita()
+        internal ObservableCollection<Model.Settoriattivita> LeggiSettoriAttivita()
         {
             ObservableCollection<Settoriattivita> ListaSA = new ObservableCollection<Settoriattivita>();
             using (LibreriaDBContext BRIRAFEN = new LibreriaDBContext())

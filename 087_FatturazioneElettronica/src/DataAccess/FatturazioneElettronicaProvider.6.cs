@@ -3,7 +3,6 @@ using Libreria;
 using Libreria.DataContext;
 using Libreria.Model;
 using LibreriaContabilita.Model;
-using LibreriaMagazzino.DataAccess.Views;
 using LibreriaMagazzino.Model;
 using System;
 using System.Collections.Generic;

@@ -17,8 +17,6 @@ using Libreria.DataContext;
 using Microsoft.EntityFrameworkCore;
 using Libreria.Model;
 using LibreriaMagazzino.Model;
-using FatturazioneElettronica.ModelliTemporanei;
-using LibreriaPaghe.Contabilizzazione;
 using Microsoft.Data.SqlClient;
 
 

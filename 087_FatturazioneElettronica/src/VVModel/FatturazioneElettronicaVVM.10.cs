@@ -1,15 +1,12 @@
 using FatturazioneElettronica.ClasseFE122;
 using FatturazioneElettronica.Model;
-using FatturazioneElettronica.Stampe;
 using GestioneAnagrafica;
 using Libreria;
 using LibreriaWS.WSAttivazioni;
 using System;
 using System.Linq;
-using DataAccessFatturazioneElettronica;
 using FatturazioneElettronica.DataAccess;
 using FatturazioneElettronica.ClasseFE122;
-using static LibreriaMagazzino.ArticoliVM;
 
 namespace FatturazioneElettronica.VVModel
 {

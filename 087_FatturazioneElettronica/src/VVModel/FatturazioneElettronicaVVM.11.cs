@@ -4,8 +4,6 @@ using System.Linq;
 using FatturazioneElettronica.DataAccess;
 using FatturazioneElettronica.Model;
 using System.Xml.Serialization;
-using FatturazioneElettronica.Fe323;
-using Database;
 using GestioneAnagrafica;
 using System.Windows;
 using LibreriaWS;
@@ -13,9 +11,6 @@ using FatturazioneElettronica.ClasseFE123;
 using Microsoft.Win32;
 using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
-using Library;
-using FatturazioneElettronica.CAF;
-using FatturazioneElettronica.Stampa;
 
 namespace FatturazioneElettronica.VVModel
 {

@@ -1,4 +1,3 @@
-using FatturazioneElettronica.VVUI;
 using Libreria;
 using LibreriaWS.WSAttivazioni;
 using Newtonsoft.Json;
@@ -8,13 +7,8 @@ using Microsoft.EntityFrameworkCore;
 using FatturazioneElettronica.Model;
 using System.Xml.Serialization;
 using System.Windows;
-using FatturazioneElettronica.VVView;
 using System.Windows.Controls;
-using FatturazioneElettronica.Handling;
-using Libreria.Export.ExportFE;
 using System.Security.Cryptography;
-using FatturazioneElettronica.VVModel.Merge;
-using OpenPop.Mime.Header;
 
 
 namespace FatturazioneElettronica.VVModel

@@ -2,7 +2,6 @@ using FatturazioneElettronica.ClasseFE121;
 using FatturazioneElettronica.ClasseFE123;
 using FatturazioneElettronica.Model;
 using LibreriaWS.WSAttivazioni;
-using GestioneAnagrafica.VVDocument;
 using Libreria;
 
 namespace FatturazioneElettronica.VVModel

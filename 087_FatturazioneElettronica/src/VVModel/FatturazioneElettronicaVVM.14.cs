@@ -10,9 +10,7 @@ using System.Windows;
 using LibreriaContabilita.DataAccess;
 using FatturazioneElettronica.Model;
 using System.Xml.XPath;
-using FatturazioneElettronica.Properties;
 using OpenPop.Mime;
-using OpenPop.Pop3;
 using System.Net.Security;
 using System.Security.Cryptography.X509Certificates;
 using System.Net.Sockets;
@@ -20,7 +18,6 @@ using Controlli;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica;
 using GestioneAnagrafica.Model;
-using FatturazioneElettronica.ClasseFE2022;
 
 
 namespace FatturazioneElettronica.VVModel

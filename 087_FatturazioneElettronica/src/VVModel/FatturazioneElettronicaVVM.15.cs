@@ -1,12 +1,8 @@
 using System;
 using Libreria;
 using System.Windows;
-using Libreria.DataAccess;
 using LibreriaMagazzino;
 using LibreriaMagazzino.Model;
-using LibreriaMain;
-using LibreriaMain.Model;
-using LibreriaMain.DataAccess;
 using LibreriaContabilita.DataAccess;
 using LibreriaContabilita;
 using GestioneAnagrafica;

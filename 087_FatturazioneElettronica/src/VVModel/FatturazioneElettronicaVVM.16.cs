@@ -10,13 +10,8 @@ using System.Windows.Controls.Primitives;
 using Newtonsoft.Json;
 using OpenPop;
 using System.Xml.Serialization;
-using LibreriaMagazzino.Classi.FatturazioneElettronica;
 using GestioneAnagrafica;
-using LibreriaWS.Model;
 using LibreriaWS;
-using OpenPop.Pop3;
-using LibreriaMagazzino.Magazzino.Documenti;
-using LibreriaMagazzino.Elementi;
 using LibreriaMagazzino;
 using LibreriaHotel;
 using FatturazioneElettronica.ClasseFE122;
@@ -33,7 +28,7 @@ namespace FatturazioneElettronica.VVModel
         /// DatiDocumentiCorrelati blocks is filled, or DatiDDT when the section is BO. Each entry
         /// lists the invoice line numbers it refers to. The parcella argument is not read.
         /// </summary>
-        private void DatiDocumentiCorrelati(ClasseFE122.DatiGeneraliType datiGenerali, ObservableCollection<FatturazioneElettronica.Model.Datifedocumenti> listadocumenti, LibreriaMagazzino.Model.Movimentimagazzino movimento, LibreriaHotel.Model.Cassa cassa, LibreriaPaghe.Model.Parcella parcella)
+        private void DatiDocumentiCorrelati(ClasseFE122.DatiGeneraliType datiGenerali, ObservableCollection<LibreriaMagazzino.Model.Datifedocumenti> listadocumenti, LibreriaMagazzino.Model.Movimentimagazzino movimento, LibreriaHotel.Model.Cassa cassa, LibreriaPaghe.Model.Parcella parcella)
         {
             // A null or empty list leaves datiGenerali untouched, so no related-document blocks
             // are emitted.
@@ -162,7 +157,7 @@ namespace FatturazioneElettronica.VVModel
         /// This is the same logic as the 1.2.2 overload, built on the 1.2.3 schema types. Keep the
         /// two bodies in step when changing either one.
         /// </summary>
-        private void DatiDocumentiCorrelati(ClasseFE123.DatiGeneraliType datiGenerali, ObservableCollection<FatturazioneElettronica.Model.Datifedocumenti> listadocumenti, LibreriaMagazzino.Model.Movimentimagazzino movimento, LibreriaHotel.Model.Cassa cassa, LibreriaPaghe.Model.Parcella parcella)
+        private void DatiDocumentiCorrelati(ClasseFE123.DatiGeneraliType datiGenerali, ObservableCollection<LibreriaMagazzino.Model.Datifedocumenti> listadocumenti, LibreriaMagazzino.Model.Movimentimagazzino movimento, LibreriaHotel.Model.Cassa cassa, LibreriaPaghe.Model.Parcella parcella)
         {
             if (listadocumenti != null && listadocumenti.Count() != 0)
             {

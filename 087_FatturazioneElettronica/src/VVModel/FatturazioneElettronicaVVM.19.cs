@@ -7,7 +7,6 @@ using System.Resources;
 using System.Windows.Media.TextFormatting;
 using System.Windows;
 using Controlli;
-using FatturazioneElettronica.DataAccess.Ricerche;
 using Libreria;
 using System.IO.Compression;
 using System.Collections.ObjectModel;
@@ -19,7 +18,6 @@ using System.Drawing.Imaging;
 using FatturazioneElettronica.Model;
 using FatturazioneElettronica.DataAccess;
 using System.Data;
-using LibreriaPaghe.Dati;
 
 namespace FatturazioneElettronica.VVModel
 {

@@ -9,11 +9,9 @@ using FatturazioneElettronica.DataAccess;
 using FatturazioneElettronica.Model;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
-using GestioneAnagrafica.VVMDataAccess;
 using LibreriaWS.WSAttivazioni;
 using Org.BouncyCastle.Cms;
 using Org.BouncyCastle.X509.Store;
-using SHDocVw;
 using static Org.BouncyCastle.Math.EC.ECCurve;
 
 namespace FatturazioneElettronica.VVModel

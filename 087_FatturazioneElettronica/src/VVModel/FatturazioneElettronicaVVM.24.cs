@@ -28,16 +28,10 @@ using FatturazioneElettronica.ClasseFE12;
 using FatturazioneElettronica.ClasseFE121;
 using FatturazioneElettronica.ClasseFE122;
 using FatturazioneElettronica.ClasseFE123;
-using FatturazioneElettronica.ClasseFKSEM10;
-using FatturazioneElettronica.ClasseFKSEM101;
-using FatturazioneElettronica.ClasseFKSEM102;
 using System.Xml.XPath;
-using LibreriaMagazzino.Import.Fatture.WorksheetClass;
 using WSAttivazioni = LibreriaWS.WSAttivazioni;
-using WSDocumenti = LibreriaWS.WSDocumenti;
 using System.Net.Mail;
 using System.Net.NetworkInformation;
-using OpenPop.Pop3;
 using System.Reflection.Emit;
 using System.Data;
 

@@ -1,7 +1,6 @@
 #region using
 
 using FatturazioneElettronica.Model;
-using PlugIn;
 using System;
 using System.IO;
 using System.Collections.Generic;

@@ -14,7 +14,6 @@ using FatturazioneElettronica.ClasseFE122;
 using FatturazioneElettronica.Model;
 using FatturazioneElettronica;
 using System.Windows.Forms;
-using LibreriaPaghe.VVModel;
 using LibreriaHotel.DataAccess;
 
 using LibreriaMagazzino.Model;

@@ -3,7 +3,7 @@ using FatturazioneElettronica.ClasseFE123;
 using FatturazioneElettronica.DataAccess;
 using FatturazioneElettronica.Model;
 using Libreria;
-using Libreria.PartiteAperte;
+using static Libreria.PartiteAperte;
 using LibreriaContabilita.DataAccess;
 using LibreriaContabilita.Model;
 using LibreriaHotel.Model;

@@ -1,9 +1,7 @@
 using Controlli;
 using Libreria;
 using Libreria.GestioneTabelle;
-using Libreria.Login;
-using Libreria.MVVM;
-using Libreria.PartiteAperte;
+using static Libreria.PartiteAperte;
 using LibreriaContabilita;
 using LibreriaContabilita.Model;
 using LibreriaMagazzino;
@@ -28,7 +26,6 @@ using System.Xml.Serialization;
 using System.IO.Compression;
 using System.Windows.Controls;
 using FatturazioneElettronica.Model;
-using FatturazioneElettronica.Properties;
 using Newtonsoft.Json;
 using System.Xml.Schema;
 
@@ -419,8 +416,8 @@ namespace FatturazioneElettronica.VVModel
 		public ObservableCollection<Tabelle> lstConservationStates { get; set; }
 		public ObservableCollection<Tabelle> lstDocumentStates { get; set; }
 		public ObservableCollection<Tabelle> ListaTipoFatture { get; set; }
-		public ObservableCollection<Settoriattivita> ListaSettoriAttivita { get; set; }
-		public ObservableCollection<Settoriattivita> ListaSettoriAttivitaFiltro { get; set; }
+		public ObservableCollection<Model.Settoriattivita> ListaSettoriAttivita { get; set; }
+		public ObservableCollection<Model.Settoriattivita> ListaSettoriAttivitaFiltro { get; set; }
 		public ObservableSettoriattivitaList ListaSettoriAttivitaCombo
 		{
 			get => listasettoriattivitacombo;
@@ -445,7 +442,7 @@ namespace FatturazioneElettronica.VVModel
 		public ObservableCollection<ClientiFornitori> ListaClifor { get; set; }
         public ObservableCollection<Causalitrasporto> ListaCausaliTrasporto { get; set; }
 		public ObservableCollection<Clifordestinazioni> ListaDestinazioni { get; set; }
-        public ObservableCollection<Deposito> ListaDepositi { get; set; }
+        public ObservableCollection<Model.Deposito> ListaDepositi { get; set; }
         public ObservableCollection<Documentimagazzino> ListaDocmag { get; set; }
         public ObservableCollection<Tipipagamenti> ListaTipiPagamento { get; set; }
         public ObservableCollection<Vettori> ListaVettori { get; set; }

@@ -1,8 +1,6 @@
 using FatturazioneElettronica.ClasseFE123;
 using Libreria;
-using LibreriaContabilita.Viewmodel;
 using LibreriaMagazzino.VVModel;
-using LibreriaMagazzino.Viewmodel;
 using System;
 using System.Linq;
 using System.Linq.Expressions;

@@ -4,12 +4,9 @@ using System.Windows;
 using System.Windows.Controls;
 
 using Libreria;
-using Libreria.DataAccess;
-using Libreria.MVVM;
 using Controlli;
 
 using FatturazioneElettronica.DataAccess;
-using FatturazioneElettronica.Collection;
 using FatturazioneElettronica.Model;
 using GestioneAnagrafica;
 using LibreriaContabilita;
@@ -147,7 +144,7 @@ namespace FatturazioneElettronica.VVModel
             }
         }
 
-        private void CorpoParcellazione(Anagraficadati770 dati770, ClasseFE122.FatturaElettronicaType fe, Parcella movimento)
+        private void CorpoParcellazione(GestioneAnagrafica.Model.Anagraficadati770 dati770, ClasseFE122.FatturaElettronicaType fe, Parcella movimento)
         {
             int nRighe = movimento.ListaDettaglio.Count();
             // Verifico se aggiungere il rigo delle spese studio
@@ -260,7 +257,7 @@ namespace FatturazioneElettronica.VVModel
             }
         }
 
-        private void CorpoParcellazione(Anagraficadati770 dati770, ClasseFE123.FatturaElettronicaType fe, Parcella movimento)
+        private void CorpoParcellazione(GestioneAnagrafica.Model.Anagraficadati770 dati770, ClasseFE123.FatturaElettronicaType fe, Parcella movimento)
         {
             int nRighe = movimento.ListaDettaglio.Count();
             // Verifico se aggiungere il rigo delle spese studio

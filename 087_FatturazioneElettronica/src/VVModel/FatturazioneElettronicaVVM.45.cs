@@ -30,7 +30,6 @@ namespace FatturazioneElettronica.VVModel
     
 
     using Libreria;
-    using Libreria.Controlli;
     using Newtonsoft.Json;
     using OpenPop.Mime;
     using System.Net.Http.Json;

@@ -11,10 +11,8 @@ using System.Text;
 using System.Windows; 
 using System.Windows.Controls;
 using System.Windows.Threading;
-using FatturazioneElettronica.Converter;
 using FatturazioneElettronica.DataAccess;
 using FatturazioneElettronica.Model;
-using FatturazioneElettronica.View;
 using Libreria;
 using LibreriaWS.WSAttivazioni;
 namespace FatturazioneElettronica.VVModel
@@ -78,7 +76,7 @@ namespace FatturazioneElettronica.VVModel
         private ObservableCollection<FEAnno> listafeanno ;
         private string resoconto;
         private bool swsezionefe;
-        private Datifedocumenti datifedoc;
+        private LibreriaMagazzino.Model.Datifedocumenti datifedoc;
         private string regimefiscale;
          private Visibility swdatiinvioricezione;
          private bool swrichiamoesterno;

@@ -7,7 +7,6 @@ namespace FatturazioneElettronica.VVModel
     using LibreriaMagazzino;
     using LibreriaWS;
     using FatturazioneElettronica.Model;
-    using OpenPop.Pop3;
     using System;
     using System.IO;
     using System.Linq;

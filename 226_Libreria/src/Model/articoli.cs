@@ -56,6 +56,7 @@ namespace Libreria.Model
         public decimal? CoefficienteVendita { get; set; }
         public decimal? ConaiPeso { get; set; }
         public string htlTipoServizio { get; set; }
+        public string TipoServizioParcellazione { get; set; }
         public bool? swUtfAlcol { get; set; }
         public bool swMatricole { get; set; }
         public bool? htlswGPAMenuPrezzoFisso { get; set; }

@@ -2,8 +2,9 @@ using Libreria;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Reflection.Metadata;
+using LibreriaMagazzino.Model;
 
-namespace CalcoloParcellazione.Model
+namespace LibreriaPaghe.Model
 {
     /// <summary>
     /// Fee note with bridator computed totals; the Cifre attributes bound amounts to 6 integer and 2

@@ -2,7 +2,7 @@ using Libreria;
 using System;
 using System.ComponentModel;
 
-namespace CalcoloParcellazione.Model
+namespace LibreriaPaghe.Model
 {
     /// <summary>
     /// A recorded service entry; the total is derived from quantity and unit value.
