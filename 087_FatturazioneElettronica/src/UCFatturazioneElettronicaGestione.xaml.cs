@@ -8,6 +8,7 @@ using LibreriaWS.WSAttivazioni;
 using Libreria;
 using System.Collections.Specialized;
 using System.Windows.Input;
+using MenuItem = System.Windows.Controls.MenuItem;
 
 namespace FatturazioneElettronica
 {

@@ -35,7 +35,7 @@ namespace FatturazioneElettronica
         private void listView1_MouseDoubleClick(object sender, MouseButtonEventArgs e)
         {
             if (listView1.SelectedItem == null) return;
-            Model.Datifeallegati tappo = listView1.SelectedItem as Model.Datifeallegati;
+            LibreriaMagazzino.Model.Datifeallegati tappo = listView1.SelectedItem as LibreriaMagazzino.Model.Datifeallegati;
             // Removing a row from the collection updates the list, and the joined string is then
             // rebuilt so both match.
             model.DatiFe.ListaAllegati.Remove(tappo);
@@ -60,7 +60,7 @@ namespace FatturazioneElettronica
             // Creates the collection on first use so that Add does not fail on a document with no
             // attachments.
             if (model.DatiFe.ListaAllegati == null)
-                model.DatiFe.ListaAllegati = new System.Collections.ObjectModel.ObservableCollection<Model.Datifeallegati>();
+                model.DatiFe.ListaAllegati = new System.Collections.ObjectModel.ObservableCollection<LibreriaMagazzino.Model.Datifeallegati>();
 
             // The file picker opens in the shared server folder and is limited to PDF files.
             string[] files = Libreria.Varie.SceltaFile(Libreria.InfoGlobali.NomeServer + "\\" + Libreria.InfoGlobali.NomeCartellaCondivisa, "PDF");
@@ -70,7 +70,7 @@ namespace FatturazioneElettronica
                 return;
 
             for (int i = 0; i < files.Length; i++)
-                model.DatiFe.ListaAllegati.Add(new Model.Datifeallegati() { Allegato = files[i] });
+                model.DatiFe.ListaAllegati.Add(new LibreriaMagazzino.Model.Datifeallegati() { Allegato = files[i] });
 
             AggiornaAllegati();
         }

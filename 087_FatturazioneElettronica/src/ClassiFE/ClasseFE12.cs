@@ -21,7 +21,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public RappresentanteFiscaleType RappresentanteFiscale { get; set; }
         public CessionarioCommittenteType CessionarioCommittente { get; set; }
         public TerzoIntermediarioSoggettoEmittenteType TerzoIntermediarioOSoggettoEmittente { get; set; }
-        public SoggettoEmittenteType SoggettoEmittente { get; set; }
+        public string SoggettoEmittente { get; set; }
         [XmlIgnore]
         public bool SoggettoEmittenteSpecified { get; set; }
     }
@@ -287,6 +287,13 @@ namespace FatturazioneElettronica.ClasseFE12
         [XmlElement(DataType = "normalizedString")]
         public string Titolo { get; set; }
         public string CodEORI { get; set; }
+
+        public enum ItemsChoiceType
+        {
+            Cognome,
+            Denominazione,
+            Nome,
+        }
     }
 
     public partial class DatiAnagraficiVettoreType
@@ -303,9 +310,10 @@ namespace FatturazioneElettronica.ClasseFE12
         public string Ufficio { get; set; }
         [XmlElement(DataType = "normalizedString")]
         public string NumeroREA { get; set; }
-        public decimal CapitaleSociale { get; set; }
+        [XmlElement("CapitaleSociale")]
+        public decimal CapitalprineVane { get; set; }
         [XmlIgnore]
-        public bool CapitaleSocialeSpecified { get; set; }
+        public bool CapitalprineVaneSpecified { get; set; }
         public SocioUnicoType SocioUnico { get; set; }
         [XmlIgnore]
         public bool SocioUnicoSpecified { get; set; }
@@ -351,7 +359,14 @@ namespace FatturazioneElettronica.ClasseFE12
         public string[] Items { get; set; }
         [XmlElement("ItemsElementName")]
         [XmlIgnore]
-        public ItemsChoiceType1[] ItemsElementName { get; set; }
+        public ItemsChoiceType[] ItemsElementName { get; set; }
+
+        public enum ItemsChoiceType
+        {
+            Cognome,
+            Denominazione,
+            Nome,
+        }
     }
 
     public partial class DatiAnagraficiCessionarioType
@@ -605,20 +620,6 @@ namespace FatturazioneElettronica.ClasseFE12
         FPR12,
     }
 
-    public enum ItemsChoiceType
-    {
-        Cognome,
-        Denominazione,
-        Nome,
-    }
-
-    public enum ItemsChoiceType1
-    {
-        Cognome,
-        Denominazione,
-        Nome,
-    }
-
     public enum ModalitaPagamentoType
     {
         MP01,
@@ -689,12 +690,6 @@ namespace FatturazioneElettronica.ClasseFE12
         SM,
     }
 
-    public enum SoggettoEmittenteType
-    {
-        CC,
-        TZ,
-    }
-
     public enum StatoLiquidazioneType
     {
         LS,
@@ -743,6 +738,7 @@ namespace FatturazioneElettronica.ClasseFE12
         TD04,
         TD05,
         TD06,
+        TD20,
     }
 
     public enum TipoRitenutaType

@@ -23,7 +23,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public RappresentanteFiscaleType RappresentanteFiscale { get; set; }
         public CessionarioCommittenteType CessionarioCommittente { get; set; }
         public TerzoIntermediarioSoggettoEmittenteType TerzoIntermediarioOSoggettoEmittente { get; set; }
-        public SoggettoEmittenteType SoggettoEmittente { get; set; }
+        public string SoggettoEmittente { get; set; }
         [XmlIgnore]
         public bool SoggettoEmittenteSpecified { get; set; }
     }
@@ -308,9 +308,10 @@ namespace FatturazioneElettronica.ClasseFE122
         public string Ufficio { get; set; }
         [XmlElement(DataType = "normalizedString")]
         public string NumeroREA { get; set; }
-        public decimal CapitaleSociale { get; set; }
+        [XmlElement("CapitaleSociale")]
+        public decimal CapitalprineVane { get; set; }
         [XmlIgnore]
-        public bool CapitaleSocialeSpecified { get; set; }
+        public bool CapitalprineVaneSpecified { get; set; }
         public SocioUnicoType SocioUnico { get; set; }
         [XmlIgnore]
         public bool SocioUnicoSpecified { get; set; }
@@ -731,12 +732,6 @@ namespace FatturazioneElettronica.ClasseFE122
         SM,
     }
 
-    public enum SoggettoEmittenteType
-    {
-        CC,
-        TZ,
-    }
-
     public enum StatoLiquidazioneType
     {
         LS,
@@ -785,11 +780,11 @@ namespace FatturazioneElettronica.ClasseFE122
         TD04,
         TD05,
         TD06,
+        TD20,
         TD16,
         TD17,
         TD18,
         TD19,
-        TD20,
         TD21,
         TD22,
         TD23,

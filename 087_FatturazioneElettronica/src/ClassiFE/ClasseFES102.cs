@@ -21,7 +21,7 @@ namespace FatturazioneElettronica.ClasseFES102
         public DatiTrasmissioneType DatiTrasmissione { get; set; }
         public CedentePrestatoreType CedentePrestatore { get; set; }
         public CessionarioCommittenteType CessionarioCommittente { get; set; }
-        public SoggettoEmittenteType SoggettoEmittente { get; set; }
+        public string SoggettoEmittente { get; set; }
         [XmlIgnore]
         public bool SoggettoEmittenteSpecified { get; set; }
     }
@@ -128,9 +128,10 @@ namespace FatturazioneElettronica.ClasseFES102
         public string Ufficio { get; set; }
         [XmlElement(DataType = "normalizedString")]
         public string NumeroREA { get; set; }
-        public decimal CapitaleSociale { get; set; }
+        [XmlElement("CapitaleSociale")]
+        public decimal CapitalprineVane { get; set; }
         [XmlIgnore]
-        public bool CapitaleSocialeSpecified { get; set; }
+        public bool CapitalprineVaneSpecified { get; set; }
         public SocioUnicoType SocioUnico { get; set; }
         [XmlIgnore]
         public bool SocioUnicoSpecified { get; set; }
@@ -306,12 +307,6 @@ namespace FatturazioneElettronica.ClasseFES102
     {
         SU,
         SM,
-    }
-
-    public enum SoggettoEmittenteType
-    {
-        CC,
-        TZ,
     }
 
     public enum StatoLiquidazioneType

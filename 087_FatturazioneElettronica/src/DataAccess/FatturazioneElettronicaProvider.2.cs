@@ -10,6 +10,7 @@ using System.Data.Common;
 using System.Linq;
 using LibreriaMagazzino.Model;
 using Microsoft.Data.SqlClient;
+using Deposito = FatturazioneElettronica.Model.Deposito;
 
 namespace FatturazioneElettronica.DataAccess
 {
@@ -392,7 +393,7 @@ namespace FatturazioneElettronica.DataAccess
         /// JOIN, a warehouse with a NULL or unmatched IdAziendeAttivita is left out, so the DBNull
         /// check on IdAziendeAttivita never fires for rows that are returned.
         /// </summary>
-        public ObservableCollection<Model.Deposito> GetDepositi()
+        public ObservableCollection<Deposito> GetDepositi()
         {
             ObservableCollection<Deposito> depositiRecords = new ObservableCollection<Deposito>();
 

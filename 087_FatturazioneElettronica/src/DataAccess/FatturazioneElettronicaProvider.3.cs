@@ -14,6 +14,8 @@ using GestioneAnagrafica.Model;
 using Microsoft.EntityFrameworkCore;
 using System.Windows;
 using Controlli;
+using Settoriattivita = FatturazioneElettronica.Model.Settoriattivita;
+using Anagrafica = GestioneAnagrafica.Model.Anagrafica;
 
 namespace FatturazioneElettronica.DataAccess
 {
@@ -84,7 +86,7 @@ namespace FatturazioneElettronica.DataAccess
 
             return Id;
         }
-        internal ObservableCollection<Model.Settoriattivita> LeggiSettoriAttivita()
+        internal ObservableCollection<Settoriattivita> LeggiSettoriAttivita()
         {
             ObservableCollection<Settoriattivita> ListaSA = new ObservableCollection<Settoriattivita>();
             using (LibreriaDBContext BRIRAFEN = new LibreriaDBContext())

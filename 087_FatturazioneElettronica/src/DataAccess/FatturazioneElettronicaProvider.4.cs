@@ -129,6 +129,17 @@ namespace FatturazioneElettronica.DataAccess
         }
 
         /// <summary>
+        /// True when the company already holds the document: a row with its guid, or one of the
+        /// same year, date and number.
+        /// </summary>
+        internal bool LeggiGuid(string documentguid, int idazienda, int esercizio, DateTime data, string numero)
+        {
+            using (LibreriaDBContext db = new LibreriaDBContext())
+                return db.tabellafe.Any(x => x.IdAzienda == idazienda && (x.DocumentGuid == documentguid
+                    || (x.Esercizio == esercizio && x.DataDocumento == data.Date && x.NumeroDocumento == numero)));
+        }
+
+        /// <summary>
         /// An Id of 0 means insert. Any other value must exist, otherwise First throws. After
         /// saving, the generated Id is written back to the caller's object.
         /// </summary>

@@ -47,7 +47,7 @@ namespace FatturazioneElettronica.DataAccess
                 // once.
                 foreach (var fe in ag)
                 {
-                    CopiaProprieta(fe.fe, datife);
+                    GestioneDB.CopiaProprieta(fe.fe, datife);
                     // Fresh collections are built so the returned graph holds copies made by
                     // CopiaProprieta, not the tracked entities of a context that is disposed on
                     // return.
@@ -56,13 +56,13 @@ namespace FatturazioneElettronica.DataAccess
                     foreach (var doc in fe.documenti)
                     {
                         Datifedocumenti docppal = new();
-                        CopiaProprieta(doc.documento, docppal);
+                        GestioneDB.CopiaProprieta(doc.documento, docppal);
                         docppal.ListaRighi = new ObservableCollection<Datiferighimovimenti>();
 
                         foreach (var righi in doc.righi)
                         {
                             Datiferighimovimenti rigo = new();
-                            CopiaProprieta(righi, rigo);
+                            GestioneDB.CopiaProprieta(righi, rigo);
                             docppal.ListaRighi.Add(rigo);
                         }
                         datife.ListaDocumenti.Add(docppal);
@@ -88,7 +88,7 @@ namespace FatturazioneElettronica.DataAccess
 
             // Properties are copied before Add so the new row is inserted with the caller's
             // values.
-            CopiaProprieta(itemdarec, rec);
+            GestioneDB.CopiaProprieta(itemdarec, rec);
 
             if (itemdarec.Id == 0)
             {
@@ -126,7 +126,7 @@ namespace FatturazioneElettronica.DataAccess
                 rec = BRIRAFEN.datifedocumenti.First(x => x.Id == itemdarec.Id);
             }
 
-            CopiaProprieta(itemdarec, rec);
+            GestioneDB.CopiaProprieta(itemdarec, rec);
 
             if (itemdarec.Id == 0)
             {
@@ -206,7 +206,7 @@ namespace FatturazioneElettronica.DataAccess
 
             if (rec != null)
             {
-                CopiaProprieta(rec, cert);
+                GestioneDB.CopiaProprieta(rec, cert);
 
                 anagraficadati770 recana = BRIRAFEN.anagraficadati770.FirstOrDefault(x => x.IdAnagrafica == idanagrafica);
 
@@ -233,7 +233,7 @@ namespace FatturazioneElettronica.DataAccess
                 if (tabfe != null)
                 {
                     tabellafe = new Tabellafe();
-                    CopiaProprieta(tabfe, tabellafe);
+                    GestioneDB.CopiaProprieta(tabfe, tabellafe);
                 }
             }
 
@@ -249,7 +249,7 @@ namespace FatturazioneElettronica.DataAccess
                 if (tabfe != null)
                 {
                     tabellafe = new Tabellafe();
-                    CopiaProprieta(tabfe, tabellafe);
+                    GestioneDB.CopiaProprieta(tabfe, tabellafe);
                 }
             }
 
@@ -286,7 +286,7 @@ namespace FatturazioneElettronica.DataAccess
                 if (tabfe != null)
                 {
                     tabellafe = new Tabellafe();
-                    CopiaProprieta(tabfe, tabellafe);
+                    GestioneDB.CopiaProprieta(tabfe, tabellafe);
                 }
             }
 
@@ -318,7 +318,7 @@ namespace FatturazioneElettronica.DataAccess
                 foreach (tabellafericevute rec in BRIRAFEN.tabellafericevute.Where(x => x.IdTabellaFe == idfe))
                 {
                     Tabellafericevute rect = new();
-                    CopiaProprieta(rec, rect);
+                    GestioneDB.CopiaProprieta(rec, rect);
                     ricezionelist.Add(rect);
                 }
             }

@@ -363,9 +363,4 @@ namespace FatturazioneElettronica.Model
         }
     }
 
-    public class ListaMovimenti
-    {
-        public string rigo { get; set; }
-    }
-
 }

@@ -7,6 +7,7 @@ using System;
 using System.Linq;
 using FatturazioneElettronica.DataAccess;
 using FatturazioneElettronica.ClasseFE122;
+using Varie = GestioneAnagrafica.Varie;
 
 namespace FatturazioneElettronica.VVModel
 {

@@ -11,6 +11,7 @@ using FatturazioneElettronica.ClasseFE123;
 using Microsoft.Win32;
 using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
+using Varie = GestioneAnagrafica.Varie;
 
 namespace FatturazioneElettronica.VVModel
 {

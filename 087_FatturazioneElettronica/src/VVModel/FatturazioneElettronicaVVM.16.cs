@@ -41,7 +41,7 @@ namespace FatturazioneElettronica.VVModel
                 {
                     ClasseFE122.DatiDocumentiCorrelatiType[] listadocdati = new ClasseFE122.DatiDocumentiCorrelatiType[listadocumenti.Count()];
                     int i = 0;
-                    foreach (FatturazioneElettronica.Model.Datifedocumenti itemdf in listadocumenti)
+                    foreach (LibreriaMagazzino.Model.Datifedocumenti itemdf in listadocumenti)
                     {
                         // IdDocumento is copied even when it is null or empty.
                         listadocdati[i] = new ClasseFE122.DatiDocumentiCorrelatiType();
@@ -63,7 +63,7 @@ namespace FatturazioneElettronica.VVModel
                         {
                             listadocdati[i].RiferimentoNumeroLinea = new string[itemdf.ListaRighi.Count()];
                             int a = 0;
-                            foreach (FatturazioneElettronica.Model.Datiferighimovimenti itemr in itemdf.ListaRighi)
+                            foreach (LibreriaMagazzino.Model.Datiferighimovimenti itemr in itemdf.ListaRighi)
                             {
                                 if (!itemr.IdMovimentiMagazzinoArticoli.IsNullOrZero())
                                 {
@@ -113,7 +113,7 @@ namespace FatturazioneElettronica.VVModel
                 {
                     var ListaDDT = new ClasseFE122.DatiDDTType[listadocumenti.Count()];
                     int i = 0;
-                    foreach (FatturazioneElettronica.Model.Datifedocumenti itemf in listadocumenti)
+                    foreach (LibreriaMagazzino.Model.Datifedocumenti itemf in listadocumenti)
                     {
                         // No DataSpecified flag is set on the DDT, so DataDDT is assigned only
                         // when the source date is present.
@@ -127,7 +127,7 @@ namespace FatturazioneElettronica.VVModel
                         {
                             ListaDDT[i].RiferimentoNumeroLinea = new string[itemf.ListaRighi.Count()];
                             int a = 0;
-                            foreach (FatturazioneElettronica.Model.Datiferighimovimenti itemr in itemf.ListaRighi)
+                            foreach (LibreriaMagazzino.Model.Datiferighimovimenti itemr in itemf.ListaRighi)
                             {
                                 if (!itemr.IdMovimentiMagazzinoArticoli.IsNullOrZero())
                                 {
@@ -165,7 +165,7 @@ namespace FatturazioneElettronica.VVModel
                 {
                     ClasseFE123.DatiDocumentiCorrelatiType[] listadocdati = new ClasseFE123.DatiDocumentiCorrelatiType[listadocumenti.Count()];
                     int i = 0;
-                    foreach (FatturazioneElettronica.Model.Datifedocumenti itemdf in listadocumenti)
+                    foreach (LibreriaMagazzino.Model.Datifedocumenti itemdf in listadocumenti)
                     {
                         listadocdati[i] = new ClasseFE123.DatiDocumentiCorrelatiType();
                         listadocdati[i].IdDocumento = itemdf.NumeroDocumento;
@@ -184,7 +184,7 @@ namespace FatturazioneElettronica.VVModel
                         {
                             listadocdati[i].RiferimentoNumeroLinea = new string[itemdf.ListaRighi.Count()];
                             int a = 0;
-                            foreach (FatturazioneElettronica.Model.Datiferighimovimenti itemr in itemdf.ListaRighi)
+                            foreach (LibreriaMagazzino.Model.Datiferighimovimenti itemr in itemdf.ListaRighi)
                             {
                                 if (!itemr.IdMovimentiMagazzinoArticoli.IsNullOrZero())
                                 {
@@ -226,7 +226,7 @@ namespace FatturazioneElettronica.VVModel
                 {
                     var ListaDDT = new ClasseFE123.DatiDDTType[listadocumenti.Count()];
                     int i = 0;
-                    foreach (FatturazioneElettronica.Model.Datifedocumenti itemf in listadocumenti)
+                    foreach (LibreriaMagazzino.Model.Datifedocumenti itemf in listadocumenti)
                     {
                         ListaDDT[i] = new ClasseFE123.DatiDDTType();
                         if (!string.IsNullOrEmpty(itemf.NumeroDocumento))
@@ -238,7 +238,7 @@ namespace FatturazioneElettronica.VVModel
                         {
                             ListaDDT[i].RiferimentoNumeroLinea = new string[itemf.ListaRighi.Count()];
                             int a = 0;
-                            foreach (FatturazioneElettronica.Model.Datiferighimovimenti itemr in itemf.ListaRighi)
+                            foreach (LibreriaMagazzino.Model.Datiferighimovimenti itemr in itemf.ListaRighi)
                             {
                                 if (!itemr.IdMovimentiMagazzinoArticoli.IsNullOrZero())
                                 {

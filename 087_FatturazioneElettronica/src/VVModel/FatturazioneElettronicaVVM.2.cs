@@ -16,6 +16,7 @@ using System.Runtime.Serialization.Json;
 using System.Security.Principal;
 using System.Text;
 using System.Windows;
+using Message = OpenPop.Mime.Message;
 
 namespace FatturazioneElettronica.VVModel
 {

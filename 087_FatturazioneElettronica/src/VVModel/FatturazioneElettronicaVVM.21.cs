@@ -13,6 +13,8 @@ using LibreriaWS.WSAttivazioni;
 using Org.BouncyCastle.Cms;
 using Org.BouncyCastle.X509.Store;
 using static Org.BouncyCastle.Math.EC.ECCurve;
+using Datifedocumenti = LibreriaMagazzino.Model.Datifedocumenti;
+using Datiferighimovimenti = LibreriaMagazzino.Model.Datiferighimovimenti;
 
 namespace FatturazioneElettronica.VVModel
 {
@@ -25,7 +27,7 @@ namespace FatturazioneElettronica.VVModel
         /// </summary>
         internal void GestioneContatori()
         {
-            var dlg = new InputBox("Esercizio", TipoTexbox.Integer, 4)
+            var dlg = new InputBox("Esercizio", TipoTexbox.Intero, 4)
             {
                 ValoreIntero = DateTime.Now.Year,
                 Valore = DateTime.Now.Year
@@ -140,7 +142,7 @@ namespace FatturazioneElettronica.VVModel
                 CmsProcessable originalData = signedData.SignedContent;
                 using (Stream fileStream = new FileStream(nomefilexml, FileMode.Create))
                 {
-                    byte[] bytes = (byte[])originalData.GetContent();
+                    byte[] bytes = ((CmsProcessableByteArray)originalData).GetByteArray();
                     fileStream.Write(bytes, 0, bytes.Length);
                 }
             }
@@ -425,7 +427,7 @@ namespace FatturazioneElettronica.VVModel
             if (elementosel == null)
                 return null;
             else
-                if (!ControlloAttivazione())
+                if (!ControlloAttivazione(elementosel.Esercizio))
                 return null;
             else
             {

@@ -17,6 +17,7 @@ using GestioneAnagrafica;
 using Libreria;
 using System.Windows;
 using LibreriaWS.WSAttivazioni;
+using Varie = Libreria.Varie;
 
 namespace FatturazioneElettronica.VVModel
 {

@@ -339,7 +339,7 @@ namespace FatturazioneElettronica.VVModel
 
             RiscaricaXmlTesto = "Fatture passive : lettura";
             // Reads all purchase invoices, with ids from 0 to 999999999, for the current company.
-            var fatpas = provider.LeggiTabellaFE(AziendaCorrente.Id, "A", "A", null, null, 0, 999999999, "T", "T");
+            var fatpas = provider.LeggiTabellaFE(AziendaCorrente.Id, "A", "A", null, null, 0, 999999999, "T", "T", null, null, null, "T", "T", "T", null);
 
             tot = fatpas.Count();
             num = 0;

@@ -602,7 +602,7 @@ namespace FatturazioneElettronica.VVModel
                     // The folder is emptied before the archive is extracted into it, so files from
                     // an earlier document cannot be read as receipts of this one.
                     Varie.SvuotaCartella(cartelladocumento);
-                    Zip.UnZipFiles(myrisposta, CartellaTempEI("RFA\\"));
+                    Zip.UnZipFiles(myrisposta, CartellaTempEI("RFA\\"), "", false);
 
 
                     if (Directory.Exists(cartelladocumento + cartellarisposta))

@@ -16,6 +16,7 @@ using LibreriaWS.WSAttivazioni;
 using LibreriaHotel.DataAccess;
 using FatturazioneElettronica.DataAccess;
 using LibreriaPaghe;
+using Settoriattivita = FatturazioneElettronica.Model.Settoriattivita;
 
 #endregion
 
@@ -211,7 +212,7 @@ namespace FatturazioneElettronica.VVModel
                 {
                     Provenienza = "HTL";
                     CassaHotelProvider cassaHotelProvider = new();
-                    Libreria.DataAccess.Model.CassaHotel cassaHotel = cassaHotelProvider.CaricaDatiCassa(item.IdProvenienza);
+                    LibreriaHotel.Model.Cassa cassaHotel = cassaHotelProvider.CaricaDatiCassa(item.IdProvenienza);
                     DalNumero = cassaHotel.NumeroDocumento;
                     break;
                 }

@@ -16,6 +16,7 @@ using FatturazioneElettronica.ClasseFE122;
 using FatturazioneElettronica.ClasseFE123;
 using LibreriaContabilita.DataAccess;
 using LibreriaContabilita.Model;
+using Datife = LibreriaMagazzino.Model.Datife;
 
 namespace FatturazioneElettronica.VVModel
 {

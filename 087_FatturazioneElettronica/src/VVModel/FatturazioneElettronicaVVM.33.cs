@@ -24,6 +24,10 @@ using FatturazioneElettronica.DataAccess;
 using FatturazioneElettronica.ClasseFE123;
 using FatturazioneElettronica.Model;
 using LibreriaWS.WSAttivazioni;
+using ArchiviProvider = LibreriaContabilita.DataAccess.ArchiviProvider;
+using Codiciiva = LibreriaContabilita.Model.Codiciiva;
+using Partite = Libreria.PartiteAperte.Partite;
+using Datife = LibreriaMagazzino.Model.Datife;
 
 namespace FatturazioneElettronica.VVModel
 {

@@ -14,6 +14,8 @@ using LibreriaHotel.Model;
 using LibreriaMagazzino;
 using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
+using ArchiviProvider = LibreriaContabilita.DataAccess.ArchiviProvider;
+using Effetti = LibreriaMagazzino.Effetti;
 
 #endregion
 
@@ -336,7 +338,7 @@ namespace FatturazioneElettronica.VVModel
 
                             AltriDatiMagazzino(
                                 fe.FatturaElettronicaBody[0].DatiBeniServizi.DettaglioLinee[contatore],
-                                movimento.DataDocumento);
+                                movimento.DataDocumento, null, null);
                             contatore++;
                             break;
                         // Type "E" rows (discount and similar) are sent as quantity 1 when none is
@@ -368,7 +370,7 @@ namespace FatturazioneElettronica.VVModel
 
                             AltriDatiMagazzino(
                                 fe.FatturaElettronicaBody[0].DatiBeniServizi.DettaglioLinee[contatore],
-                                movimento.DataDocumento);
+                                movimento.DataDocumento, null, null);
                             contatore++;
                             break;
 
@@ -451,7 +453,7 @@ namespace FatturazioneElettronica.VVModel
 
                             AltriDatiMagazzino(
                                 fe.FatturaElettronicaBody[0].DatiBeniServizi.DettaglioLinee[contatore],
-                                movimento.DataDocumento);
+                                movimento.DataDocumento, null, null);
                             contatore++;
                             break;
                     }

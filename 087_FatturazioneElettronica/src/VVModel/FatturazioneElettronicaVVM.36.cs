@@ -24,6 +24,8 @@ using LibreriaPaghe.Model;
 using System.Windows.Controls;
 using System.Security.Cryptography.Xml;
 using System.Windows.Markup.Localizer;
+using ArchiviProvider = LibreriaContabilita.DataAccess.ArchiviProvider;
+using Codiciiva = LibreriaContabilita.Model.Codiciiva;
 
 namespace FatturazioneElettronica.VVModel
 {

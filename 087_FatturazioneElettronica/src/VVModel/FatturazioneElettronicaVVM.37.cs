@@ -18,6 +18,10 @@ using System.Collections.ObjectModel;
 using System.IO;
 using System.Linq;
 using System.Windows;
+using ArchiviProvider = LibreriaContabilita.DataAccess.ArchiviProvider;
+using Partite = Libreria.PartiteAperte.Partite;
+using Datife = LibreriaMagazzino.Model.Datife;
+using Deposito = FatturazioneElettronica.Model.Deposito;
 
 namespace FatturazioneElettronica.VVModel
 {
@@ -184,7 +188,7 @@ namespace FatturazioneElettronica.VVModel
                         SezionaleContabileFE = ArchiviProvider.GetSezionaleContabile((int)causale.SezionaleIVA, "V");
                     }
                     PartitaApertaFE = new Partite();
-                    PartitaApertaFE = Partite.GetPartita(movimento.Id, "M");
+                    PartitaApertaFE = PartiteAperte.GetPartita(movimento.Id, "M");
                     CondizionePagamentoFE = ListaTipiPagamento.FirstOrDefault(x => x.Codice == movimento.CodicePagamento);
                     // A payment code that is not found is allowed (the condition stays null). A
                     // code found with no FE payment type stops the run.

@@ -28,6 +28,9 @@ using System.Windows.Controls;
 using FatturazioneElettronica.Model;
 using Newtonsoft.Json;
 using System.Xml.Schema;
+using Varie = Libreria.Varie;
+using Settoriattivita = FatturazioneElettronica.Model.Settoriattivita;
+using Deposito = FatturazioneElettronica.Model.Deposito;
 
 namespace FatturazioneElettronica.VVModel
 {
@@ -416,8 +419,8 @@ namespace FatturazioneElettronica.VVModel
 		public ObservableCollection<Tabelle> lstConservationStates { get; set; }
 		public ObservableCollection<Tabelle> lstDocumentStates { get; set; }
 		public ObservableCollection<Tabelle> ListaTipoFatture { get; set; }
-		public ObservableCollection<Model.Settoriattivita> ListaSettoriAttivita { get; set; }
-		public ObservableCollection<Model.Settoriattivita> ListaSettoriAttivitaFiltro { get; set; }
+		public ObservableCollection<Settoriattivita> ListaSettoriAttivita { get; set; }
+		public ObservableCollection<Settoriattivita> ListaSettoriAttivitaFiltro { get; set; }
 		public ObservableSettoriattivitaList ListaSettoriAttivitaCombo
 		{
 			get => listasettoriattivitacombo;
@@ -442,7 +445,7 @@ namespace FatturazioneElettronica.VVModel
 		public ObservableCollection<ClientiFornitori> ListaClifor { get; set; }
         public ObservableCollection<Causalitrasporto> ListaCausaliTrasporto { get; set; }
 		public ObservableCollection<Clifordestinazioni> ListaDestinazioni { get; set; }
-        public ObservableCollection<Model.Deposito> ListaDepositi { get; set; }
+        public ObservableCollection<Deposito> ListaDepositi { get; set; }
         public ObservableCollection<Documentimagazzino> ListaDocmag { get; set; }
         public ObservableCollection<Tipipagamenti> ListaTipiPagamento { get; set; }
         public ObservableCollection<Vettori> ListaVettori { get; set; }

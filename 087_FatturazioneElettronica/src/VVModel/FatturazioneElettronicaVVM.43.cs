@@ -29,6 +29,8 @@ using Contabilita = LibreriaContabilita.Model;
 using ArchiviContab = LibreriaContabilita.DataAccess;
 using Mag = LibreriaMagazzino.Model;
 using ArchiviMag = LibreriaMagazzino.DataAccess;
+using Partite = Libreria.PartiteAperte.Partite;
+using Datife = LibreriaMagazzino.Model.Datife;
 
 
 

@@ -16,6 +16,8 @@ using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
 using LibreriaPaghe.Model;
 using GestioneAnagrafica.Model;
+using ArchiviProvider = LibreriaContabilita.DataAccess.ArchiviProvider;
+using Anagraficadati770 = GestioneAnagrafica.Model.Anagraficadati770;
 
 namespace FatturazioneElettronica.VVModel
 {
@@ -144,7 +146,7 @@ namespace FatturazioneElettronica.VVModel
             }
         }
 
-        private void CorpoParcellazione(GestioneAnagrafica.Model.Anagraficadati770 dati770, ClasseFE122.FatturaElettronicaType fe, Parcella movimento)
+        private void CorpoParcellazione(Anagraficadati770 dati770, ClasseFE122.FatturaElettronicaType fe, Parcella movimento)
         {
             int nRighe = movimento.ListaDettaglio.Count();
             // Verifico se aggiungere il rigo delle spese studio
@@ -250,14 +252,14 @@ namespace FatturazioneElettronica.VVModel
                 }
 
                 AltriDatiMagazzino(fe.FatturaElettronicaBody[0].DatiBeniServizi.DettaglioLinee[i],
-                                    movimento.DataFattura.Value);
+                                    movimento.DataFattura.Value, null, null);
 
                 // Incremento
                 i++;
             }
         }
 
-        private void CorpoParcellazione(GestioneAnagrafica.Model.Anagraficadati770 dati770, ClasseFE123.FatturaElettronicaType fe, Parcella movimento)
+        private void CorpoParcellazione(Anagraficadati770 dati770, ClasseFE123.FatturaElettronicaType fe, Parcella movimento)
         {
             int nRighe = movimento.ListaDettaglio.Count();
             // Verifico se aggiungere il rigo delle spese studio
@@ -360,7 +362,7 @@ namespace FatturazioneElettronica.VVModel
                 }
 
                 AltriDatiMagazzino(fe.FatturaElettronicaBody[0].DatiBeniServizi.DettaglioLinee[i],
-                                    movimento.DataFattura.Value);
+                                    movimento.DataFattura.Value, null, null);
 
                 // Incremento
                 i++;

@@ -166,7 +166,7 @@ namespace FatturazioneElettronica.VVModel
             // Only in debug mode can the licence from Libreria.InfoGlobali be overridden by hand;
             // in normal runs LicenzaUsoFE is always the global licence.
             if (Libreria.InfoGlobali.ModalitaDebug) {
-                var input = new Controlli.InputBox("Imposta licenza d'uso", TipoTexbox.TESTO, 20);
+                var input = new Controlli.InputBox("Imposta licenza d'uso", TipoTexbox.Testo, 20);
                 input.Valore = LicenzaUsoFE;
                 input.ShowDialog();
                 // Closing or cancelling the debug licence prompt returns from the constructor

@@ -33,6 +33,8 @@ using FatturazioneElettronica.ClasseFE122;
 using FatturazioneElettronica.ClasseFE123;
 using Controlli;
 using LibreriaPaghe;
+using Varie = Libreria.Varie;
+using Lock = Libreria.Lock;
 
 namespace FatturazioneElettronica.VVModel
 {
@@ -358,7 +360,7 @@ namespace FatturazioneElettronica.VVModel
             // what the screen last selected.
             FE = ListaFE.FirstOrDefault(x => x.Id == AziendaCorrente.FEIdFE);
             RiscaricaXmlTesto = "Fatture passive : lettura";
-            var listatabellafepass = provider.LeggiTabellaFE(AziendaCorrente.Id, "A", "A");
+            var listatabellafepass = provider.LeggiTabellaFE(AziendaCorrente.Id, "A", "A", null, null, 0, 999999999, "T", "T", null, null, null, "T", "T", "T", null);
             t1 = listatabellafepass.Count();
             r1 = 0;
             // Sorted by year so the activation is looked up again only when the year changes
@@ -393,7 +395,7 @@ namespace FatturazioneElettronica.VVModel
             RiscaricaXmlTesto = "Fatture attive : lettura";
             // The active list replaces the passive one in the same variable. From here on,
             // receipts are matched only against active invoices.
-            listatabellafepass = provider.LeggiTabellaFE(AziendaCorrente.Id, "V", "");
+            listatabellafepass = provider.LeggiTabellaFE(AziendaCorrente.Id, "V", "", null, null, 0, 999999999, "T", "T", null, null, null, "T", "T", "T", null);
             t1 = listatabellafepass.Count();
             r1 = 0;
             foreach (var f in listatabellafepass.OrderBy(a => a.Esercizio))

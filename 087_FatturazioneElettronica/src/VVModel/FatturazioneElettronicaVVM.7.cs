@@ -698,12 +698,12 @@ namespace FatturazioneElettronica.VVModel
         {
             // Receipts are not downloaded in test mode, without a yearly configuration, or when
             // the configuration is set to produce XML only.
-            if (swInvioTest || FEAnno == null || FEAnno.swSoloXml.GetValueOrDefault())
+            if (swInvioTest || FEAnno == null || FEAnno.swSoloXml)
                 return;
 
             ElencoMovimenti = ElencoMovimenti + "Scarico ricevute " + Environment.NewLine; ;
             // riprende lista  tabella fe
-            ObservableCollection<Tabellafe> ListaFE = provider.LeggiTabellaFE(AziendaCorrente.Id, "V", "", null, null, 1, 999999999, "T", "N", null, null, null, "T", "D", "T");
+            ObservableCollection<Tabellafe> ListaFE = provider.LeggiTabellaFE(AziendaCorrente.Id, "V", "", null, null, 1, 999999999, "T", "N", null, null, null, "T", "D", "T", null);
 
             // Controlla documenti in stato V invio con scarico a buon fine
             foreach (Tabellafe documento in ListaFE)
@@ -772,7 +772,7 @@ namespace FatturazioneElettronica.VVModel
         internal void CtrDocumentiScartati()
         {
             // controlli invio precedenti scartati
-            ObservableCollection<Tabellafe> listatabellafedsc = provider.LeggiTabellaFE(AziendaCorrente.Id, "V", "", null, null, 1, 999999999, "T", "N", null, null, null, "T", "D", "T");
+            ObservableCollection<Tabellafe> listatabellafedsc = provider.LeggiTabellaFE(AziendaCorrente.Id, "V", "", null, null, 1, 999999999, "T", "N", null, null, null, "T", "D", "T", null);
             // The first two characters of the state select rejected (NS), error (NE) and AT
             // documents. States containing "Reinviata" are excluded, because those documents have
             // already been sent again.

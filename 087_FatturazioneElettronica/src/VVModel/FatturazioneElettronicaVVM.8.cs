@@ -570,7 +570,7 @@ namespace FatturazioneElettronica.VVModel
             bool Ritorno = true;
             // The portal counter is checked only when CtrCollegaPortale holds. Only this branch
             // sets swBloccoInvio. With swConguaglio set, neither limit blocks sending.
-            if (CtrCollegaPortale(FE, FEAnno, true) && Contatori.Disponibili == 0 && FEAnno.swConguaglio == false)
+            if (CtrCollegaPortale(FE, FEAnno, true) && Contatori.Disponibili == 0 && FEAnno.swconguaglio == false)
             {
                 MessageBox.Show("Superato numero massimo creazione fatture elettroniche." + Environment.NewLine +
                     "Contattare l'amministrazione della ZENRELOR", InfoGlobali.TitoloMessaggio, MessageBoxButton.OK);
@@ -581,7 +581,7 @@ namespace FatturazioneElettronica.VVModel
             {
                 // The second counter is checked when the first condition fails, which includes the
                 // case where the portal is linked and documents are still available.
-                if (Contatori.DisponibiliZENRELOR == 0 && FEAnno.swConguaglio == false)
+                if (Contatori.DisponibiliZENRELOR == 0 && FEAnno.swconguaglio == false)
                 {
                     MessageBox.Show("(ZENRELOR)Superato numero massimo creazione fatture elettroniche." + Environment.NewLine +
                     "Contattare l'amministrazione della ZENRELOR", InfoGlobali.TitoloMessaggio, MessageBoxButton.OK);
@@ -599,14 +599,14 @@ namespace FatturazioneElettronica.VVModel
             // The warning appears only when the count is strictly between 0 and Disponibili5. For
             // example, a threshold of 5 warns at 1 to 4, while 0 is handled by
             // ControlloNumeroDocumenti.
-            if (CtrCollegaPortale(FE, FEAnno, true) && Contatori.Disponibili > 0 && Contatori.Disponibili < Contatori.Disponibili5 && FEAnno.swConguaglio == false)
+            if (CtrCollegaPortale(FE, FEAnno, true) && Contatori.Disponibili > 0 && Contatori.Disponibili < Contatori.Disponibili5 && FEAnno.swconguaglio == false)
             {
                 MessageBox.Show("ATTENZIONE!!!! Fatture elettroniche in esaurimento" + Environment.NewLine +
                     "Contattare quanto prima l'amministrazione della ZENRELOR", InfoGlobali.TitoloMessaggio, MessageBoxButton.OK);
             }
             else
             {
-                if (Contatori.DisponibiliZENRELOR > 0 && Contatori.DisponibiliZENRELOR < Contatori.Disponibili5 && FEAnno.swConguaglio == false)
+                if (Contatori.DisponibiliZENRELOR > 0 && Contatori.DisponibiliZENRELOR < Contatori.Disponibili5 && FEAnno.swconguaglio == false)
                 {
                     MessageBox.Show("ATTENZIONE!!!! Fatture elettroniche in esaurimento" + Environment.NewLine +
                         "Contattare quanto prima l'amministrazione della ZENRELOR", InfoGlobali.TitoloMessaggio, MessageBoxButton.OK);

@@ -8,6 +8,7 @@ using FatturazioneElettronica.Model;
 using Model = FatturazioneElettronica.Model;
 using LibreriaHotel.Model;
 using LibreriaMagazzino.Model;
+using Varie = GestioneAnagrafica.Varie;
 
 namespace FatturazioneElettronica.VVModel
 {
@@ -173,7 +174,7 @@ namespace FatturazioneElettronica.VVModel
         {
             if (DatiFe.ListaDocumenti != null && DatiFe.ListaDocumenti.Count() != 0)
             {
-                ObservableCollection<Model.Datifedocumenti> documenticollegati = new(DatiFe.ListaDocumenti.Where(x => x.Sezione == "OA"));
+                ObservableCollection<LibreriaMagazzino.Model.Datifedocumenti> documenticollegati = new(DatiFe.ListaDocumenti.Where(x => x.Sezione == "OA"));
                 DatiDocumentiCorrelati(fe.FatturaElettronicaBody[0].DatiGenerali, documenticollegati, movimento, cassa, parcella);
                 documenticollegati = new(DatiFe.ListaDocumenti.Where(x => x.Sezione == "CO"));
                 DatiDocumentiCorrelati(fe.FatturaElettronicaBody[0].DatiGenerali, documenticollegati, movimento, cassa, parcella);
@@ -196,7 +197,7 @@ namespace FatturazioneElettronica.VVModel
         {
             if (DatiFe.ListaDocumenti != null && DatiFe.ListaDocumenti.Count() != 0)
             {
-                ObservableCollection<Model.Datifedocumenti> documenticollegati = new(DatiFe.ListaDocumenti.Where(x => x.Sezione == "OA"));
+                ObservableCollection<LibreriaMagazzino.Model.Datifedocumenti> documenticollegati = new(DatiFe.ListaDocumenti.Where(x => x.Sezione == "OA"));
                 DatiDocumentiCorrelati(fe.FatturaElettronicaBody[0].DatiGenerali, documenticollegati, movimento, cassa, parcella);
                 documenticollegati = new(DatiFe.ListaDocumenti.Where(x => x.Sezione == "CO"));
                 DatiDocumentiCorrelati(fe.FatturaElettronicaBody[0].DatiGenerali, documenticollegati, movimento, cassa, parcella);

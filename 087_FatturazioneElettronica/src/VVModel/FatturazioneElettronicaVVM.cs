@@ -128,7 +128,7 @@ namespace FatturazioneElettronica.VVModel
                 MessageBox.Show("Errore su GetStatistiche documento " + sWebServiceReturnString, InfoGlobali.TitoloMessaggio, MessageBoxButton.OK, MessageBoxImage.Error);
                 return null;
             }
-            WSResult wsrresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSResult>(Converter.JsonHelper.FormatJson(sWebServiceReturnString));
+            WSResult wsrresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSResult>(JsonHelper.FormatJson(sWebServiceReturnString));
             Object t = wsrresult.ResultData as Newtonsoft.Json.Linq.JObject;
             if (!(t is Newtonsoft.Json.Linq.JObject)) return null;
             WSStatistics wdoc = new WSStatistics();
@@ -190,7 +190,7 @@ namespace FatturazioneElettronica.VVModel
                 MessageBox.Show("Errore invio documento. Riprovare " + sWebServiceReturnString , InfoGlobali.TitoloMessaggio, MessageBoxButton.OK, MessageBoxImage.Error);
                 return null;
             }
-            WSImportInvoiceResult wsrresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSImportInvoiceResult>(Converter.JsonHelper.FormatJson(sWebServiceReturnString));
+            WSImportInvoiceResult wsrresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSImportInvoiceResult>(JsonHelper.FormatJson(sWebServiceReturnString));
             WSInvoiceInfo wsdocument = new WSInvoiceInfo();
             Newtonsoft.Json.Linq.JArray t = wsrresult.InvoicesInfo as Newtonsoft.Json.Linq.JArray;
             // This result is not an array, so null is returned. The placeholder info filled in
@@ -240,7 +240,7 @@ namespace FatturazioneElettronica.VVModel
                 if (tipofatture == "A") parametersToAdd.Add("isActive", "false");
                 else parametersToAdd.Add("isActive", "true");
                 bWebServiceResult = RunMethodAI("ImportInvoiceEx", utente, password, parametersToAdd, momefile, tipoinvio, out sWebServiceReturnString);
-                WSImportInvoiceResult wsrresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSImportInvoiceResult>(Converter.JsonHelper.FormatJson(sWebServiceReturnString));
+                WSImportInvoiceResult wsrresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSImportInvoiceResult>(JsonHelper.FormatJson(sWebServiceReturnString));
                 Newtonsoft.Json.Linq.JArray t = wsrresult.InvoicesInfo as Newtonsoft.Json.Linq.JArray;
                 // A missing or non-array InvoicesInfo gives null. An empty array gives an
                 // InvioDocumento with no IdInvio.
@@ -258,7 +258,7 @@ namespace FatturazioneElettronica.VVModel
                 parametersToAdd.Add("documentName", System.IO.Path.GetFileNameWithoutExtension(momefile));
                 parametersToAdd.Add("documentHash", CalcolaHashAI(momefile));
                 bWebServiceResult = RunMethodAI("ImportSDIInvoice", utente, password, parametersToAdd, momefile, tipoinvio, out sWebServiceReturnString);
-                WSResult wsrresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSResult>(Converter.JsonHelper.FormatJson(sWebServiceReturnString));
+                WSResult wsrresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSResult>(JsonHelper.FormatJson(sWebServiceReturnString));
                 // ResultCode 0 means ResultData holds the new document id. Any other code is
                 // copied together with ResultData as the error message.
                 if (wsrresult.ResultCode == 0)
@@ -286,7 +286,7 @@ namespace FatturazioneElettronica.VVModel
             sWebServiceReturnString = "";
             parametersToAdd.Add("documentId", documentguid);
             bWebServiceResult = RunMethodAI("DeleteDocument", utente, password, parametersToAdd, "", tipoinvio, out sWebServiceReturnString);
-            WSResult wsrresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSResult>(Converter.JsonHelper.FormatJson(sWebServiceReturnString));
+            WSResult wsrresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSResult>(JsonHelper.FormatJson(sWebServiceReturnString));
             if (wsrresult.ResultCode != 0) swret = false;
             return swret;
         }
@@ -384,7 +384,7 @@ namespace FatturazioneElettronica.VVModel
                     MessageBox.Show("Errore ricerca documento. Riprovare " + sWebServiceReturnString + "-" + InnerException, InfoGlobali.TitoloMessaggio, MessageBoxButton.OK, MessageBoxImage.Error);
                     return null ;
                 }
-                WSSearchResult wsresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSSearchResult>(Converter.JsonHelper.FormatJson(sWebServiceReturnString));
+                WSSearchResult wsresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSSearchResult>(JsonHelper.FormatJson(sWebServiceReturnString));
                 Newtonsoft.Json.Linq.JArray t = wsresult.ResultData as Newtonsoft.Json.Linq.JArray;
                 if (! (t is Newtonsoft.Json.Linq.JArray) || t.Count() == 0) return null;
                 foreach ( Newtonsoft.Json.Linq.JToken wsdoc in t)
@@ -446,7 +446,7 @@ namespace FatturazioneElettronica.VVModel
             // ResultData is parsed twice: once as a JObject to read FileName, then as text for
             // DataContractJsonSerializer, so that FileData is decoded into bytes. The second read
             // replaces the first wsfile.
-            WSResult wsrresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSResult>(Converter.JsonHelper.FormatJson(sWebServiceReturnString));
+            WSResult wsrresult = Newtonsoft.Json.JsonConvert.DeserializeObject<WSResult>(JsonHelper.FormatJson(sWebServiceReturnString));
             Newtonsoft.Json.Linq.JObject t = wsrresult.ResultData as Newtonsoft.Json.Linq.JObject;
             wsfile.FileName = (string) t["FileName"];
             // The JSON text is turned into UTF-16 bytes for the stream; the serializer detects

@@ -83,7 +83,7 @@ namespace FatturazioneElettronica.VVModel
             }
             // Schema validation runs only in test mode or when the year is set to produce XML
             // only; a real portal send goes out without this check.
-            if (this.swInvioTest || this.FEAnno.swSoloXml.GetValueOrDefault())
+            if (this.swInvioTest || this.FEAnno.swSoloXml)
             {
                 ValidatoreXML.Valida(fileXml, this.XSD12Setting);
                 // A failed validation is ignored when the error text mentions a signature, so an
@@ -100,7 +100,7 @@ namespace FatturazioneElettronica.VVModel
             // The portal is called only when XML-only mode, test mode and deferred sending are all
             // off. If any of them is on, the file is just listed, and in test mode the validation
             // above has already run.
-            if (!this.FEAnno.swSoloXml.GetValueOrDefault() && !this.swInvioTest && !this.AziendaCorrente.FEswInvioDifferito.GetValueOrDefault())
+            if (!this.FEAnno.swSoloXml && !this.swInvioTest && !this.AziendaCorrente.FEswInvioDifferito.GetValueOrDefault())
             {
                 InvioDocumento documento = this.InvioDocumentovendita(this.FEAnno.Portale, fileXml, this.FEAnno.Username, this.FEAnno.PasswordSito, this.FEAnno.CodiceAzienda, this.AziendaCorrente.DatiAnagrafici.PartitaIva, this.swInvioTest);
                 // A null reply returns at once without saving, so the file name and creation time
@@ -135,7 +135,7 @@ namespace FatturazioneElettronica.VVModel
                     esito = false;
                 }
             }
-            else if ((this.FEAnno.swSoloXml.GetValueOrDefault() || this.AziendaCorrente.FEswInvioDifferito.GetValueOrDefault()) || this.swInvioTest)
+            else if ((this.FEAnno.swSoloXml || this.AziendaCorrente.FEswInvioDifferito.GetValueOrDefault()) || this.swInvioTest)
             {
                 this.ElencoMovimenti = this.ElencoMovimenti + "Documento nr. " + tabellafe.NumeroDocumento.Trim() + " del " + tabellafe.DataDocumento.ToShortDateString() + " - " + this.CliforFE.DatiAnagrafici.RagionprineVane + Environment.NewLine;
             }
@@ -285,7 +285,7 @@ namespace FatturazioneElettronica.VVModel
             // counters and portal untouched.
             if (this.swRicreaXml)
                 return true;
-            if (this.swInvioTest || this.FEAnno.swSoloXml.GetValueOrDefault())
+            if (this.swInvioTest || this.FEAnno.swSoloXml)
             {
                 ValidatoreXML.Valida(fileXml, this.XSD121Setting);
                 // Validation errors that mention "signature" do not block the file; every other
@@ -298,7 +298,7 @@ namespace FatturazioneElettronica.VVModel
             }
             tabellafe.NomeFile = nomeFile;
             tabellafe.DataOraCreazione = DateTime.Now;
-            if (!this.FEAnno.swSoloXml.GetValueOrDefault() && !this.swInvioTest && !this.AziendaCorrente.FEswInvioDifferito.GetValueOrDefault())
+            if (!this.FEAnno.swSoloXml && !this.swInvioTest && !this.AziendaCorrente.FEswInvioDifferito.GetValueOrDefault())
             {
                 InvioDocumento documento = this.InvioDocumentovendita(this.FEAnno.Portale, fileXml, this.FEAnno.Username, this.FEAnno.PasswordSito, this.FEAnno.CodiceAzienda, this.AziendaCorrente.DatiAnagrafici.PartitaIva, this.swInvioTest);
                 if (documento == null) return false;
@@ -331,7 +331,7 @@ namespace FatturazioneElettronica.VVModel
                     esito = false;
                 }
             }
-            else if ((this.FEAnno.swSoloXml.GetValueOrDefault() || this.AziendaCorrente.FEswInvioDifferito.GetValueOrDefault()) || this.swInvioTest)
+            else if ((this.FEAnno.swSoloXml || this.AziendaCorrente.FEswInvioDifferito.GetValueOrDefault()) || this.swInvioTest)
             {
                 this.ElencoMovimenti = this.ElencoMovimenti + "Documento nr. " + tabellafe.NumeroDocumento.Trim() + " del " + tabellafe.DataDocumento.ToShortDateString() + " - " + this.CliforFE.DatiAnagrafici.RagionprineVane + Environment.NewLine;
             }
@@ -492,7 +492,7 @@ namespace FatturazioneElettronica.VVModel
             // counters and portal untouched.
             if (this.swRicreaXml)
                 return true;
-            if (this.swInvioTest || this.FEAnno.swSoloXml.GetValueOrDefault())
+            if (this.swInvioTest || this.FEAnno.swSoloXml)
             {
                 ValidatoreXML.Valida(fileXml, this.XSD122Setting);
                 // Validation errors that mention "signature" do not block the file; every other
@@ -505,7 +505,7 @@ namespace FatturazioneElettronica.VVModel
             }
             tabellafe.NomeFile = nomeFile;
             tabellafe.DataOraCreazione = DateTime.Now;
-            if (!this.FEAnno.swSoloXml.GetValueOrDefault() && !this.swInvioTest && !this.AziendaCorrente.FEswInvioDifferito.GetValueOrDefault())
+            if (!this.FEAnno.swSoloXml && !this.swInvioTest && !this.AziendaCorrente.FEswInvioDifferito.GetValueOrDefault())
             {
                 InvioDocumento documento = this.InvioDocumentovendita(this.FEAnno.Portale, fileXml, this.FEAnno.Username, this.FEAnno.PasswordSito, this.FEAnno.CodiceAzienda, this.AziendaCorrente.DatiAnagrafici.PartitaIva, this.swInvioTest);
                 if (documento == null) return false;
@@ -538,7 +538,7 @@ namespace FatturazioneElettronica.VVModel
                     esito = false;
                 }
             }
-            else if ((this.FEAnno.swSoloXml.GetValueOrDefault() || this.AziendaCorrente.FEswInvioDifferito.GetValueOrDefault()) || this.swInvioTest)
+            else if ((this.FEAnno.swSoloXml || this.AziendaCorrente.FEswInvioDifferito.GetValueOrDefault()) || this.swInvioTest)
             {
                 this.ElencoMovimenti = this.ElencoMovimenti + "Documento nr. " + tabellafe.NumeroDocumento.Trim() + " del " + tabellafe.DataDocumento.ToShortDateString() + " - " + this.CliforFE.DatiAnagrafici.RagionprineVane + Environment.NewLine;
             }

@@ -264,5 +264,35 @@ namespace LibreriaHotel.DataAccess
             // invoices and credit notes come out in separate groups.
             return new ObservableCollection<Cassa>(ret.OrderBy(o => o.TipoDocumento).ThenBy(o => o.Sezionale).ThenBy(o => o.NumeroDocumento).ThenBy(o => o.NumeroCassa));
         }
+
+        /// <summary>
+        /// Every accommodation facility, with the code of its company and the code and office of its
+        /// activity.
+        /// </summary>
+        public ObservableCollection<Strutturericettive> CaricaStrutture()
+        {
+            var listaStrutture = new ObservableCollection<Strutturericettive>();
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var query = from Tsr in DNROC.strutturericettive
+                            from Taziende in DNROC.aziende.Where(z => z.Id == Tsr.IdAzienda).DefaultIfEmpty()
+                            from Taziendeattivita in DNROC.aziendeattivita.Where(z => z.Id == Tsr.IdAttivita).DefaultIfEmpty()
+                            select new { Tsr, Taziende, Taziendeattivita };
+                foreach (var item in query.ToList())
+                {
+                    var struttura = new Strutturericettive();
+                    Libreria.GestioneDB.CopiaProprieta(item.Tsr, struttura);
+                    if (item.Taziende != null)
+                        struttura.CodiceAzienda = item.Taziende.Codice;
+                    if (item.Taziendeattivita != null)
+                    {
+                        struttura.CodiceAttivita = item.Taziendeattivita.Codice;
+                        struttura.IdSede = item.Taziendeattivita.IdSede;
+                    }
+                    listaStrutture.Add(struttura);
+                }
+            }
+            return listaStrutture;
+        }
     }
 }

@@ -17,6 +17,7 @@ namespace Libreria.Model
         public int? CausaleRegistrazioneIncassoPagamento { get; set; }
         public int? IdRegistratoreCassa { get; set; }
         public string TipoDocumento { get; set; }
+        public string FETipoDocumento { get; set; }
         public string TipoRichiesta { get; set; }
         public int? NumeratoreAlternativo { get; set; }
         public string Codice { get; set; }

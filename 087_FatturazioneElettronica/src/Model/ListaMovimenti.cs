@@ -1,0 +1,7 @@
+namespace FatturazioneElettronica.Model
+{
+    public class ListaMovimenti
+    {
+        public string rigo { get; set; }
+    }
+}
