@@ -126,17 +126,17 @@ namespace FatturazioneElettronica
 
         private void btnSitoAdl_Click(object sender, RoutedEventArgs e)
         {
-            model.SitoEvbetecInformatica("A");
+            model.SitoTeltaLix("A");
         }
 
         private void btnSito_Click(object sender, RoutedEventArgs e)
         {
-            model.SitoEvbetecInformatica("P");
+            model.SitoTeltaLix("P");
         }
 
         private void btnSito_MouseRightButtonDown(object sender, MouseButtonEventArgs e)
         {
-            model.SitoEvbetecInformatica("D");
+            model.SitoTeltaLix("D");
         }
 
         private void btnEsci_Click(object sender, RoutedEventArgs e)

@@ -397,6 +397,18 @@ namespace FatturazioneElettronica.VVModel
             System.Threading.Thread.Sleep(3000);
             FatturazioneElettronicaVVM.myPrinters.SetDefaultPrinter(nomestampantecorrente);
         }
+        /// <summary>
+        /// Once the page is loaded it is printed on the default printer; the browser's print
+        /// template events reach IE_OnPrintTemplateInstantiation and IE_OnPrintTemplateTeardown.
+        /// </summary>
+        private static void Wb_DocumentCompleted(object sender, System.Windows.Forms.WebBrowserDocumentCompletedEventArgs e)
+        {
+            var wb = (System.Windows.Forms.WebBrowser)sender;
+            dynamic ie = wb.ActiveXInstance;
+            ie.PrintTemplateInstantiation += new Action<object>(IE_OnPrintTemplateInstantiation);
+            ie.PrintTemplateTeardown += new Action<object>(IE_OnPrintTemplateTeardown);
+            wb.Print();
+        }
         private static void IE_OnPrintTemplateInstantiation(object pDisp)
         {
         }
@@ -405,7 +417,7 @@ namespace FatturazioneElettronica.VVModel
             // The teardown comes from the browser's print template: the control is recovered from
             // the COM object and disposed, and ExitThread ends the message loop started in
             // start_browser_thread.
-            IWebBrowser2 browser = (pDisp as IWebBrowser2);
+            dynamic browser = pDisp;
             System.Windows.Forms.WebBrowser wb = (System.Windows.Forms.WebBrowser)browser.GetProperty("WebBrowserControl");
             wb.Dispose();
             System.Windows.Forms.Application.ExitThread();
