@@ -415,6 +415,11 @@ namespace FatturazioneElettronica.VVModel
             // the remote address.
             var myResolver = new MyXmlResolver(new Uri(System.IO.Path.GetTempPath()));
             myResolver.UriMap.Add("http://www.w3.org/TR/2002/REC-xmldsig-core-20020212/xmldsig-core-schema.xsd", "schema1.xsd");
+            // The signature schema is written there from this assembly when it is missing.
+            string schemaFirma = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "schema1.xsd");
+            if (!File.Exists(schemaFirma))
+                using (Stream origine = thisExe.GetManifestResourceStream("FatturazioneElettronica.XSD.schema1.xsd"), destinazione = File.Create(schemaFirma))
+                    origine.CopyTo(destinazione);
 
             // for each schema resource, create and compile a XmlSchema object for data validation
             Stream XSDstream = null;
