@@ -1,5 +1,6 @@
 // Classes of the ordinary electronic invoice, schema version 1.2 (FPA12/FPR12), for XmlSerializer:
 // one class for each complex type of the schema, one enum for each list of codes.
+using System.Xml.Schema;
 using System.Xml.Serialization;
 
 namespace FatturazioneElettronica.ClasseFE12
@@ -7,13 +8,15 @@ namespace FatturazioneElettronica.ClasseFE12
     [XmlRoot("FatturaElettronica", Namespace = "http://ivaservizi.agenziaentrate.gov.it/docs/xsd/fatture/v1.2", IsNullable = false)]
     public partial class FatturaElettronicaType
     {
+        [XmlElement(Form = XmlSchemaForm.Unqualified)]
         public FatturaElettronicaHeaderType FatturaElettronicaHeader { get; set; }
-        [XmlElement("FatturaElettronicaBody")]
+        [XmlElement("FatturaElettronicaBody", Form = XmlSchemaForm.Unqualified)]
         public FatturaElettronicaBodyType[] FatturaElettronicaBody { get; set; }
         [XmlAttribute]
         public FormatoTrasmissioneType versione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class FatturaElettronicaHeaderType
     {
         public DatiTrasmissioneType DatiTrasmissione { get; set; }
@@ -26,6 +29,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public bool SoggettoEmittenteSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class FatturaElettronicaBodyType
     {
         public DatiGeneraliType DatiGenerali { get; set; }
@@ -37,6 +41,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public AllegatiType[] Allegati { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiTrasmissioneType
     {
         public IdFiscaleType IdTrasmittente { get; set; }
@@ -48,12 +53,14 @@ namespace FatturazioneElettronica.ClasseFE12
         public string PECDestinatario { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IdFiscaleType
     {
         public string IdPaese { get; set; }
         public string IdCodice { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class ContattiTrasmittenteType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -61,6 +68,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public string Email { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiGeneraliType
     {
         public DatiGeneraliDocumentoType DatiGeneraliDocumento { get; set; }
@@ -82,6 +90,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public FatturaPrincipaleType FatturaPrincipale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiGeneraliDocumentoType
     {
         public TipoDocumentoType TipoDocumento { get; set; }
@@ -112,6 +121,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public bool DataRicezioneSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiRitenutaType
     {
         public TipoRitenutaType TipoRitenuta { get; set; }
@@ -120,12 +130,14 @@ namespace FatturazioneElettronica.ClasseFE12
         public CausalePagamentoType CausalePagamento { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiBolloType
     {
         public BolloVirtualeType BolloVirtuale { get; set; }
         public decimal ImportoBollo { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiCassaPrevidenzialeType
     {
         public TipoCassaType TipoCassa { get; set; }
@@ -145,6 +157,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public string RiferimentoAmministrazione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class ScontoMaggiorazioneType
     {
         public TipoScontoMaggiorazioneType Tipo { get; set; }
@@ -156,12 +169,14 @@ namespace FatturazioneElettronica.ClasseFE12
         public bool ImportoSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiSALType
     {
         [XmlElement(DataType = "integer")]
         public string RiferimentoFase { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiDocumentiCorrelatiType
     {
         [XmlElement("RiferimentoNumeroLinea", DataType = "integer")]
@@ -182,6 +197,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public string CodiceCIG { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiDDTType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -192,6 +208,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public string[] RiferimentoNumeroLinea { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiTrasportoType
     {
         public DatiAnagraficiVettoreType DatiAnagraficiVettore { get; set; }
@@ -225,6 +242,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public bool DataOraConsegnaSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IndirizzoType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -238,6 +256,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public string Nazione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class FatturaPrincipaleType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -246,6 +265,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public System.DateTime DataFatturaPrincipale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class CedentePrestatoreType
     {
         public DatiAnagraficiCedenteType DatiAnagrafici { get; set; }
@@ -257,6 +277,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public string RiferimentoAmministrazione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiAnagraficiCedenteType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -274,6 +295,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public RegimeFiscaleType RegimeFiscale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class AnagraficaType
     {
         [XmlElement("Cognome", typeof(string))]
@@ -296,6 +318,7 @@ namespace FatturazioneElettronica.ClasseFE12
         }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiAnagraficiVettoreType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -305,6 +328,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public string NumeroLicenzaGuida { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IscrizioneREAType
     {
         public string Ufficio { get; set; }
@@ -320,6 +344,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public StatoLiquidazioneType StatoLiquidazione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class ContattiType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -329,11 +354,13 @@ namespace FatturazioneElettronica.ClasseFE12
         public string Email { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class RappresentanteFiscaleType
     {
         public DatiAnagraficiRappresentanteType DatiAnagrafici { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiAnagraficiRappresentanteType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -341,6 +368,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public AnagraficaType Anagrafica { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class CessionarioCommittenteType
     {
         public DatiAnagraficiCessionarioType DatiAnagrafici { get; set; }
@@ -349,6 +377,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public RappresentanteFiscaleCessionarioType RappresentanteFiscale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class RappresentanteFiscaleCessionarioType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -369,6 +398,7 @@ namespace FatturazioneElettronica.ClasseFE12
         }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiAnagraficiCessionarioType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -376,6 +406,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public AnagraficaType Anagrafica { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiBeniServiziType
     {
         [XmlElement("DettaglioLinee")]
@@ -384,6 +415,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public DatiRiepilogoType[] DatiRiepilogo { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiVeicoliType
     {
         [XmlElement(DataType = "date")]
@@ -392,6 +424,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public string TotalePercorso { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiPagamentoType
     {
         public CondizioniPagamentoType CondizioniPagamento { get; set; }
@@ -399,6 +432,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public DettaglioPagamentoType[] DettaglioPagamento { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DettaglioPagamentoType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -448,11 +482,13 @@ namespace FatturazioneElettronica.ClasseFE12
         public string CodicePagamento { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class TerzoIntermediarioSoggettoEmittenteType
     {
         public DatiAnagraficiTerzoIntermediarioType DatiAnagrafici { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiAnagraficiTerzoIntermediarioType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -460,6 +496,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public AnagraficaType Anagrafica { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class AllegatiType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -474,6 +511,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public byte[] Attachment { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DettaglioLineeType
     {
         [XmlElement(DataType = "integer")]
@@ -515,6 +553,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public AltriDatiGestionaliType[] AltriDatiGestionali { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class CodiceArticoloType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -523,6 +562,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public string CodiceValore { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class AltriDatiGestionaliType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -538,6 +578,7 @@ namespace FatturazioneElettronica.ClasseFE12
         public bool RiferimentoDataSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiRiepilogoType
     {
         public decimal AliquotaIVA { get; set; }

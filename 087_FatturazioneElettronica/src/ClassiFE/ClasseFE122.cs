@@ -1,5 +1,6 @@
 // Classes of the ordinary electronic invoice, schema version 1.2.2 (FPA12/FPR12), for XmlSerializer:
 // one class for each complex type of the schema, one enum for each list of codes.
+using System.Xml.Schema;
 using System.Xml.Serialization;
 
 namespace FatturazioneElettronica.ClasseFE122
@@ -7,8 +8,9 @@ namespace FatturazioneElettronica.ClasseFE122
     [XmlRoot("FatturaElettronica", Namespace = "http://ivaservizi.agenziaentrate.gov.it/docs/xsd/fatture/v1.2", IsNullable = false)]
     public partial class FatturaElettronicaType
     {
+        [XmlElement(Form = XmlSchemaForm.Unqualified)]
         public FatturaElettronicaHeaderType FatturaElettronicaHeader { get; set; }
-        [XmlElement("FatturaElettronicaBody")]
+        [XmlElement("FatturaElettronicaBody", Form = XmlSchemaForm.Unqualified)]
         public FatturaElettronicaBodyType[] FatturaElettronicaBody { get; set; }
         [XmlAttribute]
         public FormatoTrasmissioneType versione { get; set; }
@@ -16,6 +18,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public string SistemaEmittente { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class FatturaElettronicaHeaderType
     {
         public DatiTrasmissioneType DatiTrasmissione { get; set; }
@@ -28,6 +31,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public bool SoggettoEmittenteSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class FatturaElettronicaBodyType
     {
         public DatiGeneraliType DatiGenerali { get; set; }
@@ -39,6 +43,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public AllegatiType[] Allegati { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiTrasmissioneType
     {
         public IdFiscaleType IdTrasmittente { get; set; }
@@ -50,12 +55,14 @@ namespace FatturazioneElettronica.ClasseFE122
         public string PECDestinatario { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IdFiscaleType
     {
         public string IdPaese { get; set; }
         public string IdCodice { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class ContattiTrasmittenteType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -63,6 +70,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public string Email { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiGeneraliType
     {
         public DatiGeneraliDocumentoType DatiGeneraliDocumento { get; set; }
@@ -84,6 +92,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public FatturaPrincipaleType FatturaPrincipale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiGeneraliDocumentoType
     {
         public TipoDocumentoType TipoDocumento { get; set; }
@@ -115,6 +124,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public bool DataRicezioneSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiRitenutaType
     {
         public TipoRitenutaType TipoRitenuta { get; set; }
@@ -123,6 +133,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public CausalePagamentoType CausalePagamento { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiBolloType
     {
         public BolloVirtualeType BolloVirtuale { get; set; }
@@ -131,6 +142,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public bool ImportoBolloSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiCassaPrevidenzialeType
     {
         public TipoCassaType TipoCassa { get; set; }
@@ -150,6 +162,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public string RiferimentoAmministrazione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class ScontoMaggiorazioneType
     {
         public TipoScontoMaggiorazioneType Tipo { get; set; }
@@ -161,12 +174,14 @@ namespace FatturazioneElettronica.ClasseFE122
         public bool ImportoSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiSALType
     {
         [XmlElement(DataType = "integer")]
         public string RiferimentoFase { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiDocumentiCorrelatiType
     {
         [XmlElement("RiferimentoNumeroLinea", DataType = "integer")]
@@ -187,6 +202,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public string CodiceCIG { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiDDTType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -197,6 +213,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public string[] RiferimentoNumeroLinea { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiTrasportoType
     {
         public DatiAnagraficiVettoreType DatiAnagraficiVettore { get; set; }
@@ -230,6 +247,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public bool DataOraConsegnaSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IndirizzoType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -243,6 +261,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public string Nazione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class FatturaPrincipaleType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -251,6 +270,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public System.DateTime DataFatturaPrincipale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class CedentePrestatoreType
     {
         public DatiAnagraficiCedenteType DatiAnagrafici { get; set; }
@@ -262,6 +282,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public string RiferimentoAmministrazione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiAnagraficiCedenteType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -279,6 +300,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public RegimeFiscaleType RegimeFiscale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class AnagraficaType
     {
         [XmlElement("Cognome", typeof(string))]
@@ -294,6 +316,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public string CodEORI { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiAnagraficiVettoreType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -303,6 +326,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public string NumeroLicenzaGuida { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IscrizioneREAType
     {
         public string Ufficio { get; set; }
@@ -318,6 +342,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public StatoLiquidazioneType StatoLiquidazione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class ContattiType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -327,11 +352,13 @@ namespace FatturazioneElettronica.ClasseFE122
         public string Email { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class RappresentanteFiscaleType
     {
         public DatiAnagraficiRappresentanteType DatiAnagrafici { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiAnagraficiRappresentanteType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -339,6 +366,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public AnagraficaType Anagrafica { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class CessionarioCommittenteType
     {
         public DatiAnagraficiCessionarioType DatiAnagrafici { get; set; }
@@ -347,6 +375,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public RappresentanteFiscaleCessionarioType RappresentanteFiscale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class RappresentanteFiscaleCessionarioType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -360,6 +389,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public ItemsChoiceType1[] ItemsElementName { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiAnagraficiCessionarioType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -367,6 +397,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public AnagraficaType Anagrafica { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiBeniServiziType
     {
         [XmlElement("DettaglioLinee")]
@@ -375,6 +406,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public DatiRiepilogoType[] DatiRiepilogo { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiVeicoliType
     {
         [XmlElement(DataType = "date")]
@@ -383,6 +415,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public string TotalePercorso { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiPagamentoType
     {
         public CondizioniPagamentoType CondizioniPagamento { get; set; }
@@ -390,6 +423,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public DettaglioPagamentoType[] DettaglioPagamento { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DettaglioPagamentoType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -439,11 +473,13 @@ namespace FatturazioneElettronica.ClasseFE122
         public string CodicePagamento { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class TerzoIntermediarioSoggettoEmittenteType
     {
         public DatiAnagraficiTerzoIntermediarioType DatiAnagrafici { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiAnagraficiTerzoIntermediarioType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -451,6 +487,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public AnagraficaType Anagrafica { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class AllegatiType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -465,6 +502,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public byte[] Attachment { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DettaglioLineeType
     {
         [XmlElement(DataType = "integer")]
@@ -506,6 +544,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public AltriDatiGestionaliType[] AltriDatiGestionali { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class CodiceArticoloType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -514,6 +553,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public string CodiceValore { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class AltriDatiGestionaliType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -529,6 +569,7 @@ namespace FatturazioneElettronica.ClasseFE122
         public bool RiferimentoDataSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiRiepilogoType
     {
         public decimal AliquotaIVA { get; set; }

@@ -1,5 +1,6 @@
 // Classes of the simplified electronic invoice, schema version 1.0 (FSM10), for XmlSerializer:
 // one class for each complex type of the schema, one enum for each list of codes.
+using System.Xml.Schema;
 using System.Xml.Serialization;
 
 namespace FatturazioneElettronica.ClasseFES10
@@ -7,13 +8,15 @@ namespace FatturazioneElettronica.ClasseFES10
     [XmlRoot("FatturaElettronicaSemplificata", Namespace = "http://ivaservizi.agenziaentrate.gov.it/docs/xsd/fatture/v1.0", IsNullable = false)]
     public partial class FatturaElettronicaType
     {
+        [XmlElement(Form = XmlSchemaForm.Unqualified)]
         public FatturaElettronicaHeaderType FatturaElettronicaHeader { get; set; }
-        [XmlElement("FatturaElettronicaBody")]
+        [XmlElement("FatturaElettronicaBody", Form = XmlSchemaForm.Unqualified)]
         public FatturaElettronicaBodyType[] FatturaElettronicaBody { get; set; }
         [XmlAttribute]
         public FormatoTrasmissioneType versione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class FatturaElettronicaHeaderType
     {
         public DatiTrasmissioneType DatiTrasmissione { get; set; }
@@ -24,6 +27,7 @@ namespace FatturazioneElettronica.ClasseFES10
         public bool SoggettoEmittenteSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class FatturaElettronicaBodyType
     {
         public DatiGeneraliType DatiGenerali { get; set; }
@@ -33,6 +37,7 @@ namespace FatturazioneElettronica.ClasseFES10
         public AllegatiType[] Allegati { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiTrasmissioneType
     {
         public IdFiscaleType IdTrasmittente { get; set; }
@@ -43,12 +48,14 @@ namespace FatturazioneElettronica.ClasseFES10
         public string PECDestinatario { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IdFiscaleType
     {
         public string IdPaese { get; set; }
         public string IdCodice { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class CedentePrestatoreType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -68,6 +75,7 @@ namespace FatturazioneElettronica.ClasseFES10
         public RegimeFiscaleType RegimeFiscale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class RappresentanteFiscaleType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -81,18 +89,21 @@ namespace FatturazioneElettronica.ClasseFES10
         public ItemsChoiceType1[] ItemsElementName { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class CessionarioCommittenteType
     {
         public IdentificativiFiscaliType IdentificativiFiscali { get; set; }
         public AltriDatiIdentificativiType AltriDatiIdentificativi { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IdentificativiFiscaliType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
         public string CodiceFiscale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class AltriDatiIdentificativiType
     {
         [XmlElement("Cognome", typeof(string))]
@@ -108,6 +119,7 @@ namespace FatturazioneElettronica.ClasseFES10
         public RappresentanteFiscaleType RappresentanteFiscale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IndirizzoType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -121,6 +133,7 @@ namespace FatturazioneElettronica.ClasseFES10
         public string Nazione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IscrizioneREAType
     {
         public string Ufficio { get; set; }
@@ -136,12 +149,14 @@ namespace FatturazioneElettronica.ClasseFES10
         public StatoLiquidazioneType StatoLiquidazione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiGeneraliType
     {
         public DatiGeneraliDocumentoType DatiGeneraliDocumento { get; set; }
         public DatiFatturaRettificataType DatiFatturaRettificata { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiGeneraliDocumentoType
     {
         public TipoDocumentoType TipoDocumento { get; set; }
@@ -158,6 +173,7 @@ namespace FatturazioneElettronica.ClasseFES10
         public bool DataRicezioneSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiFatturaRettificataType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -168,6 +184,7 @@ namespace FatturazioneElettronica.ClasseFES10
         public string ElementiRettificati { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiBeniServiziType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -181,6 +198,7 @@ namespace FatturazioneElettronica.ClasseFES10
         public string RiferimentoNormativo { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiIVAType
     {
         public decimal Imposta { get; set; }
@@ -191,6 +209,7 @@ namespace FatturazioneElettronica.ClasseFES10
         public bool AliquotaSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class AllegatiType
     {
         [XmlElement(DataType = "normalizedString")]

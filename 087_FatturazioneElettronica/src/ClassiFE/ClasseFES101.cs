@@ -1,5 +1,6 @@
 // Classes of the simplified electronic invoice, schema version 1.0.1 (FSM10), for XmlSerializer:
 // one class for each complex type of the schema, one enum for each list of codes.
+using System.Xml.Schema;
 using System.Xml.Serialization;
 
 namespace FatturazioneElettronica.ClasseFES101
@@ -7,8 +8,9 @@ namespace FatturazioneElettronica.ClasseFES101
     [XmlRoot("FatturaElettronicaSemplificata", Namespace = "http://ivaservizi.agenziaentrate.gov.it/docs/xsd/fatture/v1.0", IsNullable = false)]
     public partial class FatturaElettronicaType
     {
+        [XmlElement(Form = XmlSchemaForm.Unqualified)]
         public FatturaElettronicaHeaderType FatturaElettronicaHeader { get; set; }
-        [XmlElement("FatturaElettronicaBody")]
+        [XmlElement("FatturaElettronicaBody", Form = XmlSchemaForm.Unqualified)]
         public FatturaElettronicaBodyType[] FatturaElettronicaBody { get; set; }
         [XmlAttribute]
         public FormatoTrasmissioneType versione { get; set; }
@@ -16,6 +18,7 @@ namespace FatturazioneElettronica.ClasseFES101
         public string SistemaEmittente { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class FatturaElettronicaHeaderType
     {
         public DatiTrasmissioneType DatiTrasmissione { get; set; }
@@ -26,6 +29,7 @@ namespace FatturazioneElettronica.ClasseFES101
         public bool SoggettoEmittenteSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class FatturaElettronicaBodyType
     {
         public DatiGeneraliType DatiGenerali { get; set; }
@@ -35,6 +39,7 @@ namespace FatturazioneElettronica.ClasseFES101
         public AllegatiType[] Allegati { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiTrasmissioneType
     {
         public IdFiscaleType IdTrasmittente { get; set; }
@@ -45,12 +50,14 @@ namespace FatturazioneElettronica.ClasseFES101
         public string PECDestinatario { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IdFiscaleType
     {
         public string IdPaese { get; set; }
         public string IdCodice { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class CedentePrestatoreType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -70,6 +77,7 @@ namespace FatturazioneElettronica.ClasseFES101
         public RegimeFiscaleType RegimeFiscale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class RappresentanteFiscaleType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
@@ -83,18 +91,21 @@ namespace FatturazioneElettronica.ClasseFES101
         public ItemsChoiceType1[] ItemsElementName { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class CessionarioCommittenteType
     {
         public IdentificativiFiscaliType IdentificativiFiscali { get; set; }
         public AltriDatiIdentificativiType AltriDatiIdentificativi { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IdentificativiFiscaliType
     {
         public IdFiscaleType IdFiscaleIVA { get; set; }
         public string CodiceFiscale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class AltriDatiIdentificativiType
     {
         [XmlElement("Cognome", typeof(string))]
@@ -110,6 +121,7 @@ namespace FatturazioneElettronica.ClasseFES101
         public RappresentanteFiscaleType RappresentanteFiscale { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IndirizzoType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -123,6 +135,7 @@ namespace FatturazioneElettronica.ClasseFES101
         public string Nazione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class IscrizioneREAType
     {
         public string Ufficio { get; set; }
@@ -138,12 +151,14 @@ namespace FatturazioneElettronica.ClasseFES101
         public StatoLiquidazioneType StatoLiquidazione { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiGeneraliType
     {
         public DatiGeneraliDocumentoType DatiGeneraliDocumento { get; set; }
         public DatiFatturaRettificataType DatiFatturaRettificata { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiGeneraliDocumentoType
     {
         public TipoDocumentoType TipoDocumento { get; set; }
@@ -160,6 +175,7 @@ namespace FatturazioneElettronica.ClasseFES101
         public bool DataRicezioneSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiFatturaRettificataType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -170,6 +186,7 @@ namespace FatturazioneElettronica.ClasseFES101
         public string ElementiRettificati { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiBeniServiziType
     {
         [XmlElement(DataType = "normalizedString")]
@@ -183,6 +200,7 @@ namespace FatturazioneElettronica.ClasseFES101
         public string RiferimentoNormativo { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class DatiIVAType
     {
         public decimal Imposta { get; set; }
@@ -193,6 +211,7 @@ namespace FatturazioneElettronica.ClasseFES101
         public bool AliquotaSpecified { get; set; }
     }
 
+    [XmlType(Namespace = "")]
     public partial class AllegatiType
     {
         [XmlElement(DataType = "normalizedString")]
