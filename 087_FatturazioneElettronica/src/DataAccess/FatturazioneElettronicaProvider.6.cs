@@ -97,7 +97,7 @@ namespace FatturazioneElettronica.DataAccess
 
             // The new Id is written back to the caller only when Salvadati reports success. On
             // failure itemdarec keeps bridator old Id.
-            bool aggcoda = Salvadati(BRIRAFEN);
+            bool aggcoda = GestioneDB.Salvadati(BRIRAFEN);
             if (aggcoda)
             {
                 // Salvadati returned true but the key was not filled in, so the entity is detached
@@ -133,7 +133,7 @@ namespace FatturazioneElettronica.DataAccess
                 _ = BRIRAFEN.datifedocumenti.Add(rec);
             }
 
-            bool aggcoda = Salvadati(BRIRAFEN);
+            bool aggcoda = GestioneDB.Salvadati(BRIRAFEN);
             if (aggcoda)
             {
                 // Same recovery as for the header: with no key after a successful save, the record
@@ -157,7 +157,7 @@ namespace FatturazioneElettronica.DataAccess
             datifedocumenti rec = BRIRAFEN.datifedocumenti.FirstOrDefault(z => z.Id == itemdacanc.Id);
 
             _ = BRIRAFEN.datifedocumenti.Remove(rec);
-            _ = Salvadati(BRIRAFEN);
+            _ = GestioneDB.Salvadati(BRIRAFEN);
         }
 
         /// <summary>
