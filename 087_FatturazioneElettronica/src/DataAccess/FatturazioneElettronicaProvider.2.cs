@@ -9,8 +9,8 @@ using System.Data;
 using System.Data.Common;
 using System.Linq;
 using LibreriaMagazzino.Model;
-using EntityState = Libreria.Model.EntityState;
 using Microsoft.Data.SqlClient;
+using Deposito = FatturazioneElettronica.Model.Deposito;
 
 namespace FatturazioneElettronica.DataAccess
 {

@@ -3,7 +3,6 @@ using Libreria;
 using Libreria.DataContext;
 using Libreria.Model;
 using LibreriaContabilita.Model;
-using LibreriaMagazzino.DataAccess.Views;
 using LibreriaMagazzino.Model;
 using System;
 using System.Collections.Generic;
@@ -48,7 +47,7 @@ namespace FatturazioneElettronica.DataAccess
                 // once.
                 foreach (var fe in ag)
                 {
-                    CopiaProprieta(fe.fe, datife);
+                    GestioneDB.CopiaProprieta(fe.fe, datife);
                     // Fresh collections are built so the returned graph holds copies made by
                     // CopiaProprieta, not the tracked entities of a context that is disposed on
                     // return.
@@ -57,13 +56,13 @@ namespace FatturazioneElettronica.DataAccess
                     foreach (var doc in fe.documenti)
                     {
                         Datifedocumenti docppal = new();
-                        CopiaProprieta(doc.documento, docppal);
+                        GestioneDB.CopiaProprieta(doc.documento, docppal);
                         docppal.ListaRighi = new ObservableCollection<Datiferighimovimenti>();
 
                         foreach (var righi in doc.righi)
                         {
                             Datiferighimovimenti rigo = new();
-                            CopiaProprieta(righi, rigo);
+                            GestioneDB.CopiaProprieta(righi, rigo);
                             docppal.ListaRighi.Add(rigo);
                         }
                         datife.ListaDocumenti.Add(docppal);
@@ -89,7 +88,7 @@ namespace FatturazioneElettronica.DataAccess
 
             // Properties are copied before Add so the new row is inserted with the caller's
             // values.
-            CopiaProprieta(itemdarec, rec);
+            GestioneDB.CopiaProprieta(itemdarec, rec);
 
             if (itemdarec.Id == 0)
             {
@@ -98,7 +97,7 @@ namespace FatturazioneElettronica.DataAccess
 
             // The new Id is written back to the caller only when Salvadati reports success. On
             // failure itemdarec keeps bridator old Id.
-            bool aggcoda = Salvadati(BRIRAFEN);
+            bool aggcoda = GestioneDB.Salvadati(BRIRAFEN);
             if (aggcoda)
             {
                 // Salvadati returned true but the key was not filled in, so the entity is detached
@@ -127,14 +126,14 @@ namespace FatturazioneElettronica.DataAccess
                 rec = BRIRAFEN.datifedocumenti.First(x => x.Id == itemdarec.Id);
             }
 
-            CopiaProprieta(itemdarec, rec);
+            GestioneDB.CopiaProprieta(itemdarec, rec);
 
             if (itemdarec.Id == 0)
             {
                 _ = BRIRAFEN.datifedocumenti.Add(rec);
             }
 
-            bool aggcoda = Salvadati(BRIRAFEN);
+            bool aggcoda = GestioneDB.Salvadati(BRIRAFEN);
             if (aggcoda)
             {
                 // Same recovery as for the header: with no key after a successful save, the record
@@ -158,7 +157,7 @@ namespace FatturazioneElettronica.DataAccess
             datifedocumenti rec = BRIRAFEN.datifedocumenti.FirstOrDefault(z => z.Id == itemdacanc.Id);
 
             _ = BRIRAFEN.datifedocumenti.Remove(rec);
-            _ = Salvadati(BRIRAFEN);
+            _ = GestioneDB.Salvadati(BRIRAFEN);
         }
 
         /// <summary>
@@ -207,7 +206,7 @@ namespace FatturazioneElettronica.DataAccess
 
             if (rec != null)
             {
-                CopiaProprieta(rec, cert);
+                GestioneDB.CopiaProprieta(rec, cert);
 
                 anagraficadati770 recana = BRIRAFEN.anagraficadati770.FirstOrDefault(x => x.IdAnagrafica == idanagrafica);
 
@@ -234,7 +233,7 @@ namespace FatturazioneElettronica.DataAccess
                 if (tabfe != null)
                 {
                     tabellafe = new Tabellafe();
-                    CopiaProprieta(tabfe, tabellafe);
+                    GestioneDB.CopiaProprieta(tabfe, tabellafe);
                 }
             }
 
@@ -250,7 +249,7 @@ namespace FatturazioneElettronica.DataAccess
                 if (tabfe != null)
                 {
                     tabellafe = new Tabellafe();
-                    CopiaProprieta(tabfe, tabellafe);
+                    GestioneDB.CopiaProprieta(tabfe, tabellafe);
                 }
             }
 
@@ -287,7 +286,7 @@ namespace FatturazioneElettronica.DataAccess
                 if (tabfe != null)
                 {
                     tabellafe = new Tabellafe();
-                    CopiaProprieta(tabfe, tabellafe);
+                    GestioneDB.CopiaProprieta(tabfe, tabellafe);
                 }
             }
 
@@ -319,7 +318,7 @@ namespace FatturazioneElettronica.DataAccess
                 foreach (tabellafericevute rec in BRIRAFEN.tabellafericevute.Where(x => x.IdTabellaFe == idfe))
                 {
                     Tabellafericevute rect = new();
-                    CopiaProprieta(rec, rect);
+                    GestioneDB.CopiaProprieta(rec, rect);
                     ricezionelist.Add(rect);
                 }
             }

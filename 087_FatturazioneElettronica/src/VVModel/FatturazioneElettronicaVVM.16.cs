@@ -10,13 +10,8 @@ using System.Windows.Controls.Primitives;
 using Newtonsoft.Json;
 using OpenPop;
 using System.Xml.Serialization;
-using LibreriaMagazzino.Classi.FatturazioneElettronica;
 using GestioneAnagrafica;
-using LibreriaWS.Model;
 using LibreriaWS;
-using OpenPop.Pop3;
-using LibreriaMagazzino.Magazzino.Documenti;
-using LibreriaMagazzino.Elementi;
 using LibreriaMagazzino;
 using LibreriaHotel;
 using FatturazioneElettronica.ClasseFE122;
@@ -33,7 +28,7 @@ namespace FatturazioneElettronica.VVModel
         /// DatiDocumentiCorrelati blocks is filled, or DatiDDT when the section is BO. Each entry
         /// lists the invoice line numbers it refers to. The parcella argument is not read.
         /// </summary>
-        private void DatiDocumentiCorrelati(ClasseFE122.DatiGeneraliType datiGenerali, ObservableCollection<FatturazioneElettronica.Model.Datifedocumenti> listadocumenti, LibreriaMagazzino.Model.Movimentimagazzino movimento, LibreriaHotel.Model.Cassa cassa, LibreriaPaghe.Model.Parcella parcella)
+        private void DatiDocumentiCorrelati(ClasseFE122.DatiGeneraliType datiGenerali, ObservableCollection<LibreriaMagazzino.Model.Datifedocumenti> listadocumenti, LibreriaMagazzino.Model.Movimentimagazzino movimento, LibreriaHotel.Model.Cassa cassa, LibreriaPaghe.Model.Parcella parcella)
         {
             // A null or empty list leaves datiGenerali untouched, so no related-document blocks
             // are emitted.
@@ -46,7 +41,7 @@ namespace FatturazioneElettronica.VVModel
                 {
                     ClasseFE122.DatiDocumentiCorrelatiType[] listadocdati = new ClasseFE122.DatiDocumentiCorrelatiType[listadocumenti.Count()];
                     int i = 0;
-                    foreach (FatturazioneElettronica.Model.Datifedocumenti itemdf in listadocumenti)
+                    foreach (LibreriaMagazzino.Model.Datifedocumenti itemdf in listadocumenti)
                     {
                         // IdDocumento is copied even when it is null or empty.
                         listadocdati[i] = new ClasseFE122.DatiDocumentiCorrelatiType();
@@ -68,7 +63,7 @@ namespace FatturazioneElettronica.VVModel
                         {
                             listadocdati[i].RiferimentoNumeroLinea = new string[itemdf.ListaRighi.Count()];
                             int a = 0;
-                            foreach (FatturazioneElettronica.Model.Datiferighimovimenti itemr in itemdf.ListaRighi)
+                            foreach (LibreriaMagazzino.Model.Datiferighimovimenti itemr in itemdf.ListaRighi)
                             {
                                 if (!itemr.IdMovimentiMagazzinoArticoli.IsNullOrZero())
                                 {
@@ -118,7 +113,7 @@ namespace FatturazioneElettronica.VVModel
                 {
                     var ListaDDT = new ClasseFE122.DatiDDTType[listadocumenti.Count()];
                     int i = 0;
-                    foreach (FatturazioneElettronica.Model.Datifedocumenti itemf in listadocumenti)
+                    foreach (LibreriaMagazzino.Model.Datifedocumenti itemf in listadocumenti)
                     {
                         // No DataSpecified flag is set on the DDT, so DataDDT is assigned only
                         // when the source date is present.
@@ -132,7 +127,7 @@ namespace FatturazioneElettronica.VVModel
                         {
                             ListaDDT[i].RiferimentoNumeroLinea = new string[itemf.ListaRighi.Count()];
                             int a = 0;
-                            foreach (FatturazioneElettronica.Model.Datiferighimovimenti itemr in itemf.ListaRighi)
+                            foreach (LibreriaMagazzino.Model.Datiferighimovimenti itemr in itemf.ListaRighi)
                             {
                                 if (!itemr.IdMovimentiMagazzinoArticoli.IsNullOrZero())
                                 {
@@ -162,7 +157,7 @@ namespace FatturazioneElettronica.VVModel
         /// This is the same logic as the 1.2.2 overload, built on the 1.2.3 schema types. Keep the
         /// two bodies in step when changing either one.
         /// </summary>
-        private void DatiDocumentiCorrelati(ClasseFE123.DatiGeneraliType datiGenerali, ObservableCollection<FatturazioneElettronica.Model.Datifedocumenti> listadocumenti, LibreriaMagazzino.Model.Movimentimagazzino movimento, LibreriaHotel.Model.Cassa cassa, LibreriaPaghe.Model.Parcella parcella)
+        private void DatiDocumentiCorrelati(ClasseFE123.DatiGeneraliType datiGenerali, ObservableCollection<LibreriaMagazzino.Model.Datifedocumenti> listadocumenti, LibreriaMagazzino.Model.Movimentimagazzino movimento, LibreriaHotel.Model.Cassa cassa, LibreriaPaghe.Model.Parcella parcella)
         {
             if (listadocumenti != null && listadocumenti.Count() != 0)
             {
@@ -170,7 +165,7 @@ namespace FatturazioneElettronica.VVModel
                 {
                     ClasseFE123.DatiDocumentiCorrelatiType[] listadocdati = new ClasseFE123.DatiDocumentiCorrelatiType[listadocumenti.Count()];
                     int i = 0;
-                    foreach (FatturazioneElettronica.Model.Datifedocumenti itemdf in listadocumenti)
+                    foreach (LibreriaMagazzino.Model.Datifedocumenti itemdf in listadocumenti)
                     {
                         listadocdati[i] = new ClasseFE123.DatiDocumentiCorrelatiType();
                         listadocdati[i].IdDocumento = itemdf.NumeroDocumento;
@@ -189,7 +184,7 @@ namespace FatturazioneElettronica.VVModel
                         {
                             listadocdati[i].RiferimentoNumeroLinea = new string[itemdf.ListaRighi.Count()];
                             int a = 0;
-                            foreach (FatturazioneElettronica.Model.Datiferighimovimenti itemr in itemdf.ListaRighi)
+                            foreach (LibreriaMagazzino.Model.Datiferighimovimenti itemr in itemdf.ListaRighi)
                             {
                                 if (!itemr.IdMovimentiMagazzinoArticoli.IsNullOrZero())
                                 {
@@ -231,7 +226,7 @@ namespace FatturazioneElettronica.VVModel
                 {
                     var ListaDDT = new ClasseFE123.DatiDDTType[listadocumenti.Count()];
                     int i = 0;
-                    foreach (FatturazioneElettronica.Model.Datifedocumenti itemf in listadocumenti)
+                    foreach (LibreriaMagazzino.Model.Datifedocumenti itemf in listadocumenti)
                     {
                         ListaDDT[i] = new ClasseFE123.DatiDDTType();
                         if (!string.IsNullOrEmpty(itemf.NumeroDocumento))
@@ -243,7 +238,7 @@ namespace FatturazioneElettronica.VVModel
                         {
                             ListaDDT[i].RiferimentoNumeroLinea = new string[itemf.ListaRighi.Count()];
                             int a = 0;
-                            foreach (FatturazioneElettronica.Model.Datiferighimovimenti itemr in itemf.ListaRighi)
+                            foreach (LibreriaMagazzino.Model.Datiferighimovimenti itemr in itemf.ListaRighi)
                             {
                                 if (!itemr.IdMovimentiMagazzinoArticoli.IsNullOrZero())
                                 {

@@ -9,12 +9,12 @@ using FatturazioneElettronica.DataAccess;
 using FatturazioneElettronica.Model;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
-using GestioneAnagrafica.VVMDataAccess;
 using LibreriaWS.WSAttivazioni;
 using Org.BouncyCastle.Cms;
 using Org.BouncyCastle.X509.Store;
-using SHDocVw;
 using static Org.BouncyCastle.Math.EC.ECCurve;
+using Datifedocumenti = LibreriaMagazzino.Model.Datifedocumenti;
+using Datiferighimovimenti = LibreriaMagazzino.Model.Datiferighimovimenti;
 
 namespace FatturazioneElettronica.VVModel
 {
@@ -27,7 +27,7 @@ namespace FatturazioneElettronica.VVModel
         /// </summary>
         internal void GestioneContatori()
         {
-            var dlg = new InputBox("Esercizio", TipoTexbox.Integer, 4)
+            var dlg = new InputBox("Esercizio", TipoTexbox.Intero, 4)
             {
                 ValoreIntero = DateTime.Now.Year,
                 Valore = DateTime.Now.Year
@@ -142,7 +142,7 @@ namespace FatturazioneElettronica.VVModel
                 CmsProcessable originalData = signedData.SignedContent;
                 using (Stream fileStream = new FileStream(nomefilexml, FileMode.Create))
                 {
-                    byte[] bytes = (byte[])originalData.GetContent();
+                    byte[] bytes = ((CmsProcessableByteArray)originalData).GetByteArray();
                     fileStream.Write(bytes, 0, bytes.Length);
                 }
             }
@@ -397,6 +397,18 @@ namespace FatturazioneElettronica.VVModel
             System.Threading.Thread.Sleep(3000);
             FatturazioneElettronicaVVM.myPrinters.SetDefaultPrinter(nomestampantecorrente);
         }
+        /// <summary>
+        /// Once the page is loaded it is printed on the default printer; the browser's print
+        /// template events reach IE_OnPrintTemplateInstantiation and IE_OnPrintTemplateTeardown.
+        /// </summary>
+        private static void Wb_DocumentCompleted(object sender, System.Windows.Forms.WebBrowserDocumentCompletedEventArgs e)
+        {
+            var wb = (System.Windows.Forms.WebBrowser)sender;
+            dynamic ie = wb.ActiveXInstance;
+            ie.PrintTemplateInstantiation += new Action<object>(IE_OnPrintTemplateInstantiation);
+            ie.PrintTemplateTeardown += new Action<object>(IE_OnPrintTemplateTeardown);
+            wb.Print();
+        }
         private static void IE_OnPrintTemplateInstantiation(object pDisp)
         {
         }
@@ -405,7 +417,7 @@ namespace FatturazioneElettronica.VVModel
             // The teardown comes from the browser's print template: the control is recovered from
             // the COM object and disposed, and ExitThread ends the message loop started in
             // start_browser_thread.
-            IWebBrowser2 browser = (pDisp as IWebBrowser2);
+            dynamic browser = pDisp;
             System.Windows.Forms.WebBrowser wb = (System.Windows.Forms.WebBrowser)browser.GetProperty("WebBrowserControl");
             wb.Dispose();
             System.Windows.Forms.Application.ExitThread();
@@ -427,7 +439,7 @@ namespace FatturazioneElettronica.VVModel
             if (elementosel == null)
                 return null;
             else
-                if (!ControlloAttivazione())
+                if (!ControlloAttivazione(elementosel.Esercizio))
                 return null;
             else
             {

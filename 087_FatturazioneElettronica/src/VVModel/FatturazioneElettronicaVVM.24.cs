@@ -28,16 +28,10 @@ using FatturazioneElettronica.ClasseFE12;
 using FatturazioneElettronica.ClasseFE121;
 using FatturazioneElettronica.ClasseFE122;
 using FatturazioneElettronica.ClasseFE123;
-using FatturazioneElettronica.ClasseFKSEM10;
-using FatturazioneElettronica.ClasseFKSEM101;
-using FatturazioneElettronica.ClasseFKSEM102;
 using System.Xml.XPath;
-using LibreriaMagazzino.Import.Fatture.WorksheetClass;
 using WSAttivazioni = LibreriaWS.WSAttivazioni;
-using WSDocumenti = LibreriaWS.WSDocumenti;
 using System.Net.Mail;
 using System.Net.NetworkInformation;
-using OpenPop.Pop3;
 using System.Reflection.Emit;
 using System.Data;
 
@@ -345,7 +339,7 @@ namespace FatturazioneElettronica.VVModel
 
             RiscaricaXmlTesto = "Fatture passive : lettura";
             // Reads all purchase invoices, with ids from 0 to 999999999, for the current company.
-            var fatpas = provider.LeggiTabellaFE(AziendaCorrente.Id, "A", "A", null, null, 0, 999999999, "T", "T");
+            var fatpas = provider.LeggiTabellaFE(AziendaCorrente.Id, "A", "A", null, null, 0, 999999999, "T", "T", null, null, null, "T", "T", "T", null);
 
             tot = fatpas.Count();
             num = 0;

@@ -9,13 +9,9 @@ using System.Collections.ObjectModel;
 using C = FatturazioneElettronica.ClasseFE123;
 using Newtonsoft.Json;
 using Controlli;
-using LibreriaMagazzino.ClascoFiscale;
 using System.Net.Http;
-using Libreria.GestioneServizioWeb;
-using Libreria.GestioneServizioWebXE;
 using LibreriaMagazzino.DataAccess;
 using System.Security.Cryptography;
-using LibreriaUserControl;
 using Org.BouncyCastle.Asn1.Ocsp;
 using System.Linq;
 using LibreriaHotel.Model;
@@ -24,11 +20,12 @@ using System.IO.Compression;
 using Main;
 using LibreriaContabilita.DataAccess;
 using LibreriaContabilita.Model;
-using LibreriaContabilita.View;
 using LibreriaPaghe.Model;
 using System.Windows.Controls;
 using System.Security.Cryptography.Xml;
 using System.Windows.Markup.Localizer;
+using ArchiviProvider = LibreriaContabilita.DataAccess.ArchiviProvider;
+using Codiciiva = LibreriaContabilita.Model.Codiciiva;
 
 namespace FatturazioneElettronica.VVModel
 {

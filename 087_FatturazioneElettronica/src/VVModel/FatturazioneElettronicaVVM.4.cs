@@ -1,9 +1,7 @@
 using Controlli;
 using Libreria;
 using Libreria.GestioneTabelle;
-using Libreria.Login;
-using Libreria.MVVM;
-using Libreria.PartiteAperte;
+using static Libreria.PartiteAperte;
 using LibreriaContabilita;
 using LibreriaContabilita.Model;
 using LibreriaMagazzino;
@@ -28,9 +26,11 @@ using System.Xml.Serialization;
 using System.IO.Compression;
 using System.Windows.Controls;
 using FatturazioneElettronica.Model;
-using FatturazioneElettronica.Properties;
 using Newtonsoft.Json;
 using System.Xml.Schema;
+using Varie = Libreria.Varie;
+using Settoriattivita = FatturazioneElettronica.Model.Settoriattivita;
+using Deposito = FatturazioneElettronica.Model.Deposito;
 
 namespace FatturazioneElettronica.VVModel
 {

@@ -4,12 +4,9 @@ using System.Windows;
 using System.Windows.Controls;
 
 using Libreria;
-using Libreria.DataAccess;
-using Libreria.MVVM;
 using Controlli;
 
 using FatturazioneElettronica.DataAccess;
-using FatturazioneElettronica.Collection;
 using FatturazioneElettronica.Model;
 using GestioneAnagrafica;
 using LibreriaContabilita;
@@ -19,6 +16,8 @@ using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
 using LibreriaPaghe.Model;
 using GestioneAnagrafica.Model;
+using ArchiviProvider = LibreriaContabilita.DataAccess.ArchiviProvider;
+using Anagraficadati770 = GestioneAnagrafica.Model.Anagraficadati770;
 
 namespace FatturazioneElettronica.VVModel
 {
@@ -253,7 +252,7 @@ namespace FatturazioneElettronica.VVModel
                 }
 
                 AltriDatiMagazzino(fe.FatturaElettronicaBody[0].DatiBeniServizi.DettaglioLinee[i],
-                                    movimento.DataFattura.Value);
+                                    movimento.DataFattura.Value, null, null);
 
                 // Incremento
                 i++;
@@ -363,7 +362,7 @@ namespace FatturazioneElettronica.VVModel
                 }
 
                 AltriDatiMagazzino(fe.FatturaElettronicaBody[0].DatiBeniServizi.DettaglioLinee[i],
-                                    movimento.DataFattura.Value);
+                                    movimento.DataFattura.Value, null, null);
 
                 // Incremento
                 i++;
