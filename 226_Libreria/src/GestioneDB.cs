@@ -21,7 +21,7 @@ namespace Libreria
         /// valore mancante non viene scritto in una proprietà che non lo ammette. Restituisce la
         /// destinazione.
         /// </summary>
-        public static TDestinazione CopiaProprieta<TOrigine, TDestinazione>(this TOrigine origine, TDestinazione destinazione)
+        public static TDestinazione CopiaProprieta<TOrigine, TDestinazione>(TOrigine origine, TDestinazione destinazione)
         {
             return CopiaProprieta(origine, destinazione, false);
         }
@@ -30,7 +30,7 @@ namespace Libreria
         /// Come sopra; con escludiid la chiave Id non viene copiata, così la destinazione può
         /// diventare una riga nuova (un clone) con una chiave sua.
         /// </summary>
-        public static TDestinazione CopiaProprieta<TOrigine, TDestinazione>(this TOrigine origine, TDestinazione destinazione, bool escludiid)
+        public static TDestinazione CopiaProprieta<TOrigine, TDestinazione>(TOrigine origine, TDestinazione destinazione, bool escludiid)
         {
             if (origine == null || destinazione == null)
                 return destinazione;

@@ -1,6 +1,5 @@
 using System.Linq;
 using Controlli;
-using Aziende.Converter;
 using Aziende.Model;
 using Aziende.VVModel;
 using System.Windows.Controls;

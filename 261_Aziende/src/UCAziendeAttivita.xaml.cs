@@ -1,7 +1,6 @@
 using Aziende.VVModel;
 using Controlli;
 using GestioneAnagrafica;
-using GestioneAnagrafica.DAL;
 using Libreria;
 using System.Windows;
 using System.Windows.Input;

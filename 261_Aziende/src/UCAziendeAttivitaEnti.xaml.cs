@@ -1,6 +1,5 @@
 using Aziende.VVModel;
 using GestioneAnagrafica;
-using GestioneAnagrafica.DAL;
 using Libreria;
 using System.Windows;
 using System.Windows.Controls;

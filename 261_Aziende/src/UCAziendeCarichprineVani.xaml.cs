@@ -30,7 +30,7 @@ namespace Aziende
             this.UCAnagrafica.CmbSesso.ItemsSource = this.model.LSesso;
             this.UCAnagrafica.CmbComuniNascita.ItemsSource = GestioneAnagrafica.DataAccess.RicercaComuneProvider.ListaComuniNascita;
             this.UCAnagrafica.CmbComuniResidenza.ItemsSource = model.ListaComuni;
-            this.UCAnagrafica.CmbTipiIndirizzi.ItemsSource = GestioneTabelle.GestoreTabelle.GetTabelle(TipoTabella.TipiIndirizzi, ValoreNullo.NonPermesso);
+            this.UCAnagrafica.CmbTipiIndirizzi.ItemsSource = GestoreTabelle.GetTabelle(TipoTabella.TipiIndirizzi, ValoreNullo.NonPermesso);
             this.UCAnagrafica.CmbCittadinanza.ItemsSource = GestioneAnagrafica.DataAccess.RicercaComuneProvider.GetNazioni();
             // Subscribed after the first DataContext assignment, so that initial assignment does
             // not write back.

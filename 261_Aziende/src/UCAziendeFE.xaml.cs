@@ -52,7 +52,7 @@ namespace Aziende
         /// </summary>
         private void Button_Click(object sender, RoutedEventArgs e)
         {
-            model.AziendaCorrente.FECartellaImportFile = Varie.SceltaDirectory("c:\\");
+            model.AziendaCorrente.FECartellaImportFile = Libreria.Varie.SceltaDirectory("c:\\");
         }
     }
 }

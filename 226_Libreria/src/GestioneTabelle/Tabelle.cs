@@ -96,5 +96,10 @@ namespace Libreria.GestioneTabelle
                 OnPropertyChanged("Selezionato");
             }
         }
+
+        /// <summary>
+        /// Gli id delle tabelle, chiamati da Tabelle (vedi TipoTabella).
+        /// </summary>
+        public abstract class TipoTab : TipoTabella { }
     }
 }

@@ -25,6 +25,38 @@ namespace Libreria.Model
         public string Csc { get; set; }
         public string CodAutorizzazione { get; set; }
         public int? DATipoDitta1 { get; set; }
+        public bool? swCtrMalattiaSeparati { get; set; }
+        public int? ForzaSemestrePrecedente { get; set; }
+        public bool? swRiduzioneIscrittiIvs { get; set; }
+        public bool? swCtrMalattiaAggiuntivi { get; set; }
+        public string EnpalsCategoria { get; set; }
+        public string EnpalsSede { get; set; }
+        public int? DAProgressivo { get; set; }
+        public bool? DAswAccentramento { get; set; }
+        public int? DAswRiallineamento { get; set; }
+        public string TipoPosizione { get; set; }
+        public string DATipoRegistro { get; set; }
+        public string DenominazioneNave { get; set; }
+        public string NrIscrizioneNave { get; set; }
+        public string ClassificazioneNave { get; set; }
+        public string TipoNave { get; set; }
+        public string NumeroImoNave { get; set; }
+        public string LuogoIscrizioneNave { get; set; }
+        public bool? swCinqueTonnellateNave { get; set; }
+        public bool? swInternazionaleNave { get; set; }
+        public bool? swRapportoATerra { get; set; }
+        public bool? swEsclusioneAnfDm { get; set; }
+        public string DATipoAgevolazione { get; set; }
+        public string ContoExIpsema { get; set; }
+        public string CertificatoExIpsema { get; set; }
+        public bool? swFondoResiduale { get; set; }
+        public bool? swIndicazioneRS { get; set; }
+        public byte? DACodiceAssociazione { get; set; }
+        public bool? swBloccaForza { get; set; }
+        public bool? swANFCigDeroga { get; set; }
+        public bool? swFondoBilaterale { get; set; }
+        public bool? swVersamentoCIGS { get; set; }
+        public int? IdFondoSolidarietaINPS { get; set; }
         public virtual List<uniemensazienda>? uniemensazienda { get; set; }
         public virtual List<uniemensdipendenti>? uniemensdipendenti { get; set; }
         public virtual aziende aziende { get; set; }

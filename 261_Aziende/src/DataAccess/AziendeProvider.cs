@@ -2360,5 +2360,188 @@ namespace Aziende.DataAccess
             }
         }
         #endregion
+        #region arretrati e caratteristiche contributive
+        /// <summary>
+        /// The payslips of the activities linked to a body whose competence month (yyyymm) falls
+        /// between da and a, with the worker, the qualification and the footer of each.
+        /// </summary>
+        private static List<(cedolini Cedolino, int Mese, rapportilavorovarianti Variante, anagrafica Lavoratore, qualifiche Qualifica, cedolinipiede Piede)> CedoliniEnte(LibreriaDBContext context, int idente, int da, int a)
+        {
+            var attivita = context.aziendeattivitaenti.Where(x => x.IdAziendeEnti == idente).Select(x => x.IdAttivita).ToList();
+            return context.cedolini
+                .Where(x => attivita.Contains(x.rapportilavorovarianti.IdAziendeAttivita) && x.cedolinitipi.MeseCompetenza >= da && x.cedolinitipi.MeseCompetenza <= a)
+                .Select(x => new { Cedolino = x, Mese = x.cedolinitipi.MeseCompetenza, Variante = x.rapportilavorovarianti, Lavoratore = x.rapportilavorovarianti.rapportilavoro.anagrafica, Qualifica = x.rapportilavorovarianti.qualifiche, Piede = x.cedolinipiede.FirstOrDefault() })
+                .AsEnumerable()
+                .Select(x => (x.Cedolino, x.Mese, x.Variante, x.Lavoratore, x.Qualifica, x.Piede))
+                .ToList();
+        }
+
+        private static RiduzioneEdiliStampa RigaStampa(anagrafica lavoratore, qualifiche qualifica, int mese, decimal imponibile, decimal importo)
+        {
+            return new RiduzioneEdiliStampa { CodiceFiscale = lavoratore.CodiceFiscale, RagionprineVane = lavoratore.RagionprineVane, Mese = mese, Qualifica = qualifica?.QualificaAssicurativa, Imponibile = imponibile, Importo = importo };
+        }
+
+        /// <summary>
+        /// The first day of a competence month written as yyyymm.
+        /// </summary>
+        public static DateTime PrimoGiorno(int annomese)
+        {
+            return new DateTime(annomese / 100, annomese % 100, 1);
+        }
+
+        /// <summary>
+        /// Rate points of the building-workers' reduction, as the monthly payslip counts them:
+        /// unemployment, TFR, family allowance, CIG, sickness and maternity contributions; the
+        /// employee's extraordinary CIG share is left out above 15 employees, 0.30 is left out
+        /// with an unemployment contribution, and the TFR contribution when the TFR goes to a
+        /// fund or the treasury.
+        /// </summary>
+        public static decimal PuntiRiduzioneEdili(qualifichecontributi contributi, decimal? cigstraordinariadipendente, int? forza, bool tfrversato)
+        {
+            decimal? punti = contributi.CtrDs.AggiungiValore(contributi.CtrTfr);
+            punti = punti.AggiungiValore(contributi.CtrCuaf).AggiungiValore(contributi.CtrCig);
+            if (forza > 15) punti = punti.SottraiValore(cigstraordinariadipendente);
+            punti = punti.AggiungiValore(contributi.CtrMalattia).AggiungiValore(contributi.CtrMaternita);
+            if (!contributi.CtrDs.IsNullOrZero()) punti = punti.SottraiValore(0.30M);
+            if (tfrversato) punti = punti.SottraiValore(contributi.CtrTfr);
+            return punti.ToDecimal();
+        }
+
+        /// <summary>
+        /// Points and reduction are both percentages, hence the division by 10000: 2000.00 with
+        /// 5.0 points at 11.50% gives 11.50.
+        /// </summary>
+        public static decimal QuotaRiduzioneEdili(decimal imponibile, decimal punti, decimal percentuale)
+        {
+            return Math.Round(imponibile * punti * percentuale / 10000, 2);
+        }
+
+        /// <summary>
+        /// Arrears of the building-workers' reduction: for each full-time manual worker's payslip of
+        /// the period, the reduction at the rate in force in the registration month, less what the
+        /// payslip already took. Rows with nothing due are left out.
+        /// </summary>
+        public void RiduzioneEdili(RiduzioneEdili riduzione, ObservableCollection<RiduzioneEdiliStampa> stampa)
+        {
+            int da = riduzione.AnnoInizio * 100 + riduzione.MeseInizio;
+            int a = riduzione.AnnoFine * 100 + riduzione.MeseFine;
+            DateTime registrazione = new DateTime(riduzione.AnnoRegistrazione, riduzione.MeseRegistrazione, 1);
+            using (var context = new LibreriaDBContext())
+            {
+                foreach (var riga in CedoliniEnte(context, riduzione.IdAziendeEnti, da, a))
+                {
+                    if (riga.Qualifica == null || riga.Qualifica.TipoMalattia != "O" || riga.Piede == null) continue;
+                    if (riga.Cedolino.PercentualePartTime != null && riga.Cedolino.PercentualePartTime != 100) continue;
+                    DateTime mese = PrimoGiorno(riga.Mese);
+                    var contributi = context.qualifichecontributi.Where(x => x.IdQualifica == riga.Qualifica.Id && x.Decorrenza <= mese).OrderByDescending(x => x.Decorrenza).FirstOrDefault();
+                    var settore = context.settoricontributi.Where(x => x.IdSettore == riga.Qualifica.IdSettore && x.Decorrenza <= registrazione).OrderByDescending(x => x.Decorrenza).FirstOrDefault();
+                    if (contributi == null || settore == null || settore.RiduzioneEdili.IsNullOrZero()) continue;
+                    bool tfrversato = !riga.Piede.AccantonamentoTfrFondo.IsNullOrZero() || !riga.Piede.AccantonamentoTfrTesoreria.IsNullOrZero();
+                    decimal imponibile = riga.Piede.ImponibilprineVane.ToDecimal();
+                    decimal importo = QuotaRiduzioneEdili(imponibile, PuntiRiduzioneEdili(contributi, settore.CtrCigStraordinariaDipendente, riduzione.Forza, tfrversato), settore.RiduzioneEdili.Value) - riga.Piede.RiduzioneEdili.ToDecimal();
+                    if (importo > 0)
+                        stampa.Add(RigaStampa(riga.Lavoratore, riga.Qualifica, riga.Mese, imponibile, importo));
+                }
+            }
+        }
+
+        /// <summary>
+        /// Shares an amount among the rows in proportion to their taxable pay, to the cent; the
+        /// last row takes what rounding leaves, so the shares always add up to the amount.
+        /// </summary>
+        public static void RipartisciImporto(IList<RiduzioneEdiliStampa> righe, decimal importo)
+        {
+            decimal totale = righe.Sum(x => x.Imponibile);
+            decimal assegnato = 0;
+            for (int i = 0; i < righe.Count; i++)
+            {
+                righe[i].Importo = i == righe.Count - 1 ? importo - assegnato : Math.Round(importo * righe[i].Imponibile / totale, 2);
+                assegnato += righe[i].Importo;
+            }
+        }
+
+        /// <summary>
+        /// Arrears of the gender-equality exemption: the amount is shared among the worker-months
+        /// of the period by taxable pay, and each worker's total is written on their payslip of
+        /// the registration month, where there is one.
+        /// </summary>
+        public void CalcoloArretratiParitaGenere(int idente, int da, int a, int registrazione, decimal importo, ObservableCollection<RiduzioneEdiliStampa> stampa)
+        {
+            using (var context = new LibreriaDBContext())
+            {
+                var righe = CedoliniEnte(context, idente, da, a).Where(x => x.Piede != null && x.Piede.ImponibilprineVane > 0).ToList();
+                if (righe.Count == 0 || importo <= 0) return;
+                var quote = righe.Select(x => RigaStampa(x.Lavoratore, x.Qualifica, x.Mese, x.Piede.ImponibilprineVane.Value, 0)).ToList();
+                RipartisciImporto(quote, importo);
+                var registrati = CedoliniEnte(context, idente, registrazione, registrazione).Where(x => x.Piede != null).ToList();
+                foreach (var lavoratore in righe.Select((x, i) => (x.Variante.IdRapportoLavoro, quote[i].Importo)).GroupBy(x => x.IdRapportoLavoro))
+                {
+                    var cedolino = registrati.FirstOrDefault(x => x.Variante.IdRapportoLavoro == lavoratore.Key);
+                    if (cedolino.Piede != null) cedolino.Piede.EsoneroArretratoParitaGenere = lavoratore.Sum(x => x.Importo);
+                }
+                Salvadati(context);
+                foreach (var quota in quote) stampa.Add(quota);
+            }
+        }
+
+        /// <summary>
+        /// Arrears of the residual solidarity fund for the months of this year before the current
+        /// one: each payslip's taxable pay at the fund rate for the body's fund and headcount, in
+        /// total and for the employee's share. A body with no fund has none.
+        /// </summary>
+        public ObservableCollection<ArretratiFondoResidualeStampa> ArretratiFondoResidualeStampa(short idazienda, int idente)
+        {
+            var lista = new ObservableCollection<ArretratiFondoResidualeStampa>();
+            int da = DateTime.Today.Year * 100 + 1;
+            int a = DateTime.Today.Year * 100 + DateTime.Today.Month - 1;
+            using (var context = new LibreriaDBContext())
+            {
+                var ente = context.aziendeenti.FirstOrDefault(x => x.Id == idente && x.IdAziende == idazienda);
+                if (ente == null || ente.IdFondoSolidarietaINPS.IsNullOrZero()) return lista;
+                foreach (var riga in CedoliniEnte(context, idente, da, a))
+                {
+                    if (riga.Piede == null || riga.Piede.ImponibilprineVane.IsNullOrZero()) continue;
+                    DateTime mese = PrimoGiorno(riga.Mese);
+                    decimal aliquota = LibreriaPaghe.DataAccess.LibreriaPagheProvider.ContributoFondo(riga.Variante.IdQualifica, mese, ente.ForzaSemestrePrecedente, false, ente.IdFondoSolidarietaINPS, ente.CodAutorizzazione, 1);
+                    if (aliquota == 0) continue;
+                    decimal aliquotadipendente = LibreriaPaghe.DataAccess.LibreriaPagheProvider.ContributoFondo(riga.Variante.IdQualifica, mese, ente.ForzaSemestrePrecedente, false, ente.IdFondoSolidarietaINPS, ente.CodAutorizzazione, 3);
+                    decimal imponibile = riga.Piede.ImponibilprineVane.Value;
+                    lista.Add(new ArretratiFondoResidualeStampa
+                    {
+                        IdRapportoLavoro = riga.Variante.IdRapportoLavoro,
+                        CodiceFiscale = riga.Lavoratore.CodiceFiscale,
+                        RagionprineVane = riga.Lavoratore.RagionprineVane,
+                        Mese = riga.Mese,
+                        Qualifica = riga.Qualifica?.QualificaAssicurativa,
+                        Imponibile = imponibile,
+                        Importo = Math.Round(imponibile * aliquota / 100, 2),
+                        ImportoDipendente = Math.Round(imponibile * aliquotadipendente / 100, 2)
+                    });
+                }
+            }
+            return lista;
+        }
+
+        /// <summary>
+        /// A UniEmens file of the INPS positions (matricola, ten characters) of the current
+        /// company, or of every company when tutte is set, for the validator to return their
+        /// contribution characteristics.
+        /// </summary>
+        internal Addons.DenunceMensili GetDatiRecuperoCaratContr(short idazienda, bool tutte)
+        {
+            var aziende = new List<Addons.Azienda>();
+            using (var context = new LibreriaDBContext())
+            {
+                foreach (var azienda in context.aziende.Include("anagrafica").Include("aziendeenti").Where(x => tutte || x.Id == idazienda))
+                {
+                    var posizioni = azienda.aziendeenti.Where(x => x.TipoEnte == 1215 && x.Matricola != null && x.Matricola.Length >= 10)
+                        .Select(x => new Addons.PosContributiva { Matricola = x.Matricola.Substring(0, 10) }).ToArray();
+                    if (posizioni.Length == 0) continue;
+                    aziende.Add(new Addons.Azienda { AnnoMeseDenuncia = DateTime.Today.ToString("yyyy-MM"), CFAzienda = azienda.anagrafica.CodiceFiscale, RagSocAzienda = azienda.anagrafica.RagionprineVane, PosContributiva = posizioni });
+                }
+            }
+            return new Addons.DenunceMensili { Azienda = aziende.ToArray() };
+        }
+        #endregion
     }
 }
