@@ -1331,6 +1331,7 @@ namespace Aziende.VVModel
             AggiornaAziendeAttivitaCommand = new DelegateCommand(o => AggiornaAziendeAttivita(), o => CanAggiornaAziendeAttivita());
             CancellaAziendeAttivitaCommand = new DelegateCommand(o => CancellaAziendeAttivita(), o => CanCancellaAziendeAttivita());
             RUAziendeAttivitaCommand = new DelegateCommand(o => RUAziendeAttivita(), o => true);
+            ComuneDAAziendeAttivitaCommand = new DelegateCommand(o => ComuneDAAziendeAttivita(), o => true);
 
             NuovoAziendeAACommand = new DelegateCommand(o => NuovoAziendeAA(), o => true);
             AggiornaAziendeAACommand = new DelegateCommand(o => AggiornaAziendeAA(), o => CanAggiornaAziendeAA());
@@ -2349,6 +2350,15 @@ namespace Aziende.VVModel
             if (Cod == null) return;
             AziendaEnteCorrente.DAComune = Cod;
             AziendaEnteCorrente.DAComuneDescrizione = GestioneAnagrafica.Varie.DescrizioneComune(Cod);
+        }
+
+        private void ComuneDAAziendeAttivita()
+        {
+            var Finestra = new WPFRicercaComune();
+            var Cod = Finestra.ShowDialog();
+            if (Cod == null) return;
+            AziendaAttivitaCorrente.DAComuneLavoro = Cod;
+            AziendaAttivitaCorrente.DAComuneDescrizione = GestioneAnagrafica.Varie.DescrizioneComune(Cod);
         }
 
         
