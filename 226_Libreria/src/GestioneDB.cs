@@ -109,7 +109,7 @@ namespace Libreria
         /// Salva le modifiche del contesto. Un errore del database viene mostrato all'utente e
         /// dà false; le modifiche restano nel contesto.
         /// </summary>
-        public static bool Salvadati(this DbContext context)
+        public static bool Salvadati(DbContext context)
         {
             try
             {
