@@ -18,7 +18,7 @@ public class ComunicazionePolivalenteTests
     private static ComunicazionePolivalenteVVM Modello()
     {
         var vvm = (ComunicazionePolivalenteVVM)RuntimeHelpers.GetUninitializedObject(typeof(ComunicazionePolivalenteVVM));
-        vvm.AziendaCorrente = new Aziende { CodiceFiscale = "rssmra80a01h501u" };
+        vvm.AziendaCorrente = new GestioneAnagrafica.Model.Aziende { CodiceFiscale = "rssmra80a01h501u" };
         vvm.TipoFornitore = "10";
         vvm.TipoTelematico = "O";
         vvm.ListaClientiFornitori = new ObservableCollection<ClientiFornitori>
