@@ -7,6 +7,7 @@ using Libreria.DataContext;
 using Aziendeattivita = EstrattoContoIva.Model.Aziendeattivita;
 using Aziendeattivitadatiannuali = EstrattoContoIva.Model.Aziendeattivitadatiannuali;
 using ListaECIva = EstrattoContoIva.Model.ListaECIva;
+using ClientiFornitori = GestioneAnagrafica.Model.ClientiFornitori;
 using primanotaiva = Libreria.Model.primanotaiva;
 
 namespace EstrattoContoIva.DataAccess

@@ -278,7 +278,7 @@ public class EstrattoContoIvaVVM : INotifyPropertyChanged
         mindate = new DateTime();
         maxdate = new DateTime();
 
-        Varie.CalcoloPeriodoSolare(Esercizio, ref mindate, ref maxdate, true);
+        LibreriaContabilita.Varie.CalcoloPeriodoSolare(Esercizio, ref mindate, ref maxdate, true);
 
         DataInizio = mindate;
         DataFine = maxdate;
@@ -395,7 +395,7 @@ public class EstrattoContoIvaVVM : INotifyPropertyChanged
     {
         int intIdPN = movimentoselezionato.IdPriman;
 
-        object obj = MainWindow.NuovaPagina("Primanota", "RichiamoEsterno", AttivitaCorrente.Id, Esercizio, intIdPN);
+        object obj = MainWindow.NuovaPagina("Primanota", "RichiamoEsterno", new object[] { AttivitaCorrente.Id, Esercizio, intIdPN });
     }
 
     /// <summary>
