@@ -162,8 +162,8 @@ namespace CondizioniPagamento.VVModel
         {
             // IsValid reflects the last indexer pass of the model, so it is only current after the
             // bound fields have been validated.
+            if (ItemCorrente == null) return false;
             bool tmp = ItemCorrente!.IsValid;
-            if (ItemCorrente == null) tmp = false;
             if (ItemCorrente!.RateFisse != null)
             {
                 // Fixed instalments other than zero need both a first-instalment value and an
@@ -231,12 +231,12 @@ namespace CondizioniPagamento.VVModel
         }
         public void VediPageGestione()
         {
-            // The page is pushed before the commands are created, so bindings may first see the
-            // old or disposed commands until they re-query.
-            InfoPage.VediPage<UCCondizioniPagamentoGestione>(ListaUC!, this);
+            // The commands are created before the page is pushed, as the properties raise no
+            // change and the page's buttons read them once, when it takes this model.
             VerificaCommand = new DelegateCommand(o => Verifica(), o => AbilitaAggiornaCommand());
             AggiornaCommand = new DelegateCommand(o => Aggiorna(), o => AbilitaAggiornaCommand());
             CancellaCommand = new DelegateCommand(o => Cancella(), o => AbilitaCancellaCommand());
+            InfoPage.VediPage<UCCondizioniPagamentoGestione>(ListaUC!, this);
         }
         #endregion
 
@@ -280,7 +280,7 @@ namespace CondizioniPagamento.VVModel
         {
             var spostamentiscadenza = new DateTime[100];
             var spostamentiimporto = new decimal[100];
-            Varie.CalcoloScadenze(ref spostamentiscadenza!, ref spostamentiimporto!, ItemCorrente!.Codice, TotaleDocumento, TotaleImposta, DataDocumento);
+            Varie.CalcoloScadenze(out spostamentiscadenza, out spostamentiimporto, ItemCorrente!.Codice, TotaleDocumento, TotaleImposta, DataDocumento);
             ListaScadenze = new ObservableCollection<Scadenze>();
             var i = 1;
             // Slot 0 is skipped and the first empty date ends the list; the helper is expected to
