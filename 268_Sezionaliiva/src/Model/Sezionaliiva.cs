@@ -1,10 +1,20 @@
 using Libreria;
 using System.ComponentModel.DataAnnotations;
 using System.Runtime.CompilerServices;
-using Libreria.Properties;
 
 namespace Sezionaliiva.Model
 {
+    /// <summary>
+    /// A VAT section: the record that 118_Causalicontabili reads, with its change notification and
+    /// its required register, number and description.
+    /// </summary>
+    public class Sezionaliiva : global::Causalicontabili.Model.Sezionaliiva { }
+
+    /// <summary>
+    /// An accounting reason offered for a section's receipts and for their collection.
+    /// </summary>
+    public class Causalicontabili : global::Causalicontabili.Model.Causalicontabili { }
+
     /// <summary>
     /// A job. Cantiere is the one site tied to it and is checked against the site chosen in a
     /// section.
