@@ -35,6 +35,7 @@ namespace Libreria.Model
         public int? ProtocolloCEEIvaBis { get; set; }
         public bool? swProtocolloBloccato { get; set; }
         public DateTime? DataRegistroIva { get; set; }
+        public DateTime? DataCompetenza { get; set; }
         public int? ProtocolloIncassiPagamenti { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino_IdPrimaNotaIncassoPagamento { get; set; }

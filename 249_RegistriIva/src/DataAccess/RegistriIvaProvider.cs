@@ -1,7 +1,6 @@
 using LibreriaContabilita.Model;
 using Libreria;
 using Libreria.DataContext;
-using Libreria.Extensions;
 using Libreria.Model;
 using RegistriIva.Model;
 using System;
