@@ -10,6 +10,7 @@ using System.Collections.Generic;
 using System.Collections.ObjectModel;
 using System.Linq;
 using Aziende = BilancioConsuntivo.Model.Aziende;
+using Condomini = BilancioConsuntivo.Model.Condomini;
 
 namespace BilancioConsuntivo.DataAccess
 {
@@ -415,6 +416,10 @@ namespace BilancioConsuntivo.DataAccess
 
 				riep.BolletteEmesse = CaricaBolletteEmesse(itemc.Id, anno,codiceriparto);
 
+				if (swregistraquote)
+					foreach (var quota in itemc.ListaQuote)
+						RegistraQuota(itemc.Id, quota.IdQuota, anno, meseregistrazione, quota.Importo, meseregistrazione);
+
 				returno.Add(riep);
 			}
 
@@ -539,10 +544,6 @@ namespace BilancioConsuntivo.DataAccess
 				{ 
 					foreach (var itemd in item.dettagli)
 					{
-						// The lookup queries the database, not the change tracker, so a row added
-						// in this same movement and not yet saved is not found; several details of
-						// one movement with the same table and stairwell can therefore produce
-						// separate rows instead of one summed row.
 						var dato = DNROC.condominiconsuntivo.FirstOrDefault(x => x.IdCondominio == condominioCorrente.Id && x.Anno == annoCorrente && ((string.IsNullOrEmpty(codiceRiparto) && x.CodiceRiparto == null) || (!string.IsNullOrEmpty(codiceRiparto) && x.CodiceRiparto == codiceRiparto)) && x.swCalcolo == true &&
 							(x.IdTabella == itemd.IdTabella && ((itemd.IdScala == null && x.IdScala == null) || (itemd.IdScala != null && x.IdScala == itemd.IdScala))));
 
@@ -565,11 +566,11 @@ namespace BilancioConsuntivo.DataAccess
 						else dato.Avere = dato.Avere.AggiungiValore(Math.Abs(itemd.Importo));
 
 						if (dato.Id == 0) DNROC.condominiconsuntivo.Add(dato);
-					}
 
-					// Saving after each movement makes the rows created so far visible to the
-					// lookup above when later movements reuse the same table and stairwell.
-					DNROC.SaveChanges();
+						// Saving after each detail makes the rows created so far visible to the
+						// lookup above when later details reuse the same table and stairwell.
+						DNROC.SaveChanges();
+					}
 				}
 			}
 		}

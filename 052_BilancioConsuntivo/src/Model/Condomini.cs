@@ -1,4 +1,3 @@
-using GestioneAnagrafica.Commons;
 using GestioneAnagrafica.Model;
 using Libreria;
 using System.Collections.ObjectModel;

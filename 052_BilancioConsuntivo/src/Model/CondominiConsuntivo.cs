@@ -1,5 +1,4 @@
 using Libreria;
-using Main.Services.ViewModels;
 using System.ComponentModel;
 
 namespace BilancioConsuntivo.Model

@@ -1,5 +1,4 @@
 using Libreria;
-using Main.Services.Enumeratori;
 using System.ComponentModel;
 
 namespace BilancioConsuntivo.Model
