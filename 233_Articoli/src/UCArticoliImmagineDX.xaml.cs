@@ -3,7 +3,6 @@ using Controlli;
 using Microsoft.Win32;
 using System;
 using System.Windows;
-using System.Windows.Basic.Class;
 using System.Windows.Controls;
 using System.Windows.Input;
 using System.Windows.Media.Imaging;

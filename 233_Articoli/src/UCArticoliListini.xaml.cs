@@ -3,6 +3,7 @@ using Controlli;
 using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Input;
+using Button = System.Windows.Controls.Button;
 
 namespace Articoli
 {

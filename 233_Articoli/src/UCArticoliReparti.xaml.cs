@@ -1,7 +1,6 @@
 using Articoli.VVModel;
 using Controlli;
 using System.Windows;
-using System.Windows.Basic.Class;
 using System.Windows.Controls;
 
 

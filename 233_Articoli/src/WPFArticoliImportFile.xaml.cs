@@ -1,5 +1,4 @@
 using Articoli.VVModel;
-using LibreriaStampe.VVModel;
 using System.Windows;
 using System.Windows.Controls;
 

@@ -81,6 +81,7 @@ namespace Libreria.DataContext
         public DbSet<articoliricambiconsumabili> articoliricambiconsumabili { get; set; }
         public DbSet<articoliscadenze> articoliscadenze { get; set; }
         public DbSet<articolisostitutivi> articolisostitutivi { get; set; }
+        public DbSet<articolicategoriasconti> articolicategoriasconti { get; set; }
         public DbSet<articolitaglie> articolitaglie { get; set; }
         public DbSet<articoliunitamisure> articoliunitamisure { get; set; }
         public DbSet<assegnazioni> assegnazioni { get; set; }

@@ -75,6 +75,42 @@ namespace Libreria.Model
         public string GestioneMatricole { get; set; }
         public bool? swMaterialeInvenduto { get; set; }
         public string DescrizioneAnalitica { get; set; }
+        public string DescrizioneAggiuntiva { get; set; }
+        public string Immagine { get; set; }
+        public int? AnnoProduzione { get; set; }
+        public int? IdArticoloLicenza { get; set; }
+        public int? IdArticoloCanone { get; set; }
+        public string DescrizioneRegistratoreCassa { get; set; }
+        public int? FitoNumeroRegistrazione { get; set; }
+        public string UtfFamiglia { get; set; }
+        public bool? UtfswIGP { get; set; }
+        public int? IntraCPA2008 { get; set; }
+        public string IntraProvinciaOrigine { get; set; }
+        public bool? htlswAddebitoPersona { get; set; }
+        public bool? htlswIncidenzaSalaBreakfast { get; set; }
+        public bool? htlswIncidenzaSalaLunch { get; set; }
+        public bool? htlswIncidenzaSalaDinner { get; set; }
+        public int? htlIdAddebito { get; set; }
+        public string TipoServizioParcellazione { get; set; }
+        public bool? htlswGestionePuntiAddebito { get; set; }
+        public bool? swCodiceIvaServiziAlberghieri { get; set; }
+        public int? htlswPiattoLibero { get; set; }
+        public string CodiceCatalogo { get; set; }
+        public string CodiceFrigobar { get; set; }
+        public bool? swRichiestaDescrizioneAggiuntiva { get; set; }
+        public bool? swPiattoFreddo { get; set; }
+        public bool? sianswSfuso { get; set; }
+        public bool? sianswBiologico { get; set; }
+        public string sianOrigineSpecifica { get; set; }
+        public int? AnniRinnovo { get; set; }
+        public string ConaiTipo { get; set; }
+        public bool? swLottoAutomatico { get; set; }
+        public bool? swLottoDataCarico { get; set; }
+        public string ModuliCollegati { get; set; }
+        public string GestioneScadenze { get; set; }
+        public bool? swLottiSoloDataCarico { get; set; }
+        public bool? swEscludiScontrino { get; set; }
+        public int? MesiScadenzaVendita { get; set; }
         public string Colore { get; set; }
         public byte? htlPeriodicita { get; set; }
         public DateTime? DataFineUtilizzo { get; set; }

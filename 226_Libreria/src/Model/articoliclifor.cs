@@ -15,6 +15,7 @@ namespace Libreria.Model
         public string CodiceArticolo { get; set; }
         public string BarCode { get; set; }
         public string TipoBarCode { get; set; }
+        public byte? GiorniConsegna { get; set; }
         public int? LottoMinimoOrdinabile { get; set; }
         public virtual clifor clifor { get; set; }
         public virtual articoli articoli { get; set; }

@@ -12,6 +12,7 @@ namespace Libreria.Model
         public int Id { get; set; }
         public int IdArticolo { get; set; }
         public int IdSostitutivo { get; set; }
+        public string Note { get; set; }
         public virtual articoli articoli { get; set; }
         public virtual articoli articoli_IdSostitutivo { get; set; }
     }

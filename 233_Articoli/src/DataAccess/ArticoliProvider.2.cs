@@ -9,7 +9,6 @@ using System.Windows;
 using Articoli.Model;
 using Libreria;
 using Libreria.DataContext;
-using Libreria.Finestre;
 using Libreria.GestioneTabelle;
 using LibreriaMagazzino.Model;
 
@@ -20,8 +19,8 @@ using System.Reflection;
 using LibreriaContabilita;
 using Microsoft.Data.SqlClient;
 using Microsoft.Win32;
-using LibreriaStampe.BarCode;
 using System.Drawing.Printing;
+using Listinovendita = Articoli.Model.Listinovendita;
 
 namespace Articoli.DataAccess
 {
@@ -235,7 +234,7 @@ namespace Articoli.DataAccess
                 // image and category fields always end up with the corrected values rather than
                 // the raw screen values.
                 GestioneDB.CopiaProprieta(itemdarec, articolo);
-                articolo.IdAziende = (int)InfoGlobali.IdAziendaCorrente;
+                articolo.IdAziende = (short)InfoGlobali.IdAziendaCorrente;
                 // Foreign keys to the discount and commission categories are stored as null when
                 // the screen holds 0, because 0 means no category was chosen.
                 articolo.Immagine = CorreggiImmagine(itemdarec.Immagine);

@@ -318,6 +318,41 @@ namespace Articoli.DataAccess
             }
         }
 
+        /// <summary>
+        /// Insert-or-update of a discount category of the article. Id 0 inserts a new row, and the
+        /// assigned key is written back to itemdarec.
+        /// </summary>
+        internal bool AggiornaCategoriaSconto(Articoli.Model.Articolicategoriasconti itemdarec)
+        {
+            using (LibreriaDBContext Ldb = new LibreriaDBContext())
+            {
+                articolicategoriasconti Ldbt = null;
+                if (itemdarec.Id == 0)
+                    Ldbt = new articolicategoriasconti();
+                else
+                    Ldbt = Ldb.articolicategoriasconti.FirstOrDefault((Z) => Z.Id == itemdarec.Id);
+
+                GestioneDB.CopiaProprieta(itemdarec, Ldbt);
+
+                if (itemdarec.Id == 0) Ldb.articolicategoriasconti.Add(Ldbt);
+
+                bool testares = GestioneDB.Salvadati(Ldb);
+                itemdarec.Id = Ldbt.Id;
+                return testares;
+            }
+        }
+
+        internal bool CancellaCategoriaSconto(Articoli.Model.Articolicategoriasconti itemdacanc)
+        {
+            using (LibreriaDBContext Ldb = new LibreriaDBContext())
+            {
+                var daldb = Ldb.articolicategoriasconti.FirstOrDefault((Z) => Z.Id == itemdacanc.Id);
+                if (daldb != null) Ldb.articolicategoriasconti.Remove(daldb);
+                bool testares = GestioneDB.Salvadati(Ldb);
+                return testares;
+            }
+        }
+
         internal bool CancellaSostitutivi(Articoli.Model.Articolisostitutivi itemdacanc)
         {
             using (LibreriaDBContext Ldb = new LibreriaDBContext())

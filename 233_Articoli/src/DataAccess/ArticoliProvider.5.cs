@@ -7,7 +7,6 @@ using System.Collections.ObjectModel;
 using System.Linq;
 using Articoli.Model;
 using System.Data;
-using Libreria.Models;
 
 namespace Articoli.DataAccess
 {

@@ -5,18 +5,14 @@ using System.Windows;
 using Microsoft.EntityFrameworkCore;
 using Libreria;
 using Libreria.DataContext;
-using Libreria.EntityModels;
 using LibreriaMagazzino;
-using LibreriaMagazzino.DataContext;
 using LibreriaMagazzino.Model;
-using LibreriaMagazzino.EntityModels;
 
-using TotDocumenti = LibreriaMagazzino.Model.Documenti;
-using TotDocumentiRighe = LibreriaMagazzino.Model.DocumentiRighe;
 using ef_model = Libreria.Model;
 using Articoli.Model;
 using LibreriaStampe;
 using System;
+using DistintaBase = LibreriaMagazzino.Model.DistintaBase;
 
 namespace Articoli.DataAccess
 {

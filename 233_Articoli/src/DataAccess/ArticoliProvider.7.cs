@@ -11,6 +11,7 @@ using GestioneAnagrafica.Model;
 using Articoli.Model;
 using System.Data.Common;
 using Microsoft.EntityFrameworkCore;
+using Produttori = LibreriaMagazzino.Model.Produttori;
 
 namespace Articoli.DataAccess
 {

@@ -16,6 +16,9 @@ using System.Collections.ObjectModel;
 using System.Data;
 using System.Data.Common;
 using System.Linq;
+using Agentiprovvigioni = Articoli.Model.Agentiprovvigioni;
+using Agenti = Articoli.Model.Agenti;
+using Varie = Libreria.Varie;
 
 namespace Articoli.DataAccess
 {

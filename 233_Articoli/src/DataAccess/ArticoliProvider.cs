@@ -6,24 +6,14 @@ using System.Linq;
 using Controlli;
 using Libreria;
 using Libreria.DataContext;
-using Libreria.GestioneFiltriRicerca;
 using Libreria.GestioneTabelle;
 using Libreria.Model;
-using Libreria.MVVM;
 using System.Security.Principal;
-using GestioneAnagrafica.ViewModel;
 using GestioneAnagrafica.Model;
-using Libreria.GestioneRiferimenti;
-using Libreria.Classi;
-using Libreria._02_SQLUtility;
 using System.Windows;
-using LibreriaModelStampe.Collections;
 using System.Windows.Controls;
 using System.Windows.Media;
-using GestioneAnagrafica.Classi;
 using LibreriaModelStampe;
-using GestioneAnagrafica.Main;
-using Libreria.Tabelle;
 
 namespace Articoli.DataAccess
 {
@@ -127,6 +117,86 @@ namespace Articoli.DataAccess
 
             return ListaArticoli;
 
+        }
+
+        /// <summary>
+        /// Reads one item for editing: its row, with the producer's code, the nomenclature's id and
+        /// the colour's entry, and its barcodes, bill of materials, substitutes, discount
+        /// categories, sizes, customer and supplier codes and alternative units.
+        /// </summary>
+        internal Articoli.Model.Articoli GetArticoloSelezionato(int idarticolo)
+        {
+            Articoli.Model.Articoli articolo = new Articoli.Model.Articoli();
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                var Tarticoli = DNROC.articoli.First(x => x.Id == idarticolo);
+                GestioneDB.CopiaProprieta(Tarticoli, articolo);
+                if (Tarticoli.IdProduttore != null)
+                    articolo.Produttore = DNROC.produttori.First(x => x.Id == Tarticoli.IdProduttore).Codice;
+                if (!string.IsNullOrEmpty(Tarticoli.Colore))
+                    articolo.Colore = ListaColori.FirstOrDefault(x => x.Descrizione == Tarticoli.Colore) ?? new Tabelle() { Descrizione = Tarticoli.Colore };
+
+                articolo.ListaBarcode = new ObservableCollection<Articolibarcode>();
+                foreach (var riga in DNROC.articolibarcode.Where(x => x.IdArticolo == idarticolo))
+                    articolo.ListaBarcode.Add(GestioneDB.CopiaProprieta(riga, new Articolibarcode()));
+
+                articolo.ListaDistintaBase = new ObservableCollection<LibreriaMagazzino.Model.DistintaBase>();
+                foreach (var riga in DNROC.articolidistintabase.Where(x => x.IdArticolo == idarticolo).Select(x => new { x, figlio = x.articoli_IdArticoloFiglio, um = x.unitamisure }).ToList())
+                {
+                    var distinta = GestioneDB.CopiaProprieta(riga.x, new LibreriaMagazzino.Model.DistintaBase());
+                    distinta.CodiceArticoloFiglio = riga.figlio.Codice;
+                    distinta.DescrizioneArticoloFiglio = riga.figlio.Descrizione;
+                    if (riga.figlio.IdProduttore != null)
+                        distinta.ProduttoreArticoloFiglio = DNROC.produttori.First(x => x.Id == riga.figlio.IdProduttore).Codice;
+                    distinta.UnitaMisura = riga.um?.Codice;
+                    articolo.ListaDistintaBase.Add(distinta);
+                }
+
+                articolo.ListaSostitutivi = new ObservableCollection<Articolisostitutivi>();
+                foreach (var riga in DNROC.articolisostitutivi.Where(x => x.IdArticolo == idarticolo).Join(DNROC.articoli, s => s.IdSostitutivo, a => a.Id, (s, a) => new { s, a.Codice, a.Descrizione }).ToList())
+                {
+                    var sostitutivo = GestioneDB.CopiaProprieta(riga.s, new Articolisostitutivi());
+                    sostitutivo.ArticoloSostitutivo = riga.Codice;
+                    sostitutivo.DescrizioneSostitutivo = riga.Descrizione;
+                    articolo.ListaSostitutivi.Add(sostitutivo);
+                }
+
+                articolo.ListaCategorieScontiArticoli = new ObservableCollection<Articolicategoriasconti>();
+                foreach (var riga in DNROC.articolicategoriasconti.Where(x => x.IdArticolo == idarticolo))
+                    articolo.ListaCategorieScontiArticoli.Add(GestioneDB.CopiaProprieta(riga, new Articolicategoriasconti()));
+
+                articolo.ListaTaglie = new ObservableCollection<Articolitaglie>();
+                foreach (var riga in DNROC.articolitaglie.Where(x => x.IdArticolo == idarticolo).ToList())
+                {
+                    var taglia = GestioneDB.CopiaProprieta(riga, new Articolitaglie());
+                    var tabella = DNROC.tagliecoloritb.FirstOrDefault(x => x.Id == riga.IdRaggruppamentoTaglie);
+                    taglia.Codice = tabella?.Codice;
+                    taglia.Descrizione = tabella?.Descrizione;
+                    articolo.ListaTaglie.Add(taglia);
+                }
+
+                articolo.ListaClifor = new ObservableCollection<Articoliclifor>();
+                foreach (var riga in DNROC.articoliclifor.Where(x => x.IdArticolo == idarticolo).Select(x => new { x, nome = DNROC.clifor.Where(c => c.Id == x.IdCliente).Select(c => c.anagrafica.RagionprineVane).FirstOrDefault() }).ToList())
+                {
+                    var clifor = GestioneDB.CopiaProprieta(riga.x, new Articoliclifor());
+                    clifor.RagionprineVane = riga.nome;
+                    articolo.ListaClifor.Add(clifor);
+                }
+
+                articolo.ListaUm = new ObservableCollection<Articoliunitamisure>();
+                foreach (var riga in DNROC.articoliunitamisure.Where(x => x.IdArticolo == idarticolo).Join(DNROC.unitamisure, u => u.IdUnitaMisure, m => m.Id, (u, m) => new { u, m.Codice }).ToList())
+                {
+                    var um = GestioneDB.CopiaProprieta(riga.u, new Articoliunitamisure());
+                    um.UnitaMisura = riga.Codice;
+                    articolo.ListaUm.Add(um);
+                }
+            }
+            if (!string.IsNullOrEmpty(articolo.IntraNomenclatura))
+            {
+                using (var dbcontext = new LibreriaFilesContext())
+                    articolo.IdNomenclatura = dbcontext.nomenclaturaintra.Where(x => x.CodiceNomenclatura == articolo.IntraNomenclatura).Select(x => (int?)x.Id).FirstOrDefault();
+            }
+            return articolo;
         }
     }
 }

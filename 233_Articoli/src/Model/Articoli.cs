@@ -983,6 +983,13 @@ namespace Articoli.Model
 			set { listasostitutivi = value; OnPropertyChanged("ListaSostitutivi"); }
 		}
 
+		private ObservableCollection<Articolicategoriasconti> listacategoriescontiarticoli;
+		public ObservableCollection<Articolicategoriasconti> ListaCategorieScontiArticoli
+		{
+			get { return listacategoriescontiarticoli; }
+			set { listacategoriescontiarticoli = value; OnPropertyChanged("ListaCategorieScontiArticoli"); }
+		}
+
 		private ObservableCollection<Articolitaglie> listataglie;
 		public ObservableCollection<Articolitaglie> ListaTaglie
 		{

@@ -25,7 +25,7 @@ namespace Articoli.Model
         {
             // Copies the source item's properties into this instance, then clears the selection so
             // every wrapped item starts unticked.
-            CopiaProprieta(elemento, this);
+            GestioneDB.CopiaProprieta(elemento, this);
             Selezionato = false;
         }
 

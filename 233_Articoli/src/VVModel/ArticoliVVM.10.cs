@@ -13,6 +13,10 @@ using System.IO;
 using System.Xml;
 using Articoli.DataAccess;
 using GestioneAnagrafica;
+using Agentiprovvigioni = Articoli.Model.Agentiprovvigioni;
+using Agenti = Articoli.Model.Agenti;
+using Articoliunitamisure = Articoli.Model.Articoliunitamisure;
+using ListaArticoli = Articoli.Model.ListaArticoli;
 
 namespace Articoli.VVModel
 {

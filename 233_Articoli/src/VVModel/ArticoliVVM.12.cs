@@ -10,12 +10,10 @@ using LibreriaMagazzino.Model;
 using System.Windows.Controls;
 using System.ComponentModel;
 using System.Windows.Input;
-using Document = LibreriaStampe.Document;
 using System.Windows;
-using Articoli.Models;
 using LibreriaMagazzino.DataAccess;
-using Articoli.Models.ExcelMapping;
-using Articoli.Resources.Modelli;
+using ListaArticoli = Articoli.Model.ListaArticoli;
+using Giacenze = LibreriaMagazzino.Giacenze;
 
 namespace Articoli.VVModel
 {

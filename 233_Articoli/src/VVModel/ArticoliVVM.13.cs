@@ -6,7 +6,6 @@ using System.Windows.Controls;
 using Articoli.DataAccess;
 using Articoli.Model;
 using Libreria;
-using Renteria.Controlli.GestioneControlli;
 
 // ReSharper disable InconsistentNaming
 
@@ -14,14 +13,6 @@ namespace Articoli.VVModel
 {
     public partial class ArticoliVVM : INotifyPropertyChanged
     {
-        private ArticoliProvider provider;
-        public LibreriaMagazzino.Model.Dgmagazzino DGMagazzino { get; set; }
-        public ObservableCollection<ListaArticoli> ListaArticoli { get; set; }
-
-        public Articoli.Model.Articoli ItemCorrente { get; set; }
-
-        public ObservableCollection<ArticoliStampaBarCode> ListaArticoliStampaBarCode { get; set; }
-
         /// <summary>
         /// Builds one label per selected row and opens the label print dialog; returns without a
         /// dialog when the list is null or nothing is selected.
@@ -101,7 +92,7 @@ namespace Articoli.VVModel
                 quantita.Add(singoleEtichette);
             }
 
-            var ww = new StampaEtichette.WPFStampaEtichette(quantita);
+            var ww = new WPFStampaEtichette(quantita);
             ww.ShowDialog();
         }
 

@@ -9,6 +9,32 @@ namespace Articoli.VVModel
     public partial class ArticoliVVM
     {
         // ***** FUNZIONAMENTO CATEGORIE SCONTI
+        private Model.Articolicategoriasconti itemcategoriascontocorrente;
+        private bool swcategoriescontiarticoli;
+        public UCArticoliCategorieSconti UCC;
+        public Controlli.Command.DelegateCommand AggiornaCategoriaScontoCommand { get; private set; }
+        public Controlli.Command.DelegateCommand CancellaCategoriaScontoCommand { get; private set; }
+
+        public Model.Articolicategoriasconti ItemCategoriaScontoCorrente
+        {
+            get => itemcategoriascontocorrente;
+            set
+            {
+                itemcategoriascontocorrente = value;
+                OnPropertyChanged("ItemCategoriaScontoCorrente");
+            }
+        }
+
+        public bool swCategorieScontiArticoli
+        {
+            get => swcategoriescontiarticoli;
+            set
+            {
+                swcategoriescontiarticoli = value;
+                OnPropertyChanged("swCategorieScontiArticoli");
+            }
+        }
+
         private bool AbilitaAggiornaCategoriaScontoCommand()
         {
             // Saving needs both Destinazione and IdCategoriaScontoProdotto. A row is a duplicate

@@ -10,6 +10,9 @@ using GestioneAnagrafica.Model;
 using LibreriaContabilita.Model;
 using LibreriaMagazzino.Model;
 using LibreriaModelStampe.Model;
+using Zone = LibreriaMagazzino.Model.Zone;
+using Produttori = LibreriaMagazzino.Model.Produttori;
+using ListaArticoli = Articoli.Model.ListaArticoli;
 
 namespace Articoli.VVModel
 {

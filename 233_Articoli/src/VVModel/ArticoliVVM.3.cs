@@ -13,6 +13,7 @@ using LibreriaMagazzino.Model;
 using Libreria.GestioneTabelle;
 using LibreriaContabilita.PianoConti;
 using LibreriaContabilita.Model;
+using ArticoliProvider = Articoli.DataAccess.ArticoliProvider;
 
 namespace Articoli.VVModel
 {
@@ -230,7 +231,7 @@ namespace Articoli.VVModel
         public void RicercaBarcode()
         {
             string barcode = string.Empty;
-            Controlli.InputBox bot = new Controlli.InputBox("Codice a barre", Controlli.TipoTexbox.testo, 20);
+            Controlli.InputBox bot = new Controlli.InputBox("Codice a barre", Controlli.TipoTexbox.Testo, 20);
             bot.ShowDialog();
             // An empty input, or a barcode with no match, closes the dialog and does nothing.
             if (!string.IsNullOrEmpty(bot.Valore.ToString()))

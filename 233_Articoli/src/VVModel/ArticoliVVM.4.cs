@@ -8,7 +8,6 @@ using System.Windows.Data;
 using System.Windows.Input;
 using Articoli.DataAccess;
 using Articoli.Model;
-using Articoli.UControl;
 using Controlli;
 using Controlli.Command;
 using GestioneAnagrafica.Model;
@@ -17,6 +16,8 @@ using Libreria;
 using Libreria.GestioneTabelle;
 using LibreriaMagazzino;
 using Main;
+using ListaArticoli = Articoli.Model.ListaArticoli;
+using TextBox = System.Windows.Controls.TextBox;
 
 
 namespace Articoli.VVModel
@@ -212,7 +213,7 @@ namespace Articoli.VVModel
 			}
 			ListaArticoliAccorpabiliView = CollectionViewSource.GetDefaultView(ListaArticoliAccorpabili);
 			FiltroArticoliAccorpabili = FiltroArticolo;
-			var dialog = new UControl.WPFArticoliAccorpa(this);
+			var dialog = new WPFArticoliAccorpa(this);
 			dialog.ShowDialog();
 			// Closing the dialog with nothing selected ends the merge with no confirmation and no
 			// change.
@@ -254,6 +255,8 @@ namespace Articoli.VVModel
 
 			AggiornaSoStitutiCommand.Dispose();
 			CancellaSostitutiCommand.Dispose();
+			AggiornaCategoriaScontoCommand.Dispose();
+			CancellaCategoriaScontoCommand.Dispose();
 
 			StampaBarcodeCommand.Dispose();
 			AggiornaBarcodeCommand.Dispose();
@@ -281,7 +284,7 @@ namespace Articoli.VVModel
 		/// </summary>
 		public void VediPageGestione(bool pannello)
 		{
-			InfoPage.VediPage<Articoli.UControl.UCArticoliGestione>(ListaUC, this);
+			InfoPage.VediPage<UCArticoliGestione>(ListaUC, this);
 
 			AggiornaCommand = new DelegateCommand(o => Aggiorna(), o => AbilitaAggiornaCommand());
 			DuplicaCommand = new DelegateCommand(o => Duplica(), o => AbilitaDuplicaCommand());
@@ -290,6 +293,8 @@ namespace Articoli.VVModel
 
 			AggiornaSoStitutiCommand = new DelegateCommand(o => AggiornaSostitutivi(), o => AbilitaAggiornaSostitutiviCommand());
 			CancellaSostitutiCommand = new DelegateCommand(o => CancellaSostitutivi(), o => AbilitaCancellaSostitutiviCommand());
+			AggiornaCategoriaScontoCommand = new DelegateCommand(o => AggiornaCategoriaSconto(), o => AbilitaAggiornaCategoriaScontoCommand());
+			CancellaCategoriaScontoCommand = new DelegateCommand(o => CancellaCategoriaSconto(), o => AbilitaCancellaCategoriaScontoCommand());
 
 			StampaBarcodeCommand = new DelegateCommand(o => StampaBarcode(), o => AbilitaStampaBarcodeCommand());
 			AggiornaBarcodeCommand = new DelegateCommand(o => AggiornaBarcode(), o => AbilitaAggiornaBarcodeCommand());
@@ -332,7 +337,7 @@ namespace Articoli.VVModel
 			AltezzaVolume = null;
 			LarghezzaVolume = null;
 			ProfonditaVolume = null;
-			var vistaVolume	= new UControl.WPFArticoliCalcoloVolume(this);
+			var vistaVolume	= new WPFArticoliCalcoloVolume(this);
 			vistaVolume.ShowDialog();
 
 		}
@@ -363,7 +368,7 @@ namespace Articoli.VVModel
 			StampaTipoArticolo = null;
 			swStampaGiacenza = false;
 			swStampaPrezzoAcquisto = true;
-			InfoPage.VediPage<Articoli.UControl.UCArticoliStampa>(ListaUC, this);
+			InfoPage.VediPage<UCArticoliStampa>(ListaUC, this);
 		}
 	}
 }

@@ -5,12 +5,13 @@ using System.Linq;
 using System.Collections.ObjectModel;
 using System.Windows;
 using Articoli.Model;
-using Articoli.View;
 using LibreriaMagazzino.Model;
 using LibreriaMagazzino;
 using Libreria;
 using Main;
 using DistintaBase = LibreriaMagazzino.Model.DistintaBase;
+using Articoliunitamisure = Articoli.Model.Articoliunitamisure;
+using Giacenze = LibreriaMagazzino.Giacenze;
 
 namespace Articoli.VVModel
 {

@@ -11,17 +11,12 @@ using GestioneAnagrafica.Model;
 using LibreriaMagazzino;
 using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
-using LibreriaMagazzino.Viewers;
 
 using Libreria;
 using Controlli.Command;
-using static Libreria.VariabiliGlobali;
-using Controlli.Converter;
 using System.Xml.Linq;
-using Articoli.ViewModel;
 using System.Data;
-using LibreriaMagazzino.Payloads;
-using GestioneAnagrafica.Payloads;
+using Giacenze = LibreriaMagazzino.Giacenze;
 
 
 namespace Articoli.VVModel

@@ -1,9 +1,7 @@
 using Articoli.Model;
-using Articoli.View;
 using Controlli;
 using Controlli.Command;
 using GestioneAnagrafica.Model;
-using LibreriaContabilita.Viewmodel;
 using LibreriaMagazzino;
 using LibreriaMagazzino.Model;
 using System;
@@ -14,7 +12,6 @@ using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Media.Media3D;
 using System.Windows.Threading;
-using WindowsAnteprimaStampa.Model;
 using static Libreria.FunzioniNumeriche;
 
 namespace Articoli.VVModel
@@ -342,6 +339,7 @@ namespace Articoli.VVModel
                 Pannello.AggiungiBottone("Codici a barre", new Action(RichiamoBarcode));
                 Pannello.AggiungiBottone("Distinta base", new Action(RichiamoDistintaBase)); 
                 Pannello.AggiungiBottone("Sostitutivi", new Action(RichiamoSostitutivi));
+                Pannello.AggiungiBottone("Categorie sconti", new Action(RichiamoCategorieSconti));
                 // Optional pages appear only when their module check passes for today's date.
                 if (Libreria.Varie.controlloattivazionemodulo(79,System.DateTime.Today ) == true) Pannello.AggiungiBottone("Taglie e colori", new Action(RichiamoTaglieColori));
                 Pannello.AggiungiBottone("Codici clienti/Fornitori", new Action(RichiamoClifor));
@@ -407,6 +405,10 @@ namespace Articoli.VVModel
         private void RichiamoSostitutivi()
         {
             Libreria.InfoPage.CambiaPage<UCArticoliSostitutivi>(ListaUC, this);
+        }
+        private void RichiamoCategorieSconti()
+        {
+            Libreria.InfoPage.CambiaPage<UCArticoliCategorieSconti>(ListaUC, this);
         }
         private void RichiamoTaglieColori()
         {

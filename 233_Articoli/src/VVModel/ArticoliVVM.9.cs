@@ -12,6 +12,8 @@ using Articoli.Model;
 using LibreriaMagazzino.Model;
 using LibreriaMagazzino.DataAccess;
 using Articolo = Articoli.Model.Articoli;
+using Articoliunitamisure = Articoli.Model.Articoliunitamisure;
+using ListaArticoli = Articoli.Model.ListaArticoli;
 
 namespace Articoli.VVModel
 {

@@ -6,28 +6,19 @@ using System.Windows;
 using System.Windows.Controls;
 using Articoli.DataAccess;
 using Articoli.Model;
-using Articoli.Ricerche;
-using Articoli.StampaArticoli;
 using Controlli;
 using Controlli.Command;
-using GestioneAnagrafica.Anagrafica;
-using GestioneAnagrafica.Controlli;
 using GestioneAnagrafica.Model;
 using Libreria;
-using Libreria.GestioneFile;
 using Libreria.GestioneTabelle;
-using Libreria.Messaggi;
-using Libreria.Sistema;
-using Libreria.Testo;
-using LibreriaContabilita.Controlli;
-using LibreriaMagazzino.Controlli;
 using LibreriaMagazzino.DataAccess;
-using LibreriaMagazzino.Inventario;
 using LibreriaMagazzino.Model;
-using LibreriaMagazzino.Stampe;
 using LibreriaStampe;
-using LibreriaStampe.Visualizzazioni;
 using Main;
+using Produttori = LibreriaMagazzino.Model.Produttori;
+using GridViewColumn = System.Windows.Controls.GridViewColumn;
+using ListaArticoli = Articoli.Model.ListaArticoli;
+using ArticoliProvider = Articoli.DataAccess.ArticoliProvider;
 namespace Articoli.VVModel
 {
     public partial class ArticoliVVM : INotifyPropertyChanged
