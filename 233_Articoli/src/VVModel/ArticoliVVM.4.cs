@@ -279,13 +279,11 @@ namespace Articoli.VVModel
 			ListaArticoliView.Filter = ListaArticoliViewFiltro;
 		}
 		/// <summary>
-		/// Opens the edit page and builds a new command for each button of every tab. The panel
+		/// Builds a new command for each button of every tab, then opens the edit page. The panel
 		/// starts on the "Anagrafica" tab and is enabled only when requested.
 		/// </summary>
 		public void VediPageGestione(bool pannello)
 		{
-			InfoPage.VediPage<UCArticoliGestione>(ListaUC, this);
-
 			AggiornaCommand = new DelegateCommand(o => Aggiorna(), o => AbilitaAggiornaCommand());
 			DuplicaCommand = new DelegateCommand(o => Duplica(), o => AbilitaDuplicaCommand());
 			DisbaseCommand = new DelegateCommand(o => UtilizzoDisbase(), o => AbilitaDisbaseCommand());
@@ -316,6 +314,7 @@ namespace Articoli.VVModel
 			AggiornaTaglieCommand = new DelegateCommand(o => AggiornaTaglie(), o => AbilitaAggiornaTaglieCommand());
 			CancellaTaglieCommand = new DelegateCommand(o => CancellaTaglie(), o => AbilitaCancellaTaglieCommand());
 
+			InfoPage.VediPage<UCArticoliGestione>(ListaUC, this);
 			CreaPannello();
 			Pannello.BottoneAttivo = "Anagrafica";
 			Pannello.IsEnabled = pannello;

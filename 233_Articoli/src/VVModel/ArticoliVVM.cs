@@ -36,7 +36,7 @@ namespace Articoli.VVModel
         /// Collection view over the article list. The filter properties reassign bridator Filter, so it
         /// has to be created before any of them is set.
         /// </summary>
-        public ICollectionView ListaArticoliView;
+        public ICollectionView ListaArticoliView { get; set; }
         #region Set Anagrafiche
         private ObservableCollection<Aziende>? listaaziende;
         #endregion
@@ -131,7 +131,7 @@ namespace Articoli.VVModel
         /// <summary>
         /// Collection view over the list of articles that can be merged.
         /// </summary>
-        public ICollectionView ListaArticoliAccorpabiliView;
+        public ICollectionView ListaArticoliAccorpabiliView { get; set; }
 
         private ObservableCollection<ArticoliAccorpabili>? listaarticoliaccorpabili;
 

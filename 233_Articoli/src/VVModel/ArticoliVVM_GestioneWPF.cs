@@ -260,12 +260,12 @@ namespace Articoli.VVModel
 
         private void VediPagePrezzi()
         {
-            Libreria.InfoPage.VediPage<UCArticoliModificaPrezzi>(this.ListaUC, this);
-            // The commands are built again each time the page is shown, and leaving the page
-            // disposes only the save command.
+            // The commands are built again each time the page is shown, before the page binds them,
+            // and leaving the page disposes only the save command.
             AggiornaPrezziCommand = new Controlli.Command.DelegateCommand((o) => AggiornaPrezzi(), (o) => AbilitaAggiornaPrezziCommand());
             StampaPrezziCommand = new Controlli.Command.DelegateCommand((o) => StampaPrezzi(), (o) => AbilitaStampaPrezziCommand());
             PercentualePrezziCommand = new Controlli.Command.DelegateCommand((o) => PercentualePrezzi(), (o) => AbilitaStampaPrezziCommand());
+            Libreria.InfoPage.VediPage<UCArticoliModificaPrezzi>(this.ListaUC, this);
         }
 
        
