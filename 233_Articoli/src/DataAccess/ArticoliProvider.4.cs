@@ -399,9 +399,18 @@ namespace Articoli.DataAccess
             }
         }
 
+        /// <summary>
+        /// The members of the size grouping Id, each with the code, description and barcode prefix
+        /// of its own table entry.
+        /// </summary>
         internal ObservableCollection<TaglieColoriRaggruppamenti> GetRaggruppamenti(int Id)
         {
             var dacarica = new ObservableCollection<TaglieColoriRaggruppamenti>();
+            using (LibreriaDBContext Ldb = new LibreriaDBContext())
+            {
+                foreach (var riga in Ldb.tagliecoloriraggruppamenti.Where(x => x.IdTaglieColoriTb == Id).Join(Ldb.tagliecoloritb, r => r.CodiceTaglieColoriTb, t => t.Id, (r, t) => new { r, t }).ToList())
+                    dacarica.Add(new TaglieColoriRaggruppamenti { Id = riga.r.Id, IdTaglieColoriTb = riga.r.IdTaglieColoriTb, CodiceTaglieColoriTb = riga.r.CodiceTaglieColoriTb, Codice = riga.t.Codice, Descrizione = riga.t.Descrizione, PrefissoBarCodeTaglieColori = riga.t.PrefissoBarCodeTaglieColori });
+            }
             return dacarica;
         }
 
