@@ -91,7 +91,6 @@ namespace Libreria.Model
         public bool? htlswIncidenzaSalaLunch { get; set; }
         public bool? htlswIncidenzaSalaDinner { get; set; }
         public int? htlIdAddebito { get; set; }
-        public string TipoServizioParcellazione { get; set; }
         public bool? htlswGestionePuntiAddebito { get; set; }
         public bool? swCodiceIvaServiziAlberghieri { get; set; }
         public int? htlswPiattoLibero { get; set; }
@@ -119,7 +118,6 @@ namespace Libreria.Model
         public bool? swPrezzoPezzi { get; set; }
         public string NomeScientifico { get; set; }
         public string sianMacroArea { get; set; }
-        public string ModuliCollegati { get; set; }
         public virtual List<movimentimagazzinodistinta>? movimentimagazzinodistinta { get; set; }
         public virtual List<movimentimagazzinodistinta>? movimentimagazzinodistinta_IdArticoloSostitutivo { get; set; }
         public virtual List<dafatturare>? dafatturare { get; set; }
