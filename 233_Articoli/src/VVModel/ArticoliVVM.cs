@@ -6,28 +6,19 @@ using System.Windows;
 using System.Windows.Controls;
 using Articoli.DataAccess;
 using Articoli.Model;
-using Articoli.Ricerche;
-using Articoli.StampaArticoli;
 using Controlli;
 using Controlli.Command;
-using GestioneAnagrafica.Anagrafica;
-using GestioneAnagrafica.Controlli;
 using GestioneAnagrafica.Model;
 using Libreria;
-using Libreria.GestioneFile;
 using Libreria.GestioneTabelle;
-using Libreria.Messaggi;
-using Libreria.Sistema;
-using Libreria.Testo;
-using LibreriaContabilita.Controlli;
-using LibreriaMagazzino.Controlli;
 using LibreriaMagazzino.DataAccess;
-using LibreriaMagazzino.Inventario;
 using LibreriaMagazzino.Model;
-using LibreriaMagazzino.Stampe;
 using LibreriaStampe;
-using LibreriaStampe.Visualizzazioni;
 using Main;
+using Produttori = LibreriaMagazzino.Model.Produttori;
+using GridViewColumn = System.Windows.Controls.GridViewColumn;
+using ListaArticoli = Articoli.Model.ListaArticoli;
+using ArticoliProvider = Articoli.DataAccess.ArticoliProvider;
 namespace Articoli.VVModel
 {
     public partial class ArticoliVVM : INotifyPropertyChanged
@@ -45,7 +36,7 @@ namespace Articoli.VVModel
         /// Collection view over the article list. The filter properties reassign bridator Filter, so it
         /// has to be created before any of them is set.
         /// </summary>
-        public ICollectionView ListaArticoliView;
+        public ICollectionView ListaArticoliView { get; set; }
         #region Set Anagrafiche
         private ObservableCollection<Aziende>? listaaziende;
         #endregion
@@ -140,7 +131,7 @@ namespace Articoli.VVModel
         /// <summary>
         /// Collection view over the list of articles that can be merged.
         /// </summary>
-        public ICollectionView ListaArticoliAccorpabiliView;
+        public ICollectionView ListaArticoliAccorpabiliView { get; set; }
 
         private ObservableCollection<ArticoliAccorpabili>? listaarticoliaccorpabili;
 
