@@ -1,6 +1,5 @@
 using Libreria;
 using Libreria.GestioneTabelle;
-using Libreria.TabelleProg;
 using LibreriaContabilita.Model;
 using LibreriaContabilita.PianoConti;
 using LineeVenditeAcquisti.Model;

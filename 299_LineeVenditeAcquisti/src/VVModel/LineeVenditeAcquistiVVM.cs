@@ -162,9 +162,9 @@ namespace LineeVenditeAcquisti.VVModel
         internal void Duplica()
         {
             Lineavenditeacquisti appo = new Lineavenditeacquisti();
-            // The copy keeps the source Id; with NuovoItem true, Aggiorna inserts it and takes the
-            // new Id from the saved row.
+            // The copy's Id is cleared, so Aggiorna inserts it and takes the new Id from the saved row.
             appo = (Lineavenditeacquisti)ItemCorrente.Clone();
+            appo.Id = 0;
             ItemCorrente = new Lineavenditeacquisti();
             ItemCorrente = appo;
             // After duplicating, the save inserts a new row instead of updating the source line.
@@ -191,13 +191,13 @@ namespace LineeVenditeAcquisti.VVModel
 
         public void VediPageGestione()
         {
-            //visualizza la pagina
-            InfoPage.VediPage<UCLineeVenditeAcquistiGestione>(ListaUC, this);
-            // The commands are created after the page is shown, so the buttons pick them up once
-            // ItemCorrente is already set.
+            // The commands are created before the page is shown, as the properties raise no change
+            // and the page's buttons read them once, when it takes this model.
             AggiornaCommand = new DelegateCommand((o) => Aggiorna(), (o) => AbilitaAggiornaCommand());
             CancellaCommand = new DelegateCommand((o) => Cancella(), (o) => AbilitaCancellaCommand());
             DuplicaCommand = new DelegateCommand((o) => Duplica(), (o) => AbilitaDuplicaCommand());
+            //visualizza la pagina
+            InfoPage.VediPage<UCLineeVenditeAcquistiGestione>(ListaUC, this);
         }
 
         public event PropertyChangedEventHandler PropertyChanged;
