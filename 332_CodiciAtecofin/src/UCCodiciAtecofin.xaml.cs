@@ -49,7 +49,7 @@ namespace CodiciAtecofin
 
         private void FiltraPerDescrizione(object sender, TextChangedEventArgs e)
         {
-            model.DescrizioneFiltro = txtDescrizione.Text;
+            model.DescrizioneFiltro = txtDescrizione.Text.ToString();
             listView1.ItemsSource = model.FiltraPerDescrizione();
             listView1.SelectFirst();
         }
@@ -57,6 +57,7 @@ namespace CodiciAtecofin
         private void btnCarica_Click(object sender, RoutedEventArgs e)
         {
             model.Carica();
+            listView1.ItemsSource = model.ListaAtecoVisual;
         }
 
         /// <summary>

@@ -106,6 +106,7 @@ namespace CodiciAtecofin.VVModel
             {
                 ListaSettore.Add(item.Settore);
             }
+            OnPropertyChanged("ListaSettore");
             return ListaAtecoVisual;
         }
 
