@@ -55,6 +55,14 @@ namespace Codiciiva
             model.EsciPageGestione();
         }
 
+        private void btnDuplica_Click(object sender, RoutedEventArgs e)
+        {
+            // The copy is saved under a new code, typed in the key field that an existing code
+            // had locked.
+            txtCodice.IsEnabled = true;
+            txtCodice.Focus();
+        }
+
         void popupdescrizione_Closed(object sender, RoutedEventArgs e)
         {
             // The items are emptied on close because the Opened handler builds a fresh menu from

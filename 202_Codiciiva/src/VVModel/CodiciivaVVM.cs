@@ -15,6 +15,7 @@ using Codiciiva.DataAccess;
 using Libreria.GestioneTabelle;
 using Libreria;
 using System.Collections;
+using MenuItem = System.Windows.Controls.MenuItem;
 
 namespace Codiciiva.VVModel
 {
@@ -375,12 +376,12 @@ namespace Codiciiva.VVModel
 
         public void VediPageGestione()
         {
-            InfoPage.VediPage<UCCodiciivaGestione>(ListaUC, this);
-            // The commands are created after the page is shown and capture the current
-            // ItemCorrente state through the Abilita methods.
+            // The commands are created before the page is shown, whose buttons bind them as it is
+            // built; they read the current ItemCorrente state through the Abilita methods.
             DuplicaCommand = new DelegateCommand(o => Duplica(), o => AbilitaAggiornaCommand());
             AggiornaCommand = new DelegateCommand(o => Aggiorna(), o => AbilitaAggiornaCommand());
             CancellaCommand = new DelegateCommand(o => Cancella(), o => AbilitaCancellaCommand());
+            InfoPage.VediPage<UCCodiciivaGestione>(ListaUC, this);
         }
 
         public void Duplica()
@@ -457,6 +458,20 @@ namespace Codiciiva.VVModel
             // The link panel is offered only when ModuloUtente equals 2, so in the other modules
             // the link commands are never created.
             if(InfoGlobali.ModuloUtente==2) AggiungiBottonePannello("Raccordi contabili"); 
+        }
+
+        /// <summary>
+        /// Adds a panel button: its click records the caption (btn_Click), then its command opens
+        /// that panel (RichiamoPannello).
+        /// </summary>
+        private void AggiungiBottonePannello(string testo)
+        {
+            Controlli.Button btn = new Controlli.Button();
+            btn.Content = testo;
+            btn.HorizontalAlignment = HorizontalAlignment.Stretch;
+            btn.Click += btn_Click;
+            btn.Command = PannelloCommand;
+            Pannello.Children.Add(btn);
         }
 
         private bool AbilitaNuovoRaccordoCommand()

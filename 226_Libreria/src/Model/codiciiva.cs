@@ -17,6 +17,29 @@ namespace Libreria.Model
         public string Descrizione { get; set; }
         public int? RepartoRegistratoreCassa { get; set; }
         public string ArticoloEsenzione { get; set; }
+        public int? NumeroContropartita { get; set; }
+        public bool Ventilazione { get; set; }
+        public bool CalcoloProRata { get; set; }
+        public bool AutofatturaReverseCharge { get; set; }
+        public byte? TipoOperazione { get; set; }
+        public string TipoIntrastat { get; set; }
+        public byte? PlafondAcquisti { get; set; }
+        public byte? PlafondVendite { get; set; }
+        public byte? ComunicazioneDatiIvaVendite { get; set; }
+        public byte? ComunicazioneDatiIvaAcquisti { get; set; }
+        public byte? RimborsoCreditoTrimestrale { get; set; }
+        public string AgenziaViaggi { get; set; }
+        public string BeniUsati { get; set; }
+        public byte? PercentualeBeniUsati { get; set; }
+        public bool? AgricolturaIvaTeorica { get; set; }
+        public bool? Precaricato { get; set; }
+        public string DescrizioneStampa { get; set; }
+        public short? OrdineGestioneCorrispettivi { get; set; }
+        public bool? swCorrispettiviVentilazione { get; set; }
+        public bool? swCalcoloRitenuta { get; set; }
+        public string Natura { get; set; }
+        public bool? swContributoCassa { get; set; }
+        public string RiferimentoNormativo { get; set; }
         public virtual List<corrispettivi>? corrispettivi { get; set; }
         public virtual List<corrispettiviconti>? corrispettiviconti { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }

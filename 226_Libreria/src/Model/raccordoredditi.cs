@@ -10,8 +10,11 @@ namespace Libreria.Model
     public class raccordoredditi
     {
         public int Id { get; set; }
-        public int IdSchedaContabile { get; set; }
+        public int IdVoceReddito { get; set; }
+        public int? IdSchedaContabile { get; set; }
         public string CodiceIva { get; set; }
+        public string TipoOperazione { get; set; }
+        public string TipoImportoPianoconti { get; set; }
         public short? IdSettoreAttivita { get; set; }
         public virtual schedecontabili schedecontabili { get; set; }
         public virtual codiciiva codiciiva { get; set; }
