@@ -5,6 +5,7 @@ using System.Windows.Controls;
 using System.Windows.Input;
 using DichiarazioneRedditi.VVModel;
 using DichiarazioneRedditi.Model;
+using ListView = Controlli.ListView;
 
 namespace DichiarazioneRedditi
 {
@@ -71,7 +72,9 @@ namespace DichiarazioneRedditi
         /// <param name="e"></param>
         private void cmbAzienda_SelectedItemChanged(object sender, ElementoEventArgs e)
         {
-            // Changing company reloads everything that depends on it through the view-model.
+            // Changing company reloads everything that depends on it through the view-model,
+            // which reads the company from the global state.
+            if (e.Elemento is GestioneAnagrafica.Model.Aziende azienda) InfoGlobali.IdAziendaCorrente = (short)azienda.Id;
             model.ImpostaAzienda();
         }
 

@@ -3,13 +3,10 @@ using Libreria;
 using System.Collections.Generic;
 using System.Linq;
 using System.Collections.ObjectModel;
-using LibreriaContabilita.View;
 using LibreriaContabilita.Model;
-using Libreria.ModDatabase;
 using Libreria.DataContext;
 using LibreriaContabilita;
 using Microsoft.EntityFrameworkCore;
-using DichiarazioneRedditi.Native;
 using DichiarazioneRedditi.Model;
 
 namespace DichiarazioneRedditi.DataAccess

@@ -273,5 +273,14 @@ namespace DichiarazioneRedditi.Model
                 OnPropertyChanged("PosizioneRigoImposta");
             }
         }
+
+        /// <summary>
+        /// Row and column of the line, read from Codice, which writes a column as a trailing
+        /// lower-case letter (a = 1, b = 2...): "VF29d" is row VF29, column 4; "VL8" is row VL8,
+        /// column 0.
+        /// </summary>
+        public string Riga => string.IsNullOrEmpty(Codice) || !char.IsLower(Codice[^1]) ? Codice : Codice[..^1];
+
+        public int Colonna => string.IsNullOrEmpty(Codice) || !char.IsLower(Codice[^1]) ? 0 : Codice[^1] - 'a' + 1;
     }
 }

@@ -1,8 +1,5 @@
 using DichiarazioneRedditi.Model;
-using GestioneAnagrafica.Anagrafiche;
-using GestioneAnagrafica.Interfacce;
 using GestioneAnagrafica.Model;
-using LibreriaContabilita.Contabilita;
 using LibreriaContabilita.Model;
 using Libreria;
 using System.Collections.Generic;
@@ -10,17 +7,10 @@ using System.Linq;
 using System.Windows;
 using Controlli;
 using System.Collections.ObjectModel;
-using Controlli.FinestraModificaBilanci;
-using Libreria.PartiteAperte;
 using System.ComponentModel;
 using Libreria.GestioneTabelle;
-using Libreria.Validation;
 using System.Runtime.CompilerServices;
-using DatabaseRedditi.DataProvider;
-using DichiarazioneRedditi.UserControls.UCDichiarazioneRedditi;
-using Libreria.Stampe;
 using System.Runtime.Remoting;
-using GestioneAnagrafica.UserControls.UCAnagraficheClientiFornitori;
 
 namespace DichiarazioneRedditi.VVModel
 {

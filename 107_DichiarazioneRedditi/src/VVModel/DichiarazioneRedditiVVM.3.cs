@@ -7,6 +7,7 @@ using System.ComponentModel;
 using System.IO;
 using System.Linq;
 using Environment = System.Environment;
+using Varie = GestioneAnagrafica.Varie;
 
 namespace DichiarazioneRedditi.VVModel
 {

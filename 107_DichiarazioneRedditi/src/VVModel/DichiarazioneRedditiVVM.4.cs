@@ -361,7 +361,7 @@ namespace DichiarazioneRedditi.VVModel
 
                     // Ventilated amounts are gross; the tax is separated with the code's rate, and
                     // the rest is taxable.
-                    decimal imposta = Varie.CalcoloImposta(item.ImportoVentilato.Value, item.CodiceIva, true);
+                    decimal imposta = Libreria.Varie.CalcoloImposta(item.ImportoVentilato.Value, item.CodiceIva, true);
                     item.ImponibileCorrispettivi = FunzioniNumeriche.AggiungiValore(item.ImponibileCorrispettivi, item.ImportoVentilato - imposta);
                     item.ImpostaCorrispettivi = FunzioniNumeriche.AggiungiValore(item.ImpostaCorrispettivi, imposta);
                 }

@@ -93,7 +93,7 @@ namespace DichiarazioneRedditi.VVModel
                                         Vociredditiesercizio esercizio = rigo.ListaEsercizi.FirstOrDefault(x => x.Esercizio == Esercizio);
                                         if (esercizio != null)
                                         {
-                                            _ = AggiornaDatiModiva(itema.Id, rigo.Id, esercizio.PosizioneRigoImporto, item.ImponibileIndetraibile.Value, 0);
+                                            AggiornaDatiModiva(itema.Id, rigo.Id, esercizio.PosizioneRigoImporto, item.ImponibileIndetraibile.Value, 0);
                                         }
                                     }
                                 }
@@ -136,7 +136,7 @@ namespace DichiarazioneRedditi.VVModel
                                 {
                                     Vociredditiesercizio esercizio = rigo.ListaEsercizi.FirstOrDefault(x => x.Esercizio == Esercizio);
                                     if (esercizio != null)
-                                        _ = AggiornaDatiModiva(itema.Id, rigo.Id, esercizio.PosizioneRigoImporto, imponibile, 0);
+                                        AggiornaDatiModiva(itema.Id, rigo.Id, esercizio.PosizioneRigoImporto, imponibile, 0);
                                 }
                             }
                             // This call runs for every purchase total, whatever the travel agency
@@ -226,7 +226,7 @@ namespace DichiarazioneRedditi.VVModel
                                 {
                                     Vociredditiesercizio esercizio = rigo.ListaEsercizi.FirstOrDefault(x => x.Esercizio == Esercizio);
                                     if (esercizio != null)
-                                        _ = AggiornaDatiModiva(itema.Id, rigo.Id, esercizio.PosizioneRigoImporto, item.Imponibile.Value, 0);
+                                        AggiornaDatiModiva(itema.Id, rigo.Id, esercizio.PosizioneRigoImporto, item.Imponibile.Value, 0);
                                 }
                             }
                             break;
@@ -253,7 +253,7 @@ namespace DichiarazioneRedditi.VVModel
             decimal? ImponibileCassaFattureVenditeInd = 0;
             decimal? ImponibileCassaAcquistiInd = 0;
             var ListaPartite = new ObservableCollection<Partite>();
-            ListaPartite = PartiteAperte.LeggiPartite(0, itema.Id);
+            ListaPartite = PartiteAperte.LeggiPartite(0, itema.Id, null);
             ListaPartite = new ObservableCollection<Partite>(ListaPartite.Where<Partite>(x => x.Esercizio == Esercizio));
 
             // Carico le partite aperte relative all'anno dell'iva per cassa
@@ -313,7 +313,7 @@ namespace DichiarazioneRedditi.VVModel
             }
 
             // Carico le partite aperte relative all'anno precedente
-            ListaPartite = PartiteAperte.LeggiPartite(0, itema.Id);
+            ListaPartite = PartiteAperte.LeggiPartite(0, itema.Id, null);
             ListaPartite = new ObservableCollection<Partite>(ListaPartite.Where<Partite>(x => x.Esercizio == Esercizio - 1));
             foreach (var item in ListaPartite)
             {

@@ -265,7 +265,7 @@ namespace DichiarazioneRedditi.VVModel
                 int nSegno = 1;
                 // Every entry's causale must be in ListaCausali, or First throws. A causale whose
                 // AggiornamentoIva is "-" reverses the sign of bridator amounts.
-                Causalicontabili cauIva = this.ListaCausali.First(x => x.Codice == itemp.CodiceCausale);
+                Causalicontabili cauIva = this.ListaCausali.First(x => x.Id == itemp.IdCausaleContabile);
                 if (cauIva.AggiornamentoIva == "-")
                 {
                     nSegno = -1;
@@ -284,7 +284,7 @@ namespace DichiarazioneRedditi.VVModel
                         if (itemp.TipoContropartita != "G")
                         {
                             swImporto = false;
-                            GestioneAnagrafica.Model.ClientiFornitori contropartita = this.ListaClifor.FirstOrDefault(x => x.Codice == itemp.CodiceContropartita);
+                            GestioneAnagrafica.Model.ClientiFornitori contropartita = this.ListaClifor.FirstOrDefault(x => x.Id == itemp.Contropartita);
                             // The counterpart code must be found in ListaClifor, because bridator
                             // IdAnagrafica is read without a null check.
                             GestioneAnagrafica.Model.Anagrafica anaContropartita = GestioneAnagraficaProvider.GetAnagrafica(contropartita.IdAnagrafica);
@@ -325,7 +325,7 @@ namespace DichiarazioneRedditi.VVModel
                     // With a "-" causale, taxable 1000 and VAT 220 become -1000 and -220.
                     decimal deTotaleTmp1 = deTemporaneoSomma.Value * nSegno;
 
-                    deTemporaneoSomma = itemp.ListaIva.Sum(x => x.Iva);
+                    deTemporaneoSomma = itemp.ListaIva.Sum(x => x.Imposta);
 
                     decimal deTotaleTmp2 = deTemporaneoSomma.Value * nSegno;
 
@@ -339,10 +339,10 @@ namespace DichiarazioneRedditi.VVModel
 
             // Receipts are added to the same VT columns after the ledger entries, with no sign
             // change.
-            decimal? deTemporaneo = this.ListaCorrispettivi.Sum(x => x.Corrispettivi);
+            decimal? deTemporaneo = this.ListaCorrispettivi.Sum(x => x.ImponibileCorrispettivi);
             decimal deTotaleVt1 = deTemporaneo.Value;
 
-            deTemporaneo = this.ListaCorrispettivi.Sum(x => x.Iva);
+            deTemporaneo = this.ListaCorrispettivi.Sum(x => x.ImpostaCorrispettivi);
             decimal deTotaleVt2 = deTemporaneo.Value;
 
             this.AggiornaDatiVoce(attivita, vtRigoColonna1, deTotaleVt1, deTotaleVt2);

@@ -3,10 +3,7 @@ using System.Linq;
 using System.Windows.Controls;
 using DichiarazioneRedditi.Model;
 using GestioneAnagrafica.Model;
-using LibreriaContabilita.Contabilita;
-using LibreriaContabilita.Commercio.Corrispettivi;
 using System.ComponentModel;
-using LibreriaContabilita.Commercio.Vendite;
 using System.IO;
 using System.Windows;
 

@@ -1,7 +1,6 @@
 using Controlli;
 using DichiarazioneRedditi.DataAccess;
 using DichiarazioneRedditi.Model;
-using GestioneAnagrafica.ViewModel;
 using LibreriaContabilita;
 using LibreriaContabilita.Model;
 using Libreria;
@@ -11,12 +10,6 @@ using System.Data;
 using System.Linq;
 using System;
 using System.IO;
-using DichiarazioneRedditi.Model.Anagrafiche;
-using DichiarazioneRedditi.DataAccess.AziendeAttivita;
-using DichiarazioneRedditi.DataAccess.VociRedditi;
-using DichiarazioneRedditi.DataAccess.CeeBilancioValori;
-using DichiarazioneRedditi.DataAccess.Codiciiva;
-using DichiarazioneRedditi.DataAccess.Raccordoredditi;
 
 namespace DichiarazioneRedditi.VVModel
 {
@@ -235,9 +228,9 @@ namespace DichiarazioneRedditi.VVModel
             {
                 // Raccordi link the VAT code's CodiceSconto to one or more voci, and each voce
                 // that passes the quadro and registro filters gets the amounts.
-                foreach (var item in ListaRaccordi.Where(x => x.Codice == codiva.CodiceSconto))
+                foreach (var item in ListaRaccordi.Where(x => x.CodiceIva == codiva.Codice))
                 {
-                    var voce = ListaVociRedditi.First(x => x.Id == item.IdVoce);
+                    var voce = ListaVociRedditi.First(x => x.Id == item.IdVoceReddito);
                     if ((string.IsNullOrEmpty(quadro) || voce.Quadro == quadro) && (string.IsNullOrEmpty(registro) || voce.Registro == registro))
                     {
                         // This takes the first entry for either this year or year 0, so which one

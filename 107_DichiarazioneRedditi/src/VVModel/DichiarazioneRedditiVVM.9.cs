@@ -8,7 +8,6 @@ using LibreriaContabilita;
 using LibreriaContabilita.Model;
 using DichiarazioneRedditi.DataAccess;
 using System.Collections.ObjectModel;
-using Libreria.ModelloVisteVisuale;
 using System.ComponentModel;
 
 namespace DichiarazioneRedditi.VVModel
@@ -58,7 +57,7 @@ namespace DichiarazioneRedditi.VVModel
         {
             // Several rules may point at the same entry, and all their amounts go into the same
             // return line.
-            foreach (Raccordoredditi raccordo in ListaRaccordi.Where(x => x.IdVoce == voce.Id))
+            foreach (Raccordoredditi raccordo in ListaRaccordi.Where(x => x.IdVoceReddito == voce.Id))
             {
                 //CALCOLO SU SALDI CONTABILI                
                 if (!FunzioniNumeriche.IsNullOrZero(raccordo.IdSchedaContabile))
@@ -80,11 +79,11 @@ namespace DichiarazioneRedditi.VVModel
                     // Only balances flagged "S" are open-item balances tied to a customer or
                     // supplier. Their amounts are grouped by that party's business sector, not by
                     // account.
-                    foreach (SaldiContabili saldo in SaldiConti.Where(x => x.PartitaContabile == "S"))
+                    foreach (SaldiContabili saldo in SaldiConti.Where(x => x.TipoConto == "C" || x.TipoConto == "F" || x.TipoConto == "S"))
                     {
                         // The balance is matched to bridator party by IdClientefornitore, and the
                         // party's sector is then compared with the one the rule asks for.
-                        ClientiFornitori clifor = ListaClifor.FirstOrDefault(x => x.Id == saldo.IdClientefornitore);
+                        ClientiFornitori clifor = ListaClifor.FirstOrDefault(x => x.Id == saldo.IdConto);
 
                         if (clifor.IdSettoreAttivita == raccordo.IdSettoreAttivita)
                         {
@@ -98,16 +97,17 @@ namespace DichiarazioneRedditi.VVModel
                 if (!FunzioniNumeriche.IsNullOrZero(raccordo.IdTassonomiaBilanci))
                 {
                     // Only the first balance-sheet value with this item id is used.
-                    Ceebilanciovalori valore = ListaValoriCEE.FirstOrDefault(x => x.Idpianoconto == raccordo.IdTassonomiaBilanci);
+                    Ceebilanciovalori valore = ListaValoriCEE.FirstOrDefault(x => x.IdTassonomia == raccordo.IdTassonomiaBilanci);
 
                     if (valore != null)
                     {
-                        // This balance is built only to carry the balance-sheet amount. Dare,
-                        // Avere and Apertura stay zero, so only the "+", "-" and "S" amount types
-                        // give a figure here. IdAttivita is left unset, so the first activity is
-                        // used as reference.
+                        // This balance is built only to carry the balance-sheet amount, as its
+                        // debit (the balance is always worked out from opening, debit and
+                        // credit), so only the "D", "+", "-" and "S" amount types give a figure
+                        // here. IdAttivita is left unset, so the first activity is used as
+                        // reference.
                         SaldiContabili saldo = new SaldiContabili();
-                        saldo.Saldo = (decimal)valore.Importo;
+                        saldo.Dare = (decimal)valore.Importo;
                         AggiornaDatiRedditi(voce, voceanno, raccordo, saldo);
                     }
                 }

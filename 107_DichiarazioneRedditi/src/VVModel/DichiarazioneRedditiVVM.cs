@@ -13,16 +13,15 @@ using GestioneAnagrafica.Model;
 using Libreria;
 using LibreriaContabilita;
 using LibreriaContabilita.DataAccess;
-using LibreriaContabilita.GestioneIVA;
 using LibreriaContabilita.Model;
 using LibreriaContabilita.PianoConti;
 using Controlli.Command;
 using Libreria.GestioneTabelle;
-using LibreriaContabilita.GestioneBilanci;
 
 using Aziende = GestioneAnagrafica.Model.Aziende;
 using Raccordoredditi = DichiarazioneRedditi.Model.Raccordoredditi;
 using Tassonomiabilanci = DichiarazioneRedditi.Model.Tassonomiabilanci;
+using Settoriattivita = DichiarazioneRedditi.Model.Settoriattivita;
 
 
 namespace DichiarazioneRedditi.VVModel
@@ -763,7 +762,7 @@ namespace DichiarazioneRedditi.VVModel
             DateTime datafine = default(DateTime);
             // The two dates start as DateTime defaults and are filled in through the ref
             // parameters.
-            Varie.CalcoloPeriodoSolare(Esercizio, ref datainiz, ref datafine, false);
+            LibreriaContabilita.Varie.CalcoloPeriodoSolare(Esercizio, ref datainiz, ref datafine, false);
             //imposta valori iniziali
             DataInizio = datainiz;
             DataFine = datafine;

@@ -15,7 +15,9 @@ namespace Libreria.Model
         public string CodiceIva { get; set; }
         public string TipoOperazione { get; set; }
         public string TipoImportoPianoconti { get; set; }
+        public string TipoClifor { get; set; }
         public short? IdSettoreAttivita { get; set; }
+        public int? IdTassonomiaBilanci { get; set; }
         public virtual schedecontabili schedecontabili { get; set; }
         public virtual codiciiva codiciiva { get; set; }
         public virtual settoriattivita settoriattivita { get; set; }
