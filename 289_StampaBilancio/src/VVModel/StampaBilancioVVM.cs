@@ -1,12 +1,10 @@
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
-using GestioneAnagrafica.Movimenti;
 using Libreria;
 using LibreriaContabilita.Model;
 using LibreriaContabilita.PianoConti;
 using StampaBilancio.DataAccess;
 using StampaBilancio.Model;
-using StampaBilancio.Viste;
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
@@ -15,6 +13,7 @@ using System.Diagnostics;
 using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
+using Settoriattivita = LibreriaContabilita.Model.Settoriattivita;
 
 namespace StampaBilancio.VVModel
 {
@@ -1474,7 +1473,7 @@ namespace StampaBilancio.VVModel
                     }
                     //percentuale saldo
                     if (Iniziale != 0)
-                        Percentuale = 100 - Libreria.FunzioniNumeriche.Arrotonda(Saldo * 100 / Iniziale, 2);
+                        Percentuale = Libreria.FunzioniNumeriche.Arrotonda(Saldo * 100 / Iniziale, 2) - 100;
                     Bilancio bl = new Bilancio();
                     bool swprimavolta = false;
                     foreach (SaldiConti itemp in saldiconti)
@@ -2123,7 +2122,7 @@ namespace StampaBilancio.VVModel
                         // With RegimeIVA "S" the result is worded as avanzo or disavanzo instead
                         // of utile or perdita.
                         if (AttivitaDatiAnnuali.RegimeIVA == "S")
-                            itemw.DescrizioneContoSx = "A V A N Z O  D'  E S E R C I Z I O";
+                            itemw.DescrizioneContoDx = "A V A N Z O  D'  E S E R C I Z I O";
                         else
                             itemw.DescrizioneContoDx = "U T I L E  D'  E S E R C I Z I O";
                     }
@@ -2157,7 +2156,7 @@ namespace StampaBilancio.VVModel
                     else
                     {
                         if (AttivitaDatiAnnuali.RegimeIVA == "S")
-                            itemw.DescrizioneContoDx = "A V A N Z O  D'  E S E R C I Z I O";
+                            itemw.DescrizioneContoSx = "A V A N Z O  D'  E S E R C I Z I O";
                         else
                             itemw.DescrizioneContoSx = "U T I L E  D'  E S E R C I Z I O";
                     }
