@@ -23,6 +23,8 @@ namespace Controlli
         /// <summary>Text shown in clear as it is typed, the same as Standard.</summary>
         Chiaro = Standard,
         /// <summary>A whole number, the same as Intero.</summary>
-        Numerico = Intero
+        Numerico = Intero,
+        /// <summary>A whole number, the same as Intero.</summary>
+        Integer = Intero
     }
 }

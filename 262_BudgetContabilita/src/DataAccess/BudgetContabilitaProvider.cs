@@ -93,6 +93,33 @@ namespace BudgetContabilita.DataAccess
         }
 
         /// <summary>
+        /// Sub-accounts linked to the budget header with the given id, with the code of their
+        /// structure and the description of their sub-account.
+        /// </summary>
+        internal ObservableCollection<Budgetcontabconti> LeggiBudgetSottoconti(int id)
+        {
+            ObservableCollection<Budgetcontabconti> risp = new ObservableCollection<Budgetcontabconti>();
+
+            Budgetcontabconti o;
+            using (LibreriaDBContext db = new LibreriaDBContext())
+            {
+                var pdc = from Ttab in db.budgetcontabconti
+                          where Ttab.IdBudgetContab == id
+                          select new { Ttab, Ttab.pianoconti.Codice, Ttab.schedecontabili.Descrizione };
+
+                foreach (var item in pdc)
+                {
+                    o = new Budgetcontabconti();
+                    GestioneDB.CopiaProprieta(item.Ttab, o);
+                    o.CodiceStruttura = item.Codice;
+                    o.DescrizioneSottoconto = item.Descrizione;
+                    risp.Add(o);
+                }
+            }
+            return risp;
+        }
+
+        /// <summary>
         /// Values for the budget header with the given id. An id with no matching rows gives an
         /// empty collection.
         /// </summary>

@@ -607,7 +607,7 @@ namespace BudgetContabilita.VVModel
             // The instance is taken from the current level's list, so edits apply to the object
             // the UI is bound to.
             BudgetSottoconto = BudgetCorrente.ListaSottoconti.First(x => x.Id == selectedItem.Id);
-            Sottoconto = ListaSottoconti.FirstOrDefault(x => x.Id == BudgetSottoconto.IdSottoconto);
+            Sottoconto = ListaSottoconti.FirstOrDefault(x => x.IdSchedeContabili == BudgetSottoconto.IdSottoconto);
 
 
             #endregion
