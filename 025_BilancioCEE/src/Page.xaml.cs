@@ -6,11 +6,7 @@ using BilancioCEE.Model;
 using Libreria;
 using BilancioCEE.DataAccess;
 using Newtonsoft.Json;
-using BilancioCEE.Statico;
-using Usuali;
-using BilancioCEE.StuctureForJson;
 using Newtonsoft.Json.Linq;
-using CodeKicker.BBCode;
 using System.Xml.Serialization;
 
 namespace BilancioCEE

@@ -5,7 +5,6 @@ using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Input;
 
-using MessageBox = Controlli.MessageBox;
 
 namespace BilancioCEE
 {
@@ -190,7 +189,7 @@ namespace BilancioCEE
             valore = null;
             // An empty box stores null rather than zero, so a cleared amount stays distinguishable
             // from an entered 0. Text that is not a whole number makes Convert.ToInt32 throw.
-            if (!string.IsNullOrEmpty(txt.Text)) valore = Convert.ToInt32(txt.Text);
+            if (!string.IsNullOrEmpty(txt.Text?.ToString())) valore = Convert.ToInt32(txt.Text);
             // These indexes are stored on the model before the switch because the switch reads
             // them back from the model when it walks down the section tree.
             model.ARigo = Convert.ToInt32(rigo.Substring(1, 2));
@@ -240,14 +239,14 @@ namespace BilancioCEE
         {
             Controlli.Button bt = (Controlli.Button)sender;
             // The Tag holds the taxonomy id and is read with ToInt16, so an id above 32767 throws.
-            int idTassoncomia = Convert.ToInt16(bt.Tag.ToString());
+            short idTassoncomia = Convert.ToInt16(bt.Tag.ToString());
             model.Visualizzaconti(idTassoncomia);
         }
 
         private void btnNote_Click(object sender, RoutedEventArgs e)
         {
             Controlli.Button bt = (Controlli.Button)sender;
-            int idTassoncomia = Convert.ToInt16(bt.Tag.ToString());
+            short idTassoncomia = Convert.ToInt16(bt.Tag.ToString());
             model.GestioneNote(idTassoncomia);
         }
         #endregion

@@ -1,4 +1,3 @@
-using LibreriaMVVM;
 using System;
 using System.Linq;
 using System.Windows;

@@ -1,4 +1,3 @@
-using LibreriaMVVM;
 using System.Windows;
 using System.Windows.Controls;
 using BilancioCEE.Model;

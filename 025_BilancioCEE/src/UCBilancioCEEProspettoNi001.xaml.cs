@@ -7,12 +7,8 @@ using System.Windows.Media;
 using System.Windows.Threading;
 using System.Xml.Serialization;
 using BilancioCEE.Model;
-using BilancioCEE.Statico;
-using BilancioCEE.StuctureForJson;
-using CodeKicker.BBCode;
 using Libreria;
 using BilancioCEE.DataAccess;
-using Usuali;
 using System.Dynamic;
 
 namespace BilancioCEE

@@ -5,13 +5,6 @@ using System.Windows.Controls;
 using System.Windows.Input;
 using System.Windows.Media;
 
-using LibreriaMt = Libreria.UtilityMultithreading;
-using VVMContenitore = Main.Contenitore;
-using LibreriaMs = Libreria.Messaggistica;
-using LibreriaXml = Libreria.ManipolaStringaXml;
-using LibreriaFiles = Libreria.Files;
-using LibreriaFinestre = Libreria.LibraryFinestre;
-using LibreriaStringhe = Libreria.ManipolaStringhe;
 
 using Controlli;
 

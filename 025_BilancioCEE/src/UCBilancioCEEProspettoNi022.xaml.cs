@@ -9,7 +9,6 @@ using Libreria;
 using BilancioCEE.Model;
 using BilancioCEE.VVModel;
 using Main;
-using Main.UserControls;
 namespace BilancioCEE {
     /// <summary>
     /// Logica di interazione per UCBilancioCEEProspettoNi022.xaml

@@ -4,7 +4,6 @@ using System.Windows.Input;
 using Main;
 using BilancioCEE.Model;
 using BilancioCEE.VVModel;
-using Main.UserControls;
 namespace BilancioCEE {
 	/// <summary>
 	/// Logica di interazione per UCBilancioCEEProspettoNi023.xaml

@@ -2,7 +2,6 @@ using System.Windows;
 using System.Windows.Controls;
 using Main;
 using BilancioCEE.VVModel;
-using Main.UserControls;
 namespace BilancioCEE {
 	/// <summary>
 	/// Logica di interazione per UCBilancioCEEProspettoNi025.xaml

@@ -7,7 +7,6 @@ using Libreria;
 using BilancioCEE.Model;
 using BilancioCEE.VVModel;
 using Main;
-using Main.UserControls;
 
 namespace BilancioCEE {
     /// <summary>

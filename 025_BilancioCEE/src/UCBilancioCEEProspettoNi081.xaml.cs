@@ -7,7 +7,6 @@ using System.Windows.Controls;
 using System.Windows.Input;
 using System.Windows.Media;
 using BilancioCEE.Model;
-using static BilancioCEE.VVModel.BilancioCEEVVM.MovimentazioneEnum;
 using BilancioCEE.VVModel;
 
 using static BilancioCEE.VVModel.BilancioCEEVVM;

@@ -5,7 +5,6 @@ using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Input;
 using BilancioCEE.Model;
-using static BilancioCEE.VVModel.BilancioCEEVVM.MovimentazioneEnum;
 using BilancioCEE.VVModel;
 
 using static BilancioCEE.VVModel.BilancioCEEVVM;

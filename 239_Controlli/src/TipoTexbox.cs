@@ -25,6 +25,10 @@ namespace Controlli
         /// <summary>A whole number, the same as Intero.</summary>
         Numerico = Intero,
         /// <summary>A whole number, the same as Intero.</summary>
-        Integer = Intero
+        Integer = Intero,
+        /// <summary>Letters typed as plain text, the same as Standard.</summary>
+        Alfabetico = Standard,
+        /// <summary>A whole number (a year), the same as Intero.</summary>
+        IntBio = Intero
     }
 }

@@ -1,7 +1,8 @@
 // Stands for WPF's PresentationCore, which the Windows Desktop runtime holds and Linux lacks, so
 // that the tests can load and copy the accounting models (LibreriaContabilita.Model.Primanota):
 // the runtime needs Visibility to lay the class out, and copying an entry (GestioneDB.CopiaProprieta)
-// reads its colour properties (Brushes.Red, Brushes.White) and its image. Only these types are here,
+// reads its colour properties (Brushes.Red, Brushes.White) and its image; the balance sheet's rows
+// (BilancioCEE.Model.BilancioSezione) carry a FontWeight and a Black brush. Only these types are here,
 // with WPF's names and values; a brush only knows its colour's name and draws nothing. Only the
 // tests reference it; the program itself uses the real WPF.
 namespace System.Windows
@@ -11,6 +12,10 @@ namespace System.Windows
         Visible = 0,
         Hidden = 1,
         Collapsed = 2
+    }
+
+    public struct FontWeight
+    {
     }
 }
 
@@ -36,6 +41,7 @@ namespace System.Windows.Media
     {
         public static SolidColorBrush Red { get; } = new SolidColorBrush("Red");
         public static SolidColorBrush White { get; } = new SolidColorBrush("White");
+        public static SolidColorBrush Black { get; } = new SolidColorBrush("Black");
     }
 
     public abstract class ImageSource

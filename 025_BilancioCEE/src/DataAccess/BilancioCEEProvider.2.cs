@@ -5,16 +5,16 @@ using Libreria;
 using Libreria.Model;
 using Libreria.DataContext;
 using Controlli;
-using Libreria.Report;
 using System.Windows;
 using LibreriaContabilita;
 using static Libreria.GestioneDB;
 using BilancioCEE.Model;
+using Raccorditassonomia = LibreriaContabilita.Model.Raccorditassonomia;
 using Main;
 
 namespace BilancioCEE.DataAccess
 {
-    public class BilancioCEEProvider
+    public partial class BilancioCEEProvider
     {
         internal ObservableCollection<Settoriattivita> LeggiAttivita()
         {
@@ -58,12 +58,12 @@ namespace BilancioCEE.DataAccess
                 return ListaAttivita;
         }
 
-        internal ObservableCollection<BilancioCEE.Model.Raccorditassonomia> LeggiRaccordi(int idtassonomia, int esercizio)
+        internal ObservableCollection<LibreriaContabilita.Model.Raccorditassonomia> LeggiRaccordi(int idtassonomia, int esercizio)
         {
             // Mapping rows for the fiscal year are refreshed before reading, so the list reflects
             // that update rather than the stored state before the call.
             LibreriaContabilita.Varie.AggiornaRaccordi(esercizio);
-            ObservableCollection<BilancioCEE.Model.Raccorditassonomia> ListaCEE = new ObservableCollection<Model.Raccorditassonomia>();
+            ObservableCollection<LibreriaContabilita.Model.Raccorditassonomia> ListaCEE = new ObservableCollection<LibreriaContabilita.Model.Raccorditassonomia>();
 
             using (var db = new LibreriaDBContext())
             {
@@ -101,7 +101,7 @@ namespace BilancioCEE.DataAccess
             }
         }
 
-        internal void AggiornaRaccordo(Model.Raccorditassonomia itemdarec)
+        internal void AggiornaRaccordo(LibreriaContabilita.Model.Raccorditassonomia itemdarec)
         {
             using (var db = new LibreriaDBContext())
             {

@@ -212,7 +212,7 @@ namespace BilancioCEE.DataAccess
                                         idtassonomia = tax.IdParent.Value;
                                         break;
                                     case "APD":
-                                        idtassonomia = add.First(T => T.Codice == "EE20c").Id;
+                                        idtassonomia = add.First(T => T.CodiceCompleto == bilancio.TipoBilancio.Trim() + "EE20c").Id;
                                         break;
                                     case "EE":
                                         idtassonomia = 0;
@@ -220,7 +220,7 @@ namespace BilancioCEE.DataAccess
                                     case "EE20":
                                         // The EE20 row goes to EE20c. The id and the eo flag mark
                                         // it for the extra additions further down.
-                                        idtassonomia = add.First(T => T.Codice == bilancio.TipoBilancio.Trim() + "EE20c").Id;
+                                        idtassonomia = add.First(T => T.CodiceCompleto == bilancio.TipoBilancio.Trim() + "EE20c").Id;
                                         // id360 stores the target, and eo tells the EE20 row
                                         // itself apart from any other row that maps to the same
                                         // id.
@@ -234,7 +234,7 @@ namespace BilancioCEE.DataAccess
                                     case "EE21":
                                         // The EE21 row goes to EE21b and is marked through id431
                                         // and eo, in the same way as EE20.
-                                        idtassonomia = add.First(T => T.Codice == bilancio.TipoBilancio.Trim() + "EE21b").Id;
+                                        idtassonomia = add.First(T => T.CodiceCompleto == bilancio.TipoBilancio.Trim() + "EE21b").Id;
                                         id431 = idtassonomia;
                                         eo = true;
                                         break;
@@ -245,7 +245,7 @@ namespace BilancioCEE.DataAccess
                                         break;
                                     case "EF22b":
                                     case "EF22c":
-                                        idtassonomia = add.First(T => T.Codice == bilancio.TipoBilancio.Trim() + "EF22c").Id;
+                                        idtassonomia = add.First(T => T.CodiceCompleto == bilancio.TipoBilancio.Trim() + "EF22c").Id;
                                         break;
                                     case "PPAIX":
                                         // Substring(0, 3) requires CodiceCompleto to be at least 3
@@ -266,7 +266,7 @@ namespace BilancioCEE.DataAccess
                                         id442 = idtassonomia;
                                         break;
                                     case "PPAVII":
-                                        idtassonomia = add.First(T => T.Codice == bilancio.TipoBilancio.Trim() + "PPAVIIa").Id;
+                                        idtassonomia = add.First(T => T.CodiceCompleto == bilancio.TipoBilancio.Trim() + "PPAVIIa").Id;
                                         break;
                                     case "PPAVIIa": 
                                         idtassonomia = 0;
@@ -330,17 +330,17 @@ namespace BilancioCEE.DataAccess
                                     // exist.
                                     if (idtassonomia == id360 && eo == true)
                                     {
-                                        int codice469 = add.First(T => T.Codice == bilancio.TipoBilancio.Trim() + "EE20e").Id;
+                                        int codice469 = add.First(T => T.CodiceCompleto == bilancio.TipoBilancio.Trim() + "EE20e").Id;
                                         var v469 = bilancio.ListaValori.FirstOrDefault(I => I.IdTassonomia == codice469);
                                         if (v469 != null)
                                             v469.ImportoPrecedente = Libreria.FunzioniNumeriche.AggiungiValore(v469.ImportoPrecedente, itemv.Importo);
 
-                                        int codice470 = add.First(T => T.Codice == bilancio.TipoBilancio.Trim() + "EE20f").Id;
+                                        int codice470 = add.First(T => T.CodiceCompleto == bilancio.TipoBilancio.Trim() + "EE20f").Id;
                                         var v470 = bilancio.ListaValori.FirstOrDefault(I => I.IdTassonomia == codice470);
                                         if (v470 != null)
                                             v470.ImportoPrecedente = Libreria.FunzioniNumeriche.AggiungiValore(v470.ImportoPrecedente, itemv.Importo);
 
-                                        int codice473 = add.First(T => T.Codice == bilancio.TipoBilancio.Trim() + "EE20m").Id;
+                                        int codice473 = add.First(T => T.CodiceCompleto == bilancio.TipoBilancio.Trim() + "EE20m").Id;
                                         var v473 = bilancio.ListaValori.FirstOrDefault(I => I.IdTassonomia == codice473);
                                         if (v473 != null)
                                             v473.ImportoPrecedente = Libreria.FunzioniNumeriche.AggiungiValore(v473.ImportoPrecedente, itemv.Importo);
@@ -351,12 +351,12 @@ namespace BilancioCEE.DataAccess
                                     // on EE21b, +100 on EE21c and -100 on PPAVIIa.
                                     if (idtassonomia == id431 && eo == true)
                                     {
-                                        int codice434 = add.First(T => T.Codice == bilancio.TipoBilancio.Trim() + "EE21c").Id;
+                                        int codice434 = add.First(T => T.CodiceCompleto == bilancio.TipoBilancio.Trim() + "EE21c").Id;
                                         var v434 = bilancio.ListaValori.FirstOrDefault(I => I.IdTassonomia == codice434);
                                         if (v434 != null)
                                             v434.ImportoPrecedente = Libreria.FunzioniNumeriche.AggiungiValore(v434.ImportoPrecedente, itemv.Importo);
 
-                                        int codice431 = add.First(T => T.Codice == bilancio.TipoBilancio.Trim() + "PPAVIIa").Id;
+                                        int codice431 = add.First(T => T.CodiceCompleto == bilancio.TipoBilancio.Trim() + "PPAVIIa").Id;
                                         var v431 = bilancio.ListaValori.FirstOrDefault(I => I.IdTassonomia == codice431);
                                         if (v431 != null)
                                             v431.ImportoPrecedente = Libreria.FunzioniNumeriche.SottraiValore(v431.ImportoPrecedente, itemv.Importo);

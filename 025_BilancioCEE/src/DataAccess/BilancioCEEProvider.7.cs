@@ -4,7 +4,6 @@ using Libreria.Model;
 using System.Windows;
 using Libreria.DataContext;
 using Libreria;
-using Libreria.Enumeratori;
 using Microsoft.EntityFrameworkCore;
 
 namespace BilancioCEE.DataAccess

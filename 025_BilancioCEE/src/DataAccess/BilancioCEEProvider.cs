@@ -14,7 +14,7 @@ using BilancioCEE.Model;
 
 namespace BilancioCEE.DataAccess
 {
-    public class BilancioCEEProvider
+    public partial class BilancioCEEProvider
     {
         public BilancioCEEProvider() { }
 

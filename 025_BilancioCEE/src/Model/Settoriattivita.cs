@@ -1,5 +1,6 @@
 using Libreria;
 using System.Collections.ObjectModel;
+using Raccorditassonomia = LibreriaContabilita.Model.Raccorditassonomia;
 
 namespace BilancioCEE.Model
 {

@@ -1,5 +1,4 @@
 using BilancioCEE.Model;
-using Cespiti;
 using Controlli;
 using GestioneAnagrafica.VVModel;
 using Libreria;

@@ -11,6 +11,8 @@ using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
 using Controlli;
+using Varie = GestioneAnagrafica.Varie;
+using MenuItem = Controlli.MenuItem;
 
 namespace BilancioCEE.VVModel
 {
@@ -136,7 +138,7 @@ namespace BilancioCEE.VVModel
       }
 
       // Leggo il valore richiesto
-      private Ceebilancionivalori LeggiValoriNI(Ceebilancioni ceeprosettoni, int ordine, bool swazzera)
+      private Ceebilancionivalori LeggiValoriNI(Ceebilancioni ceeprosettoni, int ordine, bool swazzera = false)
       {
          // Rows are matched on Ordine, and null is returned when no row has that order.
          Ceebilancionivalori valorini = ceeprosettoni.ListaValori.FirstOrDefault(x => x.Ordine == ordine);
@@ -227,20 +229,20 @@ namespace BilancioCEE.VVModel
          // The list is rebuilt from scratch on every call, so earlier values never carry over.
          ListaSegnalibriValori = new ObservableCollection<Segnalibrivalori>();
 
-         Studio studio = ListaStudi.FirstOrDefault(x => x.Predefinito);
+         Studio studio = ListaStudi.FirstOrDefault(of);
          Aziendecarichprinevani rappresentante = provider.LeggiRappresentante();
 
          // Ciclo per i segnalibri del tipo filtro applicabili alle tabelle leggendoli per ordine tabella
-         foreach (Segnalibrifiltri segnalibrofiltro in ListaSegnalibriFiltri.OrderBy(q => q.Tabella))
+         foreach (Segnalibrifiltri segnalibrofiltro in ListaSegnalibriFiltri.OrderBy(q => q.Descrizione))
          {
             // Ciclo nell'elenco complessivo dei segnalibri per tabella dello specifico filtro con
             // i segnalibri che lo possiedono
-            foreach (Segnalibrifiltritabelle segnalibrofiltrotabella in SegnalibriFiltriTabelle.Where(q => q.IdSegnalibroFiltro == segnalibrofiltro.Id))
+            foreach (Segnalibrifiltritabelle segnalibrofiltrotabella in SegnalibriFiltriTabelle.Where(q => q.IdSegnalibriFiltri == segnalibrofiltro.Id))
             {
                // A marker reached through more than one filter is added once per match. The first
                // entry with a value replaces every occurrence, so later duplicates find nothing
                // left.
-               foreach (Segnalibri segnalibro in ListaSegnalibri.Where(q => q.Tabella == segnalibrofiltrotabella.Tabella && q.Filtro == segnalibrofiltrotabella.ValoreFiltro))
+               foreach (Segnalibri segnalibro in ListaSegnalibri.Where(q => q.NomeTabella == segnalibrofiltrotabella.NomeTabella))
                {
                   Segnalibrivalori segnalibrovalori = new Segnalibrivalori();
                   segnalibrovalori.Segnalibro = segnalibro.Codice;
@@ -431,7 +433,7 @@ namespace BilancioCEE.VVModel
             segnalibrovalori.Segnalibro = periodo.Trim() + "-" + tassonomia.CodiceCompleto;
 
             // Leggo il valore dal prospetto
-            Ceebilanciovalori valorecee = BilancioCorrente.ListaValori.FirstOrDefault(x => x.Riferimento == tassonomia.CodiceCompleto);
+            Ceebilanciovalori valorecee = BilancioCorrente.ListaValori.FirstOrDefault(x => x.IdTassonomia == tassonomia.Id);
 
             // When the statement has no amount for the code, the value stays null and the marker
             // is not replaced.

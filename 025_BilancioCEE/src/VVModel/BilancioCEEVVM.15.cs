@@ -9,7 +9,6 @@ using System.Windows.Controls;
 
 using BilancioCEE.DataAccess;
 using BilancioCEE.Model;
-using BilancioCEE.Controller;
 
 namespace BilancioCEE.VVModel
 {

@@ -2,6 +2,7 @@ using System.Collections.ObjectModel;
 using System;
 using System.Linq;
 using BilancioCEE.Model;
+using Raccorditassonomia = LibreriaContabilita.Model.Raccorditassonomia;
 using Libreria.GestioneTabelle;
 using System.Windows;
 using Controlli;
@@ -274,6 +275,18 @@ namespace BilancioCEE.VVModel
       string datatassonomia = rigotax.DataTassonomia.Value.Year.ToString() + "-" + rigotax.DataTassonomia.Value.Month.ToString() + "-" + rigotax.DataTassonomia.Value.Day.ToString();
       string cartelladef = @"\\fileserver.example\esterno\archivio\Bilancio\" + datatassonomia + "\\Tassonomia";
       string nomefile = string.Empty;
+      // The locators of the notes' presentation files come first, so that the labels and the
+      // period types that follow find every entry; the balance sheet's own presentation files are
+      // read by ImportaTassonomia.
+      foreach (string file in System.IO.Directory.GetFiles(cartelladef, "itcc-ci-pre-*-" + datatassonomia + ".xml"))
+      {
+        nomefile = System.IO.Path.GetFileName(file);
+        if (nomefile.StartsWith("itcc-ci-pre-spabb-") || nomefile.StartsWith("itcc-ci-pre-co-") || nomefile.StartsWith("itcc-ci-pre-ceabb-"))
+          continue;
+        LetturaXmlNI(cartelladef, nomefile, "pre");
+      }
+      LetturaXmlNI(cartelladef, "itcc-ci-lab-it-" + datatassonomia + ".xml", "lab");
+      LetturaXmlNI(cartelladef, "itcc-ci-" + datatassonomia + ".xsd", "per");
       MessageBox.Show("Import terminato " + ListaTassonomiaNIEsercizio.Where(x => x.Anno == Esercizio).Count().ToString());
     }
 

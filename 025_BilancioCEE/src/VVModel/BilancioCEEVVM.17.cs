@@ -4,7 +4,6 @@ using BilancioCEE.Model;
 using LibreriaContabilita;
 using GestioneAnagrafica.Model;
 using System.Windows.Controls;
-using BilancioCEE.BilancioCEEVM;
 using Controlli;
 using System.Xml.Serialization;
 using System.Windows.Documents.Serialization;

@@ -8,7 +8,6 @@ using LibreriaContabilita.Model;
 using BilancioCEE.DataAccess;
 using Libreria;
 using LibreriaContabilita;
-using GestioneAnagrafica.Data;
 
 
 namespace BilancioCEE.VVModel

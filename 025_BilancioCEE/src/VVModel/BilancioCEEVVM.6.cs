@@ -11,10 +11,7 @@ using System.Windows.Controls;
 using BilancioCEE.DataAccess;
 using BilancioCEE.Model;
 using Controlli;
-using Controlli.XbrlBilanci;
-using LibreriaContabilita.GestioneContabile;
 using Libreria;
-using Libreria.Anagrafica;
 
 namespace BilancioCEE.VVModel
 {

@@ -310,9 +310,9 @@ namespace BilancioCEE.VVModel
             {
                 it = new MenuItem();
                 it.Header = filtro.Descrizione;
-                foreach (Segnalibrifiltritabelle filtrotab in SegnalibriFiltriTabelle.Where(x => x.Codicefiltro == filtro.Codice))
+                foreach (Segnalibrifiltritabelle filtrotab in SegnalibriFiltriTabelle.Where(x => x.IdSegnalibriFiltri == filtro.Id))
                 {
-                    foreach (Segnalibri segnalibro in ListaSegnalibri.Where(x => x.CodiceTabella == filtrotab.CodiceTabella))
+                    foreach (Segnalibri segnalibro in ListaSegnalibri.Where(x => x.NomeTabella == filtrotab.NomeTabella))
                     {
                         MenuItem itseg = new();
                         itseg.Header = segnalibro.Codice;
@@ -325,11 +325,11 @@ namespace BilancioCEE.VVModel
             }
             // Bookmarks with an empty table code are grouped under "Altri", which is added only
             // when at least one exists.
-            if (ListaSegnalibri.Count(x => x.CodiceTabella == "") > 0)
+            if (ListaSegnalibri.Count(x => x.NomeTabella == "") > 0)
             {
                 it = new MenuItem();
                 it.Header = "Altri";
-                foreach (Segnalibri segnalibro in ListaSegnalibri.Where(x => x.CodiceTabella == "").OrderBy(x => x.Codice))
+                foreach (Segnalibri segnalibro in ListaSegnalibri.Where(x => x.NomeTabella == "").OrderBy(x => x.Codice))
                 {
                     MenuItem itseg = new();
                     itseg.Header = segnalibro.Codice;

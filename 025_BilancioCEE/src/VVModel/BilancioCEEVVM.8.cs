@@ -3,7 +3,6 @@ using BilancioCEE.Model;
 using Controlli;
 using Libreria;
 using Libreria.GestioneTabelle;
-using Libreria.Oggetti;
 using System;
 using System.Linq;
 using System.Windows;

@@ -127,7 +127,7 @@ namespace BilancioCEE.VVModel
 				if (item.Saldo != 0 || item.Apertura != 0)
 				{
 					// Controllo raccordi per categoria per priorità
-					ObservableCollection<BilancioCEE.Model.Raccorditassonomia> raccordi = new ObservableCollection<BilancioCEE.Model.Raccorditassonomia>();
+					ObservableCollection<LibreriaContabilita.Model.Raccorditassonomia> raccordi = new ObservableCollection<LibreriaContabilita.Model.Raccorditassonomia>();
 
 					switch (item.TipoConto)
 					{
@@ -140,16 +140,16 @@ namespace BilancioCEE.VVModel
 							// Customer, supplier and "S" accounts are linked by business sector,
 							// not by account. Every account of a sector shares the same links, and
 							// only links of type "N" are used.
-							raccordi = new ObservableCollection<BilancioCEE.Model.Raccorditassonomia>(ListaRaccordi.Where(x => x.Tipo == item.TipoConto && x.IdSettoreAttivita == cliente.IdSettoreAttivita && x.TipoRaccordo == "N"));
+							raccordi = new ObservableCollection<LibreriaContabilita.Model.Raccorditassonomia>(ListaRaccordi.Where(x => x.Tipo == item.TipoConto && x.IdSettoreAttivita == cliente.IdSettoreAttivita && x.TipoRaccordo == "N"));
 							break;
 
 						case "G":
 							LibreriaContabilita.Model.Pianoconti conto = ListaSottoconti.First(x => x.Id == item.IdConto);
-							raccordi = new ObservableCollection<BilancioCEE.Model.Raccorditassonomia>(ListaRaccordi.Where(x => x.Tipo == "G" && x.IdSchedaContabile == item.IdConto && x.TipoRaccordo == "N"));
+							raccordi = new ObservableCollection<LibreriaContabilita.Model.Raccorditassonomia>(ListaRaccordi.Where(x => x.Tipo == "G" && x.IdSchedaContabile == item.IdConto && x.TipoRaccordo == "N"));
 							break;
 					}
 
-					foreach (BilancioCEE.Model.Raccorditassonomia raccordo in raccordi.Where(x => x.IdTassonomiaNi != null))
+					foreach (LibreriaContabilita.Model.Raccorditassonomia raccordo in raccordi.Where(x => x.IdTassonomiaNi != null))
 					{
 						BilancioCEE.Model.Tassonomianiesercizio taxanno = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdTassonomiaNi == raccordo.IdTassonomiaNi && x.Anno == Esercizio);
 						BilancioCEE.Model.Tassonomiani tassoItem = ListaTassonomiaNI.FirstOrDefault(x => taxanno != null && x.Id == taxanno.IdTassonomiaNi);

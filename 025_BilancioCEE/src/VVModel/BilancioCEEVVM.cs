@@ -12,12 +12,9 @@ using static BilancioCEE.VVModel.BilancioCEEVVM;
 using LibreriaContabilita.DataAccess;
 using Libreria.GestioneTabelle;
 using System.Linq;
-using BilancioCEE.ViewModel;
-using GestioneAnagrafica.ViewModel;
 using System.Windows;
 using System.Windows.Controls;
 using System.Xml.Serialization;
-using Main.ModelloBilanci;
 using GestioneAnagrafica.DataAccess;
 using LibreriaContabilita.PianoConti;
 using System.IO;
@@ -25,7 +22,7 @@ using System;
 
 namespace BilancioCEE.VVModel
 {
-    public class BilancioCEEVVM : INotifyPropertyChanged
+    public partial class BilancioCEEVVM : INotifyPropertyChanged
     {
         /// <summary>
         /// Proprietà di INotifyPropertyChanged
@@ -476,7 +473,7 @@ namespace BilancioCEE.VVModel
 
         public ObservableCollection<Tassonomiani> ListaTassonomiaNI { get; set; }
         public ObservableCollection<Tassonomianiesercizio> ListaTassonomiaNIEsercizio { get; set; }
-        public ObservableCollection<Settoriattivita> ListaAttivita { get; set; }
+        public ObservableCollection<Model.Settoriattivita> ListaAttivita { get; set; }
         public ObservableCollection<Prospettini> ListaProspettiNI { get; set; }
         public ObservableCollection<Prospettini> ElencoProspettoNI { get; set; }
         public ObservableCollection<Raccorditassonomia> ListaRaccordi { get; set; }
@@ -634,7 +631,7 @@ namespace BilancioCEE.VVModel
             DateTime fine = new DateTime();
             // The period bounds come back through the two ref locals. DataInizio and DataFine are
             // then assigned once each, so each raises exactly one change notification.
-            Varie.CalcoloPeriodoSolare(Esercizio, ref inizio,ref fine,true);
+            LibreriaContabilita.Varie.CalcoloPeriodoSolare(Esercizio, ref inizio,ref fine,true);
             DataInizio= inizio;
             DataFine= fine;
         }

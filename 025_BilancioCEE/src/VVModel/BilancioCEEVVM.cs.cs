@@ -7,13 +7,11 @@ using BilancioCEE.DataAccess;
 using BilancioCEE.Model;
 using Controlli;
 using GestioneAnagrafica.DataAccess;
-using GestioneAnagrafica.Viste;
 using Libreria;
 using Libreria.GestioneTabelle;
 using System.Collections.ObjectModel;
 using LibreriaContabilita.DataAccess;
 using System.Windows.Controls;
-using Libreria.Dialog;
 
 
 
@@ -21,46 +19,6 @@ namespace BilancioCEE.VVModel
 {
     public partial class BilancioCEEVVM : INotifyPropertyChanged
     {
-        #region Variabili
-
-        BilancioCEEProvider provider;
-        public UCBilancioCEE UCBL;
-
-        #endregion
-
-        #region Proprieta
-
-        public int Esercizio { get; set; }
-        public String TipoBilancio { get; set; }
-        public ObservableCollection<BilancioSezione> ListaSezione { get; set; }
-        public ObservableCollection<ASezione> ElencoSezione { get; set; }
-
-        public Ceebilancio BilancioCorrente { get; set; }
-        public Tassonomiabilanci Tassonomia { get; set; }
-
-        public String SezioneBilancio { get; set; }
-
-        public int LivelloBilancio { get; set; }
-
-        public int ARigo { get; set; }
-        public int IRigo { get; set; }
-        public int NumRigo { get; set; }
-        public int LetRigo { get; set; }
-        public int RigoRigo { get; set; }
-        public Visibility swPannelloOrdini { get; set; }
-
-        public String DataTassonomia { get; set; }
-
-        public ObservableCollection<GestioneAnagrafica.Model.ClientiFornitori> ListaClifor { get; set; }
-        public static ObservableCollection<LibreriaContabilita.Model.Pianoconti> ListaSottoconti { get; set; }
-        public ObservableCollection<Tassonomiabilanci> ListaTassonomie { get; set; }
-        public ObservableCollection<Tassonomiabilanci> ListaTassonomia { get; set; }
-        public ObservableCollection<Tassonomiabilanciesercizi> ListaTassonomieEsercizi { get; set; }
-        public ObservableCollection<Raccorditassonomia> ListaRaccordi { get; set; }
-
-        public ObservableCollection<Tabelle> ListaTipoBilancio { get; set; }
-        #endregion
-
         #region Letture dati
 
         /// <summary>

@@ -37,10 +37,10 @@ namespace BilancioCEE.VVModel
                 {
                     // A value maps to a taxonomy entry only when type, level and code all match.
                     // Unmatched values are silently left out.
-                    var tasso = ListaTassonomia.FirstOrDefault(x => x.Tipo == item.Tipo && x.Livello == item.Livello && x.Codice == item.IdRelaz);
+                    var tasso = ListaTassonomia.FirstOrDefault(x => x.Id == item.IdTassonomia);
                     if (tasso != null)
                     {
-                        var tassoesercizio = ListaTassonomieEsercizi.FirstOrDefault(x => x.IdTassonomia == tasso.Id);
+                        var tassoesercizio = ListaTassonomieEsercizi.FirstOrDefault(x => x.IdTassonomia == tasso.Id && x.Anno == Esercizio);
                         if (tassoesercizio != null)
                         {
                             // Items of type "E" use the duration contexts (e_prec, e_att). All
@@ -60,12 +60,12 @@ namespace BilancioCEE.VVModel
             {
                 if (!FunzioniNumeriche.IsNullOrZero(item.Importo))
                 {
-                    var tasso = ListaTassonomia.FirstOrDefault(x => x.Tipo == item.Tipo && x.Livello == item.Livello && x.Codice == item.IdRelaz);
+                    var tasso = ListaTassonomia.FirstOrDefault(x => x.Id == item.IdTassonomia);
                     if (tasso != null)
                     {
                         // Here a taxonomy entry with no exercise mapping throws, where the
                         // prior-year pass just skips it.
-                        var tassoesercizio = ListaTassonomieEsercizi.First(x => x.IdTassonomia == tasso.Id);
+                        var tassoesercizio = ListaTassonomieEsercizi.First(x => x.IdTassonomia == tasso.Id && x.Anno == Esercizio);
                         // Annotazioni is passed only for current-year facts. A non-empty note adds
                         // an id attribute that the footnote locators refer to.
                         if (tasso.Tipo != "E")
@@ -93,8 +93,8 @@ namespace BilancioCEE.VVModel
                         // First throws if an annotated value has no taxonomy or exercise mapping.
                         // An annotated value must therefore be mappable, unlike the value loops
                         // above.
-                        var tasso = ListaTassonomia.First(x => x.Tipo == item.Tipo && x.Livello == item.Livello && x.Codice == item.IdRelaz);
-                        var tassoesercizio = ListaTassonomieEsercizi.First(x => x.IdTassonomia == tasso.Id);
+                        var tasso = ListaTassonomia.First(x => x.Id == item.IdTassonomia);
+                        var tassoesercizio = ListaTassonomieEsercizi.First(x => x.IdTassonomia == tasso.Id && x.Anno == Esercizio);
                         notexblr(tassoesercizio, item.Annotazioni, i);
                     }
                 }
@@ -105,10 +105,10 @@ namespace BilancioCEE.VVModel
             wid = string.Empty;
             foreach (var itemni in BilancioCorrente.ListaProspettiNI)
             {
-                var itempr = ElencoProspettoNI.FirstOrDefault(x=> x.Codice == itemni.Codice);
+                var itempr = ElencoProspettoNI.FirstOrDefault(x=> x.Id == itemni.IdProspetto);
                 if (itempr != null)
                 {
-                    var profiloN = ProfiloNi.ListaProspetti.FirstOrDefault(x => x.Codice == itempr.Codice);
+                    var profiloN = ProfiloNi.ListaProspetti.FirstOrDefault(x => x.IdProspetto == itempr.Id);
                     if (profiloN != null)
                     {
                         // Only tables the profile marks as required are exported. Each part below
@@ -128,7 +128,7 @@ namespace BilancioCEE.VVModel
                                     var taxnianno = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdProspetto == itempr.Id);
                                     if (taxnianno != null)
                                     {
-                                        var taxIntro = ListaTassonomiaNI.First(x => x.Id == taxnianno.IdTassonomia);
+                                        var taxIntro = ListaTassonomiaNI.First(x => x.Id == taxnianno.IdTassonomiaNi);
                                         wid = "p_att";
                                         // A "duration" period type selects the e_ contexts, any
                                         // other value the p_ contexts. The same rule applies at
@@ -181,7 +181,7 @@ namespace BilancioCEE.VVModel
                                                 var taxnianno = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdProspetto == itempr.Id);
                                                 if (taxnianno != null)
                                                 {
-                                                    var tax = ListaTassonomiaNI.First(x => x.Id == taxnianno.IdTassonomia);
+                                                    var tax = ListaTassonomiaNI.First(x => x.Id == taxnianno.IdTassonomiaNi);
                                                     wid = "p_att";
                                                     if (tax.PeriodType == "duration")
                                                         wid = "e_att";
@@ -189,13 +189,13 @@ namespace BilancioCEE.VVModel
                                                 }
                                                 else
                                                 {
-                                                    var taxnihp = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdProspetto == itempr.Id && x.Anno == "p_att");
+                                                    var taxnihp = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdProspetto == itempr.Id && x.Anno == Esercizio);
                                                     if (taxnihp == null)
                                                     {
-                                                        var taxninapr = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdProspetto == itempr.Id && x.Anno == "p_prec");
+                                                        var taxninapr = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdProspetto == itempr.Id && x.Anno == Esercizio - 1);
                                                         if (taxninapr != null)
                                                         {
-                                                            var tax = ListaTassonomiaNI.First(x => x.Id == taxninapr.IdTassonomia);
+                                                            var tax = ListaTassonomiaNI.First(x => x.Id == taxninapr.IdTassonomiaNi);
                                                             wid = "p_prec";
                                                             if (tax.PeriodType == "duration")
                                                                 wid = "e_prec";
@@ -236,7 +236,7 @@ namespace BilancioCEE.VVModel
                                                 var taxnianno = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdProspetto == itempr.Id);
                                                 if (taxnianno != null)
                                                 {
-                                                    var tax = ListaTassonomiaNI.First(x => x.Id == taxnianno.IdTassonomia);
+                                                    var tax = ListaTassonomiaNI.First(x => x.Id == taxnianno.IdTassonomiaNi);
                                                     wid = "p_att";
                                                     if (tax.PeriodType == "duration")
                                                         wid = "e_att";
@@ -244,13 +244,13 @@ namespace BilancioCEE.VVModel
                                                 }
                                                 else
                                                 {
-                                                    var taxnihp = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdProspetto == itempr.Id && x.Anno == "p_att");
+                                                    var taxnihp = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdProspetto == itempr.Id && x.Anno == Esercizio);
                                                     if (taxnihp == null)
                                                     {
-                                                        var taxninapr = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdProspetto == itempr.Id && x.Anno == "p_prec");
+                                                        var taxninapr = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdProspetto == itempr.Id && x.Anno == Esercizio - 1);
                                                         if (taxninapr != null)
                                                         {
-                                                            var tax = ListaTassonomiaNI.First(x => x.Id == taxninapr.IdTassonomia);
+                                                            var tax = ListaTassonomiaNI.First(x => x.Id == taxninapr.IdTassonomiaNi);
                                                             wid = "p_prec";
                                                             if (tax.PeriodType == "duration")
                                                                 wid = "e_prec";
@@ -281,7 +281,7 @@ namespace BilancioCEE.VVModel
                                     var taxnianno = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdProspetto == itempr.Id);
                                     if (taxnianno != null)
                                     {
-                                        var taxIntro = ListaTassonomiaNI.First(x => x.Id == taxnianno.IdTassonomia);
+                                        var taxIntro = ListaTassonomiaNI.First(x => x.Id == taxnianno.IdTassonomiaNi);
                                         wid = "p_att";
                                         if (taxIntro.PeriodType == "duration")
                                             wid = "e_att";
@@ -293,7 +293,7 @@ namespace BilancioCEE.VVModel
                                     var taxnianno = ListaTassonomiaNIEsercizio.FirstOrDefault(x => x.IdProspetto == itempr.Id);
                                     if (taxnianno != null)
                                     {
-                                        var taxIntro = ListaTassonomiaNI.First(x => x.Id == taxnianno.IdTassonomia);
+                                        var taxIntro = ListaTassonomiaNI.First(x => x.Id == taxnianno.IdTassonomiaNi);
                                         wid = "p_att";
                                         if (taxIntro.PeriodType == "duration")
                                             wid = "e_att";

@@ -10,6 +10,10 @@ namespace Libreria.Model
     public class profilini
     {
         public int Id { get; set; }
+        public int Esercizio { get; set; }
+        public string? Codice { get; set; }
+        public string? Descrizione { get; set; }
+        public string? TipoBilancioCEE { get; set; }
         public virtual List<profiliniprospetti>? profiliniprospetti { get; set; }
         public virtual List<ceebilancio>? ceebilancio { get; set; }
 

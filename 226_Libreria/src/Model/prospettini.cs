@@ -10,6 +10,10 @@ namespace Libreria.Model
     public class prospettini
     {
         public int Id { get; set; }
+        public string? Descrizione { get; set; }
+        public string? DescrizioneBreve { get; set; }
+        public int NumeroProspetto { get; set; }
+        public string? TipoBilancio { get; set; }
         public virtual List<prospettiniesercizio>? prospettiniesercizio { get; set; }
         public virtual List<tassonomianiesercizio>? tassonomianiesercizio { get; set; }
 

@@ -10,6 +10,7 @@ namespace Libreria.Model
     public class segnalibrifiltri
     {
         public int Id { get; set; }
+        public string? Descrizione { get; set; }
         public string Modulo { get; set; }
         public virtual List<segnalibrifiltritabelle>? segnalibrifiltritabelle { get; set; }
 
