@@ -76,7 +76,7 @@ namespace AccontoIva.DataAccess
             {
                 // First throws if the current company row is missing, since azienda is
                 // dereferenced without a check.
-                var azienda = db.aziende.Include("anagrafica").FirstOrDefault(x => x.Id == (int?)Libreria.InfoGlobali.IdAziendaCorrente);
+                var azienda = db.aziende.Include("anagrafica.conticorrenti").FirstOrDefault(x => x.Id == (int?)Libreria.InfoGlobali.IdAziendaCorrente);
 
                  Aziende aziende = new Aziende();
                  aziende.TipoVersamentoF24 = azienda.TipoVersamentoF24;

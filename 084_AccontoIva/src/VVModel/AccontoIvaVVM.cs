@@ -1,5 +1,6 @@
 using AccontoIva.DataAccess;
 using AccontoIva.Model;
+using Tributi = AccontoIva.Model.Tributi;
 using Controlli.Command;
 using GestioneAnagrafica.DataAccess;
 using Libreria;
