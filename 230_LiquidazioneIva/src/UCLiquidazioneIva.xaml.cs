@@ -7,13 +7,10 @@ using GestioneAnagrafica;
 using Libreria;
 using LibreriaMagazzino;
 using GestioneAnagrafica.Model;
-using LibreriaMagazzino.DB;
 using LiquidazioneIva.DataAccess;
 using LibreriaContabilita;
-using LibreriaMagazzino.Controlli;
 
 using Microsoft.EntityFrameworkCore;
-using GestioneAnagrafica.DB;
 using System.Data.Common;
 using Controlli;
 using LibreriaContabilita.Model;

@@ -1,7 +1,6 @@
 using System;
 using System.Linq;
 using System.Collections.ObjectModel;
-using LiquidazioneIva.ViewModel;
 using System.ComponentModel.DataAnnotations;
 using Libreria.DataContext;
 using System.Data;
@@ -62,10 +61,10 @@ namespace LiquidazioneIva.DataAccess
                     AZZ.Descrizione = item.Descrizione;
                     AZZ.DataInizioAttivita = item.DataInizioAttivita;
                     AZZ.DataFineAttivita = item.DataFineAttivita;
-                    // Atecofin2025 and DescrizioneAttivita2025 are selected by the query but never
-                    // copied onto the result.
                     AZZ.Atecofin2007 = item.Atecofin2007;
                     AZZ.DescrizioneAttivita2007 = item.DescrizioneAttivita2007;
+                    AZZ.Atecofin2025 = item.Atecofin2025;
+                    AZZ.DescrizioneAttivita2025 = item.DescrizioneAttivita2025;
                     AZZ.IdSede = item.IdSede;
                     AZZ.ListaEsercizi = new ObservableCollection<Aziendeattivitadatiannuali>();
 

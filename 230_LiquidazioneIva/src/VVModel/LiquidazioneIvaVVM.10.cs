@@ -169,7 +169,7 @@ namespace LiquidazioneIva.VVModel
                 // saved as the register numbering for this company, activity and year.
                 var ultima = Diastarepo.totalepagine + PaginaIniziale - 1;
                 Libreria.Varie.PutNumerazione("REGISTRO" + DgContabilita.PaginaLiquidazioneIVA, AziendaCorrente.Codice,
-                    AttivitaCorrente.Id, StampaEsercizio, 0, "", ultima);
+                    AttivitaCorrente.Codice, StampaEsercizio, 0, "", ultima);
             }
             // Rereads the stored last page so the next run starts after it.
             LetturaUltimaPagina();

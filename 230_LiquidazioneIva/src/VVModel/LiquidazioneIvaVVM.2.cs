@@ -1,10 +1,7 @@
 using Libreria;
-using Libreria.Sql;
 using Libreria.GestioneTabelle;
 using LiquidazioneIva.DataAccess;
 using LiquidazioneIva.Model;
-using LiquidazioneIva.VVModel.ColonneStampa;
-using LiquidazioneIva.VVModel.FormatoStampa;
 using LibreriaContabilita;
 using LibreriaContabilita.Model;
 using LibreriaMagazzino;
@@ -497,7 +494,7 @@ namespace LiquidazioneIva.VVModel
             {
                 if (MessageBox.Show("Confermi calcolo liquidazione senza acquisizioni da hotel completati?", InfoGlobali.TitoloMessaggio, MessageBoxButton.YesNo, MessageBoxImage.Information, MessageBoxResult.No) == MessageBoxResult.Yes)
                 {
-                    Varie.RegistraLogOperazione("Liquiva-Acq-Contabilità", "Liquidazione senza acquisizioni da hotel completati " + ListaPeriodo.First(x => x.Id == StampaPeriodo).Descrizione);
+                    Libreria.Varie.RegistraLogOperazione("Liquiva-Acq-Contabilità", "Liquidazione senza acquisizioni da hotel completati " + ListaPeriodo.First(x => x.Id == StampaPeriodo).Descrizione);
                     swAcquisizione = true;
                 }
             }

@@ -1,11 +1,7 @@
-using Controlli.VVM;
 using Libreria;
 using LibreriaContabilita;
 using LibreriaContabilita.Model;
 using LibreriaMagazzino;
-using LibreriaMagazzino.AnagraficaSoggetti.Model;
-using LiquidazioneIva.Archivio;
-using LiquidazioneIva.LiquidazioneAttivita;
 using LiquidazioneIva.Model;
 using Main;
 using Microsoft.EntityFrameworkCore;
@@ -199,7 +195,7 @@ namespace LiquidazioneIva.VVModel
                     // The ventilated amount is treated as tax-inclusive. The computed tax is split
                     // out of it, and the rest goes to the taxable base. Both parts are added on
                     // top of any direct receipts already recorded for the code.
-                    decimal AliquotaIva = Varie.CalcoloImposta(item.ImportoVentilato ?? 0, item.CodiceIva, true);
+                    decimal AliquotaIva = Libreria.Varie.CalcoloImposta(item.ImportoVentilato ?? 0, item.CodiceIva, true);
                     item.ImponibileCorrispettivi = FunzioniNumeriche.AggiungiValore(item.ImponibileCorrispettivi, item.ImportoVentilato - AliquotaIva);
                     item.ImpostaCorrispettivi = FunzioniNumeriche.AggiungiValore(item.ImpostaCorrispettivi, AliquotaIva);
 

@@ -1,7 +1,5 @@
 using Libreria;
-using LiquidazioneIva.Data;
 using LiquidazioneIva.Model;
-using LiquidazioneIva.Pagine;
 using System;
 using System.ComponentModel;
 using System.Linq;

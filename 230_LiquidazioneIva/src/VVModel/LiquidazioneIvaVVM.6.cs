@@ -1,13 +1,8 @@
 using Controlli;
-using GestioneAnagrafica.ViewModel;
 using Libreria;
 using LibreriaContabilita;
-using LibreriaContabilita.Schema;
 using LibreriaMagazzino;
-using LibreriaMagazzino.Database;
-using LibreriaMagazzino.Schema;
 using LiquidazioneIva.Model;
-using LiquidazioneIva.View;
 using Main;
 using Microsoft.EntityFrameworkCore;
 using System;
@@ -16,8 +11,6 @@ using System.ComponentModel;
 using System.Linq;
 using System.Windows;
 using LibreriaContabilita.Model;
-using LibreriaMagazzino.ModelView;
-using LibreriaMagazzino.View;
 
 namespace LiquidazioneIva.VVModel
 {
@@ -102,24 +95,23 @@ namespace LiquidazioneIva.VVModel
             DatiLiquidazioneAttivita.VenditeImponibileSospensionePrecedente = 0;
             DatiLiquidazioneAttivita.VenditeImpostaSospensionePrecedente = 0;
             
-            // Only blocked rows that already have an id are counted; a null RigaBloccata counts as
-            // not blocked.
-            foreach (Primanota pn in listapn.Where(x => x.RigaBloccata.GetValueOrDefault() && x.idPrimaNota != null))
+            // Only blocked rows that already have an id are counted; a null swProtocolloBloccato
+            // counts as not blocked.
+            foreach (Primanota pn in listapn.Where(x => x.swProtocolloBloccato.GetValueOrDefault() && x.Id != 0))
             {
                 // Both period bounds are inclusive.
                 if (pn.DataRegistrazione >= DataInizioPeriodo && pn.DataRegistrazione <= DataFinePeriodo)
                 {
-                    // The causal code is taken from the first accounting row. First throws if no
-                    // causal in ListaCausali matches, and indexing throws if the entry has no
-                    // rows.
-                    Causalicontabili c = ListaCausali.First(x => x.Codice == pn.RigheContabilia[0].CausaleContabilite.Codice);
+                    // The entry's causal. First throws if no causal in ListaCausali matches.
+                    Causalicontabili c = ListaCausali.First(x => x.Id == pn.IdCausaleContabile);
 
                     // ListaIva is assumed non-null for every counted entry.
                     foreach (Primanotaiva pniva in pn.ListaIva!)
                     {
-                        // si stays null when no journal matches. The cases below dereference it
+                        // The journal is the entry's register and section; si stays null when
+                        // none matches. The cases below dereference it
                         // with "!", so an unknown journal code throws inside those cases.
-                        Sezionaliiva? si = ListaSezionaliIva.FirstOrDefault(x => x.Codice == pniva.SezionaleIva);
+                        Sezionaliiva? si = ListaSezionaliIva.FirstOrDefault(x => x.RegistroIVA == pn.RegistroIva && x.Sezionale == pn.SezionaleIVA);
 
                         switch (c.TipoCausale)
                         {

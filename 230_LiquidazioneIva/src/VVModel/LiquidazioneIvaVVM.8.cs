@@ -361,7 +361,7 @@ namespace LiquidazioneIva.VVModel
                 }
             }
             //Stampa il totale del periodo
-            riga = "│" + Libreria.FunzioniStringhe.PadLeft(50, ' ') + "│ ";
+            riga = "│" + Libreria.FunzioniStringhe.PadLeft("", 50, ' ') + "│ ";
             riga += Libreria.FunzioniStringhe.PadLeft("", 13);
             riga += " │";
             riga += Libreria.FunzioniStringhe.PadLeft("", 13);

@@ -7,7 +7,6 @@ using System.Windows;
 using Libreria;
 using LibreriaMagazzino.ConstantValues;
 using LiquidazioneIva.Model;
-using GestioneAnagrafica.EntityModel;
 
 namespace LiquidazioneIva.VVModel
 {

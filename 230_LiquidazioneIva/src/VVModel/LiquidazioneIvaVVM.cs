@@ -730,7 +730,7 @@ namespace LiquidazioneIva.VVModel
             // The counter key is "REGISTRO" followed by the register's configured page setting. It
             // is kept separately per company, activity and year, so changing the activity or year
             // gives a different starting page.
-            PaginaIniziale = Varie.GetNumerazione("REGISTRO" + DgContabilita.PaginaLiquidazioneIVA, (int)AziendaCorrente.Codice,
+            PaginaIniziale = Libreria.Varie.GetNumerazione("REGISTRO" + DgContabilita.PaginaLiquidazioneIVA, (int)AziendaCorrente.Codice,
                 (int)AttivitaCorrente.Codice, StampaEsercizio);
         }
     }
