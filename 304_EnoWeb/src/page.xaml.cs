@@ -104,7 +104,7 @@ namespace EnoWeb
 
         private void btnSito_Click(object sender, RoutedEventArgs e)
         {
-            Libreria.Varie.ProcessStart("https://app.enoweb.com/login");
+            Libreria.Varie.ProcessStart(model.IndirizzoEnoweb + "/login");
         }
     }
 

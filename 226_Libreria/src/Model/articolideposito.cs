@@ -18,6 +18,7 @@ namespace Libreria.Model
         public decimal? ScortaMinima { get; set; }
         public decimal? LottoRiordino { get; set; }
         public decimal? ScortaMassimaOrdini { get; set; }
+        public string Ubicazione { get; set; }
         public virtual deposito deposito { get; set; }
         public virtual articoli articoli { get; set; }
         public virtual tagliecoloritb tagliecoloritb_IdTaglia { get; set; }

@@ -28,14 +28,14 @@ namespace EnoWeb.Model
             set { _IdAziende = value; OnPropertyChanged("IdAziende"); }
         }
         
-        [LunghezzaMax(maxLunghezza: 10)]
+        [LunghezzaMax(10)]
         public string Codice
         {
             get { return _Codice; }
             set { _Codice = value; OnPropertyChanged("Codice"); }
         }
 
-        [LunghezzaMax(maxLunghezza: 50)]
+        [LunghezzaMax(50)]
         public string Descrizione
         {
             get { return _Descrizione; }

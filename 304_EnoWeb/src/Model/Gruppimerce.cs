@@ -22,7 +22,7 @@ namespace EnoWeb.Model
             set { _Id = value; OnPropertyChanged("Id");}
         }
 
-        [LunghezzaMax(maxLunghezza: 50)]
+        [LunghezzaMax(50)]
         public string Descrizione
         {
             get { return _Descrizione; }
@@ -38,7 +38,7 @@ namespace EnoWeb.Model
             set { _IdParent = value;OnPropertyChanged("IdParent"); }
         }
 
-        [LunghezzaMax(maxLunghezza: 5)]
+        [LunghezzaMax(5)]
         public string Sigla
         {
             get { return _Sigla; }

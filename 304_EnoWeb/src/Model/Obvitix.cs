@@ -32,14 +32,14 @@ namespace EnoWeb.Model
         /// <summary>
         /// At most six integer digits; null means no company on the service is mapped yet.
         /// </summary>
-        [CifreIntere(maxLength: 6)]
+        [CifreIntere(6)]
         public int? EnowebIdAzienda
         {
             get { return _EnowebIdAzienda; }
             set { _EnowebIdAzienda = value; OnPropertyChanged("EnowebIdAzienda"); }
         }
 
-        [LunghezzaMax(maxLunghezza: 20)]
+        [LunghezzaMax(20)]
         public string EnowebLogin
         {
             get { return _EnowebLogin; }
@@ -49,7 +49,7 @@ namespace EnoWeb.Model
         /// <summary>
         /// Held as plain text, capped at 20 characters like the login.
         /// </summary>
-        [LunghezzaMax(maxLunghezza: 20)]
+        [LunghezzaMax(20)]
         public string EnowebPassword
         {
             get { return _EnowebPassword; }

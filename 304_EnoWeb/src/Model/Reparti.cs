@@ -20,7 +20,7 @@ namespace EnoWeb.Model
             set { _Id = value; OnPropertyChanged("Id");}
         }
 
-        [LunghezzaMax(maxLunghezza: 50)]
+        [LunghezzaMax(50)]
         public string Descrizione
         {
             get { return _Descrizione; }

@@ -9,26 +9,24 @@ using GestioneAnagrafica.Model;
 using Libreria;
 using Libreria.GestioneTabelle;
 using LibreriaMagazzino.Model;
-using LibreriaMagazzino.View;
 using Main;
 using System.Data;
 using System.Reflection.PortableExecutable;
-using static EnoWeb.View.UCEnoWebDGH;
-using static EnoWeb.View.UCEnoWebDepositi;
-using static EnoWeb.View.UCEnoWebGruppiMerceologici;
 using System.Windows;
 using System.Windows.Controls;
 using System.Collections;
 using System.Net.NetworkInformation;
 using Controlli;
 using System.Net.Http;
-using static EnoWeb.View.UCEnoWebReparti;
 using System.Xml;
 using System.Windows.Media.TextFormatting;
 using System.Data.Common;
 using System.Net;
 using System.IO;
 using Articoli = EnoWeb.Model.Articoli;
+using Deposito = EnoWeb.Model.Deposito;
+using Unitamisure = EnoWeb.Model.Unitamisure;
+using Zone = EnoWeb.Model.Zone;
 
 namespace EnoWeb.VVModel
 {
@@ -399,6 +397,13 @@ namespace EnoWeb.VVModel
         /// Lista Zone
         /// </summary>
         public ObservableCollection<Zone> ListaZone { get; set; }
+
+        /// <summary>
+        /// Address of the EnoWeb portal: the registry value IndirizzoEnoweb under the program's key
+        /// (current user, then local machine), else the portal's own address.
+        /// </summary>
+        public string IndirizzoEnoweb { get; set; }
+
         public EnoWebVVM(EnoWebProvider provider)
         {
             this.provider = provider;
@@ -474,6 +479,9 @@ namespace EnoWeb.VVModel
             DGMagazzino = LibreriaMagazzino.DataAccess.ArchiviProvider.GetDgMagazzino();
 
             ObviTix = provider.LeggiDGH();
+            IndirizzoEnoweb = (Regedit.LeggiChiave(Regedit.TipoRegistro.CurrentUser, Regedit.ChiaveRegistro(), "IndirizzoEnoweb")
+                ?? Regedit.LeggiChiave(Regedit.TipoRegistro.LocalMachine, Regedit.ChiaveRegistro(), "IndirizzoEnoweb")
+                ?? "https://app.enoweb.com").ToString().TrimEnd('/');
 
             //Documenti Magazzino
             ListaDocumenti = LibreriaMagazzino.DataAccess.ArchiviProvider.GetDocumentiMagazzino();
@@ -513,7 +521,7 @@ namespace EnoWeb.VVModel
         /// </summary>
         public void RichiamoDGH()
         {
-            InfoPage.VediPage<EnoWeb.View.UCEnoWebDGH>(ListaUC, this);
+            InfoPage.VediPage<UCEnoWebDGH>(ListaUC, this);
         }
 
         /// <summary>
@@ -533,7 +541,7 @@ namespace EnoWeb.VVModel
         /// </summary>
         public void RichiamoDepositi()
         {
-            InfoPage.VediPage<View.UCEnoWebDepositi>(ListaUC, this);
+            InfoPage.VediPage<UCEnoWebDepositi>(ListaUC, this);
         }
 
         /// <summary>
@@ -552,7 +560,7 @@ namespace EnoWeb.VVModel
         /// </summary>
         public void RichiamoReparti()
         {
-            InfoPage.VediPage<View.UCEnoWebReparti>(ListaUC, this);
+            InfoPage.VediPage<UCEnoWebReparti>(ListaUC, this);
         }
         /// <summary>
         /// Aggiorna reparti
@@ -571,7 +579,7 @@ namespace EnoWeb.VVModel
         /// </summary>
         public void RichiamoGrumer()
         {
-            InfoPage.VediPage<View.UCEnoWebGruppiMerceologici>(ListaUC, this);
+            InfoPage.VediPage<UCEnoWebGruppiMerceologici>(ListaUC, this);
         }
         /// <summary>
         /// Aggiorna gruppi
@@ -597,7 +605,7 @@ namespace EnoWeb.VVModel
 
             ImpostaValoriDefault();
 
-            InfoPage.VediPage<View.UCEnoWebArticoli>(ListaUC, this);
+            InfoPage.VediPage<UCEnoWebArticoli>(ListaUC, this);
         }
 
         /// <summary>
@@ -624,7 +632,7 @@ namespace EnoWeb.VVModel
 
             // EnowebIdListino must be set on the department; ElencoReparti only lists departments
             // where it is.
-            string url = "https://app.enoweb.com/pub/downcassa/it/" + RepartoCorrente.EnowebIdListino.ToString();
+            string url = IndirizzoEnoweb + "/pub/downcassa/it/" + RepartoCorrente.EnowebIdListino.ToString();
             url = url + "?Class=" + TipoClassificazione;
             //arrivo  'N' solo diponibili - 'A' solo non disponibili - 'a' elimina non disponibili fornitore - '' tutte
             url = url + "&Articoli=" + "bc"; //spedisce solo listini di vendita
@@ -867,7 +875,7 @@ namespace EnoWeb.VVModel
             if (articoloric == null)
                 return;
             //001.GV.2005.0000
-            string url = "https://app.enoweb.com/pub/queryarticolo/" + articoloric.Codice + "/" + "it";
+            string url = IndirizzoEnoweb + "/pub/queryarticolo/" + articoloric.Codice + "/" + "it";
             MultipartFormDataContent form = ImpostaLogin();
 
             // Adds an activity field on top of the login fields; the XML response is not used
@@ -892,7 +900,7 @@ namespace EnoWeb.VVModel
             //Valori default                  
             ImpostaValoriDefault();
 
-            InfoPage.VediPage<View.UCEnoWebComande>(ListaUC, this);
+            InfoPage.VediPage<UCEnoWebComande>(ListaUC, this);
         }
 
         /// <summary>
@@ -930,7 +938,7 @@ namespace EnoWeb.VVModel
              Sempre riga articolo vuota fondamentale X
              */
 
-            string url = "https://app.enoweb.com/pub/upmov/it/";
+            string url = IndirizzoEnoweb + "/pub/upmov/it/";
             //Causale default scarico bottiglia
             string causale = "20";
 
@@ -980,7 +988,7 @@ namespace EnoWeb.VVModel
                 return;
             }
 
-            string url = "https://app.enoweb.com/pub/upmov/it/";
+            string url = IndirizzoEnoweb + "/pub/upmov/it/";
 
             // All charges of the day share one service movement, so the first charge's id cancels
             // them all.
@@ -1080,7 +1088,7 @@ namespace EnoWeb.VVModel
             //Valori default                  
             ImpostaValoriDefault();
 
-            InfoPage.VediPage<View.UCEnoWebGiacenze>(ListaUC, this);
+            InfoPage.VediPage<UCEnoWebGiacenze>(ListaUC, this);
         }
 
         /// <summary>
@@ -1107,7 +1115,7 @@ namespace EnoWeb.VVModel
                 return;
             }
 
-            string url = "https://app.enoweb.com/pub/downcassa/it/" + RepartoCorrente.EnowebIdListino.ToString();
+            string url = IndirizzoEnoweb + "/pub/downcassa/it/" + RepartoCorrente.EnowebIdListino.ToString();
             url = url + "?Class=" + TipoClassificazione;
             //arrivo  'N' solo diponibili - 'A' solo non disponibili - 'a' elimina non disponibili fornitore - '' tutte
             url = url + "&Articoli=" + "bc"; //spedisce solo listini di vendita
@@ -1725,7 +1733,7 @@ namespace EnoWeb.VVModel
             IdDepositoMagazzino = null;
             CausaleEnoweb = "10";
 
-            InfoPage.VediPage<View.UCEnoWebMovimentiMagazzino>(ListaUC, this);
+            InfoPage.VediPage<UCEnoWebMovimentiMagazzino>(ListaUC, this);
         }
 
         /// <summary>
@@ -1789,7 +1797,7 @@ namespace EnoWeb.VVModel
             // The service warehouse is taken from the first movement, so all rows are expected to
             // share one warehouse.
             Deposito depositocorrente = ListaDepositi.First(x => x.Id == listamovimenti.First().IdDeposito);
-            string url = "https://app.enoweb.com/pub/upmov/it/";
+            string url = IndirizzoEnoweb + "/pub/upmov/it/";
             MultipartFormDataContent form = ImpostaDati(DataMovimento, CausaleEnoweb,
                 string.Empty, depositocorrente.EnowebIdDeposito, listamovimenti, null);
             XmlDocument xDoc = new XmlDocument();
@@ -1853,7 +1861,7 @@ namespace EnoWeb.VVModel
                 return;
             }
 
-            string url = "https://app.enoweb.com/pub/upmov/it/";
+            string url = IndirizzoEnoweb + "/pub/upmov/it/";
 
             MultipartFormDataContent form = ImpostaDati(null, string.Empty,
                  string.Empty, null, null, listamovimenti.First().EnowebIdMovimento);
