@@ -17,9 +17,10 @@ namespace SchedeContabili
             
             InitializeComponent();            
             this.model = model;
-            this.DataContext = this.model;
-            // Gives the view-model a reference back to this form while it is shown.
+            // Gives the view-model a reference back to this form while it is shown; set before the
+            // bindings, whose first selections call back into the view-model's lists.
             model.UCSC = this; 
+            this.DataContext = this.model;
 
         }
 

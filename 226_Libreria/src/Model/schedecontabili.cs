@@ -15,6 +15,10 @@ namespace Libreria.Model
         public string Natura { get; set; }
         public bool? swCentroCosto { get; set; }
         public string Descrizione { get; set; }
+        public int? CostoIndeducibile { get; set; }
+        public int? CostoRicavoEffettivo { get; set; }
+        public int? ContoGirocontoBilancio { get; set; }
+        public bool? Precaricato { get; set; }
         public virtual List<pianoconti>? pianoconti { get; set; }
         public virtual List<corrispettiviconti>? corrispettiviconti { get; set; }
         public virtual List<raccordihotel>? raccordihotel_IdSottocontoSoggiorno { get; set; }

@@ -457,6 +457,7 @@ namespace SchedeContabili.VVModel
             ItemCorrente = newitem;
             ItemCorrente.Id = 0;
             NuovoItem = true;
+            UCSC.txtCodice.IsEnabled = true;
         }
 
         /// <summary>Salva o aggiorna l'oggetto</summary>
@@ -740,7 +741,8 @@ namespace SchedeContabili.VVModel
             // Links are loaded before the page is shown, so the grid opens with the selected
             // year's data.
             CaricaRaccordi();
-            InfoPage.VediPage<UCSchedeContabiliGestione>(ListaUC, this);
+            // The commands are created before the page is pushed, as the properties raise no
+            // change and the page's buttons read them once, when it takes this model.
             // Duplicate shares the Save condition, so only a valid, unique, editable account can
             // be copied.
             DuplicaCommand = new DelegateCommand(o => this.Duplica(), o => this.AbilitaAggiornaCommand());
@@ -752,6 +754,7 @@ namespace SchedeContabili.VVModel
             NuovoNICommand = new DelegateCommand(o => this.NuovoNI(), o => this.AbilitaNuovoNICommand());
             AggiornaNICommand = new DelegateCommand(o => this.AggiornaNI(), o => this.AbilitaAggiornaNICommand());
             CancellaNICommand = new DelegateCommand(o => this.CancellaNI(), o => this.AbilitaCancellaNICommand());
+            InfoPage.VediPage<UCSchedeContabiliGestione>(ListaUC, this);
         }
     }
 }
