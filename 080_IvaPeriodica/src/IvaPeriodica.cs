@@ -2,6 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Xml.Serialization;
+using Intestazione_IVP_TypeCodiceFornitura = IvaPeriodica.Model.Intestazione_IVP_TypeCodiceFornitura;
 
 namespace IvaPeriodica
 {

@@ -42,7 +42,7 @@ namespace IvaPeriodica
         {
             // A missing or zero commitment date defaults to today each time the control loads,
             // while an existing date is kept.
-            if (FunzioniNumeriche.IsNullOrZero<DateTime?>(model.LiquidazioneIva.DataImpegno)) model.LiquidazioneIva.DataImpegno = DateTime.Today;
+            if (FunzioniNumeriche.IsNullOrZero<DateTime?>(model.DataImpegno)) model.DataImpegno = DateTime.Today;
         }
         private void btnEsci_Click(object sender, RoutedEventArgs e)
         {

@@ -1,5 +1,4 @@
 using Controlli;
-using Controlli.Interfacce.PassaggioComandi;
 using System;
 using System.Windows;
 using System.Windows.Controls;

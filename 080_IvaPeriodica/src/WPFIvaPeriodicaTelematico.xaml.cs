@@ -1,6 +1,3 @@
-using LibreriaContabilita.AllegatiGlobali;
-using LibreriaContabilita.ControlliTelematici;
-using LibreriaContabilita.ControlliTelematici.Record22;
 using System.Windows;
 using System.Windows.Controls;
 

@@ -417,6 +417,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (64, N'InvioDatiFatture');
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (65, N'SettoriAttivita'); -- 077_SettoriAttivita
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (66, N'AnticipazioneTFRLorda'); -- 078_AnticipazioneTFRLorda
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (67, N'DatiProcedura'); -- 079_DatiProcedura
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (296, N'IvaPeriodica'); -- 080_IvaPeriodica
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (68, N'StudiSettore'); -- 081_StudiSettore
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (69, N'Confrontoprezzi'); -- 082_Confrontoprezzi
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (70, N'AutoliquidazioneInail'); -- 083_AutoliquidazioneInail
@@ -715,6 +716,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (66, 100, 1, 65, 65, N'SettoriAttivita'); -- 077_SettoriAttivita
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (67, 100, 1, 66, 66, N'AnticipazioneTFRLorda'); -- 078_AnticipazioneTFRLorda
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (68, 100, 1, 67, 67, N'DatiProcedura'); -- 079_DatiProcedura
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (292, 100, 1, 296, 67, N'IvaPeriodica'); -- 080_IvaPeriodica
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (69, 100, 1, 68, 68, N'StudiSettore'); -- 081_StudiSettore
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (70, 100, 1, 69, 69, N'Confrontoprezzi'); -- 082_Confrontoprezzi
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (71, 100, 1, 70, 70, N'AutoliquidazioneInail'); -- 083_AutoliquidazioneInail

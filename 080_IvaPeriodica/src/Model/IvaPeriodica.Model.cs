@@ -667,6 +667,17 @@ namespace IvaPeriodica.Model
         }
     }
 
+    /// <summary>
+    /// The supply code of the header: IVP17 for 2017, IVP18 from 2018.
+    /// </summary>
+    [SerializableAttribute()]
+    [XmlTypeAttribute(AnonymousType=true, Namespace="urn:www.agenziaentrate.gov.it:specificheTecniche:sco:ivp")]
+    public enum Intestazione_IVP_TypeCodiceFornitura
+    {
+        IVP17,
+        IVP18,
+    }
+
     [GeneratedCodeAttribute("System.Xml", "4.7.2612.0")]
     [SerializableAttribute()]
     [DebuggerStepThroughAttribute()]

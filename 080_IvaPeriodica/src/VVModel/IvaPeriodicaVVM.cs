@@ -739,26 +739,26 @@ namespace IvaPeriodica.VVModel
             LiquidazioneIva.cd4IvaEsigibile = 0;
             LiquidazioneIva.cd5IvaDovuta = 0;
 
-            // Only months 1 to 12 are summed. Records 13 and 14 are left out, so the annual record
-            // is never added into itself.
+            // Only months 1 to 12 are summed, a month's empty amount adding nothing. Records 13 and
+            // 14 are left out, so the annual record is never added into itself.
             foreach (Liquidazioneiva _liquidIva in ListaLiquidazioniIva.Where(x => x.Mese <= 12))
             {
-                LiquidazioneIva.cd11OperazioniAttive = LiquidazioneIva.cd11OperazioniAttive + _liquidIva.cd11OperazioniAttive;
-                LiquidazioneIva.cd12OperazioniAttiveNonImponibili = LiquidazioneIva.cd12OperazioniAttiveNonImponibili + _liquidIva.cd12OperazioniAttiveNonImponibili;
-                LiquidazioneIva.cd13OperazioniAttiveEsenti = LiquidazioneIva.cd13OperazioniAttiveEsenti + _liquidIva.cd13OperazioniAttiveEsenti;
-                LiquidazioneIva.cd14OperazioniAttiveCessioniIntra = LiquidazioneIva.cd14OperazioniAttiveCessioniIntra + _liquidIva.cd14OperazioniAttiveCessioniIntra;
-                LiquidazioneIva.cd15OperazioniAttiveBeniStrumentali = LiquidazioneIva.cd15OperazioniAttiveBeniStrumentali + _liquidIva.cd15OperazioniAttiveBeniStrumentali;
-                LiquidazioneIva.cd21OperazioniPassive = LiquidazioneIva.cd21OperazioniPassive + _liquidIva.cd21OperazioniPassive;
-                LiquidazioneIva.cd22OperazioniPassiveNonImponibili = LiquidazioneIva.cd22OperazioniPassiveNonImponibili + _liquidIva.cd22OperazioniPassiveNonImponibili;
-                LiquidazioneIva.cd23OperazioniPassiveEsenti = LiquidazioneIva.cd23OperazioniPassiveEsenti + _liquidIva.cd23OperazioniPassiveEsenti;
-                LiquidazioneIva.cd24OperazioniPassiveAcquistiIntra = LiquidazioneIva.cd24OperazioniPassiveAcquistiIntra + _liquidIva.cd24OperazioniPassiveAcquistiIntra;
-                LiquidazioneIva.cd25OperazioniPassiveBeniStrumentali = LiquidazioneIva.cd25OperazioniPassiveBeniStrumentali + _liquidIva.cd25OperazioniPassiveBeniStrumentali;
-                LiquidazioneIva.cd31OroArgentoImponibile = LiquidazioneIva.cd31OroArgentoImponibile + _liquidIva.cd31OroArgentoImponibile;
-                LiquidazioneIva.cd32OroArgentoImposta = LiquidazioneIva.cd32OroArgentoImposta + _liquidIva.cd32OroArgentoImposta;
-                LiquidazioneIva.cd33RottamiImponibile = LiquidazioneIva.cd33RottamiImponibile + _liquidIva.cd33RottamiImponibile;
-                LiquidazioneIva.cd34RottamiImposta = LiquidazioneIva.cd34RottamiImposta + _liquidIva.cd34RottamiImposta;
-                LiquidazioneIva.cd4IvaEsigibile = LiquidazioneIva.cd4IvaEsigibile + _liquidIva.cd4IvaEsigibile;
-                LiquidazioneIva.cd5IvaDovuta = LiquidazioneIva.cd5IvaDovuta + _liquidIva.cd5IvaDovuta;
+                LiquidazioneIva.cd11OperazioniAttive = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd11OperazioniAttive, _liquidIva.cd11OperazioniAttive);
+                LiquidazioneIva.cd12OperazioniAttiveNonImponibili = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd12OperazioniAttiveNonImponibili, _liquidIva.cd12OperazioniAttiveNonImponibili);
+                LiquidazioneIva.cd13OperazioniAttiveEsenti = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd13OperazioniAttiveEsenti, _liquidIva.cd13OperazioniAttiveEsenti);
+                LiquidazioneIva.cd14OperazioniAttiveCessioniIntra = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd14OperazioniAttiveCessioniIntra, _liquidIva.cd14OperazioniAttiveCessioniIntra);
+                LiquidazioneIva.cd15OperazioniAttiveBeniStrumentali = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd15OperazioniAttiveBeniStrumentali, _liquidIva.cd15OperazioniAttiveBeniStrumentali);
+                LiquidazioneIva.cd21OperazioniPassive = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd21OperazioniPassive, _liquidIva.cd21OperazioniPassive);
+                LiquidazioneIva.cd22OperazioniPassiveNonImponibili = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd22OperazioniPassiveNonImponibili, _liquidIva.cd22OperazioniPassiveNonImponibili);
+                LiquidazioneIva.cd23OperazioniPassiveEsenti = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd23OperazioniPassiveEsenti, _liquidIva.cd23OperazioniPassiveEsenti);
+                LiquidazioneIva.cd24OperazioniPassiveAcquistiIntra = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd24OperazioniPassiveAcquistiIntra, _liquidIva.cd24OperazioniPassiveAcquistiIntra);
+                LiquidazioneIva.cd25OperazioniPassiveBeniStrumentali = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd25OperazioniPassiveBeniStrumentali, _liquidIva.cd25OperazioniPassiveBeniStrumentali);
+                LiquidazioneIva.cd31OroArgentoImponibile = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd31OroArgentoImponibile, _liquidIva.cd31OroArgentoImponibile);
+                LiquidazioneIva.cd32OroArgentoImposta = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd32OroArgentoImposta, _liquidIva.cd32OroArgentoImposta);
+                LiquidazioneIva.cd33RottamiImponibile = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd33RottamiImponibile, _liquidIva.cd33RottamiImponibile);
+                LiquidazioneIva.cd34RottamiImposta = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd34RottamiImposta, _liquidIva.cd34RottamiImposta);
+                LiquidazioneIva.cd4IvaEsigibile = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd4IvaEsigibile, _liquidIva.cd4IvaEsigibile);
+                LiquidazioneIva.cd5IvaDovuta = Libreria.FunzioniNumeriche.AggiungiValore(LiquidazioneIva.cd5IvaDovuta, _liquidIva.cd5IvaDovuta);
             }
 
             MessageBox.Show("Ricalcolo terminato", Libreria.InfoGlobali.TitoloMessaggio, MessageBoxButton.OK, MessageBoxImage.Information);
