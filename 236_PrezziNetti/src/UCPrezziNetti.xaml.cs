@@ -21,8 +21,10 @@ namespace PrezziNetti
         {
             InitializeComponent();
             this.model = model;
-            this.DataContext = model;
+            // Registered before the bindings start: the list type's selection loads the list into
+            // UCPN and the import command's check hides or shows btnImport.
             model.UCPN = this;
+            this.DataContext = model;
         }
 
         private void UserControl_Loaded(object sender, RoutedEventArgs e)

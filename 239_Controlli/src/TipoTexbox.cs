@@ -22,6 +22,8 @@ namespace Controlli
         Password = Standard,
         /// <summary>Text shown in clear as it is typed, the same as Standard.</summary>
         Chiaro = Standard,
+        /// <summary>Plain text, the same as Standard.</summary>
+        Text = Standard,
         /// <summary>A whole number, the same as Intero.</summary>
         Numerico = Intero,
         /// <summary>A whole number, the same as Intero.</summary>

@@ -1,3 +1,4 @@
+extern alias ArticoliAssembly;
 using Controlli;
 using Controlli.Command;
 using GestioneAnagrafica;
@@ -24,6 +25,13 @@ using System.Windows;
 using System.Windows.Data;
 using System.Windows.Input;
 using Articoli = PrezziNetti.Model.Articoli;
+using Prezzinetti = PrezziNetti.Model.Prezzinetti;
+using Prezzinettiperiodi = PrezziNetti.Model.Prezzinettiperiodi;
+using Prezzinettiarticoli = PrezziNetti.Model.Prezzinettiarticoli;
+using Prezzinettiscaglioni = PrezziNetti.Model.Prezzinettiscaglioni;
+using WPFStampaEtichette = ArticoliAssembly::Articoli.WPFStampaEtichette;
+using Varie = Libreria.Varie;
+using WPFRicercaArticoli = LibreriaMagazzino.WPFRicercaArticoli;
 
 namespace PrezziNetti.VVModel
 {
@@ -1782,7 +1790,6 @@ namespace PrezziNetti.VVModel
         {
             swNuovoArticolo = false;
             ArticoloRicerca = new Articoli();
-            Libreria.InfoPage.VediPage<UCPrezziNettiGestione>(ListaUC, this);
 
             NuovoArticoloCommand = new DelegateCommand(o => AggiungiArticolo(), o => AbilitaNuovoArticoloCommand());
             AggiornaArticoloCommand = new DelegateCommand(o => AggiornaArticolo(), o => AbilitaAggiornaArticoloCommand());
@@ -1796,6 +1803,8 @@ namespace PrezziNetti.VVModel
 
             StampaCommand = new DelegateCommand(o => Stampa(), o => AbilitaStampaCommand());
             EtichetteCommand = new DelegateCommand(o => StampaEtichette(), o => AbilitaEtichetteCommand());
+            // The page binds its buttons as it is built, so it comes once its commands exist.
+            Libreria.InfoPage.VediPage<UCPrezziNettiGestione>(ListaUC, this);
         }
 
         /// <summary>
