@@ -370,7 +370,7 @@ namespace IvaPerCassa.VVModel
             foreach (Model.Documenti item in this.ListaDocumenti)
             {
                 // Items without a source entry id are skipped without any posting.
-                Libreria.PartiteAperte.Partite partita = Libreria.PartiteAperte.GetPartita(item.Id);
+                Libreria.PartiteAperte.Partite partita = Libreria.PartiteAperte.GetPartita(item.Id, null);
                 if(!FunzioniNumeriche.IsNullOrZero(partita.IdPrimaNota))
                 {
                     LibreriaContabilita.Model.Primanota pnCassa = LibreriaContabilita.MovimentiContabili.GetPN(partita.IdPrimaNota.Value);
