@@ -369,17 +369,17 @@ namespace LibreriaContabilita
                 var Mcert = from Tcert in DNROC.certificazioni
                                  select new { cert = Tcert };
 
-                // Type "C" searches by certificate id; every other value, null included, searches
-                // by the entry id.
+                // Type "C" (from the accounts: every caller passes an entry's id) searches by the
+                // entry id; every other value, null included, searches by the certificate id.
                 switch (tipo)
                 {
-                    //ID
-                    case "C":
-                        Mcert = Mcert.Where(x => x.cert.Id == id);
-                        break;
                     //ID Primanota
-                    default:
+                    case "C":
                         Mcert = Mcert.Where(x => x.cert.IdPrimaNota == id);
+                        break;
+                    //ID
+                    default:
+                        Mcert = Mcert.Where(x => x.cert.Id == id);
                         break;
                 }
 
