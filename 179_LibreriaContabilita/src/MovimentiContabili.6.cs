@@ -546,7 +546,15 @@ namespace LibreriaContabilita
                     }
                 }
             }
+            return CalcoloPlafond(esercizio, tipocalcoloplafond, plafondannuo, importi);
+        }
 
+        /// <summary>
+        /// GetPlafond's months from the signed taxable amounts it read, by register and month.
+        /// </summary>
+        public static ObservableCollection<ListaPafond> CalcoloPlafond(int esercizio, string tipocalcoloplafond, decimal? plafondannuo, Dictionary<(string registro, DateTime mese), decimal> importi)
+        {
+            ObservableCollection<ListaPafond> lista = new ObservableCollection<ListaPafond>();
             decimal residuo = plafondannuo ?? 0;
             for (int mese = 1; mese <= 12; mese++)
             {
