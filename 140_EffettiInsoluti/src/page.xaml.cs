@@ -9,6 +9,7 @@ using EffettiInsoluti.DataAccess;
 using LibreriaMagazzino.Model;
 using Libreria.GestioneTabelle;
 using LibreriaContabilita.Model;
+using Button = System.Windows.Controls.Button;
 
 namespace EffettiInsoluti
 {

@@ -15,6 +15,7 @@ using Libreria.GestioneTabelle;
 using Libreria;
 using LibreriaContabilita;
 using EffettiInsoluti;
+using Varie = Libreria.Varie;
 
 namespace EffettiInsoluti.VVModel
 {
