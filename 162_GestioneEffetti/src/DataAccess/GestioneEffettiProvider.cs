@@ -1,13 +1,11 @@
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using GestioneEffetti.Model;
-using GestioneEffetti.ViewModel;
+using ClientiFornitori = GestioneEffetti.Model.ClientiFornitori;
 using Libreria;
 using Libreria.DataContext;
-using Libreria.MenuContestuale;
 using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
-using LibreriaMagazzino.ViewModel;
 using Microsoft.EntityFrameworkCore;
 using System.Collections.ObjectModel;
 
@@ -283,7 +281,7 @@ namespace GestioneEffetti.DataAccess
                 // changed.
                 var lista = (from Tpartite in db.partite
                              where (Tpartite.IdClifor != Tpartite.movimentimagazzino.IdClifor)
-                             select new { Tpartite.Id, idcliforpartita = Tpartite.IdClifor, idcliformovmag = Tpartite.movimentimagazzino.IdClifor }).ToList();
+                             select new { Tpartite.Id, idcliforpartita = Tpartite.IdClifor, idcliformovmag = (int?)Tpartite.movimentimagazzino.IdClifor }).ToList();
                 foreach (var item1 in lista)
                 {
                     // Value throws if the movement customer is null. The where clause does not

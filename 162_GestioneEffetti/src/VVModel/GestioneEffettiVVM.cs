@@ -14,6 +14,7 @@ using Main;
 using LibreriaMagazzino.Model;
 using GestioneEffetti.DataAccess;
 using GestioneEffetti.Model;
+using ClientiFornitori = GestioneEffetti.Model.ClientiFornitori;
 using GestioneAnagrafica;
 using GestioneAnagrafica.Model;
 using GestioneAnagrafica.DataAccess;
@@ -555,7 +556,7 @@ namespace GestioneEffetti.VVModel
             RicercaSospesiMessaggi += "Caricamento Tabella" + Environment.NewLine;
             ListaStampa = new ObservableCollection<Stampa>();
             //Metodo per vedere se ho filtri sugli agenti
-            Agenti Agente = new Agenti();
+            GestioneAnagrafica.Model.Agenti Agente = new GestioneAnagrafica.Model.Agenti();
             if(FiltriClifor.IdAgente!=null) Agente = RicercaAgentiProvider.GetAgente(FiltriClifor.IdAgente);
 
             //leggo gli effetti
@@ -595,7 +596,7 @@ namespace GestioneEffetti.VVModel
                 //controllo i filtri del cliente
                 ClientiFornitori cliente = ListaClientiFornitori.First(x => x.Id == item.IdCliente);
 
-                if (!GestioneAnagrafica.Varie.ControlloFiltriClifor(FiltriClifor, cliente.Zona, cliente.Nazione, cliente.IdRegione, cliente.IdProvincia, cliente.IdSettoreAttivita, cliente.Id)) ok = false;
+                if (!GestioneAnagrafica.Varie.ControlloFiltriClifor(FiltriClifor, cliente.Zona, cliente.Nazione, cliente.IdRegione, cliente.IdProvincia, cliente.IdSettoreAttivita, cliente.Id, Agente.Listaclienti)) ok = false;
 
                 if (ok)
                 {

@@ -10,7 +10,10 @@ namespace Libreria.Model
     public class distintaeffetti
     {
         public int Id { get; set; }
+        public int IdAziendeAttivita { get; set; }
         public int NumeroDistinta { get; set; }
+        public string TipoPresentazione { get; set; }
+        public DateTime? DataStampa { get; set; }
         public int? BancaPresentazione { get; set; }
         public int? IdPrimaNotaPresentazione { get; set; }
         public int? IdPrimaNotaIncasso { get; set; }

@@ -19,6 +19,7 @@ namespace Libreria.Model
         public int? IdListinoVendita { get; set; }
         public string CodicePagamento { get; set; }
         public string EsenzioneIva { get; set; }
+        public string Iban { get; set; }
         public int IdAgente { get; set; }
         public int? IdTipoPorto { get; set; }
         public int? IdTipoSpedizione { get; set; }
