@@ -39,7 +39,19 @@ namespace QuadraIvaCassa
         private void cmbAzienda_SelectedItemChanged(object sender, Controlli.ElementoEventArgs e)
         {
             // Runs on each company change, before any calculation uses the chosen company.
+            if (e.Elemento is GestioneAnagrafica.Model.Aziende azienda)
+                Libreria.InfoGlobali.IdAziendaCorrente = (short)azienda.Id;
             model.ImpostaAzienda();
+        }
+
+        /// <summary>
+        /// Entering the purchase tab works out the suppliers' items still unpaid at year end, which
+        /// the purchase reconciliation subtracts.
+        /// </summary>
+        private void tbcQuadra_SelectionChanged(object sender, SelectionChangedEventArgs e)
+        {
+            if (e.Source == tbcQuadra && tbcQuadra.SelectedItem == tabAcquisti)
+                model.CalcoloSospesiAcquisti();
         }
 
         private void btnPartiteSospese_Click(object sender, RoutedEventArgs e)

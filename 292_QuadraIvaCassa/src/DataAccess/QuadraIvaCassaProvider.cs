@@ -168,5 +168,49 @@ namespace QuadraIvaCassa.DataAccess
             }
             return incassi;
         }
+
+        /// <summary>
+        /// Lists the invoices that the credit note entry idpn settled, one row per settled
+        /// instalment, with the part of the note set against each invoice.
+        /// </summary>
+        public ObservableCollection<NoteCredito> LeggiAnnoNC(int idpn)
+        {
+            ObservableCollection<NoteCredito> note = new ObservableCollection<NoteCredito>();
+            string SQL = "select primanota.DataDocumento, primanota.NumeroDocumento, primanota.TotaleRegistrazione, partite.DataDocumento as DataFattura, partite.NumeroDocumento as NumeroFattura, partiteincassi.Importo from partiteincassi ";
+            SQL += "inner join primanotaconti on primanotaconti.id = partiteincassi.IdPrimaNotaConti ";
+            SQL += "inner join primanota on primanota.id = primanotaconti.IdPrimaNota ";
+            SQL += "inner join partitescadenze on partitescadenze.id = partiteincassi.IdScadenza ";
+            SQL += "inner join partite on partite.id = partitescadenze.IdPartite ";
+            SQL += "where primanotaconti.IdPrimaNota = @idpn ";
+
+            using (LibreriaDBContext db = new LibreriaDBContext())
+            {
+                using (var cmd = db.Database.GetDbConnection().CreateCommand())
+                {
+                    cmd.CommandText = SQL;
+                    cmd.Parameters.Add(Varie.ImpostaParametro("@idpn", idpn, System.Data.DbType.Int32));
+                    db.Database.OpenConnection();
+                    cmd.CommandTimeout = 600;
+
+                    using (var rdr = cmd.ExecuteReader())
+                    {
+                        while (rdr.Read())
+                        {
+                            NoteCredito nc = new NoteCredito();
+                            nc.IdPn = idpn;
+                            if (rdr["DataDocumento"] != DBNull.Value) nc.DataDocumento = (DateTime)rdr["DataDocumento"];
+                            if (rdr["NumeroDocumento"] != DBNull.Value) nc.NumeroDocumento = (string)rdr["NumeroDocumento"];
+                            if (rdr["TotaleRegistrazione"] != DBNull.Value) nc.ImportoNC = (decimal)rdr["TotaleRegistrazione"];
+                            nc.DataFattura = (DateTime)rdr["DataFattura"];
+                            nc.NumeroFattura = (string)rdr["NumeroFattura"];
+                            nc.ImportoFatturaNC = (decimal)rdr["Importo"];
+                            note.Add(nc);
+                        }
+                        rdr.Close();
+                    }
+                }
+            }
+            return note;
+        }
     }
 }

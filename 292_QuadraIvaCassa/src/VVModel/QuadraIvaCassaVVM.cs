@@ -5,7 +5,6 @@ using LibreriaContabilita;
 using LibreriaContabilita.DataAccess;
 using LibreriaContabilita.Model;
 using QuadraIvaCassa.DataAccess;
-using QuadraIvaCassa.Implementation;
 using QuadraIvaCassa.Model;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
@@ -989,6 +988,9 @@ namespace QuadraIvaCassa.VVModel
                 // Overdue items marked unpaid are skipped. Payments dated in another year are
                 // removed and the item totals recomputed, so DaSaldare reflects only payments made
                 // within Esercizio.
+                // The skipped ones are listed as unpaid instalments.
+                foreach (Partitescadenze scad in item.ListaScadenze.Where(x => x.swInsoluta == true))
+                    ListaInsolutiV.Add(new InsolutiV { DataDocumento = item.DataDocumento, NumeroDocumento = item.NumeroDocumento, DataScadenza = scad.Data, ImportoScadenza = scad.Importo, DaSaldare = scad.DaSaldare });
                 foreach (Partitescadenze scad in item.ListaScadenze.Where(x => x.swInsoluta == null || x.swInsoluta == false))
                 {
                     if (scad.ListaIncassi.Where(x => x.Data.Year != Esercizio).Count() != 0)
