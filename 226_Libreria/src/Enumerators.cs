@@ -14,4 +14,12 @@ namespace Libreria
             TipoDocumento2 = 138
         }
     }
+
+    /// <summary>
+    /// Moduli dell'utente (InfoGlobali.ModuloUtente), gli stessi numeri del menu: 2 è la contabilità.
+    /// </summary>
+    public static class Moduli
+    {
+        public const short Contabilita = 2;
+    }
 }

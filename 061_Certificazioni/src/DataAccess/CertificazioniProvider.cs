@@ -2,12 +2,12 @@ using Certificazioni.Model;
 using GestioneAnagrafica.Model;
 using Libreria;
 using Libreria.GestioneTabelle;
-using Libreria.MessageBoxes;
 using Libreria.Model;
 using LibreriaContabilita.Model;
 using Microsoft.EntityFrameworkCore;
 using System.Collections.ObjectModel;
 using System.Linq;
+using Anagraficadati770 = Certificazioni.Model.Anagraficadati770;
 
 namespace Certificazioni.DataAccess
 {

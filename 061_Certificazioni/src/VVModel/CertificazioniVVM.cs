@@ -669,10 +669,10 @@ public class CertificazioniVVM : INotifyPropertyChanged
     /// </summary>
     public void VediPageGestione()
     {
-        Libreria.InfoPage.VediPage<UCCertificazioniGestione>(ListaUC, this);
         EsciCommand = new DelegateCommand((o) => Esci(), (o) => true);
         AggiornaCommand = new DelegateCommand((o) => AggiornaCertificazione(), (o) => AbilitaAggiornaCommand());
         CancellaCommand = new DelegateCommand((o) => Cancella(), (o) => AbilitaCancellaCommand());
+        Libreria.InfoPage.VediPage<UCCertificazioniGestione>(ListaUC, this);
     }
 
     protected void OnPropertyChanged(string propertyName)
