@@ -28,6 +28,8 @@ namespace Controlli
         Numerico = Intero,
         /// <summary>A whole number, the same as Intero.</summary>
         Integer = Intero,
+        /// <summary>A whole number, the same as Intero.</summary>
+        Numero = Intero,
         /// <summary>Letters typed as plain text, the same as Standard.</summary>
         Alfabetico = Standard,
         /// <summary>A whole number (a year), the same as Intero.</summary>

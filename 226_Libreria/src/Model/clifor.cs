@@ -78,6 +78,7 @@ namespace Libreria.Model
         public string htlTipoInvoiceJet2 { get; set; }
         public bool? swSpesometro { get; set; }
         public bool? swSchedaRiepilogativa { get; set; }
+        public bool? swInvioDatiFatture { get; set; }
         public virtual List<cassa>? cassa { get; set; }
         public virtual List<agenticlifor>? agenticlifor { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }

@@ -37,6 +37,9 @@ namespace Libreria.Model
         public DateTime? DataRegistroIva { get; set; }
         public DateTime? DataCompetenza { get; set; }
         public int? ProtocolloIncassiPagamenti { get; set; }
+        public string TipoDocumento { get; set; }
+        public string NomefileInvioDatiFatture { get; set; }
+        public int? ProgressivoInvioDatiFatture { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino_IdPrimaNotaIncassoPagamento { get; set; }
         public virtual List<rateirisconti>? rateirisconti { get; set; }
