@@ -18,11 +18,11 @@ namespace Intrastat
             this.InitializeComponent();
 
             this.model = model;
-            this.DataContext = model;
-
             // Gives the model this control as UCIG; a later screen built on the same model
-            // replaces it.
+            // replaces it. It is given before the bindings run, as the model's selection
+            // handlers fill this control's form.
             model.UCIG = this;
+            this.DataContext = model;
         }
 
         private void btnEsci_Click(object sender, RoutedEventArgs e)

@@ -259,6 +259,27 @@ namespace Intrastat.DataAccess
             return listaIntrastata;
         }
 
+        /// <summary>
+        /// Lines of one month for every company, counted by company, model and operation type.
+        /// </summary>
+        internal ObservableCollection<IntrastatElenco> IntraElenco(int anno, int mese)
+        {
+            var lista = new ObservableCollection<IntrastatElenco>();
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var q = from Tintra in DNROC.intrastat
+                        join Tattivita in DNROC.aziendeattivita on Tintra.IdAttivita equals Tattivita.Id
+                        join Taziende in DNROC.aziende on Tattivita.IdAziende equals Taziende.Id
+                        join Tanagrafica in DNROC.anagrafica on Taziende.IdAnagrafica equals Tanagrafica.Id
+                        where Tintra.Esercizio == anno && Tintra.Mese == mese
+                        group Tintra by new { Taziende.Id, Taziende.Codice, Tanagrafica.RagionprineVane, Tintra.TipoModello, Tintra.TipoOperazione } into g
+                        select new { g.Key, NumeroRighi = g.Count() };
+                foreach (var riga in q.ToList().OrderBy(x => x.Key.Codice).ThenBy(x => x.Key.TipoModello).ThenBy(x => x.Key.TipoOperazione))
+                    lista.Add(new IntrastatElenco { IdAzienda = riga.Key.Id, Codice = riga.Key.Codice, RagionprineVane = riga.Key.RagionprineVane, Modello = riga.Key.TipoModello, TipoOperazione = riga.Key.TipoOperazione, NumeroRighi = riga.NumeroRighi });
+            }
+            return lista;
+        }
+
         internal int? LeggiProgressivo(int idattivita, int esercizio, int mese, string tipmodello)
         {
             int? progressivo = 0;

@@ -1,14 +1,10 @@
-using Controlli.ConvalidaCampi;
 using GestioneAnagrafica.Model;
-using GestioneAnagrafica.ProvidersDB;
 using GestioneAnagrafica.VVModel;
 using Intrastat.DataAccess;
 using Intrastat.Model;
 using LibreriaPDF;
 using Libreria;
-using Libreria.Campi;
 using Libreria.GestioneTabelle;
-using Libreria.MVVM;
 using Main;
 using Microsoft.EntityFrameworkCore.Migrations.Operations;
 using System;
@@ -323,7 +319,7 @@ namespace Intrastat.VVModel
         {
             // The check is skipped when the country is unknown; the message shows the expected
             // length.
-            Comuni Comune = ListaComuni.FirstOrDefault(x => x.CodiceCatastale == IntrastatCorrente.Stato);
+            Model.Comuni Comune = ListaComuni.FirstOrDefault(x => x.CodiceCatastale == IntrastatCorrente.Stato);
             if (Comune != null && IntrastatCorrente.CodiceIva.Length != Comune.LunghezzaPartitaIva)
                 MessageBox.Show("Lunghezza Codice iva errato (" + Comune.LunghezzaPartitaIva + ")", InfoGlobali.TitoloMessaggio, MessageBoxButton.OK, MessageBoxImage.Error);
         }
@@ -378,7 +374,7 @@ namespace Intrastat.VVModel
             // 0007\2024\IntraA03.
             string percorso = "\\\\" + InfoGlobali.NomeServer + "\\" + InfoGlobali.NomeCartellaCondivisa + "\\StampeExport";
             percorso = percorso + "\\Azienda " + AziendaCorrente.Codice.ToString("0000") + "\\" + AnnoStampa.ToString("0000");
-            NomePdf = Varie.SalvaFile(percorso, "Intra" + ModelloStampa + MeseStampa.ToString("00"), "PDF");
+            NomePdf = Libreria.Varie.SalvaFile(percorso, "Intra" + ModelloStampa + MeseStampa.ToString("00"), "PDF");
             // A null name means the save dialog was cancelled.
             if (NomePdf == null)
                 return;

@@ -170,7 +170,7 @@ namespace Intrastat.VVModel
         {
             if (e.Error != null)
                 throw e.Error;
-            Varie.ProcessStart(NomePdf);
+            Libreria.Varie.ProcessStart(NomePdf);
         }
 
         /// <summary>
@@ -198,7 +198,7 @@ namespace Intrastat.VVModel
                 NomeFile = "scambi";
                 TipoFile = "CEE";
             }
-            FileTelematico = Varie.SalvaFile(PercorsoFile, NomeFile, TipoFile);
+            FileTelematico = Libreria.Varie.SalvaFile(PercorsoFile, NomeFile, TipoFile);
             StudioCorrente = provider.GetStudio(DatiAnnuali.IdAnagraficaDelegato);
             // This check runs before any existing file is deleted, so a wrong delegate leaves the
             // previous file in place.
@@ -281,7 +281,7 @@ namespace Intrastat.VVModel
             }
 
             // The reference number comes from a counter kept per Codice and Tipo.
-            NumeroRiferimentoFile = Varie.GetNumerazione("INTRA", 0, 0, 0, Codice, Tipo, true);            
+            NumeroRiferimentoFile = Libreria.Varie.GetNumerazione("INTRA", 0, 0, 0, Codice, Tipo, true);            
             if (TipoFileStampa == "E")
             {
                 // The "ZENT" record is written only for file type "E". Bridator name part must match

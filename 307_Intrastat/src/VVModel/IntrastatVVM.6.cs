@@ -323,6 +323,17 @@ namespace Intrastat.VVModel
                                                 }
                                                 ScriviRecord(sw, rigaScrittura);
                                                 break;
+                                            // A correction carries no amounts: only state, VAT
+                                            // codes, nature, destination and the recipient's VAT
+                                            // code.
+                                            case "C":   // Correzioni
+                                                rigaScrittura += FunzioniStringhe.PadLeft(ListaComuni.First(x => x.CodiceCatastale == riga.Stato).CodiceIntra, 2);
+                                                rigaScrittura += FunzioniStringhe.PadRight(riga.CodiceIva, 12);
+                                                rigaScrittura += riga.NaturaTransazione;
+                                                rigaScrittura += ListaComuni.First(x => x.CodiceCatastale == riga.PaeseDestinazione).CodiceIntra;
+                                                rigaScrittura += FunzioniStringhe.PadRight(riga.CodiceIvaDestinatario, 12);
+                                                ScriviRecord(sw, rigaScrittura);
+                                                break;
                                         }
                                         break;
                                     case "S":
@@ -348,17 +359,6 @@ namespace Intrastat.VVModel
                                                 rigaScrittura += riga.ModalitaErogazione;
                                                 rigaScrittura += riga.ModalitaIncasso;
                                                 rigaScrittura += ListaComuni.First(x => x.CodiceCatastale == riga.PaeseDestinazione).CodiceIntra;
-                                                ScriviRecord(sw, rigaScrittura);
-                                                break;
-                                            // A correction carries no amounts: only state, VAT
-                                            // codes, nature, destination and the recipient's VAT
-                                            // code.
-                                            case "C":   // Correzioni
-                                                rigaScrittura += FunzioniStringhe.PadLeft(ListaComuni.First(x => x.CodiceCatastale == riga.Stato).CodiceIntra, 2);
-                                                rigaScrittura += FunzioniStringhe.PadRight(riga.CodiceIva, 12);
-                                                rigaScrittura += riga.NaturaTransazione;
-                                                rigaScrittura += ListaComuni.First(x => x.CodiceCatastale == riga.PaeseDestinazione).CodiceIntra;
-                                                rigaScrittura += FunzioniStringhe.PadRight(riga.CodiceIvaDestinatario, 12);
                                                 ScriviRecord(sw, rigaScrittura);
                                                 break;
                                             case null:
@@ -555,11 +555,12 @@ namespace Intrastat.VVModel
         }
         public void VediPageGestione()
         {
-            Libreria.InfoPage.VediPage<UCIntrastatGestione>(ListaUC, this);
             // Commands are created on each entry to the management page and disposed on exit.
-            // Leaving the page without having entered it would dispose null commands.
+            // Leaving the page without having entered it would dispose null commands. They are
+            // created before the page takes this model, as the page's buttons read them then.
             AggiornaCommand = new DelegateCommand(o => AggiornaIntrastat(), o => AbilitaAggiornaCommand());
             CancellaCommand = new DelegateCommand(o => Cancella(), o => AbilitaCancellaCommand());
+            Libreria.InfoPage.VediPage<UCIntrastatGestione>(ListaUC, this);
         }
         public void EsciPageGestione()
         {

@@ -224,7 +224,7 @@ namespace Intrastat.VVModel
         public ObservableCollection<Tabelle> ListaOperazioni { get; set; }
         public ObservableCollection<Tabelle> ListaOperazioniAcquisti { get; set; }
         public ObservableCollection<Tabelle> ListaOperazioniCessioni2022 { get; set; }
-        public ObservableCollection<Comuni> ListaComuni { get; set; }
+        public ObservableCollection<Model.Comuni> ListaComuni { get; set; }
         public ObservableCollection<Tabelle> ListaNatura { get; set; }
         public ObservableCollection<Tabelle> ListaNaturaA { get; set; }
         public ObservableCollection<Tabelle> ListaNaturaB { get; set; }
