@@ -1,7 +1,6 @@
 using Controlli;
 using Libreria;
 using Libreria.DataContext;
-using Libreria.Controlli;
 using System.Windows;
 using System.Windows.Controls;
 using SpeseBancarie.Model;

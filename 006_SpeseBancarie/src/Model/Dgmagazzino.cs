@@ -2,7 +2,6 @@ using System.ComponentModel;
 using Libreria;
 using SpeseBancarie.VVModel;
 
-using Libreria.Controlli;
 using System.Windows.Controls;
 
 namespace SpeseBancarie.Model

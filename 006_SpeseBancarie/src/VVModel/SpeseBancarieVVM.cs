@@ -4,7 +4,6 @@ using System.Windows.Controls;
 using SpeseBancarie.Model;
 using SpeseBancarie.DataAccess;
 using System.ComponentModel;
-using Libreria.Controlli;
 
 
 namespace SpeseBancarie.VVModel
