@@ -14,6 +14,28 @@ namespace ServiziParcellazione.DataAccess
         public ServiziParcellazioneProvider() { }
 
         /// <summary>
+        /// The offices whose registry record is also a company: that company holds the services.
+        /// </summary>
+        internal ObservableCollection<Studio> GetStudi()
+        {
+            using (LibreriaDBContext ctx = new LibreriaDBContext())
+            {
+                return new ObservableCollection<Studio>(
+                    from studio in ctx.studio
+                    join aziende in ctx.aziende on studio.IdAnagrafica equals aziende.IdAnagrafica
+                    join anagrafica in ctx.anagrafica on studio.IdAnagrafica equals anagrafica.Id
+                    orderby anagrafica.RagionprineVane
+                    select new Studio
+                    {
+                        Id = studio.Id,
+                        Descrizione = anagrafica.RagionprineVane,
+                        IdAzienda = aziende.Id
+                    }
+                );
+            }
+        }
+
+        /// <summary>
         /// Each lookup opens bridator own context and materializes the results before the context is
         /// disposed.
         /// </summary>
@@ -72,7 +94,7 @@ namespace ServiziParcellazione.DataAccess
                         DescrizioneAggiuntiva = articoli.DescrizioneAggiuntiva,
                         IdAziende = articoli.IdAziende,
                         Id = articoli.Id,
-                        IdUnitaMisura = articoli.IdUnitaMisura,
+                        IdUnitaMisura = articoli.IdUnitaMisura ?? 0,
                         PrezzoVendita = articoli.PrezzoVendita,
                         TipoServizioParcellazione = articoli.TipoServizioParcellazione
                     }
