@@ -43,6 +43,8 @@ namespace Libreria.Model
         public string CostoUltimoPrezzoArticolo { get; set; }
         public bool? swAttivazioneContatoreArticoli { get; set; }
         public bool? swStampadescrizioneAggiuntivaArticoliDoc { get; set; }
+        public string SchemaRid { get; set; }
+        public string TipologiaAddebitoRid { get; set; }
         public virtual causalicontabili causalicontabili_IdCausalePresentazioneDistinta { get; set; }
         public virtual causalicontabili causalicontabili_IdCausaleIncassoDistinta { get; set; }
         public virtual causalicontabili causalicontabili_IdCausaleAccreditoDistinta { get; set; }
