@@ -39,6 +39,11 @@ namespace System.Windows
         /// </summary>
         public static readonly System.Collections.Generic.List<string> Shown = new System.Collections.Generic.List<string>();
 
+        public static MessageBoxResult Show(string messageBoxText)
+        {
+            return Show(messageBoxText, null, MessageBoxButton.OK, MessageBoxImage.None);
+        }
+
         public static MessageBoxResult Show(string messageBoxText, string caption, MessageBoxButton button, MessageBoxImage icon)
         {
             lock (Shown) Shown.Add(messageBoxText);

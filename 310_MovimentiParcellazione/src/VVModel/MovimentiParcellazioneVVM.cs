@@ -3,6 +3,7 @@ using Libreria.GestioneTabelle;
 using Controlli.Command;
 using MovimentiParcellazione.DataAccess;
 using MovimentiParcellazione.Model;
+using LibreriaPaghe.Model;
 using System;
 using System.Collections.ObjectModel;
 using System.Linq;
@@ -237,7 +238,7 @@ namespace MovimentiParcellazione.VVModel
         {
             // A new entry belongs to the current studio's company, is dated now and is flagged as
             // manual before the dialog opens.
-            MovimentoCorrente = new Model.Movimentiparcellazione();
+            MovimentoCorrente = new Movimentiparcellazione();
             MovimentoCorrente.IdAzienda = StudioCorrente.IdAzienda;
             MovimentoCorrente.Data = DateTime.Now;
             MovimentoCorrente.swManuale = true;
