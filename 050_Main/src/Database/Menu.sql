@@ -507,6 +507,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (152, N'AnagraficaOspiti')
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (153, N'LordoNetto'); -- 191_LordoNetto
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (154, N'Venditabanco'); -- 192_Venditabanco
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (155, N'LetteraAccompagnatoria'); -- 193_LetteraAccompagnatoria
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (297, N'CalcoloParcellazione'); -- 194_CalcoloParcellazione
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (156, N'TipiIncasso'); -- 195_TipiIncasso
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (157, N'Conai'); -- 196_Conai
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (158, N'Giacenze'); -- 197_Giacenze
@@ -808,6 +809,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (155, 100, 83, 153, 72, N'LordoNetto'); -- 191_LordoNetto
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (156, 100, 83, 154, 73, N'Venditabanco'); -- 192_Venditabanco
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (157, 100, 83, 155, 74, N'LetteraAccompagnatoria'); -- 193_LetteraAccompagnatoria
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (293, 100, 83, 297, 74, N'CalcoloParcellazione'); -- 194_CalcoloParcellazione
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (158, 100, 83, 156, 75, N'TipiIncasso'); -- 195_TipiIncasso
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (159, 100, 83, 157, 76, N'Conai'); -- 196_Conai
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (160, 100, 83, 158, 77, N'Giacenze'); -- 197_Giacenze

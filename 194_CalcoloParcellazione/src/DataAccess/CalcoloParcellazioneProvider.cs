@@ -9,6 +9,7 @@ using System.Text;
 using Microsoft.EntityFrameworkCore;
 using static Libreria.GestioneTabelle.GestoreTabelle;
 using CalcoloParcellazione.Model;
+using LibreriaPaghe.Model;
 
 namespace CalcoloParcellazione.DataAccess
 {
@@ -52,7 +53,7 @@ namespace CalcoloParcellazione.DataAccess
                                                                     DescrizioneAggiuntiva = articoli.DescrizioneAggiuntiva,
                                                                     IdAziende = articoli.IdAziende,
                                                                     Id = articoli.Id,
-                                                                    IdUnitaMisura = articoli.IdUnitaMisura,
+                                                                    IdUnitaMisura = articoli.IdUnitaMisura ?? 0,
                                                                     PrezzoVendita = articoli.PrezzoVendita,
                                                                     TipoServizioParcellazione = articoli.TipoServizioParcellazione,
                                                                     AliquotaIva = articoli.codiciiva.Aliquota,
@@ -239,14 +240,14 @@ namespace CalcoloParcellazione.DataAccess
                                             var cedolinireali = (nrcedolini - tsca.FinoA + finoappre);
                                             if (cedolinireali > 0)
                                             {
-                                                totcompensi += (tsca.FinoA - finoappre) * tsca.Prezzo;
+                                                totcompensi += (tsca.FinoA - finoappre) * tsca.Prezzo.ToDecimal();
                                             }
                                             else
                                             {
                                                 // The current band is not filled, so the remaining
                                                 // payslips are charged at this band's price and the
                                                 // walk ends.
-                                                totcompensi += nrcedolini * tsca.Prezzo;
+                                                totcompensi += nrcedolini * tsca.Prezzo.ToDecimal();
                                                 break;
                                             }
                                             nrcedolini = nrcedolini - (tsca.FinoA - finoappre);
@@ -281,7 +282,7 @@ namespace CalcoloParcellazione.DataAccess
                                                     DataCalcolo,
                                                     datigenerali.IdServizioCedoliniPaga.Value,
                                                     nrcedolini,
-                                                    dettaglio.Prezzo,
+                                                    dettaglio.Prezzo.ToDecimal(),
                                                     datigenerali.articoli_IdServizioCedoliniPaga.Descrizione + " " + perscompenso2));
                                         }
                                     }
@@ -694,11 +695,11 @@ namespace CalcoloParcellazione.DataAccess
                 }
                 if (parcella.datife != null)
                 {
-                    recparcella.DatiFe = new Model.Datife();
+                    recparcella.DatiFe = new LibreriaMagazzino.Model.Datife();
                     GestioneDB.CopiaProprieta(parcella.datife, recparcella.DatiFe);
                     if (parcella.datife.datifedocumenti.FirstOrDefault() != null)
                     {
-                        recparcella.DatiFeDoc = new Model.Datifedocumenti();
+                        recparcella.DatiFeDoc = new LibreriaMagazzino.Model.Datifedocumenti();
                         GestioneDB.CopiaProprieta(parcella.datife.datifedocumenti.FirstOrDefault(), recparcella.DatiFeDoc);
                     }
                 }
@@ -757,9 +758,9 @@ namespace CalcoloParcellazione.DataAccess
         /// service has an additional description. Amounts go into the column matching the service
         /// type.
         /// </summary>
-        internal ObservableCollection<Model.RigoDocumento> GetRighi(int idparcella)
+        internal ObservableCollection<RigoDocumento> GetRighi(int idparcella)
         {
-            var ListaRigoDocumento = new ObservableCollection<Model.RigoDocumento>();
+            var ListaRigoDocumento = new ObservableCollection<RigoDocumento>();
             using (Libreria.DataContext.LibreriaDBContext BRIRAFEN = new Libreria.DataContext.LibreriaDBContext())
             {
                 var servizi = BRIRAFEN.movimentiparcellazione.Join(BRIRAFEN.articoli, movimenti => movimenti.IdServizio, servizi => servizi.Id, (movimenti, servizi) => new { movimenti, servizi })
@@ -773,7 +774,7 @@ namespace CalcoloParcellazione.DataAccess
                 {
                     var movimento = ser.movimento;
                     decimal totriga = (decimal)movimento.Quantita * movimento.Valore.Value;
-                    var art = new Model.RigoDocumento();
+                    var art = new RigoDocumento();
                     art.IdParcella = movimento.IdParcella.Value;
                     // The movement's own description, which carries the period label, takes
                     // precedence over the article name.
@@ -793,7 +794,7 @@ namespace CalcoloParcellazione.DataAccess
                     ListaRigoDocumento.Add(art);
                     if (!string.IsNullOrEmpty(ser.servizio.DescrizioneAggiuntiva))
                     {
-                        art = new Model.RigoDocumento();
+                        art = new RigoDocumento();
                         art.IdParcella = movimento.IdParcella.Value;
                         art.Descrizione = ser.servizio.DescrizioneAggiuntiva;
                         ListaRigoDocumento.Add(art);
@@ -809,7 +810,7 @@ namespace CalcoloParcellazione.DataAccess
         /// </summary>
         internal string GetDatiAnagrafici(short idazienda, string tipo)
         {
-            var tao = GetTabelle(Tabella.TipoIndirizzo, ValoreNullo.ConservaValori);
+            var tao = GetTabelle(TipoTabella.TipiIndirizzi, ValoreNullo.ConservaValori);
             using (Libreria.DataContext.LibreriaDBContext BRIRAFEN = new Libreria.DataContext.LibreriaDBContext())
             {
                 //ricavo l'anagrafica di destinatario e mittente
@@ -922,7 +923,7 @@ namespace CalcoloParcellazione.DataAccess
 
 
         //aggiorno movimenti da aggiungere 
-        public void AggiornaMovimento(Model.Movimentiparcellazione movimento)
+        public void AggiornaMovimento(Movimentiparcellazione movimento)
         {
             using (Libreria.DataContext.LibreriaDBContext BRIRAFEN = new Libreria.DataContext.LibreriaDBContext())
             {
@@ -946,11 +947,11 @@ namespace CalcoloParcellazione.DataAccess
         /// <param name="AnnoParcellazione"></param>
         /// <param name="DataCalcolo"></param>
         /// <returns></returns>
-        internal Model.Parcella GetPrimaParcella(Studio StudioCorrente, Cliente ClienteFiltro, int MeseParcellazione, int AnnoParcellazione, DateTime DataCalcolo)
+        internal Parcella GetPrimaParcella(Studio StudioCorrente, Cliente ClienteFiltro, int MeseParcellazione, int AnnoParcellazione, DateTime DataCalcolo)
         {
             using (Libreria.DataContext.LibreriaDBContext BRIRAFEN = new Libreria.DataContext.LibreriaDBContext())
             {
-                Model.Parcella ParcellaCorrente = new Model.Parcella();
+                Parcella ParcellaCorrente = new Parcella();
                 var mesecalcolo = AnnoParcellazione * 100 + MeseParcellazione;
                 var parccorrente = BRIRAFEN.parcella.FirstOrDefault(x => x.IdAzienda == StudioCorrente.IdAzienda 
                     && x.IdCliente == ClienteFiltro.Id && x.MeseCalcolo == mesecalcolo);
@@ -992,7 +993,7 @@ namespace CalcoloParcellazione.DataAccess
         /// Saves the e-invoice data of a note. When every field is empty or off, the stored data is
         /// deleted instead.
         /// </summary>
-        internal void AggiornaDatiFe(Model.Parcella parcelladatife)
+        internal void AggiornaDatiFe(Parcella parcelladatife)
         {
             using (Libreria.DataContext.LibreriaDBContext BRIRAFEN = new Libreria.DataContext.LibreriaDBContext())
             {
@@ -1049,6 +1050,133 @@ namespace CalcoloParcellazione.DataAccess
                     }
                     BRIRAFEN.SaveChanges();
                 }
+            }
+        }
+
+        /// <summary>
+        /// The practices that have their own company (the company whose registry is the
+        /// practice's), with the practice's overhead rate and the withholding data of its 770
+        /// registry.
+        /// </summary>
+        internal ObservableCollection<Studio> GetStudi()
+        {
+            using (Libreria.DataContext.LibreriaDBContext BRIRAFEN = new Libreria.DataContext.LibreriaDBContext())
+            {
+                return new ObservableCollection<Studio>(from studio in BRIRAFEN.studio
+                                                        join aziende in BRIRAFEN.aziende on studio.IdAnagrafica equals aziende.IdAnagrafica
+                                                        join dati in BRIRAFEN.anagraficadati770 on studio.IdAnagrafica equals dati.IdAnagrafica into d770
+                                                        from dati770 in d770.DefaultIfEmpty()
+                                                        orderby studio.anagrafica.RagionprineVane
+                                                        select new Studio
+                                                        {
+                                                            Id = studio.Id,
+                                                            Descrizione = studio.anagrafica.RagionprineVane,
+                                                            IdAzienda = aziende.Id,
+                                                            IdAnagrafica = studio.IdAnagrafica,
+                                                            CodiceAzienda = aziende.Codice,
+                                                            AlqSpeseStudio = studio.AlqSpeseStudio,
+                                                            RitenutaAcconto = dati770.RitenutaAcconto,
+                                                            BaseImponibile = dati770.BaseImponibile,
+                                                            ContributoCassaPrevidenza = dati770.ContributoCassaPrevidenza,
+                                                            CodiceTributo = dati770.CodiceTributo
+                                                        });
+            }
+        }
+
+        /// <summary>
+        /// The client companies of a practice, by the same rule as the calculation: registered
+        /// under the practice with no "PARCELLA" assignment, or assigned to it for "PARCELLA".
+        /// </summary>
+        internal ObservableCollection<Cliente> GetClienti(int idstudio)
+        {
+            using (Libreria.DataContext.LibreriaDBContext BRIRAFEN = new Libreria.DataContext.LibreriaDBContext())
+            {
+                return new ObservableCollection<Cliente>(BRIRAFEN.aziende
+                    .Where(y => (y.Studio == idstudio && y.aziendestudio.FirstOrDefault(x => x.Utilizzo == "PARCELLA") == null) ||
+                            y.aziendestudio.FirstOrDefault(x => x.Utilizzo == "PARCELLA" && x.IdStudio == idstudio) != null)
+                    .OrderBy(x => x.anagrafica.RagionprineVane)
+                    .Select(x => new Cliente { Id = x.Id, Codice = x.Codice, Descrizione = x.anagrafica.RagionprineVane }));
+            }
+        }
+
+        /// <summary>
+        /// The bank of the company's default account (else its first one) and its IBAN, for the
+        /// print; empty when the company has no account.
+        /// </summary>
+        internal string GetDatiBanca(short idazienda)
+        {
+            using (Libreria.DataContext.LibreriaDBContext BRIRAFEN = new Libreria.DataContext.LibreriaDBContext())
+            {
+                var conto = BRIRAFEN.aziende.Where(x => x.Id == idazienda).SelectMany(x => x.anagrafica.conticorrenti)
+                    .OrderByDescending(x => x.swPredefinito == true).FirstOrDefault();
+                if (conto == null)
+                    return string.Empty;
+                var filiale = GestioneAnagrafica.DataAccess.RicercaBancheProvider.GetFiliale(conto.Iban);
+                return (filiale == null ? string.Empty : filiale.Banca.Descrizione + " " + filiale.Filiale + Environment.NewLine) + "IBAN: " + conto.Iban;
+            }
+        }
+
+        /// <summary>
+        /// Counts the company's payslips whose month of competence (yyyymm) falls in the range;
+        /// with swescludimensaggiuntive the additional monthly payments (type "A") are left out.
+        /// </summary>
+        private int ContaCedolini(short idazienda, int meseinizio, int mesefine, bool? swescludimensaggiuntive)
+        {
+            using (Libreria.DataContext.LibreriaDBContext BRIRAFEN = new Libreria.DataContext.LibreriaDBContext())
+            {
+                return BRIRAFEN.cedolini.Count(x => x.rapportilavorovarianti.rapportilavoro.IdAzienda == idazienda
+                    && x.cedolinitipi.MeseCompetenza >= meseinizio && x.cedolinitipi.MeseCompetenza <= mesefine
+                    && (swescludimensaggiuntive != true || x.cedolinitipi.Tipo != "A"));
+            }
+        }
+
+        /// <summary>
+        /// Turns a fee note into an invoice, as CancellaFatture takes it back: the next "FATTPARC"
+        /// number of the practice's company for the year of the document (written back on the
+        /// list row too), the client's receivable with one due date for the net to pay, and, where
+        /// there is a withholding, the client's certificate for the professional and the tax it
+        /// pays with the professional's tax code.
+        /// </summary>
+        internal void EmettiFattura(int idanagrafica, InfoParcella infoparcella, DateTime datadocumento)
+        {
+            using (Libreria.DataContext.LibreriaDBContext BRIRAFEN = new Libreria.DataContext.LibreriaDBContext())
+            {
+                var fattura = BRIRAFEN.parcella.Include(x => x.aziende).Include(x => x.aziende_IdCliente).FirstOrDefault(x => x.Id == infoparcella.Id);
+                if (fattura == null || fattura.NumeroFattura != null)
+                    return;
+                fattura.NumeroFattura = Varie.GetNumerazione("FATTPARC", fattura.aziende.Codice, 1, datadocumento.Year, 1, null, true);
+                fattura.DataFattura = datadocumento.Date;
+                infoparcella.NumeroFattura = fattura.NumeroFattura;
+                infoparcella.DataFattura = fattura.DataFattura;
+                string numerodoc = fattura.NumeroFattura.ToString();
+                var clifor = BRIRAFEN.clifor.FirstOrDefault(x => x.IdAnagrafica == fattura.aziende_IdCliente.IdAnagrafica);
+                var attivita = BRIRAFEN.aziendeattivita.FirstOrDefault(x => x.IdAziende == fattura.IdAzienda && x.Codice == 1);
+                if (clifor != null && attivita != null)
+                {
+                    var partita = new partite { IdAziendaAttivita = attivita.Id, IdClifor = clifor.Id, Tipo = "C", DataDocumento = fattura.DataFattura.Value, NumeroDocumento = numerodoc, Descrizione = "Fattura n. " + numerodoc, Importo = fattura.NettoDaPagare.ToDecimal() };
+                    partita.partitescadenze.Add(new partitescadenze { Data = partita.DataDocumento, Descrizione = "1a rata", Importo = partita.Importo });
+                    fattura.partite.Add(partita);
+                }
+                if (!fattura.RitenutaAcconto.IsNullOrZero())
+                {
+                    var dati770 = BRIRAFEN.anagraficadati770.FirstOrDefault(x => x.IdAnagrafica == idanagrafica) ?? new anagraficadati770();
+                    var professionista = BRIRAFEN.clifor.FirstOrDefault(x => x.IdAnagrafica == idanagrafica);
+                    if (professionista != null)
+                        BRIRAFEN.certificazioni.Add(new certificazioni
+                        {
+                            IdAzienda = fattura.IdCliente, Esercizio = datadocumento.Year, TipoSoggetto = "F", IdClifor = professionista.Id,
+                            DataDocumento = fattura.DataFattura.Value, NumeroDocumento = numerodoc, Tributo = dati770.CodiceTributo, Causale = dati770.CausalePagamento,
+                            Onorario = fattura.TotaleSoggettoRitenuta, NonSoggettoRitenuta = fattura.RitenuteNonSoggette, SpeseAnticipate = fattura.SpeseAnticipate,
+                            BaseImponibile = dati770.BaseImponibile, PercentualeRitenutaAcconto = fattura.PercentualeRitenAcconto,
+                            PercentualeContributoCassa = fattura.PercentualeContribPrev, CodiceIva = fattura.CodiceIva
+                        });
+                    BRIRAFEN.tributi.Add(new tributi
+                    {
+                        IdAzienda = fattura.IdCliente, Anno = datadocumento.Year, Mese = datadocumento.Month, Tipo = "E", Codice = dati770.CodiceTributo,
+                        PeriodoDa = datadocumento.Year.ToString("0000"), Provenienza = "A", IdProvenienza = fattura.Id, Importo = fattura.RitenutaAcconto.Value, TipoImporto = "D"
+                    });
+                }
+                GestioneDB.Salvadati(BRIRAFEN);
             }
         }
     }

@@ -9,6 +9,7 @@ using System.Windows.Controls;
 using System.Windows.Input;
 using CalcoloParcellazione.DataAccess;
 using CalcoloParcellazione.Model;
+using LibreriaPaghe.Model;
 using Libreria;
 using Libreria.Comunicazioni;
 using Libreria.GestioneTabelle;
@@ -708,9 +709,9 @@ namespace CalcoloParcellazione.VVModel
       this.ParcellaCorrente = this.provider.GetParcella(idfattura);
       // Empty electronic-invoice records are created so the dialog always has objects to bind to.
       if (this.ParcellaCorrente.DatiFe == null)
-        this.ParcellaCorrente.DatiFe = new Datife();
+        this.ParcellaCorrente.DatiFe = new LibreriaMagazzino.Model.Datife();
       if (this.ParcellaCorrente.DatiFeDoc == null)
-        this.ParcellaCorrente.DatiFeDoc = new Datifedocumenti();
+        this.ParcellaCorrente.DatiFeDoc = new LibreriaMagazzino.Model.Datifedocumenti();
       WPFCalcoloParcellazioneDatiFe wpf = new WPFCalcoloParcellazioneDatiFe(this);
       wpf.ShowDialog();
       // Changes are saved only when the dialog is confirmed; cancel or close drops them.
