@@ -3,7 +3,6 @@ using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Controls.Primitives;
 
-using Application;
 using ContabilizzazioneDistinte.DataAccess;
 using ContabilizzazioneDistinte.VVModel;
 using Libreria;

@@ -1,4 +1,3 @@
-using Application;
 using ContabilizzazioneDistinte.VVModel;
 using Controlli;
 using Libreria;
@@ -18,7 +17,7 @@ namespace ContabilizzazioneDistinte
         {
             InitializeComponent();
             this.model = model;
-            // All bindings in the XAML, including Banche, BancaSelezionataInd and Distinte,
+            // All bindings in the XAML, including ListaIban, BancaPresentazioneFiltro and ListaDistinte,
             // resolve against this view model.
             DataContext = model;
         }

@@ -4,12 +4,13 @@ using System.Linq;
 using System.Windows;
 using Libreria.DataContext;
 using Libreria;
-using Libreria.Controlli;
 using System.Collections.ObjectModel;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
+using Microsoft.EntityFrameworkCore;
+using ClientiFornitori = ContabilizzazioneDistinte.Model.ClientiFornitori;
 
 namespace ContabilizzazioneDistinte.DataAccess
 {
@@ -197,6 +198,37 @@ namespace ContabilizzazioneDistinte.DataAccess
 				}
 			}
 			return ListaClientiFornitori;
+		}
+		/// <summary>
+		/// Every batch with its bills and their due dates. A bill's amount is the sum of its due
+		/// amounts, the batch amount that of all its bills; the batch takes its bills' type.
+		/// </summary>
+		public ObservableCollection<Distintaeffetti> LeggiDistinte()
+		{
+			ObservableCollection<Distintaeffetti> Lista = new ObservableCollection<Distintaeffetti>();
+			using (LibreriaDBContext ctx = new LibreriaDBContext())
+			{
+				foreach (Libreria.Model.distintaeffetti tdistinta in ctx.distintaeffetti.Include(x => x.effetti).ThenInclude(x => x.partitescadenze).ThenInclude(x => x.partite).ToList())
+				{
+					Distintaeffetti distinta = GestioneDB.CopiaProprieta(tdistinta, new Distintaeffetti());
+					distinta.ListaEffetti = new ObservableCollection<Effetti>();
+					foreach (Libreria.Model.effetti teffetto in tdistinta.effetti)
+					{
+						Effetti effetto = GestioneDB.CopiaProprieta(teffetto, new Effetti());
+						effetto.ListaScadenze = new ObservableCollection<Scadenze>();
+						distinta.TipoEffetto = effetto.TipoEffetto;
+						foreach (Libreria.Model.partitescadenze tscadenza in teffetto.partitescadenze)
+						{
+							effetto.ImportoEffetto += tscadenza.Importo;
+							distinta.ImportoDistinta = distinta.ImportoDistinta.AggiungiValore(tscadenza.Importo);
+							effetto.ListaScadenze.Add(new Scadenze { IdScadenza = tscadenza.Id, IdEffetto = tscadenza.IdEffetto, IdClifor = tscadenza.partite.IdClifor, TipoClifor = tscadenza.partite.Tipo, DataScadenza = tscadenza.Data, ImportoScadenza = tscadenza.Importo });
+						}
+						distinta.ListaEffetti.Add(effetto);
+					}
+					Lista.Add(distinta);
+				}
+			}
+			return Lista;
 		}
 		/// <summary>
 		/// Filters in memory over everything LeggiDistinte() returns, in order: activity,

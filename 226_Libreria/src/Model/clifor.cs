@@ -50,6 +50,7 @@ namespace Libreria.Model
         public int Codice { get; set; }
         public string Iban { get; set; }
         public bool? swRaggruppamentoEffetti { get; set; }
+        public bool? swIndirizzoRibaResidenza { get; set; }
         public int? fitoNumeroAutorizzazione { get; set; }
         public DateTime? fitoDataAutorizzazione { get; set; }
         public string fitoEnteAutorizzazione { get; set; }
