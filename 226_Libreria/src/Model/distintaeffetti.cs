@@ -15,8 +15,6 @@ namespace Libreria.Model
         public string TipoPresentazione { get; set; }
         public DateTime? DataStampa { get; set; }
         public int? BancaPresentazione { get; set; }
-        public string TipoPresentazione { get; set; }
-        public DateTime? DataStampa { get; set; }
         public bool? swDistinteVecchie { get; set; }
         public int? IdPrimaNotaPresentazione { get; set; }
         public int? IdPrimaNotaIncasso { get; set; }
