@@ -51,11 +51,6 @@ namespace System.Windows
             return MessageBoxResult.None;
         }
 
-        public static MessageBoxResult Show(string messageBoxText)
-        {
-            return Show(messageBoxText, null, MessageBoxButton.OK, MessageBoxImage.None);
-        }
-
         public static MessageBoxResult Show(string messageBoxText, string caption, MessageBoxButton button, MessageBoxImage icon, MessageBoxResult defaultResult)
         {
             return Show(messageBoxText, caption, button, icon);
