@@ -33,6 +33,8 @@ namespace Controlli
         /// <summary>Letters typed as plain text, the same as Standard.</summary>
         Alfabetico = Standard,
         /// <summary>A whole number (a year), the same as Intero.</summary>
-        IntBio = Intero
+        IntBio = Intero,
+        /// <summary>Plain text, the same as Standard.</summary>
+        InputString = Standard
     }
 }

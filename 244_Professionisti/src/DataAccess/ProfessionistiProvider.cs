@@ -217,7 +217,7 @@ namespace Professionisti.DataAccess
                 // The inner join drops codes whose IdCassaEdile has no matching fund. Codes with a
                 // null IdCassaEdile are dropped as well.
                 var list = new ObservableCollection<studioedilizia>(
-                    from codiciedili in dc.studioedilizia
+                    from codiciedili in dc.studioedilizia.Include(x => x.casseedili)
                     join cassa in dc.casseedili on codiciedili.IdCassaEdile equals cassa.Id
                     where codiciedili.IdStudioProfessionista == idprofessionista
                     select codiciedili

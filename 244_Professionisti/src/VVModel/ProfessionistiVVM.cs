@@ -401,12 +401,13 @@ namespace Professionisti.VVModel
             // The panel is cleared and filled again on each call, so the buttons are not added
             // twice.
             Pannello.Svuota();
-            if (Pannello.Visibility == Visibility.Collapsed)
+            if (Pannello.Visibility != Visibility.Visible)
                 Pannello.Visibility = Visibility.Visible;
 
             Pannello.BottoneAttivo = "";
             Pannello.AggiungiBottone("Dati anagrafici", RichiamoAnagrafica);
             Pannello.AggiungiBottone("Dati LUL", RichiamoLUL);
+            Pannello.AggiungiBottone("Fatturazione elettronica", RichiamoFE);
         }
         private void RichiamoAnagrafica()
         {
