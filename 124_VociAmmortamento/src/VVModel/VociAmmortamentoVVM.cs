@@ -15,7 +15,6 @@ using VociAmmortamento.DataAccess;
 using VociAmmortamento.Model;
 using LibreriaContabilita.PianoConti;
 using Libreria.GestioneTabelle;
-using Libreria.Calcolatrice;
 using Microsoft.EntityFrameworkCore;
 using System.Collections;
 using System.Xml.Linq;
