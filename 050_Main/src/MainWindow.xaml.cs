@@ -1265,7 +1265,8 @@ namespace Main
             }
             else
             {
-                string nomeassembly = menu.NomeAssembly;
+                // A tab's Name takes no dot, which an assembly name such as RateiRisconti.VVModel holds.
+                string nomeassembly = menu.NomeAssembly.Replace(".", "_");
                 var _gridControl = ZENRELORGriglia.Children.Contains(tb);
                 bool swRileva = false;
                 if (!_gridControl)
@@ -2273,7 +2274,7 @@ namespace Main
                     {
                         if (item is CloseableTabItem ti)
                         {
-                            if (ti.Name == nomeprogramma)
+                            if (ti.Name == nomeprogramma.Replace(".", "_"))
                             {
                                 swEsistenza = true;
                                 break;
@@ -2296,7 +2297,7 @@ namespace Main
             var wn = new CloseableTabItem
             {
                 Header = nomeprogramma,
-                Name = nomeprogramma
+                Name = nomeprogramma.Replace(".", "_")
             };
             RegistrazioneAccesso("AF", nomeprogramma);
 

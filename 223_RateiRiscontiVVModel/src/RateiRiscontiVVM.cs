@@ -5,14 +5,12 @@ using System.Linq;
 using System.Windows;
 using System.Collections.ObjectModel;
 using System.Windows.Controls;
-using Controlli.UC.ANAGRAFICHE;
 using RateiRisconti.Model;
 using Libreria;
 using GestioneAnagrafica.DataAccess;
 using Controlli.Command;
 using LibreriaContabilita.Model;
 using LibreriaContabilita.DataAccess;
-using GestioneAnagrafica.CombineLayer;
 using LibreriaContabilita;
 using LibreriaContabilita.PianoConti;
 using GestioneAnagrafica.Model;
@@ -221,11 +219,9 @@ namespace RateiRisconti.VVModel
             ListaSottoconti = GestorePianoConti.GetSottocontiPco(null, null, "S");
             ListaCausali = ArchiviProvider.GetCausali();
 
-            ImpostaAzienda();
-
-            // This runs after ImpostaAzienda, which reads CausaleCorrente while it is still null.
-            // So ModelloCausale stays an empty template until ImpostaAzienda is called again.
             CausaleCorrente = ListaCausali.FirstOrDefault(x => x.TipoCausale == "RR");
+
+            ImpostaAzienda();
 
             VisualizzaCommand = new DelegateCommand(o => CaricaDati(), o => AbilitaVisualizzaCommand());
             CalcoloCommand = new DelegateCommand(o => CalcoloRateiRisconti(), o => AbilitaCalcoloCommand());
@@ -616,7 +612,7 @@ namespace RateiRisconti.VVModel
             PN.DataRegistrazione = dataregistrazione;
             // Each call takes a new number, so in per-item mode each posted item uses up one
             // registration number.
-            PN.NumeroRegistrazione = Varie.GetNumerazione("PN", AziendaCorrente.Codice, AttivitaCorrente.Codice,PN.Esercizio,0,"",true);
+            PN.NumeroRegistrazione = Libreria.Varie.GetNumerazione("PN", AziendaCorrente.Codice, AttivitaCorrente.Codice,PN.Esercizio,0,"",true);
             PN.IdCausaleContabile = CausaleCorrente.Id;
             PN.DataDocumento = dataregistrazione;
             MovimentiContabili.AggiornaPN(PN);
