@@ -7,8 +7,6 @@ using AnagraficaCespiti.Model;
 using AnagraficaCespiti;
 using AnagraficaCespiti.DataAccess;
 using System.Collections;
-using AnagraficaCespiti.CalcoloCespAmm;
-using AnagraficaCespiti.DataAccessFile;
 using ControlliWPF = Controlli;
 
 namespace AnagraficaCespiti

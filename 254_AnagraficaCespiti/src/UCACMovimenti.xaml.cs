@@ -7,7 +7,6 @@ using AnagraficaCespiti.Model;
 using AnagraficaCespiti;
 using AnagraficaCespiti.DataAccess;
 using AnagraficaCespiti;
-using AnagraficaCespiti.SupportClasses;
 
 namespace AnagraficaCespiti
 {

@@ -26,7 +26,7 @@ namespace AnagraficaCespiti
         private void UserControl_Loaded(object sender, RoutedEventArgs e)
         {
             // The side button panel is hidden while the asset list is shown.
-            model.Pannello.Visibility = System.Windows.Visibility.Hidden;
+            model.Pannello.Visibility = System.Windows.Visibility.Collapsed;
         }
 
         private void btnEsci_Click(object sender, RoutedEventArgs e)

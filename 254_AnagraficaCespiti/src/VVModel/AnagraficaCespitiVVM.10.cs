@@ -13,10 +13,8 @@ using System.Windows.Controls;
 using System.Data;
 using System.Dynamic;
 using AnagraficaCespiti.Model;
-using AnagraficaCespiti.Configurazioni;
 using LibreriaContabilita.Model;
 using LibreriaMagazzino.Model;
-using static Controlli.DialogHelper;
 
 namespace AnagraficaCespiti.VVModel
 {
@@ -222,11 +220,11 @@ namespace AnagraficaCespiti.VVModel
                 CalcoloTotali(null, null, CespiteCorrente);
                 LeggiCoefficiente();
             }
-            InfoPage.VediPage<UCAnagraficaCespitiGestione>(ListaUC, this);
             // Commands are created on entry and disposed in EsciPageGestione, so each entry needs
-            // a matching exit.
+            // a matching exit; they exist before the page binds them.
             AggiornaCommand = new DelegateCommand(o => AggiornaCespite(), O => AbilitaAggiornaCommand());
             CancellaCommand = new DelegateCommand(o => CancellaCespite(), O => AbilitaCancellaCommand());
+            InfoPage.VediPage<UCAnagraficaCespitiGestione>(ListaUC, this);
             CreaPannello();
             Pannello.BottoneAttivo = "Anagrafica";
             if (CespiteCorrente.Id == 0)

@@ -1,14 +1,9 @@
-using AnagraficaCespiti.Database;
 using AnagraficaCespiti.DataAccess;
 using AnagraficaCespiti.Model;
 using Controlli;
 using GestioneAnagrafica;
 using GestioneAnagrafica.Model;
 using Libreria;
-using LibreriaMagazzino.Database;
-using LibreriaMagazzino.Database.DataAccess;
-using LibreriaMagazzino.Database.Model;
-using LibreriaMagazzino.Database.ViewModel;
 using Main;
 using System;
 using System.Collections.Generic;
@@ -261,7 +256,7 @@ namespace AnagraficaCespiti.VVModel
             decimal valore = CespiteMovimentoCorrente.ValoreMovimento;
             // The entered amount is read through Value, so InputDecimali is expected to return a
             // value here.
-            valore = VarieMagazzino.InputDecimali("Imposta importo", valore, 2, 8).Value;
+            valore = LibreriaMagazzino.VarieMagazzino.InputDecimali("Imposta importo", valore, 2, 8).Value;
             CespiteMovimentoCorrente.ValoreMovimento = valore;
             // The movement is saved before the list is reloaded, so the reloaded list shows the
             // new amount.
@@ -323,7 +318,7 @@ namespace AnagraficaCespiti.VVModel
                 elemento.ValoreNetto = cespite.TotaliCespite.ValoreNetto;
                 risultato.Add(elemento);
             }
-            AnagraficaStampe anagrafica = Varie.GetAnagrafica(AziendaCorrente.IdAnagrafica);
+            AnagraficaStampe anagrafica = GestioneAnagrafica.Varie.GetAnagrafica(AziendaCorrente.IdAnagrafica);
             List<ParametriReport> listaparametri = new List<ParametriReport>();
             ParametriReport parametro;
             parametro = new ParametriReport();

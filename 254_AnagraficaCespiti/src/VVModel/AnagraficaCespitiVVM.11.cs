@@ -1,9 +1,0 @@
-using System.ComponentModel;
-
-namespace AnagraficaCespiti.VVModel
-{
-    public partial class AnagraficaCespitiVVM : INotifyPropertyChanged
-    {
-    }
-
-}
