@@ -5,7 +5,6 @@ using EstrazioneEffetti.VVModel;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.VVModel;
 using Libreria;
-using LibreriaMagazzino.DataAccess.SQL;
 
 
 namespace EstrazioneEffetti

@@ -4,7 +4,6 @@ using EstrazioneEffetti.DataAccess;
 using EstrazioneEffetti.VVModel;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.VVModel;
-using LibreriaMagazzino.DataAccess.SQL;
 
 
 namespace EstrazioneEffetti

@@ -22,6 +22,7 @@ using Libreria.GestioneTabelle;
 using LibreriaMagazzino;
 using LibreriaMagazzino.Model;
 using Effetti = LibreriaMagazzino.Model.Effetti;
+using ClientiFornitori = EstrazioneEffetti.Model.ClientiFornitori;
 
 
 namespace EstrazioneEffetti.VVModel
@@ -99,6 +100,10 @@ namespace EstrazioneEffetti.VVModel
 
         public event PropertyChangedEventHandler PropertyChanged;
         readonly ToolTip tooltip = new ToolTip();
+        // The bank branch of an IBAN and the printable registry entry, both read from the
+        // database: the RIBA records and the RID XML file look them up through these.
+        internal Func<string, Filiali> CercaFiliale = RicercaBancheProvider.GetFiliale;
+        internal Func<int, AnagraficaStampe> CercaAnagrafica = GestioneAnagrafica.Varie.GetAnagrafica;
 
         public EstrazioneEffettiVVM(EstrazioneEffettiProvider provider)
         {
@@ -430,151 +435,7 @@ namespace EstrazioneEffetti.VVModel
                 // empty file.
                 if (File.Exists(pathfilesalvataggio)) File.Delete(pathfilesalvataggio);
                 using var sw = new StreamWriter(pathfilesalvataggio, true);
-                //Intestazione ricevente.
-                StringBuilder sb = new StringBuilder();
-                sb.Append(" IB");
-                sb.Append(AziendaCorrente.CodiceSia);
-                sb.Append(abivendita);
-                // The creation date is written as DDMMYY from the clock at the moment of writing,
-                // not from the slip's print date.
-                sb.Append(DateTime.Now.Day.ToString("00") + DateTime.Now.Month.ToString("00") + DateTime.Now.Year.ToString().Substring(2, 2));
-                sb.Append(ControllaCaratteri(nomefile, 20));
-                sb.Append("".PadLeft(74));
-                sb.Append("E ");
-                // Every record is padded on the right to a fixed width of 120 characters. If the
-                // content already passes 120, PadRight gets a negative width and throws.
-                sb.Append("".PadRight(120 - sb.Length));
-                sw.WriteLine(sb);
-                int contarecord = 0;
-                decimal totaleimporti = 0;
-                foreach (Effetti record in DistintaCorrente.ListaEffetti)
-                {
-                    ClientiFornitori datiClieFornit;
-                    datiClieFornit = ListaClientiFornitori.First(x => x.Id == record.IdCliente);
-                    //Visualizzazione dati banche appoggio
-                    Filiali datiBancaAppoggio = new Filiali();
-                    // Substring(0, 5) throws when BancaAppoggio is null or shorter than five
-                    // characters. The value either carries a "BANCA" prefix, which is stripped
-                    // before the lookup, or is looked up as it stands.
-                    if (record.BancaAppoggio.Substring(0, 5) == "BANCA")
-                        datiBancaAppoggio = RicercaBancheProvider.GetFiliale(record.BancaAppoggio.Substring(5));
-                    else
-                        datiBancaAppoggio = RicercaBancheProvider.GetFiliale(record.BancaAppoggio);
-                    //Creo ora il record di tipo Creditore, con tutte le sue variabili
-                    contarecord++;
-                    sb = new StringBuilder();
-                    sb.Append(" 14");
-                    sb.Append(contarecord.ToString("0000000"));
-                    sb.Append("".PadLeft(12));
-                    //Una sottostring che contiene la data di scadenza della ricevuta
-                    // di pagamento da quella di creazione del file RIBA
-                    sb.Append(record.DataScadenza.Day.ToString("00") + record.DataScadenza.Month.ToString("00") + record.DataScadenza.Year.ToString().Substring(2, 2));
-                    sb.Append("30000");
-                    // L' importo della ricevuta e' un campo che non supera i 13 caratteri alfanumerici
-                    int importoeffetto = (int)FunzioniNumeriche.Arrotonda(record.ImportoEffetto * 100, 0);
-                    // This total adds up the rounded cent values rather than the decimal amounts,
-                    // so the trailer agrees with the sum of the detail records.
-                    totaleimporti += importoeffetto;
-                    sb.Append(importoeffetto.ToString("0000000000000"));
-                    sb.Append("-");
-                    sb.Append(abivendita);
-                    sb.Append(cabvendita);
-                    sb.Append(conto);
-                    //Una sottostringa che identifichi i codici ABI e CAB dell'effetto RIBA
-                    sb.Append(datiBancaAppoggio.Abi.ToString("00000"));
-                    sb.Append(datiBancaAppoggio.Cab.ToString("00000"));
-                    sb.Append("".PadLeft(12));
-                    sb.Append(AziendaCorrente.CodiceSia);
-                    sb.Append("4");
-                    // The customer code goes in six digits followed by ten zeros, 16 characters in
-                    // all.
-                    sb.Append(datiClieFornit.Codice.ToString("000000") + "0000000000");
-                    sb.Append("      ");
-                    sb.Append("E");
-                    sb.Append("".PadRight(120 - sb.Length));
-                    sw.WriteLine(sb);
-                    sb = new StringBuilder();
-                    sb.Append(" 20");
-                    sb.Append(contarecord.ToString("0000000"));
-                    sb.Append(ControllaCaratteri(AziendaCorrente.RagionprineVane, 24));
-                    sb.Append(ControllaCaratteri(aziendastampa.Localita, 24));
-                    sb.Append("".PadRight(120 - sb.Length));
-                    sw.WriteLine(sb);
-                    sb = new StringBuilder();
-                    sb.Append(" 30");
-                    sb.Append(contarecord.ToString("0000000"));
-                    sb.Append(ControllaCaratteri(datiClieFornit.RagionprineVane, 30));
-                    sb.Append("".PadLeft(30));
-                    // The tax code is used when present, otherwise the VAT number. This value is
-                    // not padded, so bridator length moves the columns that follow, and the final
-                    // padding fills the rest of the record.
-                    if (!string.IsNullOrEmpty(datiClieFornit.CodiceFiscale)) sb.Append(datiClieFornit.CodiceFiscale);
-                    else sb.Append(datiClieFornit.PartitaIva);
-                    sb.Append("".PadRight(120 - sb.Length));
-                    sw.WriteLine(sb);
-                    sb = new StringBuilder();
-                    sb.Append(" 40");
-                    sb.Append(contarecord.ToString("0000000"));
-                    if (datiClieFornit.swIndirizzoRibaResidenza == true)
-                        sb.Append(ControllaCaratteri(datiClieFornit.IndirizzoDomicilio, 30));
-                    else
-                        sb.Append(ControllaCaratteri(datiClieFornit.IndirizzoLegale, 30));
-                    sb.Append(datiClieFornit.Cap.ToString("00000"));
-                    sb.Append(ControllaCaratteri(datiClieFornit.Citta, 19) + " " + datiClieFornit.Provincia);
-                    sb.Append("".PadRight(120 - sb.Length));
-                    sw.WriteLine(sb);
-                    string descrizione = string.Empty;
-                    // The description is built by joining all the document numbers with no
-                    // separator between them, then cut to the field width.
-                    if (record.TipoSaldo == "S") descrizione = "SALDO FT. N. "; else descrizione = "IN CONTO FT. N. ";
-                    foreach (Scadenze scadenza in record.ListaScadenze)
-                    {
-                        descrizione += scadenza.NumeroDocumento.Trim();
-                    }
-                    sb = new StringBuilder();
-                    sb.Append(" 50");
-                    sb.Append(contarecord.ToString("0000000"));
-                    sb.Append(ControllaCaratteri(descrizione, 80));
-                    sb.Append("".PadRight(10));
-                    if (!string.IsNullOrEmpty(datiClieFornit.CodiceFiscale)) sb.Append(datiClieFornit.CodiceFiscale);
-                    else sb.Append(datiClieFornit.PartitaIva);
-                    sb.Append("".PadRight(120 - sb.Length));
-                    sw.WriteLine(sb);
-                    sb = new StringBuilder();
-                    sb.Append(" 51");
-                    sb.Append(contarecord.ToString("0000000"));
-                    // NumeroEffetto.Value throws if the bill has no number.
-                    sb.Append(record.NumeroEffetto.Value.ToString("0000000000"));
-                    sb.Append(ControllaCaratteri(record.RagionprineVane, 20));
-                    sb.Append("".PadRight(120 - sb.Length));
-                    sw.WriteLine(sb);
-                    sb = new StringBuilder();
-                    sb.Append(" 70");
-                    sb.Append(contarecord.ToString("0000000"));
-                    sb.Append("".PadRight(90));
-                    sb.Append("1");
-                    sb.Append("".PadRight(120 - sb.Length));
-                    sw.WriteLine(sb);
-                }
-                sb = new StringBuilder();
-                sb.Append(" EF");
-                sb.Append(AziendaCorrente.CodiceSia);
-                sb.Append(abivendita);
-                sb.Append(DateTime.Now.Day.ToString("00") + DateTime.Now.Month.ToString("00") + DateTime.Now.Year.ToString().Substring(2, 2));
-                sb.Append(ControllaCaratteri(nomefile, 20));
-                sb.Append("      ");
-                sb.Append(contarecord.ToString("0000000"));
-                sb.Append(totaleimporti.ToString("000000000000000"));
-                sb.Append("000000000000000");
-                // Trailer record count: each bill writes seven records (14, 20, 30, 40, 50, 51,
-                // 70), plus one header and this trailer. Three bills give 7*3+2 = 23. If a record
-                // type is added to or removed from the loop, this factor has to change with it.
-                int totalerecord = (7 * contarecord) + 2;
-                sb.Append(totalerecord.ToString("0000000"));
-                sb.Append("".PadRight(24));
-                sb.Append("E");
-                sb.Append("".PadRight(120 - sb.Length));
-                sw.WriteLine(sb);
+                ScriviRiba(sw, nomefile, aziendastampa, abivendita, cabvendita, conto);
             }
             catch (Exception ex)
             {
@@ -582,6 +443,158 @@ namespace EstrazioneEffetti.VVModel
                 return;
             }
             MessageBox.Show("Fine creazione", InfoGlobali.TitoloMessaggio);
+        }
+        /// <summary>
+        /// The records of the RIBA file: the header (IB), seven records for each bill of the slip
+        /// and the trailer (EF), each 120 characters long.
+        /// </summary>
+        internal void ScriviRiba(TextWriter sw, string nomefile, AnagraficaStampe aziendastampa, string abivendita, string cabvendita, string conto)
+        {
+            //Intestazione ricevente.
+            StringBuilder sb = new StringBuilder();
+            sb.Append(" IB");
+            sb.Append(AziendaCorrente.CodiceSia);
+            sb.Append(abivendita);
+            // The creation date is written as DDMMYY from the clock at the moment of writing,
+            // not from the slip's print date.
+            sb.Append(DateTime.Now.Day.ToString("00") + DateTime.Now.Month.ToString("00") + DateTime.Now.Year.ToString().Substring(2, 2));
+            sb.Append(ControllaCaratteri(nomefile, 20));
+            sb.Append("".PadLeft(74));
+            sb.Append("E ");
+            // Every record is padded on the right to a fixed width of 120 characters. If the
+            // content already passes 120, PadRight gets a negative width and throws.
+            sb.Append("".PadRight(120 - sb.Length));
+            sw.WriteLine(sb);
+            int contarecord = 0;
+            decimal totaleimporti = 0;
+            foreach (Effetti record in DistintaCorrente.ListaEffetti)
+            {
+                ClientiFornitori datiClieFornit;
+                datiClieFornit = ListaClientiFornitori.First(x => x.Id == record.IdCliente);
+                //Visualizzazione dati banche appoggio
+                Filiali datiBancaAppoggio = new Filiali();
+                // Substring(0, 5) throws when BancaAppoggio is null or shorter than five
+                // characters. The value either carries a "BANCA" prefix, which is stripped
+                // before the lookup, or is looked up as it stands.
+                if (record.BancaAppoggio.Substring(0, 5) == "BANCA")
+                    datiBancaAppoggio = CercaFiliale(record.BancaAppoggio.Substring(5));
+                else
+                    datiBancaAppoggio = CercaFiliale(record.BancaAppoggio);
+                //Creo ora il record di tipo Creditore, con tutte le sue variabili
+                contarecord++;
+                sb = new StringBuilder();
+                sb.Append(" 14");
+                sb.Append(contarecord.ToString("0000000"));
+                sb.Append("".PadLeft(12));
+                //Una sottostring che contiene la data di scadenza della ricevuta
+                // di pagamento da quella di creazione del file RIBA
+                sb.Append(record.DataScadenza.Day.ToString("00") + record.DataScadenza.Month.ToString("00") + record.DataScadenza.Year.ToString().Substring(2, 2));
+                sb.Append("30000");
+                // L' importo della ricevuta e' un campo che non supera i 13 caratteri alfanumerici
+                int importoeffetto = (int)FunzioniNumeriche.Arrotonda(record.ImportoEffetto * 100, 0);
+                // This total adds up the rounded cent values rather than the decimal amounts,
+                // so the trailer agrees with the sum of the detail records.
+                totaleimporti += importoeffetto;
+                sb.Append(importoeffetto.ToString("0000000000000"));
+                sb.Append("-");
+                sb.Append(abivendita);
+                sb.Append(cabvendita);
+                sb.Append(conto);
+                //Una sottostringa che identifichi i codici ABI e CAB dell'effetto RIBA
+                sb.Append(datiBancaAppoggio.Abi.ToString("00000"));
+                sb.Append(datiBancaAppoggio.Cab.ToString("00000"));
+                sb.Append("".PadLeft(12));
+                sb.Append(AziendaCorrente.CodiceSia);
+                sb.Append("4");
+                // The customer code goes in six digits followed by ten zeros, 16 characters in
+                // all.
+                sb.Append(datiClieFornit.Codice.ToString("000000") + "0000000000");
+                sb.Append("      ");
+                sb.Append("E");
+                sb.Append("".PadRight(120 - sb.Length));
+                sw.WriteLine(sb);
+                sb = new StringBuilder();
+                sb.Append(" 20");
+                sb.Append(contarecord.ToString("0000000"));
+                sb.Append(ControllaCaratteri(AziendaCorrente.RagionprineVane, 24));
+                sb.Append(ControllaCaratteri(aziendastampa.Localita, 24));
+                sb.Append("".PadRight(120 - sb.Length));
+                sw.WriteLine(sb);
+                sb = new StringBuilder();
+                sb.Append(" 30");
+                sb.Append(contarecord.ToString("0000000"));
+                sb.Append(ControllaCaratteri(datiClieFornit.RagionprineVane, 30));
+                sb.Append("".PadLeft(30));
+                // The tax code is used when present, otherwise the VAT number. This value is
+                // not padded, so bridator length moves the columns that follow, and the final
+                // padding fills the rest of the record.
+                if (!string.IsNullOrEmpty(datiClieFornit.CodiceFiscale)) sb.Append(datiClieFornit.CodiceFiscale);
+                else sb.Append(datiClieFornit.PartitaIva);
+                sb.Append("".PadRight(120 - sb.Length));
+                sw.WriteLine(sb);
+                sb = new StringBuilder();
+                sb.Append(" 40");
+                sb.Append(contarecord.ToString("0000000"));
+                if (datiClieFornit.swIndirizzoRibaResidenza == true)
+                    sb.Append(ControllaCaratteri(datiClieFornit.IndirizzoDomicilio, 30));
+                else
+                    sb.Append(ControllaCaratteri(datiClieFornit.IndirizzoLegale, 30));
+                sb.Append(datiClieFornit.Cap.ToString("00000"));
+                sb.Append(ControllaCaratteri(datiClieFornit.Citta, 19) + " " + datiClieFornit.Provincia);
+                sb.Append("".PadRight(120 - sb.Length));
+                sw.WriteLine(sb);
+                string descrizione = string.Empty;
+                // The description is built by joining all the document numbers with no
+                // separator between them, then cut to the field width.
+                if (record.TipoSaldo == "S") descrizione = "SALDO FT. N. "; else descrizione = "IN CONTO FT. N. ";
+                foreach (Scadenze scadenza in record.ListaScadenze)
+                {
+                    descrizione += scadenza.NumeroDocumento.Trim();
+                }
+                sb = new StringBuilder();
+                sb.Append(" 50");
+                sb.Append(contarecord.ToString("0000000"));
+                sb.Append(ControllaCaratteri(descrizione, 80));
+                sb.Append("".PadRight(10));
+                if (!string.IsNullOrEmpty(datiClieFornit.CodiceFiscale)) sb.Append(datiClieFornit.CodiceFiscale);
+                else sb.Append(datiClieFornit.PartitaIva);
+                sb.Append("".PadRight(120 - sb.Length));
+                sw.WriteLine(sb);
+                sb = new StringBuilder();
+                sb.Append(" 51");
+                sb.Append(contarecord.ToString("0000000"));
+                // NumeroEffetto.Value throws if the bill has no number.
+                sb.Append(record.NumeroEffetto.Value.ToString("0000000000"));
+                sb.Append(ControllaCaratteri(record.RagionprineVane, 20));
+                sb.Append("".PadRight(120 - sb.Length));
+                sw.WriteLine(sb);
+                sb = new StringBuilder();
+                sb.Append(" 70");
+                sb.Append(contarecord.ToString("0000000"));
+                sb.Append("".PadRight(90));
+                sb.Append("1");
+                sb.Append("".PadRight(120 - sb.Length));
+                sw.WriteLine(sb);
+            }
+            sb = new StringBuilder();
+            sb.Append(" EF");
+            sb.Append(AziendaCorrente.CodiceSia);
+            sb.Append(abivendita);
+            sb.Append(DateTime.Now.Day.ToString("00") + DateTime.Now.Month.ToString("00") + DateTime.Now.Year.ToString().Substring(2, 2));
+            sb.Append(ControllaCaratteri(nomefile, 20));
+            sb.Append("      ");
+            sb.Append(contarecord.ToString("0000000"));
+            sb.Append(totaleimporti.ToString("000000000000000"));
+            sb.Append("000000000000000");
+            // Trailer record count: each bill writes seven records (14, 20, 30, 40, 50, 51,
+            // 70), plus one header and this trailer. Three bills give 7*3+2 = 23. If a record
+            // type is added to or removed from the loop, this factor has to change with it.
+            int totalerecord = (7 * contarecord) + 2;
+            sb.Append(totalerecord.ToString("0000000"));
+            sb.Append("".PadRight(24));
+            sb.Append("E");
+            sb.Append("".PadRight(120 - sb.Length));
+            sw.WriteLine(sb);
         }
         internal void CreaRid()
         {
@@ -913,9 +926,9 @@ namespace EstrazioneEffetti.VVModel
                 ClientiFornitori cliforriga = ListaClientiFornitori.First(x => x.Id == record.IdCliente);
                 Filiali datiBancaAppoggio = new Filiali();
                 if (record.BancaAppoggio.Substring(0, 5) == "BANCA")
-                    datiBancaAppoggio = RicercaBancheProvider.GetFiliale(record.BancaAppoggio.Substring(5));
+                    datiBancaAppoggio = CercaFiliale(record.BancaAppoggio.Substring(5));
                 else
-                    datiBancaAppoggio = RicercaBancheProvider.GetFiliale(record.BancaAppoggio);
+                    datiBancaAppoggio = CercaFiliale(record.BancaAppoggio);
                 array.PmtInf[nriga] = new CBIModel000101.PaymentInstructionInformation2();
                 array.PmtInf[nriga].PmtInfId = "Distinta " + distintaCorrente.NumeroDistinta.ToString().Trim() + " - Effetto nr. " + record.NumeroEffetto.ToString().Trim();
                 array.PmtInf[nriga].PmtMtd = CBIModel000101.PaymentMethod2Code.DD;
@@ -933,7 +946,7 @@ namespace EstrazioneEffetti.VVModel
                 AnagraficaStampe aziendastampa;
                 // The company address is read once for every bill, although the result does not
                 // depend on the bill.
-                aziendastampa = GestioneAnagrafica.Varie.GetAnagrafica(AziendaCorrente.IdAnagrafica);
+                aziendastampa = CercaAnagrafica(AziendaCorrente.IdAnagrafica);
                 // CREDITOR First
                 array.PmtInf[nriga].Cdtr = new CBIModel000101.CBIPartyIdentification3()
                 {

@@ -68,6 +68,10 @@ namespace Libreria.Model
         public int? GiornoSettimanaChiusura02 { get; set; }
         public bool? swInvioDocumentiPdf { get; set; }
         public string TipologiaRid { get; set; }
+        public string MandatoRid { get; set; }
+        public DateTime? SottoscrizioneMandatoRid { get; set; }
+        public string Bic { get; set; }
+        public bool? swIndirizzoRibaResidenza { get; set; }
         public DateTime? DataEsenzioneIva { get; set; }
         public byte? NumeroCopieFatture { get; set; }
         public string AvvisoEmissioneDocumenti { get; set; }
