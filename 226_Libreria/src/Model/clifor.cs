@@ -71,7 +71,6 @@ namespace Libreria.Model
         public string MandatoRid { get; set; }
         public DateTime? SottoscrizioneMandatoRid { get; set; }
         public string Bic { get; set; }
-        public bool? swIndirizzoRibaResidenza { get; set; }
         public DateTime? DataEsenzioneIva { get; set; }
         public byte? NumeroCopieFatture { get; set; }
         public string AvvisoEmissioneDocumenti { get; set; }

@@ -19,7 +19,6 @@ namespace Libreria.Model
         public int? IdPrimaNotaPresentazione { get; set; }
         public int? IdPrimaNotaIncasso { get; set; }
         public int? IdPrimaNotaAccredito { get; set; }
-        public bool? swDistinteVecchie { get; set; }
         public virtual conticorrenti conticorrenti { get; set; }
         public virtual primanota primanota_IdPrimaNotaPresentazione { get; set; }
         public virtual primanota primanota_IdPrimaNotaIncasso { get; set; }
