@@ -12,7 +12,7 @@ using System.Windows.Controls;
 using ChiusuraEsercizio.DataAccess;
 using LibreriaContabilita.DataAccess;
 using MovimentiContabili = LibreriaContabilita.MovimentiContabili;
-using System.Drawing;
+using System.Windows.Media;
 using Controlli.Command;
 using GestioneAnagrafica.DataAccess;
 using LibreriaContabilita.PianoConti;
