@@ -34,6 +34,12 @@ namespace Contabilita.Tests
 
         private static object Colore(ChiusuraEsercizioVVM model) => typeof(ChiusuraEsercizioVVM).GetProperty("ColoreRisultatoFore").GetValue(model);
 
+        // Other tests show messages at the same time: the list is read under its lock.
+        private static List<string> Messaggi(int dopo)
+        {
+            lock (MessageBox.Shown) return MessageBox.Shown.Skip(dopo).ToList();
+        }
+
         private static SaldiContabili Saldo(string tiposottoconto, decimal dare, decimal avere)
         {
             return new SaldiContabili { TipoConto = "G", TipoSottoconto = tiposottoconto, Dare = dare, Avere = avere };
@@ -43,22 +49,22 @@ namespace Contabilita.Tests
         public void UtileDEsercizioDaiContiEconomici()
         {
             var model = Chiusura(Saldo("E", 1000, 0), Saldo("E", 0, 1300), Saldo("P", 500, 0), Saldo("P", 0, 200));
-            int messaggi = MessageBox.Shown.Count;
+            int messaggi = Messaggi(0).Count;
 
             // Not confirmed: the result is worked out, but no entry is written.
             Assert.False((bool)Chiama(model, "UtilePerdita"));
             Assert.Equal(300, model.RisultatoEsercizio);
             Assert.Equal("Utile d'esercizio", model.lblRisultato);
             Assert.Same(Brushes.White, Colore(model));
-            Assert.Contains("Confermi la chiusura per l'attività Commercio", MessageBox.Shown.Skip(messaggi));
-            Assert.DoesNotContain("ERRORE !!! presenza di sbilanci", MessageBox.Shown.Skip(messaggi));
+            Assert.Contains("Confermi la chiusura per l'attività Commercio", Messaggi(messaggi));
+            Assert.DoesNotContain("ERRORE !!! presenza di sbilanci", Messaggi(messaggi));
         }
 
         [Fact]
         public void PerditaConSbilancioTraEconomicoEPatrimoniale()
         {
             var model = Chiusura(Saldo("E", 1000, 0), Saldo("E", 0, 100), Saldo("P", 0, 500), Saldo("O", 0, 100));
-            int messaggi = MessageBox.Shown.Count;
+            int messaggi = Messaggi(0).Count;
 
             Chiama(model, "UtilePerdita");
 
@@ -66,7 +72,7 @@ namespace Contabilita.Tests
             Assert.Equal("Perdita d'esercizio", model.lblRisultato);
             Assert.Same(Brushes.Red, Colore(model));
             // The balance-sheet accounts net 600 against a loss of 900.
-            Assert.Contains("ERRORE !!! presenza di sbilanci", MessageBox.Shown.Skip(messaggi));
+            Assert.Contains("ERRORE !!! presenza di sbilanci", Messaggi(messaggi));
         }
 
         [Fact]
