@@ -566,7 +566,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (209, N'GPTurni'); -- 266_
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (210, N'Dmag'); -- 267_Dmag
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (211, N'Sezionaliiva'); -- 268_Sezionaliiva
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (212, N'GestioneInterventi'); -- 269_GestioneInterventi
-INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (298, N'ChiusuraEsercizio.VVModel'); -- 270_ChiusuraEsercizioVVModel
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (299, N'ChiusuraEsercizio.VVModel'); -- 270_ChiusuraEsercizioVVModel
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (213, N'BasiCalcoloInail'); -- 271_BasiCalcoloInail
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (214, N'Conto'); -- 273_Conto
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (215, N'RiassuntoAnnuale'); -- 274_RiassuntoAnnuale
@@ -871,7 +871,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (213, 100, 163, 210, 50, N'Dmag'); -- 267_Dmag
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (214, 100, 163, 211, 51, N'Sezionaliiva'); -- 268_Sezionaliiva
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (215, 100, 163, 212, 52, N'GestioneInterventi'); -- 269_GestioneInterventi
-INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (294, 100, 163, 298, 52, N'ChiusuraEsercizio'); -- 270_ChiusuraEsercizioVVModel
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (295, 100, 163, 299, 52, N'ChiusuraEsercizio'); -- 270_ChiusuraEsercizioVVModel
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (216, 100, 163, 213, 53, N'BasiCalcoloInail'); -- 271_BasiCalcoloInail
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (217, 100, 163, 214, 54, N'Conto'); -- 273_Conto
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (218, 100, 163, 215, 55, N'RiassuntoAnnuale'); -- 274_RiassuntoAnnuale
