@@ -52,7 +52,7 @@ namespace Contabilita.Tests
 
             Assert.Equal(88M, model.ImportoAcconto);
             Assert.False(model.swEsonero);
-            Assert.Contains(MessageBox.Shown, m => m.StartsWith("Importo acconto inferiore a "));
+            lock (MessageBox.Shown) Assert.Contains(MessageBox.Shown, m => m.StartsWith("Importo acconto inferiore a "));
         }
 
         [Theory]
@@ -70,7 +70,7 @@ namespace Contabilita.Tests
             if (caso == "debito") model.DicembreAP = 117.37M;
 
             Assert.False(model.CtrEsonero());
-            Assert.Contains(MessageBox.Shown, m => m.StartsWith(messaggio));
+            lock (MessageBox.Shown) Assert.Contains(MessageBox.Shown, m => m.StartsWith(messaggio));
         }
 
         [Fact]

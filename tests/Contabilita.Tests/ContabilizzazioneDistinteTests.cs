@@ -79,7 +79,7 @@ namespace Contabilita.Tests
 
             Assert.Null(model.PNCorrente);
             Assert.Null(distinta.IdPrimaNotaIncasso);
-            Assert.Contains("Impostare  la causale per la contabilizzazione", System.Windows.MessageBox.Shown);
+            lock (System.Windows.MessageBox.Shown) Assert.Contains("Impostare  la causale per la contabilizzazione", System.Windows.MessageBox.Shown);
         }
     }
 }

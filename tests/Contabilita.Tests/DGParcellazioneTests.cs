@@ -21,7 +21,7 @@ namespace Contabilita.Tests
             // With no provider, a save would fail: the check stops it first.
             typeof(DGParcellazioneVVM).GetMethod("AggiornaListino", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(model, null);
 
-            Assert.Contains("Impsotare codice e descrizione", System.Windows.MessageBox.Shown);
+            lock (System.Windows.MessageBox.Shown) Assert.Contains("Impsotare codice e descrizione", System.Windows.MessageBox.Shown);
         }
 
         [Fact]
