@@ -19,6 +19,126 @@ namespace SituazioneRatei.DataAccess
         }
 
         /// <summary>
+        /// One row per employment relationship of the company, in the print order chosen ("A"
+        /// alphabetical, "P" hiring progressive): the 730 amounts and the previous-year surcharges
+        /// expected for AnnoCorrente against those applied on its payslips from January to
+        /// MeseCorrente, and its instalment plans not extinct (the first ten) against what its
+        /// payslips deducted up to MeseCorrente. Relationships dismissed before the month are
+        /// listed only with swAncheRapportiChiusi.
+        /// </summary>
+        internal System.Collections.ObjectModel.ObservableCollection<Model.SituazioneRatei> SituazioneRatei(GestioneSituazioneRatei gestioneSituazioneRatei, SituazioneRateiVVM model)
+        {
+            System.Collections.ObjectModel.ObservableCollection<Model.SituazioneRatei> list = new();
+            using (LibreriaDBContext context = new())
+            {
+                context.Database.SetCommandTimeout(300);
+                int mesecompetenzainizio = gestioneSituazioneRatei.AnnoCorrente * 100 + 1;
+                DateTime datainizio = new(gestioneSituazioneRatei.AnnoCorrente, gestioneSituazioneRatei.MeseCorrente, 1);
+                int mesecompetenzafine = gestioneSituazioneRatei.AnnoCorrente * 100 + gestioneSituazioneRatei.MeseCorrente;
+                bool anchechiusi = gestioneSituazioneRatei.swAncheRapportiChiusi;
+
+                var records = (from Trl in context.rapportilavoro
+                               join Tana in context.anagrafica on Trl.IdAnagrafica equals Tana.Id
+                               where Trl.IdAzienda == gestioneSituazioneRatei.Azienda!.Id &&
+                (anchechiusi || Trl.DataLicenziamento == null || Trl.DataLicenziamento >= datainizio)
+                               select new
+                               {
+                                   Rapporto = Trl,
+                                   Tana.RagionprineVane,
+                                   DatiAnnuali = Trl.rapportilavorodatiannuali.FirstOrDefault(x => x.Anno == gestioneSituazioneRatei.AnnoCorrente),
+                                   dati730 = Tana.rapportilavoro730.FirstOrDefault(x => x.IdAzienda == Trl.IdAzienda && x.Anno == gestioneSituazioneRatei.AnnoCorrente),
+                                   Ratei = Trl.rapportilavororatei.Where(x => x.Situazione != "E").OrderBy(x => x.Id).Take(10).Select(x => new { x.Descrizione, x.ImportoComplessivo, Operato = x.cedoliniratei.Where(z => z.cedolini.cedolinitipi.MeseCompetenza <= mesecompetenzafine).Sum(z => (decimal?)z.ImportoRata) }).ToList()
+                               }).ToList();
+
+                foreach (var record in gestioneSituazioneRatei.OrdineStampa?.Codice == "P" ? records.OrderBy(z => z.Rapporto.ProgressivoAssunzione) : records.OrderBy(z => z.RagionprineVane).ThenBy(z => z.Rapporto.ProgressivoAssunzione))
+                {
+                    model.Riga = record.Rapporto.ProgressivoAssunzione + " " + record.RagionprineVane;
+                    var piedi = context.cedolini.Where(TCedolini => TCedolini.rapportilavorovarianti.IdRapportoLavoro == record.Rapporto.Id && TCedolini.cedolinitipi.MeseCompetenza >= mesecompetenzainizio && TCedolini.cedolinitipi.MeseCompetenza <= mesecompetenzafine).SelectMany(TCedolini => TCedolini.cedolinipiede).ToList();
+                    list.Add(CaricaSituazione(record.Rapporto, record.RagionprineVane, record.DatiAnnuali, record.dati730, piedi, record.Ratei.Select(x => (x.Descrizione, x.ImportoComplessivo, x.Operato))));
+                }
+            }
+
+            return list;
+        }
+
+        /// <summary>
+        /// The AF items of a row: each is expected from the 730 field named beside it plus the
+        /// spouse's one (the same name with "Coniuge"), and applied from the payslip-footer field
+        /// of the item's own name plus the spouse's, as in ControlloRatei.
+        /// </summary>
+        static readonly string[,] Voci730 =
+        {
+            { "AFIrpef", "IrpefDaTrattenere" }, { "AFCreditoIrpef", "IrpefDaRimborsare" },
+            { "AFIrpefRegionale", "AddizRegionaleDaTrattenere" }, { "AFCreditoIrpefRegionale", "AddizRegionaleDaRimborsare" },
+            { "AFIrpefComunale", "AddizComunaleDaTrattenere" }, { "AFCreditoIrpefComunale", "AddizComunaleDaRimborsare" },
+            { "AFIrpefAcconto1", "PrimaRataAcconto" }, { "AFIrpefAcconto2", "SecondaRataAcconto" },
+            { "AFTassazioneSeparata", "AccontoTassazioneSeparata" }, { "AFAccontoIrpefComunale", "AccontoComunaleDaTrattenere" },
+            { "AFImpostaSostitutiva", "ImpostaSostStraordinario" }, { "AFCedolareSecca", "CedolareSeccaDaTrattenere" },
+            { "AFCreditoCedolareSecca", "CedolareSeccaDaRimborsare" }, { "AFCedolareSeccaAcconto1", "PrimoAccontoCedolareSecca" },
+            { "AFCedolareSeccaAcconto2", "SecondoAccontoCedolareSecca" }, { "AFContributoSolidarieta", "ContributoSolidarieta" }
+        };
+
+        /// <summary>
+        /// Builds the row of one relationship from its annual data, its 730 (either may be null),
+        /// the footers of its payslips in the period and its instalment plans, of which the first
+        /// ten fill Rateo01 to Rateo10. Matricola receives the hiring progressive number.
+        /// </summary>
+        internal static Model.SituazioneRatei CaricaSituazione(rapportilavoro rapporto, string nome, rapportilavorodatiannuali datiAnnuali, rapportilavoro730 dati730, System.Collections.Generic.IEnumerable<cedolinipiede> piedi, System.Collections.Generic.IEnumerable<(string Descrizione, decimal Previsto, decimal? Operato)> ratei)
+        {
+            Model.SituazioneRatei item = new();
+            item.IdRapportoLavoro = rapporto.Id;
+            item.Nome = nome;
+            item.Matricola = rapporto.ProgressivoAssunzione;
+            item.DataAssunzione = rapporto.DataAssunzione;
+            item.DataLicenziamento = rapporto.DataLicenziamento;
+            item.AddizionaleRegionalePrevisto = datiAnnuali?.AddizionaleRegionaleAnnoPrecedente;
+            item.AddizionaleComunalePrevisto = datiAnnuali?.AddizionaleComunaleAnnoPrecedente;
+            foreach (cedolinipiede piede in piedi)
+            {
+                item.AddizionaleRegionaleOperato = Libreria.FunzioniNumeriche.AggiungiValore(item.AddizionaleRegionaleOperato, piede.ImpostaRegionaleAnnoPrecedente);
+                item.AddizionaleComunaleOperato = Libreria.FunzioniNumeriche.AggiungiValore(item.AddizionaleComunaleOperato, piede.ImpostaComunaleAnnoPrecedente);
+            }
+
+            for (int i = 0; i < Voci730.GetLength(0); i++)
+            {
+                string voce = Voci730[i, 0];
+                if (dati730 != null)
+                {
+                    SommaValore(item, voce + "Previsto", dati730, Voci730[i, 1]);
+                    SommaValore(item, voce + "Previsto", dati730, Voci730[i, 1] + "Coniuge");
+                }
+                foreach (cedolinipiede piede in piedi)
+                {
+                    SommaValore(item, voce + "Operato", piede, voce);
+                    SommaValore(item, voce + "Operato", piede, voce + "Coniuge");
+                }
+            }
+
+            int numero = 1;
+            foreach (var rateo in ratei.Take(10))
+            {
+                string slot = "Rateo" + numero.ToString("00");
+                typeof(Model.SituazioneRatei).GetProperty(slot + "Descrizione")!.SetValue(item, rateo.Descrizione);
+                typeof(Model.SituazioneRatei).GetProperty(slot + "Previsto")!.SetValue(item, (decimal?)rateo.Previsto);
+                typeof(Model.SituazioneRatei).GetProperty(slot + "Operato")!.SetValue(item, rateo.Operato);
+                numero++;
+            }
+
+            return item;
+        }
+
+        /// <summary>
+        /// Adds the field nomeorigine of origine (an int? or decimal? amount; null adds nothing) to
+        /// the property nome of the row.
+        /// </summary>
+        static void SommaValore(Model.SituazioneRatei item, string nome, object origine, string nomeorigine)
+        {
+            object valore = origine.GetType().GetProperty(nomeorigine)!.GetValue(origine, null);
+            System.Reflection.PropertyInfo proprieta = typeof(Model.SituazioneRatei).GetProperty(nome)!;
+            proprieta.SetValue(item, Libreria.FunzioniNumeriche.AggiungiValore((decimal?)proprieta.GetValue(item, null), valore == null ? null : Convert.ToDecimal(valore)));
+        }
+
+        /// <summary>
         /// Builds one row per person and company for AnnoCorrente. The row compares the
         /// tax-assistance amounts expected from the 730 records (the …Previsto fields) with those
         /// applied on payslip footers from January up to MeseCorrente (the …Operato fields). When
@@ -52,14 +172,14 @@ namespace SituazioneRatei.DataAccess
                         // A row is identified by the pair of person id and company id. The 730
                         // pass and the annual-data pass below use the same key, so both fill the
                         // same ControlloRatei row.
-                        var itemrecord = list.FirstOrDefault(z => z.IdAnagrafica == record.anagrafica.Id && z.IdAzienda == (record.dati730.IdAzienda.HasValue ? record.dati730.IdAzienda : default));
+                        var itemrecord = list.FirstOrDefault(z => z.IdAnagrafica == record.anagrafica.Id && z.IdAzienda == record.dati730.IdAzienda);
                         if (itemrecord == null)
                         {
                             itemrecord = new ControlloRatei();
                             itemrecord.IdAnagrafica = record.anagrafica.Id;
                             // The company id comes from the 730 record itself, not from an
                             // employment relationship.
-                            itemrecord.IdAzienda = record.dati730.IdAzienda!.Value;
+                            itemrecord.IdAzienda = record.dati730.IdAzienda;
                             itemrecord.CodiceAzienda = record.codiceazienda;
                             itemrecord.Nome = record.anagrafica.RagionprineVane;
                             list.Add(itemrecord);

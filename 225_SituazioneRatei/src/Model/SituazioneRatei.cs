@@ -1,11 +1,8 @@
 using GestioneAnagrafica.Model;
-using GestioneAnagrafica.Servizi;
 using Libreria;
 using Microsoft.EntityFrameworkCore;
 using System;
 using System.Windows.Ink;
-using static Controlli.MessageBoxModel;
-using static Libreria.FunzioniModello;
 namespace SituazioneRatei.Model
 {
 	/// <summary>

@@ -59,6 +59,7 @@ namespace Libreria.Model
         public int? IrpefDaTrattenere { get; set; }
         public int? IrpefDaTrattenereConiuge { get; set; }
         public int? NumeroRate { get; set; }
+        public int? MeseIniziale { get; set; }
         public int? PrimaRataAcconto { get; set; }
         public int? PrimaRataAccontoConiuge { get; set; }
         public int? PrimoAccontoCedolareSecca { get; set; }
