@@ -1,7 +1,7 @@
 using Libreria;
 using SettoriAttivita.Model;
 using SettoriAttivita.VVModel;
-using LibreriaContabilita.Model;
+using Pianoconti = LibreriaContabilita.Model.Pianoconti;
 using LibreriaContabilita.PianoConti;
 using System.Linq;
 using System.Windows;

@@ -2,7 +2,7 @@ using Libreria;
 using Libreria.DataContext;
 using Libreria.Model;
 using LibreriaContabilita;
-using LibreriaContabilita.Model;
+using Pianoconti = LibreriaContabilita.Model.Pianoconti;
 using Microsoft.EntityFrameworkCore;
 using Microsoft.EntityFrameworkCore.Infrastructure;
 using SettoriAttivita.Model;
@@ -34,7 +34,7 @@ namespace SettoriAttivita.DataAccess
             ObservableCollection<SettoriAttivita.Model.Settoriattivita> elenco = new ObservableCollection<SettoriAttivita.Model.Settoriattivita>();
             // Refreshes the taxonomy mappings for the previous year before reading them, so the
             // lists below reflect that refresh.
-            Varie.AggiornaRaccordi(DateTime.Now.Year - 1);
+            LibreriaContabilita.Varie.AggiornaRaccordi(DateTime.Now.Year - 1);
             using (Libreria.DataContext.LibreriaDBContext DNROC = new LibreriaDBContext())
             {
                 var listasau = DNROC.settoriattivita.Select(Tatt => new

@@ -11,7 +11,7 @@ using System.Windows;
 using SettoriAttivita.Model;
 using LibreriaContabilita.PianoConti;
 using System.Windows.Controls;
-using LibreriaContabilita.Model;
+using Pianoconti = LibreriaContabilita.Model.Pianoconti;
 
 namespace SettoriAttivita.VVModel
 {
