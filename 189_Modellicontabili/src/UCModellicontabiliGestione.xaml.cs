@@ -1,4 +1,6 @@
 using LibreriaContabilita.Model;
+using Modellicontabiliconti = Modellicontabili.Model.Modellicontabiliconti;
+using Modellicontabiliiva = Modellicontabili.Model.Modellicontabiliiva;
 using LibreriaContabilita.PianoConti;
 using Main;
 using Modellicontabili.VVModel;

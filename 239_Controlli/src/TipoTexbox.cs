@@ -35,6 +35,8 @@ namespace Controlli
         /// <summary>A whole number (a year), the same as Intero.</summary>
         IntBio = Intero,
         /// <summary>Plain text, the same as Standard.</summary>
-        InputString = Standard
+        InputString = Standard,
+        /// <summary>Short plain text (its length is the box's maximum), the same as Standard.</summary>
+        TestoBreve = Standard
     }
 }

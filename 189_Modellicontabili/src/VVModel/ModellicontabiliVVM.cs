@@ -6,15 +6,14 @@ using System.Collections.Generic;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Linq;
-using Modellicontabili.View;
 using System.Windows;
 using System.Windows.Data;
 using System.Windows.Controls;
 using LibreriaContabilita.PianoConti;
 using LibreriaContabilita.Model;
+using Modellicontabiliconti = Modellicontabili.Model.Modellicontabiliconti;
+using Modellicontabiliiva = Modellicontabili.Model.Modellicontabiliiva;
 using Controlli.Command;
-using Controlli.BusinessEntities;
-using Libreria.RisorseStandard.IcoUserControlSrc;
 using GestioneAnagrafica.DataAccess;
 using Libreria.GestioneTabelle;
 using System.Windows.Controls.Primitives;
@@ -844,7 +843,7 @@ namespace Modellicontabili.VVModel
                 // controllo la validità della riga
                 ValoreCliForn = ModelloContabileIVA.IsValid;
                 // Controllo duplicati nella lista
-                if (String.IsNullOrEmpty(ModelloContabileIVA.CodiceIva))
+                if (!String.IsNullOrEmpty(ModelloContabileIVA.CodiceIva))
                     ValoreCliForn = !IvaDuplicato();
             }
             return ValoreCliForn;
@@ -918,7 +917,7 @@ namespace Modellicontabili.VVModel
                 // controllo la validità della riga
                 ValoreCliForn = ModelloContabileConti.IsValid;
                 // Controllo duplicati nella lista
-                ValoreCliForn = !ContiDuplicato();
+                ValoreCliForn = ValoreCliForn && !ContiDuplicato();
             }
             return ValoreCliForn;
         }
