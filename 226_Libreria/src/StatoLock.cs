@@ -10,7 +10,9 @@ namespace Libreria {
         Locked,
         SelfLocked,
         /// <summary>Locked by another user or terminal: the same as Locked.</summary>
-        LockedByOtherUser = Locked
+        LockedByOtherUser = Locked,
+        /// <summary>Locked by another terminal, whose lock SbloccaLock can force off: the same as Locked.</summary>
+        ForceLocked = Locked
 
     }
 

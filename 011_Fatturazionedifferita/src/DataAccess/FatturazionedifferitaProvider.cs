@@ -10,6 +10,7 @@ using GestioneAnagrafica.Model;
 using Libreria;
 using Libreria.DataContext;
 using LibreriaMagazzino.Model;
+using Agenti = LibreriaMagazzino.Model.Agenti;
 using Microsoft.EntityFrameworkCore;
 using Microsoft.Win32;
 

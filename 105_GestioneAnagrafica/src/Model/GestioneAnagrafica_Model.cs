@@ -443,6 +443,7 @@ public class ClientiFornitori
     public bool? swRaggruppamentoEffetti { get; set; }
     public string IndirizzoEmailInvioDocumenti { get; set; }
     public int? IdClienteContabilizzazioneFatture { get; set; }
+    public int? IdClienteFatturaGiroTre { get; set; }
     public string FECodiceUfficioPA { get; set; }
     public int? IdRappresentanteFiscale { get; set; }
     public string Iban { get; set; }
