@@ -16,7 +16,7 @@ namespace Corrispettivi
             DataAccess.CorrispettiviProvider dati = new DataAccess.CorrispettiviProvider();
             model = new VVModel.CorrispettiviVVM(dati);
 
-            UCCorrispettivi ucco = new UCCorrispettivi(model);
+            UCCorrispettivi ucco = model.UCCO;
             // The shared model keeps this stack of controls, with the main control at the bottom.
             // 20 is only the starting capacity, and the stack grows past it.
             model.ListaUC = new Stack<System.Windows.Controls.UserControl>(20);

@@ -239,7 +239,7 @@ namespace Libreria
         }
 
         /// <summary>Primo e ultimo giorno del mese indicato.</summary>
-        public static void DateMese(int anno, int mese, out DateTime datainizio, out DateTime datafine)
+        public static void DateMese(int mese, int anno, out DateTime datainizio, out DateTime datafine)
         {
             datainizio = new DateTime(anno, mese, 1);
             datafine = datainizio.AddMonths(1).AddDays(-1);

@@ -35,6 +35,8 @@ namespace Controlli
         /// <summary>A whole number (a year), the same as Intero.</summary>
         IntBio = Intero,
         /// <summary>Plain text, the same as Standard.</summary>
-        InputString = Standard
+        InputString = Standard,
+        /// <summary>An amount of money, the same as Decimale.</summary>
+        Valuta = Decimale
     }
 }

@@ -67,7 +67,7 @@ namespace Libreria.Tests
         [InlineData(2024, 12, 31)]
         public void DateMese_PrimoEUltimoGiorno(int anno, int mese, int ultimo)
         {
-            InfoGlobali.DateMese(anno, mese, out DateTime inizio, out DateTime fine);
+            InfoGlobali.DateMese(mese, anno, out DateTime inizio, out DateTime fine);
             Assert.Equal(new DateTime(anno, mese, 1), inizio);
             Assert.Equal(new DateTime(anno, mese, ultimo), fine);
         }

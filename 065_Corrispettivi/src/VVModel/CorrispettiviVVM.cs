@@ -18,7 +18,6 @@ using GestioneAnagrafica;
 using Libreria;
 using LibreriaContabilita;
 using LibreriaContabilita.DataAccess;
-using LibreriaContabilita.GestioneBilancio.ViewModel;
 using LibreriaContabilita.Model;
 using LibreriaContabilita.PianoConti;
 using Main;
@@ -66,6 +65,7 @@ namespace Corrispettivi.VVModel
         public CorrispettiviVVM(CorrispettiviProvider provider)
         {
             this.provider = provider;
+            ContabilizzaCommand = new DelegateCommand(obj => ContabilizzaCorrispettivi(), obj => AbilitaContabilizzaCommand());
             UCCO = new UCCorrispettivi(this);
             DgContabilita = ArchiviProvider.GetDgContabilita();
             AziendaCorrente = provider.GetAzienda((int)Libreria.InfoGlobali.IdAziendaCorrente);
@@ -88,7 +88,6 @@ namespace Corrispettivi.VVModel
             AnnoFiltro = (int)AziendaCorrente.EsercizioCorrente;
             swCentroCosto = true;
             swRaccordi = provider.LeggiRaccordi();
-            ContabilizzaCommand = new DelegateCommand(obj => ContabilizzaCorrispettivi(), obj => AbilitaContabilizzaCommand());
             SceltaAttivita();
         }
 

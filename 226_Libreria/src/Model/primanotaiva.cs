@@ -17,6 +17,7 @@ namespace Libreria.Model
         public decimal? IndetraibilitaIva { get; set; }
         public decimal? IndetraibilitaCosti { get; set; }
         public bool? swStampaBollato { get; set; }
+        public bool? swOmaggio { get; set; }
         public virtual codiciiva codiciiva { get; set; }
         public virtual primanota primanota { get; set; }
     }
