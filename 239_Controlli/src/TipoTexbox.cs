@@ -37,6 +37,8 @@ namespace Controlli
         /// <summary>Plain text, the same as Standard.</summary>
         InputString = Standard,
         /// <summary>Short plain text (its length is the box's maximum), the same as Standard.</summary>
-        TestoBreve = Standard
+        TestoBreve = Standard,
+        /// <summary>An amount of money, the same as Decimale.</summary>
+        Valuta = Decimale
     }
 }
