@@ -2,7 +2,8 @@
 // that the tests can load and copy the accounting models (LibreriaContabilita.Model.Primanota):
 // the runtime needs Visibility to lay the class out, and copying an entry (GestioneDB.CopiaProprieta)
 // reads its colour properties (Brushes.Red, Brushes.White) and its image; the balance sheet's rows
-// (BilancioCEE.Model.BilancioSezione) carry a FontWeight and a Black brush. Only these types are here,
+// (BilancioCEE.Model.BilancioSezione) carry a FontWeight and a Black brush; a print's checks
+// (SituazioneAccontiVVM.Stampa) stand in a method that sets the mouse cursor. Only these types are here,
 // with WPF's names and values; a brush only knows its colour's name and draws nothing. Only the
 // tests reference it; the program itself uses the real WPF.
 namespace System.Windows
@@ -46,5 +47,23 @@ namespace System.Windows.Media
 
     public abstract class ImageSource
     {
+    }
+}
+
+namespace System.Windows.Input
+{
+    public sealed class Cursor
+    {
+    }
+
+    public static class Cursors
+    {
+        public static Cursor Wait { get; } = new Cursor();
+        public static Cursor Arrow { get; } = new Cursor();
+    }
+
+    public static class Mouse
+    {
+        public static Cursor OverrideCursor { get; set; }
     }
 }

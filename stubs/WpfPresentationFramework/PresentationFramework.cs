@@ -2,8 +2,8 @@
 // runtime holds and Linux lacks, so that the tests can run library code whose methods name a window
 // or a message box in a branch they don't take (the runtime needs the types to compile the method).
 // A message is written to the console and kept in Shown, and answered with None (closed with no
-// choice); a window shown is kept in Shown and opens nothing. Only the tests reference it; the
-// program itself uses the real WPF.
+// choice); a window shown is kept in Shown and opens nothing (a dialog answers null, closed with
+// no choice). Only the tests reference it; the program itself uses the real WPF.
 namespace System.Windows
 {
     public enum MessageBoxButton
@@ -67,6 +67,12 @@ namespace System.Windows
         public void Show()
         {
             lock (Shown) Shown.Add(this);
+        }
+
+        public bool? ShowDialog()
+        {
+            Show();
+            return null;
         }
     }
 }
