@@ -5,7 +5,6 @@ using System.Windows;
 using System.Windows.Controls;
 using Provvigioni.Model;
 using Provvigioni.VVModel;
-using Libreria.EFCore;
 using LibreriaContabilita.Model;
 
 namespace Provvigioni

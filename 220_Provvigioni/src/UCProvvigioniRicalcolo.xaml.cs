@@ -1,4 +1,3 @@
-using ConstantsHelpers;
 using Controlli;
 using Libreria;
 using Main;

@@ -529,6 +529,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (173, N'Numerazioni'); -- 
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (174, N'EsportaWeb'); -- 217_EsportaWeb
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (175, N'GestioneCopie'); -- 218_GestioneCopie
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (176, N'AcquisizioneTimbrature'); -- 219_AcquisizioneTimbrature
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (300, N'Provvigioni'); -- 220_Provvigioni
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (177, N'RegistratoreCassa'); -- 222_RegistratoreCassa
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (298, N'RateiRisconti.VVModel'); -- 223_RateiRiscontiVVModel
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (178, N'Utenti'); -- 224_Utenti
@@ -834,6 +835,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (177, 100, 163, 174, 14, N'EsportaWeb'); -- 217_EsportaWeb
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (178, 100, 163, 175, 15, N'GestioneCopie'); -- 218_GestioneCopie
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (179, 100, 163, 176, 16, N'AcquisizioneTimbrature'); -- 219_AcquisizioneTimbrature
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (296, 100, 163, 300, 16, N'Provvigioni'); -- 220_Provvigioni
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (180, 100, 163, 177, 17, N'RegistratoreCassa'); -- 222_RegistratoreCassa
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (294, 100, 163, 298, 17, N'RateiRisconti'); -- 223_RateiRiscontiVVModel
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (181, 100, 163, 178, 18, N'Utenti'); -- 224_Utenti

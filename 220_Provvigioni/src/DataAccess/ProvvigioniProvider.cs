@@ -16,6 +16,7 @@ using LibreriaMagazzino.Model;
 using Libreria.DataContext;
 using Microsoft.EntityFrameworkCore;
 using MessageBox = System.Windows.MessageBox;
+using MovimentiMagazzino = Provvigioni.Model.MovimentiMagazzino;
 
 
 namespace Provvigioni.DataAccess
@@ -261,7 +262,7 @@ namespace Provvigioni.DataAccess
 
 
                             if (!(reader["IdPartita"] == DBNull.Value))
-                                newItem.IdPartita = (int?)reader["IdPartita"];
+                                newItem.IdPartita = (int)reader["IdPartita"];
 
                             // First throws if a commission points to a warehouse document type
                             // that is missing from the list loaded above.
@@ -540,6 +541,68 @@ namespace Provvigioni.DataAccess
                 GestioneDB.Salvadati(db);
             }
 
+        }
+
+        /// <summary>
+        /// The agent's invoices: the partite of the agent's clifor, with the taxable total of
+        /// their VAT rows and the residual not yet linked to this agent's commissions (the same
+        /// sign rule as the links made on screen: "+" documents give residual back).
+        /// </summary>
+        internal ObservableCollection<Partite> LeggiFattureAgente(int idclifor, int idagente)
+        {
+            ObservableCollection<Partite> lista = new ObservableCollection<Partite>();
+
+            using (LibreriaDBContext db = new LibreriaDBContext())
+            {
+                var query = from Tpartite in db.partite
+                            where Tpartite.IdClifor == idclifor
+                            orderby Tpartite.DataDocumento, Tpartite.NumeroDocumento
+                            select new { partita = Tpartite, imponibile = Tpartite.primanota.primanotaiva.Sum(x => x.Imponibile),
+                                         collegamenti = (from Tftagente in Tpartite.provvigionifatturaagente
+                                                         where Tftagente.provvigioni.IdAgente == idagente
+                                                         select new { Tftagente.ImportoFatturaAgente, Tftagente.provvigioni.movimentimagazzino.documentimagazzino.EsistenzaQuantita }).ToList() };
+
+                foreach (var Tbl in query.ToList())
+                {
+                    Partite newItem = new Partite();
+                    GestioneDB.CopiaProprieta(Tbl.partita, newItem);
+                    newItem.TotaleImponibile = Tbl.imponibile;
+                    newItem.Residuo = newItem.TotaleImponibile;
+                    foreach (var collegamento in Tbl.collegamenti)
+                    {
+                        if (collegamento.EsistenzaQuantita == "+")
+                            newItem.Residuo = newItem.Residuo.AggiungiValore(collegamento.ImportoFatturaAgente);
+                        else
+                            newItem.Residuo = newItem.Residuo.SottraiValore(collegamento.ImportoFatturaAgente);
+                    }
+                    lista.Add(newItem);
+                }
+            }
+
+            return lista;
+        }
+
+        /// <summary>
+        /// The agent's commissions that the invoice can take: those not yet covered by agent
+        /// invoices and those already linked to it, each with its links.
+        /// </summary>
+        internal ObservableCollection<ElencoProvvigioni> LeggiProvvigioniFtAgente(int idagente, Partite partita)
+        {
+            ObservableCollection<ElencoProvvigioni> elenco = LeggiProvvigioni(idagente, 0, 0, null, null);
+
+            using (LibreriaDBContext db = new LibreriaDBContext())
+            {
+                var collegamenti = db.provvigionifatturaagente.Where(x => x.provvigioni.IdAgente == idagente).ToList();
+
+                foreach (var item in elenco)
+                {
+                    item.ListaFtAgente = new ObservableCollection<Provvigionifatturaagente>();
+                    foreach (var Tbl in collegamenti.Where(x => x.IdProvvigione == item.Id))
+                        item.ListaFtAgente.Add(GestioneDB.CopiaProprieta(Tbl, new Provvigionifatturaagente()));
+                }
+            }
+
+            return new ObservableCollection<ElencoProvvigioni>(elenco.Where(x => Math.Abs(x.Provvigione) != Math.Abs(x.ImportoFtAgente.ToDecimal()) || x.ListaFtAgente.Any(f => f.IdPartita == partita.Id)));
         }
 
         internal Provvigionifatturaagente AggiornaFtAgente(int idprovvigione, int idpartita, decimal importo)

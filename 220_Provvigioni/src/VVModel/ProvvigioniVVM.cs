@@ -14,6 +14,7 @@ using Libreria.GestioneTabelle;
 using GestioneAnagrafica.Model;
 using Main;
 using System.Reflection;
+using Agenti = LibreriaMagazzino.Model.Agenti;
 
 namespace Provvigioni.VVModel
 {

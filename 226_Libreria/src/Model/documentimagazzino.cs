@@ -22,6 +22,8 @@ namespace Libreria.Model
         public int? NumeratoreAlternativo { get; set; }
         public string Codice { get; set; }
         public string Descrizione { get; set; }
+        public string EsistenzaQuantita { get; set; }
+        public bool? swCalcoloProvvigioni { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }
         public virtual List<raccordihotel>? raccordihotel { get; set; }
         public virtual clifor clifor { get; set; }
