@@ -20,6 +20,8 @@ namespace Contabilita.Tests
     /// folder choice go to the database and the screen, so the model is made without them and the
     /// bank branches and the company's address are handed in.
     /// </summary>
+    // Counts the "Errore validazione" messages the e-invoice tests also show: never beside them.
+    [Collection("Errore validazione")]
     public class EstrazioneEffettiTests
     {
         const string IbanAzienda = "IT02L1234512345123456789012";

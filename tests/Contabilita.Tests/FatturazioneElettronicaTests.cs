@@ -15,6 +15,7 @@ namespace Contabilita.Tests
     /// the schemas it checks a file against before sending (as InizioCaricaXSD loads them) and the
     /// page it shows (as CreaHtml makes it).
     /// </summary>
+    [Collection("Errore validazione")]
     public class FatturazioneElettronicaTests : IDisposable
     {
         private static readonly Assembly Parte = typeof(Fe123.FatturaElettronicaType).Assembly;
