@@ -39,6 +39,8 @@ namespace Controlli
         /// <summary>Short plain text (its length is the box's maximum), the same as Standard.</summary>
         TestoBreve = Standard,
         /// <summary>An amount of money, the same as Decimale.</summary>
-        Valuta = Decimale
+        Valuta = Decimale,
+        /// <summary>Plain text, the same as Standard.</summary>
+        Stringa = Standard
     }
 }

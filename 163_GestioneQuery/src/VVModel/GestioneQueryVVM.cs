@@ -121,15 +121,20 @@ namespace GestioneQuery.VVModel
             string percorsofile = Libreria.Varie.SalvaFile("risultatoquery","csv");
             if (percorsofile == null) return;
 
+            Esporta(percorsofile, UCQuery.dataGrid.Columns.Select(col => col.Header), dt);
+        }
+
+        /// <summary>
+        /// Writes the result to the file: the grid's column headings, then each row of the table,
+        /// separated by ';' (a null value is left empty).
+        /// </summary>
+        internal static void Esporta(string percorsofile, IEnumerable<object> intestazioni, DataTable dt)
+        {
             // Creazione di un oggetto StreamWriter
             StreamWriter outdata = new StreamWriter(percorsofile, false);
 
             // Scrittura delle colonne
-            foreach (DataGridColumn col in UCQuery.dataGrid.Columns)
-            {
-                outdata.Write(col.Header);
-                if (col != dataGrid.Columns.Last()) outdata.Write(";");
-            }
+            outdata.Write(string.Join(";", intestazioni));
             outdata.Write(outdata.NewLine);
 
             int rowcount = dt.Columns.Count;
@@ -220,9 +225,7 @@ namespace GestioneQuery.VVModel
 
         internal void EseguiQuery()
         {
-            string con_string = "Data Source=" + InfoGlobali.IndirizzoServer + "\\" + InfoGlobali.NomeIstanzaSQL + ";" +
-             "Initial Catalog=ZENRELOR_" + InfoGlobali.DatabaseCorrente + ";" +
-             "User ID=<db_user>;Password=<db_password>;Trusted_Connection=False;";
+            string con_string = InfoGlobali.StringaConnessioneDB();
 
             SqlConnection con = new SqlConnection(con_string);
             con.Open();
