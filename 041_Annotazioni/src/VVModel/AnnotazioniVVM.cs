@@ -14,6 +14,7 @@ using System.Collections.ObjectModel;
 using Libreria.GestioneTabelle;
 using System.Globalization;
 using Annotazioni;
+using Moduli = Annotazioni.Model.Moduli;
 
 namespace Annotazioni.VVModel
 {

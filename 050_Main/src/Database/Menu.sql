@@ -140,6 +140,7 @@ CREATE TABLE [moduli] (
     [Sigla] nvarchar(max) NULL,
     [DataScadenza] datetime2 NULL,
     [Icona] nvarchar(max) NULL,
+    [ModuloSecondario] bit NULL,
     CONSTRAINT [PK_moduli] PRIMARY KEY ([Id])
 );
 GO
@@ -387,6 +388,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (34, N'DatiModulo'); -- 03
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (35, N'SituazioneVuoti'); -- 038_SituazioneVuoti
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (36, N'GruppiMerceologici'); -- 039_GruppiMerceologici
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (37, N'Sian'); -- 040_Sian
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (301, N'Annotazioni'); -- 041_Annotazioni
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (38, N'FondiPensione'); -- 042_FondiPensione
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (39, N'TaglieColoriTb'); -- 043_TaglieColoriTb
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (40, N'SediEnti'); -- 044_SediEnti
@@ -691,6 +693,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (36, 100, 1, 35, 35, N'SituazioneVuoti'); -- 038_SituazioneVuoti
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (37, 100, 1, 36, 36, N'GruppiMerceologici'); -- 039_GruppiMerceologici
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (38, 100, 1, 37, 37, N'Sian'); -- 040_Sian
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (297, 100, 1, 301, 37, N'Annotazioni'); -- 041_Annotazioni
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (39, 100, 1, 38, 38, N'FondiPensione'); -- 042_FondiPensione
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (40, 100, 1, 39, 39, N'TaglieColoriTb'); -- 043_TaglieColoriTb
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (41, 100, 1, 40, 40, N'SediEnti'); -- 044_SediEnti

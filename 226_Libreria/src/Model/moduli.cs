@@ -14,6 +14,7 @@ namespace Libreria.Model
         public string Sigla { get; set; }
         public DateTime? DataScadenza { get; set; }
         public string Icona { get; set; }
+        public bool? ModuloSecondario { get; set; }
         public virtual List<moduliprofili>? moduliprofili { get; set; }
         public virtual List<profili>? profili { get; set; }
         public virtual List<tabmenu>? tabmenu { get; set; }
