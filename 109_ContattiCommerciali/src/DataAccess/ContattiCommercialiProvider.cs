@@ -75,8 +75,8 @@ namespace ContattiCommerciali.DataAccess
             using (var ctx = new LibreriaDBContext())
             {
                 // Includes are needed because the loop reads anagrafica.Id, tecnici.Id and the
-                // contatti list after the query, with lazy loading not assumed.
-                IQueryable<Libreria.Model.trattative> trattative = ctx.trattative.Include("contatti").Include("tecnici").Include("anagrafica");
+                // contatti list with each contact's tecnici.Id after the query, with lazy loading not assumed.
+                IQueryable<Libreria.Model.trattative> trattative = ctx.trattative.Include("contatti.tecnici").Include("tecnici").Include("anagrafica");
 
                 if (AnagrafeFiltro != null && AnagrafeFiltro.Id != 0)
                     trattative = trattative.Where(z => z.anagrafica.Id == AnagrafeFiltro.Id);
