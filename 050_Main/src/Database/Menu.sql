@@ -443,7 +443,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (86, N'StatisticheNazional
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (87, N'RiassuntoGiornaliero'); -- 106_RiassuntoGiornaliero
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (88, N'DichiarazioneRedditi'); -- 107_DichiarazioneRedditi
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (89, N'Comunicazioni730'); -- 108_Comunicazioni730
-INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (301, N'ContattiCommerciali'); -- 109_ContattiCommerciali
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1109, N'ContattiCommerciali'); -- 109_ContattiCommerciali
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (90, N'AutorizzazioniCIG'); -- 111_AutorizzazioniCIG
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (91, N'ConsolidamentoCedolini'); -- 113_ConsolidamentoCedolini
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (92, N'CancellazioneAzienda'); -- 114_CancellazioneAzienda
@@ -750,7 +750,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (89, 100, 83, 87, 6, N'RiassuntoGiornaliero'); -- 106_RiassuntoGiornaliero
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (90, 100, 83, 88, 7, N'DichiarazioneRedditi'); -- 107_DichiarazioneRedditi
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (91, 100, 83, 89, 8, N'Comunicazioni730'); -- 108_Comunicazioni730
-INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (297, 100, 83, 301, 8, N'ContattiCommerciali'); -- 109_ContattiCommerciali
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1109, 100, 83, 1109, 8, N'ContattiCommerciali'); -- 109_ContattiCommerciali
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (92, 100, 83, 90, 9, N'AutorizzazioniCIG'); -- 111_AutorizzazioniCIG
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (93, 100, 83, 91, 10, N'ConsolidamentoCedolini'); -- 113_ConsolidamentoCedolini
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (94, 100, 83, 92, 11, N'CancellazioneAzienda'); -- 114_CancellazioneAzienda
