@@ -8,7 +8,6 @@ using NotaSpese.Model;
 using System.Linq;
 using System.Windows.Controls;
 using NotaSpese.DataAccess;
-using LibreriaWS.WSInterventi;
 
 namespace NotaSpese.VVModel
 {

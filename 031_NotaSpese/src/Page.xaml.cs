@@ -5,7 +5,7 @@ using System.Collections.Generic;
 using System.Windows;
 using System.Windows.Controls;
 
-namespace Assistenza
+namespace NotaSpese
 {
     /// <summary>
     /// Logica di interazione per Page1.xaml
