@@ -379,7 +379,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (25, N'TableauMatrimoni');
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (26, N'RichiestaServiziApp'); -- 028_RichiestaServiziApp
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (27, N'DocumentiMagazzino'); -- 029_DocumentiMagazzino
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (28, N'Presenze'); -- 030_Presenze
-INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (305, N'NotaSpese'); -- 031_NotaSpese
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1031, N'NotaSpese'); -- 031_NotaSpese
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (29, N'ClientiInterno'); -- 032_ClientiInterno
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (30, N'GPDifferenzeTimbrature'); -- 033_GPDifferenzeTimbrature
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (31, N'NumerazioneFogli'); -- 034_NumerazioneFogli
@@ -686,7 +686,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (27, 100, 1, 26, 26, N'RichiestaServiziApp'); -- 028_RichiestaServiziApp
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (28, 100, 1, 27, 27, N'DocumentiMagazzino'); -- 029_DocumentiMagazzino
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (29, 100, 1, 28, 28, N'Presenze'); -- 030_Presenze
-INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (301, 100, 1, 305, 28, N'NotaSpese'); -- 031_NotaSpese
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1031, 100, 1, 1031, 28, N'NotaSpese'); -- 031_NotaSpese
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (30, 100, 1, 29, 29, N'ClientiInterno'); -- 032_ClientiInterno
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (31, 100, 1, 30, 30, N'GPDifferenzeTimbrature'); -- 033_GPDifferenzeTimbrature
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (32, 100, 1, 31, 31, N'NumerazioneFogli'); -- 034_NumerazioneFogli
