@@ -17,6 +17,9 @@ using System.Collections.Generic;
 using System.Windows;
 using GestioneAnagrafica.DataAccess;
 using System.Windows.Data;
+using Documentimagazzino = DocumentiMagazzino.Model.Documentimagazzino;
+using Lineavenditeacquisti = DocumentiMagazzino.Model.Lineavenditeacquisti;
+using Stampantiruoli = DocumentiMagazzino.Model.Stampantiruoli;
 
 namespace DocumentiMagazzino.VVModel
 {
