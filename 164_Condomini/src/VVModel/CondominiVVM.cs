@@ -13,6 +13,7 @@ using Condomini.DataAccess;
 using GestioneAnagrafica.Model;
 using GestioneAnagrafica.DataAccess;
 using Main.DataAccess;
+using Aziende = Condomini.Model.Aziende;
 
 namespace Condomini.VVModel
 {
@@ -636,9 +637,9 @@ namespace Condomini.VVModel
         {
             // Both an internal number and an owner record are required before saving.
             if (string.IsNullOrEmpty(CondominoCorrente.Interno) || CondominoCorrente.IdAnagraficaProprietario == 0) return;
-            // An owner already in the list counts itself once, so the save is refused only when a
-            // second entry in the same stairwell has the same internal number.
-            if (CondominioCorrente.ListaCondomini.Count(c => c.IdScala == ScalaCorrente.Id && c.Interno == CondominoCorrente.Interno) > 1)
+            // The save is refused when another entry in the same stairwell, saved or new, has the
+            // same internal number.
+            if (CondominioCorrente.ListaCondomini.Any(c => c != CondominoCorrente && c.IdScala == ScalaCorrente.Id && c.Interno == CondominoCorrente.Interno))
             {
                 MessageBox.Show("Interno già presente!", InfoGlobali.TitoloMessaggio, MessageBoxButton.OK, MessageBoxImage.Error);
                 return;
