@@ -490,7 +490,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (131, N'ProspettiContabili
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (132, N'ChiusuraMagazzino'); -- 159_ChiusuraMagazzino
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (133, N'GestioneEffetti'); -- 162_GestioneEffetti
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (134, N'GestioneQuery'); -- 163_GestioneQuery
-INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (301, N'Condomini'); -- 164_Condomini
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1164, N'Condomini'); -- 164_Condomini
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (135, N'GestioneTabelle'); -- 166_GestioneTabelle
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (136, N'ProspettiTFR'); -- 167_ProspettiTFR
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (137, N'AccontiCedolini'); -- 168_AccontiCedolini
@@ -799,7 +799,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (134, 100, 83, 132, 51, N'ChiusuraMagazzino'); -- 159_ChiusuraMagazzino
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (135, 100, 83, 133, 52, N'GestioneEffetti'); -- 162_GestioneEffetti
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (136, 100, 83, 134, 53, N'GestioneQuery'); -- 163_GestioneQuery
-INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (297, 100, 83, 301, 53, N'Condomini'); -- 164_Condomini
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1164, 100, 83, 1164, 53, N'Condomini'); -- 164_Condomini
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (137, 100, 83, 135, 54, N'GestioneTabelle'); -- 166_GestioneTabelle
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (138, 100, 83, 136, 55, N'ProspettiTFR'); -- 167_ProspettiTFR
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (139, 100, 83, 137, 56, N'AccontiCedolini'); -- 168_AccontiCedolini
