@@ -4,7 +4,6 @@ using System.Windows.Input;
 
 using Libreria;
 using Giacenze.VVModel;
-using GestioneAnagrafica.Main;
 
 namespace Giacenze
 {
@@ -14,6 +13,13 @@ namespace Giacenze
     public partial class UCGiacenze : UserControl
     {
         GiacenzeVVM model = null;
+        public UCGiacenze(GiacenzeVVM model)
+        {
+            InitializeComponent();
+            this.model = model;
+            this.DataContext = this.model;
+        }
+
         private void UserControl_Loaded(object sender, RoutedEventArgs e)
         {
             // Hides the button panel while this view is shown.

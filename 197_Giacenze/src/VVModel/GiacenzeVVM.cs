@@ -2,6 +2,9 @@ using Controlli;
 using Controlli.Command;
 using Giacenze.DataAccess;
 using Giacenze.Model;
+using Deposito = Giacenze.Model.Deposito;
+using ListaArticoli = Giacenze.Model.ListaArticoli;
+using Produttori = Giacenze.Model.Produttori;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using Libreria;
@@ -466,15 +469,14 @@ namespace Giacenze.VVModel
                 x.IdVariante == ItemCorrenteArticoloDeposito.IdVariante &&
                 ItemCorrenteArticoloDeposito.IdColore != null &&
                 x.IdColore == ItemCorrenteArticoloDeposito.IdColore &&
-                x.Deposito.Id == ItemCorrenteArticoloDeposito.Deposito.Id).Count();
+                x.Deposito.Id == ItemCorrenteArticoloDeposito.Deposito?.Id).Count();
             bool valido = ItemCorrenteArticoloDeposito.IsValid;
             if (query != 0)
             {
                 valido = false;
                 ItemCorrenteArticoloDeposito.IsDuplicate = true;
             }
-            // This check runs after the query above, and that query already reads Deposito.Id;
-            // when Deposito is null it throws before reaching this line.
+            // A row with no depot chosen yet matches no other row above, and is not valid.
             if (ItemCorrenteArticoloDeposito.Deposito == null) valido = false;
 
             return valido;
@@ -535,14 +537,13 @@ namespace Giacenze.VVModel
         public void VediPageGestione()
         {
             CaricaTabelleTaglieColori();
-            InfoPage.VediPage<UCGiacenzeGestione>(ListaUC, this);
-            // The commands are created after the page is shown, and the view binds to them through
-            // property notification. These properties raise none, so the binding relies on
-            // whatever refresh the page performs.
+            // The commands raise no change notification, so they are created before the page that
+            // binds them is shown.
             AggiornaCommand = new DelegateCommand(o => Aggiorna(), o => AbilitaAggiornaCommand());
             CancellaCommand = new DelegateCommand(o => Cancella(), o => AbilitaCancellaCommand());
             AggiornaGiacenzeCommand = new DelegateCommand(o => AggiornaGiacenze(), o => AbilitaAggiornaGiacenzeCommand());
             CancellaGiacenzeCommand = new DelegateCommand(o => CancellaGiacenze(), o => AbilitaCancellaGiacenzeCommand());
+            InfoPage.VediPage<UCGiacenzeGestione>(ListaUC, this);
             CreaPannello();
             Pannello.BottoneAttivo = "Anagrafica";
             // When a new item is being added, the panel stays disabled until the item has been
@@ -671,11 +672,11 @@ namespace Giacenze.VVModel
             StockEsercizio = DateTime.Now.Year;
             StockSezionale = 1;
             StockIdDeposito = 0;
-            VediPageStock();
             CaricaStockCommand = new DelegateCommand(o => CaricaStock(), o => AbilitaCaricaStockommand());
             AnnoPrecedenteStockCommand = new DelegateCommand(o => AnnoPrecedenteStock(), o => AbilitaAnnoPrecedenteStock());
             StampaStockCommand = new DelegateCommand(o => StampaStock(), o => AbilitaStampaStock());
             StampaGiacenzeCommand = new DelegateCommand(o => CreaGiacenze(), o => true);
+            VediPageStock();
         }
 
         public void EsciPageStock()
@@ -834,9 +835,9 @@ namespace Giacenze.VVModel
         {
             // Depot 0 keeps the load command disabled until a depot is chosen.
             SottoscortaIdDeposito = 0;
-            VediPageSottoscorta();
             CaricaSottoscortaCommand = new DelegateCommand(o => CaricaSottoscorta(), o => AbilitaCaricaSottoscortaCommand());
             TuttiSottoscortaCommand = new DelegateCommand(o => TuttiSottoscorta(), o => AbilitaTuttiSottoscortaCommand());
+            VediPageSottoscorta();
         }
         public void EsciPageSottoscorta()
         {
