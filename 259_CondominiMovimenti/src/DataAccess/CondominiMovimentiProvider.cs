@@ -597,19 +597,16 @@ namespace CondominiMovimenti.DataAccess
             ObservableCollection<Tipipagamenti> tipiPagamento = CaricaTipiPagamento();
             using (var BRIRAFEN = new LibreriaDBContext())
             {
-                condominimovimenti datiMovimenti = BRIRAFEN.condominimovimenti.FirstOrDefault(x => x.Id == movimento.Id);
+                condominimovimenti datiMovimenti = BRIRAFEN.condominimovimenti.Include("condominimovimentidettaglio").Include("condominimovimentipagamenti").FirstOrDefault(x => x.Id == movimento.Id);
                 if (datiMovimenti == null)
                     datiMovimenti = new condominimovimenti();
                 else
                 {
-                    // Each Remove takes the row out of the navigation collection, which is why the
-                    // loop ends. This relies on the collections being loaded when the movement is
-                    // read, since no Include is used here.
-                    while (datiMovimenti.condominimovimentidettaglio.Count() != 0)
-                        BRIRAFEN.Remove(datiMovimenti.condominimovimentidettaglio.First());
+                    // The rows are loaded with the movement and marked deleted; they leave the
+                    // navigation collections only at SaveChanges, so they are removed as a copy.
+                    BRIRAFEN.RemoveRange(datiMovimenti.condominimovimentidettaglio.ToList());
 
-                    while (datiMovimenti.condominimovimentipagamenti.Count() != 0)
-                        BRIRAFEN.Remove(datiMovimenti.condominimovimentipagamenti.First());
+                    BRIRAFEN.RemoveRange(datiMovimenti.condominimovimentipagamenti.ToList());
                 }
 
                 // The model's properties overwrite the entity's properties, including Id. So a new
@@ -627,7 +624,7 @@ namespace CondominiMovimenti.DataAccess
                 foreach (Model.Condominimovimentidettaglio item in movimento.ListaDettaglio)
                 {
                     Libreria.Model.condominimovimentidettaglio dettaglio = new Libreria.Model.condominimovimentidettaglio();
-                    GestioneDB.CopiaProprieta<Model.Condominimovimentidettaglio, condominimovimentidettaglio>(item, dettaglio);
+                    GestioneDB.CopiaProprieta<Model.Condominimovimentidettaglio, condominimovimentidettaglio>(item, dettaglio, true);
                     datiMovimenti.condominimovimentidettaglio.Add(dettaglio);
                 }
 
@@ -651,7 +648,7 @@ namespace CondominiMovimenti.DataAccess
                         foreach (Model.Condominimovimentipagamenti item in movimento.ListaPagamenti)
                         {
                             Libreria.Model.condominimovimentipagamenti datiPag = new Libreria.Model.condominimovimentipagamenti();
-                            GestioneDB.CopiaProprieta<Model.Condominimovimentipagamenti, condominimovimentipagamenti>(item, datiPag);
+                            GestioneDB.CopiaProprieta<Model.Condominimovimentipagamenti, condominimovimentipagamenti>(item, datiPag, true);
                             datiMovimenti.condominimovimentipagamenti.Add(datiPag);
                         }
 
@@ -701,13 +698,35 @@ namespace CondominiMovimenti.DataAccess
                                 // date.
                                 PartiteAperte.CreaPartita(idAttivita, (int)movimento.IdClifor, "F", movimento.Data, movimento.Riferimento,
                                                               movimento.Data, null, movimento.Importo,
-                                                              movimento.Id, "A", codicepag, "CO");
+                                                              movimento.Id, "A", codicepag, "CO", 0, null, true);
 
                             }
                         }
                         break;
                 }
 
+            }
+        }
+        /// <summary>
+        /// Deletes the movement with its detail, payment and settlement rows; the open item written
+        /// for an unpaid MG or MP movement is deleted first, as AggiornaMovimento does when it is paid.
+        /// </summary>
+        internal void CancellaMovimento(Condominimovimenti movimento)
+        {
+            if (movimento.Partita != null)
+                Libreria.PartiteAperte.CancellaPartita(movimento.Partita.Id);
+
+            using (var BRIRAFEN = new LibreriaDBContext())
+            {
+                condominimovimenti datiMovimenti = BRIRAFEN.condominimovimenti.Include("condominimovimentidettaglio").Include("condominimovimentipagamenti").Include("partiteincassi").FirstOrDefault(x => x.Id == movimento.Id);
+                if (datiMovimenti == null)
+                    return;
+
+                BRIRAFEN.RemoveRange(datiMovimenti.condominimovimentidettaglio.ToList());
+                BRIRAFEN.RemoveRange(datiMovimenti.condominimovimentipagamenti.ToList());
+                BRIRAFEN.RemoveRange(datiMovimenti.partiteincassi.ToList());
+                BRIRAFEN.condominimovimenti.Remove(datiMovimenti);
+                Libreria.GestioneDB.Salvadati(BRIRAFEN);
             }
         }
         /// <summary>
@@ -720,8 +739,7 @@ namespace CondominiMovimenti.DataAccess
             using (var BRIRAFEN = new LibreriaDBContext())
             {
                 condominimovimenti datiMovimenti = BRIRAFEN.condominimovimenti.Include("partiteincassi").FirstOrDefault(x => x.Id == movimento.Id);
-                while (datiMovimenti.partiteincassi.Count() != 0)
-                    BRIRAFEN.Remove(datiMovimenti.partiteincassi.First());
+                BRIRAFEN.RemoveRange(datiMovimenti.partiteincassi.ToList());
 
                 // The old links are saved on their own before the new ones are added. A failure
                 // between the two saves leaves the movement with no settlements.

@@ -38,7 +38,7 @@ namespace CondominiMovimenti.Model
             }
         }
         private string codice;
-        [LunghezzaMaxAttribute(10)]
+        [LunghezzaMax(10)]
         public string Codice
         {
             get
@@ -53,7 +53,7 @@ namespace CondominiMovimenti.Model
             }
         }
         private string descrizione;
-        [LunghezzaMaxAttribute(30)]
+        [LunghezzaMax(30)]
         public string Descrizione
         {
             get

@@ -10,7 +10,7 @@ using CondominiMovimenti.Model;
 using GestioneAnagrafica.DataAccess;
 using Libreria;
 using Libreria.GestioneTabelle;
-using Libreria.PartiteAperte;
+using static Libreria.PartiteAperte;
 
 namespace CondominiMovimenti.VVModel
 {
@@ -432,8 +432,21 @@ namespace CondominiMovimenti.VVModel
                     break;
             }
         }
+        /// <summary>
+        /// Deletes the current movement after confirmation, with its rows, settlements and open
+        /// item, and reloads the list; a movement not yet saved has nothing to delete.
+        /// </summary>
         internal void CancellaMovimento()
         {
+            if (MovimentoCorrente == null || MovimentoCorrente.Id == 0)
+                return;
+
+            if (MessageBox.Show("Confermi la cancellazione?", Libreria.InfoGlobali.TitoloMessaggio, MessageBoxButton.YesNo, MessageBoxImage.Question, MessageBoxResult.No) == MessageBoxResult.No)
+                return;
+
+            provider.CancellaMovimento(MovimentoCorrente);
+            MovimentoCorrente = null;
+            CaricaDati();
         }
         #region Dettaglio dei movimenti
         /// <summary>
