@@ -27,6 +27,7 @@ namespace Libreria.Model
         public int? NumeroBambini { get; set; }
         public string Pasto { get; set; }
         public string NoteGovernante { get; set; }
+        public int? facileid { get; set; }
         public virtual annotazioni annotazioni { get; set; }
         public virtual List<prenotazioniattivita>? prenotazioniattivita { get; set; }
         public virtual prenotazionidettaglio prenotazionidettaglio { get; set; }

@@ -27,6 +27,7 @@ namespace Libreria.Model
         public short? Ordine { get; set; }
         public int? Piano { get; set; }
         public short? OrdinePlanning { get; set; }
+        public string Colore { get; set; }
         public virtual annotazioni annotazioni { get; set; }
         public virtual List<tecnicirisorse>? tecnicirisorse { get; set; }
         public virtual List<matrimonieventi>? matrimonieventi { get; set; }

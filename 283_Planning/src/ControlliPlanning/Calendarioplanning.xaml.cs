@@ -17,6 +17,9 @@ using Planning.VVModel;
 using Main;
 using System.Collections.ObjectModel;
 using Libreria;
+using Border = System.Windows.Controls.Border;
+using MenuItem = System.Windows.Controls.MenuItem;
+using TextBlock = System.Windows.Controls.TextBlock;
 
 namespace Planning.ControlliPlanning
 {

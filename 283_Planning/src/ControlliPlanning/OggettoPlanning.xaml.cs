@@ -8,6 +8,7 @@ using System.Windows.Shapes;
 using Planning.Model;
 using Controlli;
 using LibreriaHotel.Model;
+using MenuItem = System.Windows.Controls.MenuItem;
 
 namespace Planning.ControlliPlanning
 {

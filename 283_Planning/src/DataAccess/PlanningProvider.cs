@@ -232,7 +232,7 @@ namespace Planning.DataAccess
                     Ordine = x.item.OrdinePlanning == null ? 0 : Convert.ToInt32(x.item.OrdinePlanning),
                     Raggruppamento = x.item.Raggruppamento == null ? 0 : Convert.ToInt32(x.item.Raggruppamento),
                     Tipologia = x.item.Descrizione == null || x.item.Descrizione == string.Empty || InfoGlobali.LicenzaUso == "838" || InfoGlobali.LicenzaUso == "609" ? x.tipolris.Codice : x.item.Descrizione,
-                    IdTipologia = x.item.IdTipologieRisorse,
+                    IdTipologia = x.item.IdTipologieRisorse.Value,
                     ColoreTipologia = x.tipolris.Colore,
                     ColoreRisorsa = x.item.Colore
                 }).ToList();
@@ -278,7 +278,7 @@ namespace Planning.DataAccess
                 prenotazionerisorsa.IdRisorsa = idnuovacamera;
                 // The booking Id is read before saving so the history update can run after the
                 // context closes.
-                int idprenstorico = conn.prenotazionidettaglio.FirstOrDefault(z => z.Id == prenotazionerisorsa.IdPrenotazioniDettaglio).IdPrenotazione;
+                int idprenstorico = conn.prenotazionidettaglio.FirstOrDefault(z => z.Id == prenotazionerisorsa.IdPrenotazioniDettaglio).IdPrenotazione.Value;
                 conn.SaveChanges();
                 System.Threading.Thread t1 = new System.Threading.Thread(() => AggiornaStorico(idprenstorico));
                 t1.Start();
@@ -323,7 +323,7 @@ namespace Planning.DataAccess
                                                          }).FirstOrDefault()
                             };
                 var risultato = query.FirstOrDefault();
-                int idprenotazione = risultato.prenotazionidettaglio.prenotazionidettaglio.IdPrenotazione;
+                int idprenotazione = risultato.prenotazionidettaglio.prenotazionidettaglio.IdPrenotazione.Value;
                 Int32 idprenstorico = risultato.prenotazionirisorse.IdPrenotazioniDettaglio;
                 DateTime datapartenzaultimacomponente = risultato.prenotazionidettaglio.prenotazionidettaglio.DataPartenza;
                 Int32 idprenordine = risultato.prenotazionirisorse.IdPrenotazioniDettaglio;
@@ -556,7 +556,7 @@ namespace Planning.DataAccess
                     return false;
                 }
                 Libreria.Model.prenotazionirisorse prenotrisorsa = DNROC.prenotazionirisorse.FirstOrDefault(x => x.Id == prenotaz.Id);
-                IdPrenotazione = DNROC.prenotazionidettaglio.FirstOrDefault(z => z.Id == prenotrisorsa.IdPrenotazioniDettaglio).IdPrenotazione;
+                IdPrenotazione = DNROC.prenotazionidettaglio.FirstOrDefault(z => z.Id == prenotrisorsa.IdPrenotazioniDettaglio).IdPrenotazione.Value;
                 // A segment of the same detail, in the target room, with the same guest count and
                 // ending the day before this one starts, can absorb this segment. For example, a
                 // segment ending on the 3rd absorbs one starting on the 4th.
@@ -708,12 +708,12 @@ namespace Planning.DataAccess
                     return false;
                 }
                 Libreria.Model.prenotazionirisorse prenotorigine = DNROC.prenotazionirisorse.FirstOrDefault(x => x.Id == prenorigine.Id);
-                int idprenotazioneorigine = DNROC.prenotazionidettaglio.FirstOrDefault(z => z.Id == prenotorigine.IdPrenotazioniDettaglio).IdPrenotazione;
+                int idprenotazioneorigine = DNROC.prenotazionidettaglio.FirstOrDefault(z => z.Id == prenotorigine.IdPrenotazioniDettaglio).IdPrenotazione.Value;
                 // Both rows are changed before a single save, so the swap is written together.
                 prenotorigine.IdRisorsa = risorsadestinazione.Id;
 
                 Libreria.Model.prenotazionirisorse prenotdestinazione = DNROC.prenotazionirisorse.FirstOrDefault(x => x.Id == prendestinazione.Id);
-                int idprenotazionedestinazione = DNROC.prenotazionidettaglio.FirstOrDefault(z => z.Id == prenotdestinazione.IdPrenotazioniDettaglio).IdPrenotazione;
+                int idprenotazionedestinazione = DNROC.prenotazionidettaglio.FirstOrDefault(z => z.Id == prenotdestinazione.IdPrenotazioniDettaglio).IdPrenotazione.Value;
                 prenotdestinazione.IdRisorsa = risorsaorigine.Id;
                 Libreria.GestioneDB.Salvadati(DNROC);
                 System.Threading.Thread t1 = new System.Threading.Thread(() => AggiornaStoricoInverti(idprenotazioneorigine, idprenotazionedestinazione));
@@ -882,6 +882,338 @@ namespace Planning.DataAccess
                     GestioneDB.CopiaProprieta(sr, interfacciamento);
                 }
                 return interfacciamento;
+            }
+        }
+
+        /// <summary>
+        /// Loads the rooms of the property (0: all) that the filters keep, and their room rows
+        /// (not cancelled) that hold them on some day from datainizio to alladata (by default the
+        /// planning's days). Chosen types and features, when there are any, keep the rooms whose
+        /// type is one of them and has them all; a grouping keeps its rooms.
+        /// </summary>
+        public void CaricaDatiPlanning(DateTime datainizio, int idStrutturaRicettiva, ObservableCollection<Tipologierisorse> tipologie, DateTime? alladata,
+            int? raggruppamento, ObservableCollection<Caratteristicherisorse> caratteristiche)
+        {
+            DateTime datafine = alladata ?? datainizio.AddDays((int)getgiorniplanning());
+            List<int> idtipologie = tipologie == null ? new List<int>() : tipologie.Where(x => x.Selezionata && x.Id != 0).Select(x => x.Id).ToList();
+            List<int> idcaratteristiche = caratteristiche == null ? new List<int>() : caratteristiche.Where(x => x.Selezionato && x.Id != 0).Select(x => x.Id).ToList();
+            using (LibreriaDBContext conn = new LibreriaDBContext())
+            {
+                var query = from item in conn.risorse
+                            join tipolris in conn.tipologierisorse on item.IdTipologieRisorse equals tipolris.Id
+                            where (idStrutturaRicettiva == 0 || item.IdStrutturaRicettiva == idStrutturaRicettiva)
+                            && tipolris.Tipo == "C"
+                            select new { item, tipolris };
+                List<Camera> camere = query.Select(x => new Camera
+                {
+                    Id = x.item.Id,
+                    Codice = x.item.Codice,
+                    Descrizione = x.item.Descrizione,
+                    IdStrutturaRicettiva = x.item.IdStrutturaRicettiva,
+                    Ordine = x.item.OrdinePlanning == null ? 0 : Convert.ToInt32(x.item.OrdinePlanning),
+                    Raggruppamento = x.item.Raggruppamento == null ? 0 : Convert.ToInt32(x.item.Raggruppamento),
+                    Tipologia = x.item.Descrizione == null || x.item.Descrizione == string.Empty || InfoGlobali.LicenzaUso == "838" || InfoGlobali.LicenzaUso == "609" ? x.tipolris.Codice : x.item.Descrizione,
+                    IdTipologia = x.item.IdTipologieRisorse.Value,
+                    ColoreTipologia = x.tipolris.Colore,
+                    ColoreRisorsa = x.item.Colore,
+                    swEvidenziaPlanning = x.tipolris.swEvidenziaPlanning
+                }).ToList();
+                listacamere = new ObservableCollection<Camera>(camere.Where(c => (idtipologie.Count == 0 || idtipologie.Contains(c.IdTipologia))
+                    && (raggruppamento == null || c.Raggruppamento == raggruppamento)
+                    && (idcaratteristiche.Count == 0 || idcaratteristiche.All(id => listatipologie.Any(t => t.Id == c.IdTipologia && t.Caratteristiche.Any(k => k.Id == id))))));
+
+                List<int> idcamere = listacamere.Select(x => x.Id).ToList();
+                listaprenotazioni = leggiprenotazioni(conn, conn.prenotazionirisorse.Where(x => idcamere.Contains(x.IdRisorsa)
+                    && x.prenotazionidettaglio.prenotazioni.Stato != "CA"
+                    && (x.DataInizio ?? x.prenotazionidettaglio.DataArrivo) <= datafine
+                    && (x.DataFine ?? x.prenotazionidettaglio.DataPartenza) >= datainizio));
+            }
+        }
+
+        /// <summary>The room row (prenotazionirisorse) idprenotazione as the planning draws it.</summary>
+        internal Prenotazione CaricaPrenotazione(int idprenotazione)
+        {
+            using (LibreriaDBContext conn = new LibreriaDBContext())
+                return leggiprenotazioni(conn, conn.prenotazionirisorse.Where(x => x.Id == idprenotazione)).FirstOrDefault();
+        }
+
+        /// <summary>
+        /// The room rows as blocks: the room is held from the row's start (else the arrival) to its
+        /// end (else the night before departure); the guests in house and those gone come from the
+        /// row's guests, the arrangement from the line's charge of type "A".
+        /// </summary>
+        ObservableCollection<Prenotazione> leggiprenotazioni(LibreriaDBContext conn, IQueryable<Libreria.Model.prenotazionirisorse> righe)
+        {
+            var query = righe.Select(pr => new
+            {
+                pr,
+                d = pr.prenotazionidettaglio,
+                p = pr.prenotazionidettaglio.prenotazioni,
+                camera = pr.risorse.Codice,
+                strutturarisorsa = pr.risorse.IdStrutturaRicettiva,
+                tipologia = pr.risorse.tipologierisorse.Codice,
+                coloretipologia = pr.risorse.tipologierisorse.Colore,
+                tipologiavendita = pr.prenotazionidettaglio.ctrhoteltipologie.tipologierisorse.Codice,
+                arrangiamento = pr.prenotazionidettaglio.prenotazioniaddebiti.Where(a => a.articoli.htlTipoServizio == "A").Select(a => a.articoli.Codice).FirstOrDefault(),
+                agenzia = pr.prenotazionidettaglio.prenotazioni.clifor_IdIntermediario.anagrafica.Cognome,
+                cognome = pr.prenotazionidettaglio.prenotazioni.anagrafica.Cognome,
+                nome = pr.prenotazionidettaglio.prenotazioni.anagrafica.Nome,
+                preparazione = pr.annotazioni.Descrizione,
+                presenti = conn.prenotazionicomponentirisorse.Count(c => c.IdPrenotazioniRisorse == pr.Id && c.prenotazionicomponenti.swPresente == true),
+                partiti = conn.prenotazionicomponentirisorse.Count(c => c.IdPrenotazioniRisorse == pr.Id && c.prenotazionicomponenti.DataOraCheckout != null),
+                attivita = pr.prenotazioniattivita.Select(a => new Prenotazioniattivita { Id = a.Id, IdPrenotazione = a.IdPrenotazione, IdPrenotazioniRisorse = a.IdPrenotazioniRisorse, IdPrenotazioniComponenti = a.IdPrenotazioniComponenti, Data = a.Data, Ora = a.Ora, Descrizione = a.Descrizione }).ToList()
+            }).ToList();
+
+            var lista = new ObservableCollection<Prenotazione>();
+            foreach (var x in query)
+            {
+                var pren = new Prenotazione
+                {
+                    Id = x.pr.Id,
+                    IdPrenotazione = x.p.Id,
+                    IdStrutturaRicettiva = x.p.IdStrutturaRicettiva ?? x.strutturarisorsa,
+                    IdRisorsa = x.pr.IdRisorsa,
+                    IdDettaglio = x.d.Id,
+                    CodiceRisorsa = x.camera,
+                    DataInizio = x.d.DataArrivo,
+                    DataFine = x.d.DataPartenza,
+                    DataInizioImpegno = x.pr.DataInizio ?? x.d.DataArrivo,
+                    DataFineImpegno = x.pr.DataFine ?? x.d.DataPartenza.AddDays(-1),
+                    Descrizione = x.p.Descrizione,
+                    Progressivo = x.p.Progressivo,
+                    Ospiti = x.pr.NumeroOspiti,
+                    incasa = x.presenti,
+                    swPartiti = x.presenti == 0 && x.partiti > 0,
+                    swPassanti = x.d.DataArrivo == x.d.DataPartenza,
+                    Agenzia = x.agenzia,
+                    Prenotato = (x.cognome + " " + x.nome).Trim(),
+                    Note = x.p.NotePrenotazione,
+                    NoteRicevimento = x.p.NoteGenerali,
+                    Arrangiamento = x.arrangiamento,
+                    Stato = dimmistato(x.p.Stato),
+                    swChiusa = x.p.Stato == "CC",
+                    MotivoChiusura = x.pr.NoteGovernante,
+                    DataInserimento = x.p.DataPrenotazione,
+                    swBloccata = x.p.swBloccoCamere,
+                    DataScadenza = x.p.DataScadenza,
+                    swNR = x.p.swNR == true,
+                    swNotRef = x.p.swNR == true,
+                    OraArrivo = (x.pr.OraInizio ?? x.d.OraArrivo)?.ToString(@"hh\:mm"),
+                    OraPartenza = x.pr.OraFine?.ToString(@"hh\:mm"),
+                    PreparazioneCamera = x.preparazione,
+                    TipologiaVendita = x.tipologiavendita,
+                    TipologiaAssegnata = x.tipologia,
+                    ColoreTipologia = x.coloretipologia,
+                    DescrizioneDettaglio = x.d.Descrizione,
+                    ListaAttivita = new ObservableCollection<Prenotazioniattivita>(x.attivita)
+                };
+                pren.Colore = ColorePrenotazione(x.p.Colore, pren, obvitix);
+                // The channel's short code goes before the name when the general data ask for it.
+                Canali canale = listacanali.FirstOrDefault(c => c.Id == x.p.IdCanale);
+                if (obvitix.swSiglaCanalePlanning == true && canale != null)
+                    pren.Descrizione = canale.Sigla + " " + pren.Descrizione;
+                lista.Add(pren);
+            }
+            return lista;
+        }
+
+        /// <summary>
+        /// The booking's own colour; without one, the general data's colour of guests in house, of
+        /// guests gone or of same-day guests, else none (the planning then uses the booked one).
+        /// </summary>
+        internal static string ColorePrenotazione(string colore, Prenotazione prenotazione, Obvitix datigenerali)
+        {
+            if (!string.IsNullOrEmpty(colore)) return colore;
+            string colorestato = prenotazione.incasa > 0 ? datigenerali.ColoreBookingOccupata
+                : prenotazione.swPartiti ? datigenerali.ColoreBookingPartita
+                : prenotazione.swPassanti ? datigenerali.ColoreBookingPassante : null;
+            return string.IsNullOrEmpty(colorestato) ? null : colorestato;
+        }
+
+        /// <summary>
+        /// Splits a room row on datainizio: it keeps the days before, and a new row holds the room
+        /// idnuovarisorsa, with the same guests, from datainizio to datafine.
+        /// </summary>
+        internal bool SpostaPrenotazioneDal(int idprenotazione, int idnuovarisorsa, DateTime datainizio, DateTime datafine, Prenotazione nuova)
+        {
+            int idprenstorico;
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                Libreria.Model.prenotazionirisorse riga = DNROC.prenotazionirisorse.Include("prenotazionidettaglio").FirstOrDefault(x => x.Id == idprenotazione);
+                if (riga == null)
+                    return false;
+                var nuovariga = new Libreria.Model.prenotazionirisorse
+                {
+                    IdPrenotazioniDettaglio = riga.IdPrenotazioniDettaglio,
+                    IdRisorsa = idnuovarisorsa,
+                    IdPuntiAddebito = riga.IdPuntiAddebito,
+                    IdPreparazioneCamera = riga.IdPreparazioneCamera,
+                    QuantitaRisorsa = riga.QuantitaRisorsa,
+                    PrezzoAdulti = riga.PrezzoAdulti,
+                    PrezzoBambini = riga.PrezzoBambini,
+                    NumeroOspiti = riga.NumeroOspiti,
+                    NumeroAdulti = riga.NumeroAdulti,
+                    NumeroBambini = riga.NumeroBambini,
+                    Pasto = riga.Pasto,
+                    DataInizio = datainizio,
+                    DataFine = datafine
+                };
+                foreach (var ospite in DNROC.prenotazionicomponentirisorse.Where(x => x.IdPrenotazioniRisorse == riga.Id).ToList())
+                    nuovariga.prenotazionicomponentirisorse.Add(new Libreria.Model.prenotazionicomponentirisorse { IdPrenotazioniComponenti = ospite.IdPrenotazioniComponenti });
+                riga.DataInizio = riga.DataInizio ?? riga.prenotazionidettaglio.DataArrivo;
+                riga.DataFine = datainizio.AddDays(-1);
+                DNROC.prenotazionirisorse.Add(nuovariga);
+                idprenstorico = riga.prenotazionidettaglio.IdPrenotazione.Value;
+                Libreria.GestioneDB.Salvadati(DNROC);
+                nuova.Id = nuovariga.Id;
+                nuova.IdRisorsa = idnuovarisorsa;
+                nuova.DataInizioImpegno = datainizio;
+                nuova.DataFineImpegno = datafine;
+            }
+            System.Threading.Thread t1 = new System.Threading.Thread(() => AggiornaStorico(idprenstorico));
+            t1.Start();
+            return true;
+        }
+
+        /// <summary>
+        /// Moves to the room cameradestinazione every room row of the room idrisorsa that holds it
+        /// on some day from datainizio to datafine, when the destination is free for each of them.
+        /// </summary>
+        internal bool SpostaRiga(int idrisorsa, DateTime datainizio, DateTime datafine, string cameradestinazione, out string messaggio)
+        {
+            messaggio = string.Empty;
+            List<int> idprenotazioni;
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                Libreria.Model.risorse destinazione = DNROC.risorse.FirstOrDefault(x => x.Codice.ToUpper() == cameradestinazione.ToUpper());
+                if (destinazione == null)
+                {
+                    messaggio = "Camera inesistente!";
+                    return false;
+                }
+                if (destinazione.IdStrutturaRicettiva != DNROC.risorse.First(x => x.Id == idrisorsa).IdStrutturaRicettiva)
+                {
+                    messaggio = "Le camere appartengono a due strutture diverse";
+                    return false;
+                }
+                var righe = DNROC.prenotazionirisorse.Include("prenotazionidettaglio.prenotazioni")
+                    .Where(x => x.IdRisorsa == idrisorsa && x.prenotazionidettaglio.prenotazioni.Stato != "CA"
+                        && (x.DataInizio ?? x.prenotazionidettaglio.DataArrivo) <= datafine
+                        && (x.DataFine ?? x.prenotazionidettaglio.DataPartenza) >= datainizio).ToList()
+                    .Where(x => (x.DataFine ?? x.prenotazionidettaglio.DataPartenza.AddDays(-1)) >= datainizio).ToList();
+                if (righe.Count == 0)
+                {
+                    messaggio = "Nessuna prenotazione da spostare!";
+                    return false;
+                }
+                foreach (var riga in righe)
+                {
+                    if (!VarieHotel.ControlloRisorsa(riga.prenotazionidettaglio.IdPrenotazione.Value, destinazione.Id, riga.DataInizio ?? riga.prenotazionidettaglio.DataArrivo, riga.DataFine ?? riga.prenotazionidettaglio.DataPartenza.AddDays(-1)))
+                    {
+                        messaggio = "Camera destinazione occupata!";
+                        return false;
+                    }
+                }
+                foreach (var riga in righe)
+                    riga.IdRisorsa = destinazione.Id;
+                Libreria.GestioneDB.Salvadati(DNROC);
+                idprenotazioni = righe.Select(x => x.prenotazionidettaglio.IdPrenotazione.Value).Distinct().ToList();
+            }
+            System.Threading.Thread t1 = new System.Threading.Thread(() => idprenotazioni.ForEach(AggiornaStorico));
+            t1.Start();
+            return true;
+        }
+
+        /// <summary>The colour (a brush name) of the booking of a room row.</summary>
+        internal void CambiaColore(int idprenotazionerisorsa, string colore)
+        {
+            int idprenstorico;
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                Libreria.Model.prenotazioni prenotazione = DNROC.prenotazionirisorse.Where(x => x.Id == idprenotazionerisorsa).Select(x => x.prenotazionidettaglio.prenotazioni).First();
+                prenotazione.Colore = colore;
+                idprenstorico = prenotazione.Id;
+                Libreria.GestioneDB.Salvadati(DNROC);
+            }
+            System.Threading.Thread t1 = new System.Threading.Thread(() => AggiornaStorico(idprenstorico));
+            t1.Start();
+        }
+
+        /// <summary>
+        /// Deletes a room row once confirmed: the last room of a booking cancels the booking, with
+        /// the type and reason of the cancellation; a closure or a room among others goes alone.
+        /// </summary>
+        internal bool CancellaPrenotazione(int idprenotazionerisorsa)
+        {
+            int idprenstorico;
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                Libreria.Model.prenotazionirisorse riga = DNROC.prenotazionirisorse.Include("prenotazionidettaglio.prenotazioni").FirstOrDefault(x => x.Id == idprenotazionerisorsa);
+                if (riga == null)
+                    return false;
+                Libreria.Model.prenotazioni prenotazione = riga.prenotazionidettaglio.prenotazioni;
+                idprenstorico = prenotazione.Id;
+                if (MessageBox.Show("Cancello la prenotazione " + prenotazione.Descrizione + "?", InfoGlobali.TitoloMessaggio, MessageBoxButton.YesNo, MessageBoxImage.Question) != MessageBoxResult.Yes)
+                    return false;
+                if (prenotazione.Stato != "CC" && DNROC.prenotazionirisorse.Count(x => x.prenotazionidettaglio.IdPrenotazione == prenotazione.Id) == 1)
+                {
+                    WPFCancellazionePrenotazione cancellazione = new WPFCancellazionePrenotazione();
+                    if (cancellazione.ShowDialog() != true)
+                        return false;
+                    prenotazione.Stato = "CA";
+                    prenotazione.TipoMotivoCancellazione = cancellazione.TipoCancellazione.Codice;
+                    prenotazione.MotivoCancellazione = cancellazione.MotivoCancellazione;
+                }
+                else
+                {
+                    DNROC.prenotazionicomponentirisorse.RemoveRange(DNROC.prenotazionicomponentirisorse.Where(x => x.IdPrenotazioniRisorse == riga.Id));
+                    DNROC.housekeeping.RemoveRange(DNROC.housekeeping.Where(x => x.IdPrenotazioniRisorse == riga.Id));
+                    DNROC.prenotazionirisorse.Remove(riga);
+                }
+                Libreria.GestioneDB.Salvadati(DNROC);
+            }
+            System.Threading.Thread t1 = new System.Threading.Thread(() => AggiornaStorico(idprenstorico));
+            t1.Start();
+            return true;
+        }
+
+        /// <summary>The room-technology interface ("TV") of the property of a room row's room.</summary>
+        internal StrutturericettiveInterfacciamenti GetInterfacciamentobyprerisorsa(int idprenotazionerisorsa)
+        {
+            int idstruttura;
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+                idstruttura = DNROC.prenotazionirisorse.Where(x => x.Id == idprenotazionerisorsa).Select(x => x.risorse.IdStrutturaRicettiva).First();
+            return GetInterfacciamento(idstruttura, "TV");
+        }
+
+        /// <summary>Tells URW that a guest left the room nomerisorsa (the request and reply are kept as files).</summary>
+        void CheckOutURW(int idcomponente, string nomerisorsa)
+        {
+            Model.CheckOutURW dato = new Model.CheckOutURW();
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                Libreria.Model.prenotazioni prenotazione = DNROC.prenotazionicomponenti.Where(x => x.Id == idcomponente).Select(x => x.prenotazionidettaglio.prenotazioni).First();
+                dato.Voucher = prenotazione.Voucher;
+                dato.IdPms = prenotazione.Progressivo.ToString();
+            }
+            dato.IdStruttura = this.DatiGeneraliHotel().IdURW;
+            dato.RoomId = nomerisorsa;
+            dato.DataEvento = DateTime.Now;
+            string folderpath = "\\\\" + InfoGlobali.NomeServer + "\\" + InfoGlobali.NomeCartellaCondivisa + "\\Telematici\\URW\\";
+            if (!Directory.Exists(folderpath))
+                Directory.CreateDirectory(folderpath);
+            string json = JsonConvert.SerializeObject(new List<Model.CheckOutURW>() { dato });
+            File.WriteAllText(folderpath + "checkout" + DateTime.Now.ToString("ddMMyyyyhhmmss") + ".json", json);
+            try
+            {
+                String risposta = Task.Run(async () => await LibreriaWS.Sender.URWSendRequest("", "Checkout", json)).Result;
+                File.WriteAllText(folderpath + "respcheckout" + DateTime.Now.ToString("ddMMyyyyhhmmss") + ".json", risposta);
+                dynamic ctt = JsonConvert.DeserializeObject(risposta);
+                if (ctt != null && ctt.esito == "NOK")
+                    MessageBox.Show("Errore CHECKOUT URW : " + ctt.errori);
+            }
+            catch (Exception)
+            {
             }
         }
     }

@@ -1,4 +1,3 @@
-using LibreriaWS.ModelWS;
 using Microsoft.EntityFrameworkCore;
 using Newtonsoft.Json.Linq;
 using System;
