@@ -1,12 +1,10 @@
 using GestioneAnagrafica.VVModel;
 using LibreriaMagazzino;
-using LibreriaMagazzino.DOM;
 using System.Collections.Generic;
 using Controlli;
 using System.Windows.Controls;
 using System.Windows;
 using System.Linq.Expressions;
-using GestioneAnagrafica.BusinessObjects;
 using GestioneAnagrafica.DataAccess;
 using Libreria;
 using SchedaArticolo.VVModel;

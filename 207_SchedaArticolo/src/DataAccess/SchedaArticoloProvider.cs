@@ -1,4 +1,3 @@
-using LibreriaMagazzino.ArticoliEventi;
 using System;
 using System.Collections.ObjectModel;
 using System.Data;
@@ -6,7 +5,6 @@ using System.Linq;
 using SchedaArticolo.Model;
 using Libreria.DataContext;
 using Libreria;
-using static SchedaArticolo.EventiSchedaArticolo;
 
 namespace SchedaArticolo.DataAccess
 {

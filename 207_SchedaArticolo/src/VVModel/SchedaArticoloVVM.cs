@@ -16,6 +16,9 @@ using Main;
 using SchedaArticolo.DataAccess;
 using SchedaArticolo.Model;
 using System;
+using Deposito = SchedaArticolo.Model.Deposito;
+using Documentimagazzino = SchedaArticolo.Model.Documentimagazzino;
+using ListaArticoli = SchedaArticolo.Model.ListaArticoli;
 
 namespace SchedaArticolo.VVModel
 {
@@ -376,7 +379,7 @@ namespace SchedaArticolo.VVModel
                 throw e.Error;
             }
             // adesso posso stampare
-            AnagraficaStampe staz = Varie.GetAnagrafica((int)AziendaCorrente.IdAnagrafica);
+            AnagraficaStampe staz = GestioneAnagrafica.Varie.GetAnagrafica((int)AziendaCorrente.IdAnagrafica);
             List<ParametriReport> paramsr = new List<ParametriReport>();
             ParametriReport prr = new ParametriReport();
             prr.Nome = "RagionprineVaneAzienda";

@@ -54,6 +54,7 @@ namespace Libreria.Model
         public int? IdEvasione { get; set; }
         public int? IdProvenienza { get; set; }
         public string DescrizioneRigo { get; set; }
+        public string DescrizioneAggiuntiva { get; set; }
         public int Rigo { get; set; }
         public DateTime? DataAbbattimento { get; set; }
         public int? DurataAbbattimento { get; set; }
