@@ -286,7 +286,7 @@ namespace SituazioneMagazzino.VVModel
         public ObservableCollection<Tabelle> ListaTipoStampa { get; set; }
         public ObservableCollection<Tabelle> ListaTipoGiacenza { get; set; }
         public ObservableCollection<Tabelle> ListaTipoValore { get; set; }
-        public ObservableCollection<Zone> ListaZone { get; private set; }
+        public ObservableCollection<LibreriaMagazzino.Model.Zone> ListaZone { get; private set; }
         public Visibility swSezionale
         {
             get { return swsezionale; }
