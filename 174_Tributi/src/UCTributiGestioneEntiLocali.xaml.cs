@@ -3,7 +3,7 @@ using System.Windows.Controls;
 using System.Windows.Input;
 using Tributi.VVModel;
 using Tributi.Model;
-using GestioneAnagrafica.Varie;
+using static GestioneAnagrafica.Varie;
 namespace Tributi
 {
     /// <summary>

@@ -4,7 +4,7 @@ using System.Windows.Controls;
 using System.Windows.Input;
 using Tributi.VVModel;
 using Tributi.Model;
-using GestioneAnagrafica.Varie;
+using static GestioneAnagrafica.Varie;
 namespace Tributi
 {
     /// <summary>

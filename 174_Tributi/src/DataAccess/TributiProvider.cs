@@ -3,11 +3,9 @@ using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using Libreria;
 using Libreria.DataContext;
-using Libreria.GestioneDB;
+using static Libreria.GestioneDB;
 using Libreria.GestioneTabelle;
 using Libreria.Model;
-using Libreria.Ordinamento;
-using Libreria.Solidarieta;
 using Microsoft.EntityFrameworkCore;
 using Microsoft.VisualBasic;
 using System;
@@ -18,13 +16,9 @@ using System.Runtime.Intrinsics.Arm;
 using System.Security.Policy;
 using System.Windows;
 using System.Windows.Controls;
-using Tributi.Classi;
 using Tributi.Model;
-using Tributi.UserControls;
 using Tributi.VVModel;
-using static Libreria.FunzioniDate;
 using static Libreria.FunzioniNumeriche;
-using static Libreria.Global;
 
 namespace Tributi.DataAccess
 {
@@ -881,7 +875,7 @@ namespace Tributi.DataAccess
             int periodofine = AAnnoStampa * 100 + AMeseStampa;
             using (var Context = new LibreriaDBContext())
             {
-                var tabtemp = (from tributi in Context.tributi
+                var tabtemp = (from tributi in Context.tributi.Include(i => i.tributiutilizzo)
                               where tributi.Anno * 100 + tributi.Mese >= periodoinizio && tributi.Anno * 100 + tributi.Mese <= periodofine
                               select new { tributi, tributi.aziende.anagrafica.RagionprineVane }).ToList();
                 if (AziendaStampa != null)

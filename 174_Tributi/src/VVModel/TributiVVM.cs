@@ -1,6 +1,5 @@
 using Controlli;
 using Controlli.Command;
-using Controlli.Entity;
 using GestioneAnagrafica;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
@@ -8,7 +7,6 @@ using Libreria;
 using Libreria.GestioneTabelle;
 using static Libreria.Ravvedimento;
 using Main.DataAccess;
-using Main.VVModel;
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -852,6 +850,8 @@ namespace Tributi.VVModel
             AggiornaCommand = new DelegateCommand((o) => Aggiorna(), (o) => AbilitaAggiornaCommand());
             CancellaCommand = new DelegateCommand((o) => Cancella(), (o) => AbilitaCancellaCommand());
             NuovoUtilizzoCommand = new DelegateCommand((o) => AggiungiUtilizzo(), (o) => AbilitaNuovoUtilizzoCommand());
+            // The page was shown before these commands existed: its buttons read them again.
+            OnPropertyChanged(string.Empty);
         }
 
         private bool AbilitaNuovoUtilizzoCommand()
@@ -1077,6 +1077,8 @@ namespace Tributi.VVModel
             cloneutilizzo = UtilizzoCorrente.Clone() as Tributiutilizzo;
             AggiornaUtilizzoCommand = new DelegateCommand((o) => AggiornaUtilizzo(), (o) => AbilitaAggiornaUtilizzoCommand());
             CancellaUtilizzoCommand = new DelegateCommand((o) => CancellaUtilizzo(), (o) => AbilitaCancellaUtilizzoCommand());
+            // The page was shown before its source list and commands existed: it reads them again.
+            OnPropertyChanged(string.Empty);
         }
 
         public void ModificaUtilizzo(Tributiutilizzo item)
@@ -1471,7 +1473,7 @@ namespace Tributi.VVModel
 	            }
 	            else
 	            {
-					DettagliStampa = provider.GetDatiDettaglioStampa(AziendaStampa, DaMeseStampa, DaAnnoStampa, AMeseStampa, AAnnoStampa, TipoTributoStampa, TributoStampa, FiltroDC);
+					DettagliStampa = provider.GetDatiDettaglioTributi(AziendaStampa, DaMeseStampa, DaAnnoStampa, AMeseStampa, AAnnoStampa, TipoTributoStampa, TributoStampa, FiltroDC);
 					if (DettagliStampa == null || DettagliStampa.Count == 0)
 					{
 						MessageBox.Show("Nessun dato per i filtri impostati");
