@@ -496,7 +496,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (136, N'ProspettiTFR'); --
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (137, N'AccontiCedolini'); -- 168_AccontiCedolini
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (138, N'TerminaliBarCode'); -- 172_TerminaliBarCode
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (139, N'Vettori'); -- 173_Vettori
-INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (301, N'Tributi'); -- 174_Tributi
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1174, N'Tributi'); -- 174_Tributi
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (140, N'CasseEdili'); -- 175_CasseEdili
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (141, N'Domestici'); -- 176_Domestici
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (142, N'QuoteSindacali'); -- 177_QuoteSindacali
@@ -806,7 +806,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (139, 100, 83, 137, 56, N'AccontiCedolini'); -- 168_AccontiCedolini
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (140, 100, 83, 138, 57, N'TerminaliBarCode'); -- 172_TerminaliBarCode
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (141, 100, 83, 139, 58, N'Vettori'); -- 173_Vettori
-INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (297, 100, 83, 301, 58, N'Tributi'); -- 174_Tributi
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1174, 100, 83, 1174, 58, N'Tributi'); -- 174_Tributi
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (142, 100, 83, 140, 59, N'CasseEdili'); -- 175_CasseEdili
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (143, 100, 83, 141, 60, N'Domestici'); -- 176_Domestici
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (144, 100, 83, 142, 61, N'QuoteSindacali'); -- 177_QuoteSindacali
