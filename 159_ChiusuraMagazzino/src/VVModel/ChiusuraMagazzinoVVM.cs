@@ -243,7 +243,7 @@ namespace ChiusuraMagazzino.VVModel
 
             foreach (var item in ElencoArticoli)
             {
-                Articoli rec = ArchiviProvider.GetArticolo(item.Id);
+                LibreriaMagazzino.Model.Articoli rec = ArchiviProvider.GetArticolo(item.Id);
 
                 ArticoliGiacenze item1 = new ArticoliGiacenze();
                 item1.Id = item.Id;
@@ -353,9 +353,8 @@ namespace ChiusuraMagazzino.VVModel
                         ListaGiacenze.Add(item1);
                     }
 
-                    // Zero-stock rows are added here when swQuantitaZero is set, so a row with
-                    // zero stock and a stock quantity can be added twice.
-                    if (item.Esistenza == 0 && swQuantitaZero)
+                    // Zero-stock rows not kept above are added here when swQuantitaZero is set.
+                    else if (item.Esistenza == 0 && swQuantitaZero)
                     {
                         if (item1.InizialeQuantita < 0) item1.InizialeQuantita = 0;
 
