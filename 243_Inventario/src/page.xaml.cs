@@ -4,7 +4,6 @@ using System.Windows.Controls;
 using Inventario.DataAccess;
 using Inventario.VVModel;
 using Libreria;
-using Libreria.VVConfigurazione;
 
 namespace Inventario
 {

@@ -121,8 +121,8 @@ public class InventarioProvider
     }
 
     /// <summary>
-    /// Returns a new row holding only the counted quantity and status, or null when the stock
-    /// record is gone. As a side effect it copies the item's unsold flag onto the passed row.
+    /// Returns a new row holding only the counted quantity, status and the item's unsold flag, or
+    /// null when the stock record is gone.
     /// </summary>
     internal Inventario.Model.ListaStampa LeggiGiacenza(Inventario.Model.ListaStampa articolo)
     {
@@ -138,7 +138,7 @@ public class InventarioProvider
 
                 var x= ctx.articoli.FirstOrDefault(x => x.Id == articolo.IdArticolo);
                 if (x != null)
-                    articolo.swMaterialeInvenduto=x.swMaterialeInvenduto;
+                    e.swMaterialeInvenduto=x.swMaterialeInvenduto;
             }
         }
         return e;

@@ -1069,7 +1069,7 @@ namespace Inventario.VVModel
         {
             int rigo = 0;
 
-            Articoli articolo = new Articoli();
+            LibreriaMagazzino.Model.Articoli articolo = new LibreriaMagazzino.Model.Articoli();
             foreach (var itema in articolirettifica)
             {
                 GiacenzeCalcolo itemgiacenza = new GiacenzeCalcolo();
@@ -1169,7 +1169,7 @@ namespace Inventario.VVModel
         /// </summary>
         private void AzzeraRettifica(ObservableCollection<ListaStampa> articolirettifica)
         {
-            Articoli articolo = new Articoli();
+            LibreriaMagazzino.Model.Articoli articolo = new LibreriaMagazzino.Model.Articoli();
             foreach (var itema in articolirettifica)
             {
                 GiacenzeCalcolo itemg = new GiacenzeCalcolo();
