@@ -3,7 +3,6 @@ using GestioneAnagrafica;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using Libreria;
-using Libreria.Command;
 using Libreria.GestioneTabelle;
 using LibreriaMagazzino;
 using LibreriaMagazzino.DataAccess;
@@ -43,7 +42,7 @@ namespace SituazioneVuoti.VVModel
         private int? idcliforfiltro;
         private string tiporichiesta;
 
-        public ClientiFornitori CliforCorrente
+        public Model.ClientiFornitori CliforCorrente
         {
             get { return cliforcorrente; }
             set
@@ -53,7 +52,7 @@ namespace SituazioneVuoti.VVModel
             }
         }
         public ObservableCollection<Model.Deposito> ListaDepositi { get; set; }
-        public ObservableCollection<ClientiFornitori> ListaClientiFornitori { get; set; }
+        public ObservableCollection<Model.ClientiFornitori> ListaClientiFornitori { get; set; }
 
         public ObservableCollection<EsistenzaVuoti> ListaVuoti
         {
@@ -138,7 +137,7 @@ namespace SituazioneVuoti.VVModel
             if (ListaVuoti == null || ListaVuoti.Count() == 0)
                 return;
             Aziende aziendacorrente = AziendaCorrente;
-            AnagraficaStampe anagrafica = Varie.GetAnagrafica(aziendacorrente.IdAnagrafica);
+            AnagraficaStampe anagrafica = GestioneAnagrafica.Varie.GetAnagrafica(aziendacorrente.IdAnagrafica);
             List<ParametriReport> listaParam = new List<ParametriReport>();
             ParametriReport par = new ParametriReport();
             par.Nome = "RagionprineVaneAzienda";
@@ -164,7 +163,7 @@ namespace SituazioneVuoti.VVModel
 
             // First throws if IdCliforFiltro no longer matches a loaded customer/supplier, for
             // example if the selection was cleared after reading.
-            AnagraficaStampe anagraficaclifor = Varie.GetAnagrafica(ListaClientiFornitori.First(x => x.Id == IdCliforFiltro).IdAnagrafica);
+            AnagraficaStampe anagraficaclifor = GestioneAnagrafica.Varie.GetAnagrafica(ListaClientiFornitori.First(x => x.Id == IdCliforFiltro).IdAnagrafica);
             ragionprinevane = anagraficaclifor.RagionprineVane;
             indirizzo = anagraficaclifor.Indirizzo;
             localita = anagraficaclifor.Localita;
@@ -313,7 +312,7 @@ namespace SituazioneVuoti.VVModel
 
                         }
                         movimentomagazzino = new Movimentimagazzino();
-                        movimentomagazzino.IdAzienda = (int)InfoGlobali.IdAziendaCorrente;
+                        movimentomagazzino.IdAzienda = (short)InfoGlobali.IdAziendaCorrente;
                         movimentomagazzino.Sezionale = 1;
                         movimentomagazzino.IdDocumentiMagazzino = docmagazzino.Id;
                         movimentomagazzino.DataDocumento = new DateTime(2017, 12, 31);
@@ -336,7 +335,7 @@ namespace SituazioneVuoti.VVModel
 
                         idclienteprec = r.idCliente;
                     }
-                    Articoli articoloMagazzino = new Articoli();
+                    LibreriaMagazzino.Model.Articoli articoloMagazzino = new LibreriaMagazzino.Model.Articoli();
                     Movimentimagazzinoarticoli dettaglio = new Movimentimagazzinoarticoli();
 
 
