@@ -8,13 +8,10 @@ using Main;
 using GestioneAnagrafica;
 using MovimentazioneArticoli.DataAccess;
 using MovimentazioneArticoli.VVModel;
-using MovimentazioneArticoli.BussinessModel;
 using System.Linq.Expressions;
 using System.Transactions;
 using Microsoft.Win32;
-using Libreria.View;
 using System.Runtime;
-using MovimentazioneArticoli.View;
 
 
 namespace MovimentazioneArticoli

@@ -1,16 +1,13 @@
 using Controlli;
 using GestioneAnagrafica;
 using Libreria;
-using Libreria.View;
 using Main;
 using System.Runtime;
 using System.Transactions;
 using System.Windows;
 using System.Windows.Controls;
 using Microsoft.Win32;
-using MovimentazioneArticoli.View;
 using MovimentazioneArticoli.VVModel;
-using MovimentazioneArticoli.BussinessModel;
 using MovimentazioneArticoli.DataAccess;
 using System.Security.AccessControl;
 

@@ -15,6 +15,7 @@ using GestioneAnagrafica.DataAccess;
 
 using Libreria;
 using Main;
+using GestioneTabelle = Libreria.GestioneTabelle;
 
 using MovimentazioneArticoli.DataAccess;
 using MovimentazioneArticoli.Model;
