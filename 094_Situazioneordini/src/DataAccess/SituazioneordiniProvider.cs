@@ -6,6 +6,7 @@ using Libreria.DataContext;
 using Libreria.Model;
 using Microsoft.EntityFrameworkCore;
 using Situazioneordini.Model;
+using ListaArticoli = Situazioneordini.Model.ListaArticoli;
 
 namespace Situazioneordini.DataAccess
 {
@@ -123,7 +124,7 @@ namespace Situazioneordini.DataAccess
                     // itself and not from the alternative-units table.
                     _UM_Articolo_Principale.Id = 0;
                     _UM_Articolo_Principale.IdArticolo = o.Id;
-                    _UM_Articolo_Principale.IdUnitaMisure = o.IdUnitaMisura;
+                    _UM_Articolo_Principale.IdUnitaMisure = Libreria.FunzioniNumeriche.ToInt(o.IdUnitaMisura);
                     _UM_Articolo_Principale.Codice = o.CodiceUm;
                     _UM_Articolo_Principale.TipoCarico = o.TipoCarico;
                     _UM_Articolo_Principale.CoefficienteCarico = o.CoefficienteCarico;

@@ -9,6 +9,7 @@ using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
 using Main;
 using Situazioneordini.Model;
+using ListaArticoli = Situazioneordini.Model.ListaArticoli;
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;

@@ -53,6 +53,7 @@ namespace Libreria.Model
         public decimal? FERiferimentoNumero { get; set; }
         public int? IdEvasione { get; set; }
         public int? IdProvenienza { get; set; }
+        public string TipoRigo { get; set; }
         public string DescrizioneRigo { get; set; }
         public string DescrizioneAggiuntiva { get; set; }
         public int Rigo { get; set; }
