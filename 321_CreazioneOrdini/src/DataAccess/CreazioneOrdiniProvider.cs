@@ -6,6 +6,8 @@ using LibreriaMagazzino;
 using LibreriaMagazzino.Model;
 using System;
 using System.Collections.ObjectModel;
+using System.Data.Common;
+using Microsoft.EntityFrameworkCore;
 using System.Linq;
 
 namespace CreazioneOrdini.DataAccess
@@ -177,7 +179,7 @@ namespace CreazioneOrdini.DataAccess
                         var itemgiacenza = new GiacenzeCalcolo();
                         itemgiacenza.Id = item.Id;
                         itemgiacenza.IdArticolo = item.IdArticolo;
-                        itemgiacenza.IdDeposito = item.IdDeposito;
+                        itemgiacenza.IdDeposito = (int)item.IdDeposito;
                         itemgiacenza.StockQuantita = item.StockQuantita;
                         elenco.Add(itemgiacenza);
                     }
@@ -316,6 +318,163 @@ namespace CreazioneOrdini.DataAccess
             }
 
             return lottominimoordinabile;
+        }
+
+        /// <summary>
+        /// Commitment documents of the company, of the given type or else of every "IMP" type,
+        /// dated within the range (a null bound is open), each with its fulfilment state.
+        /// </summary>
+        internal ObservableCollection<ListaImpegni> LeggiImpegni(int? IdDocumentoImpegno, DateTime? DataImpegniDal, DateTime? DataImpegniAl)
+        {
+            var elenco = new ObservableCollection<ListaImpegni>();
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var documenti = DNROC.movimentimagazzino
+                    .Where(x => x.IdAzienda == InfoGlobali.IdAziendaCorrente)
+                    .Where(x => IdDocumentoImpegno == null ? x.documentimagazzino.TipoDocumento == "IMP" : x.IdDocumentiMagazzino == IdDocumentoImpegno)
+                    .Where(x => DataImpegniDal == null || x.DataDocumento >= DataImpegniDal)
+                    .Where(x => DataImpegniAl == null || x.DataDocumento <= DataImpegniAl);
+
+                // Each article row of those documents with the quantity fulfilled by the rows
+                // whose IdEvasione points back at it.
+                var listaOrdini = new ObservableCollection<ListaOrdini>(DNROC.movimentimagazzinoarticoli
+                    .Where(r => r.IdArticolo != null && documenti.Select(d => d.Id).Contains(r.IdMovimentoMagazzino))
+                    .Select(r => new ListaOrdini
+                    {
+                        Id = r.IdMovimentoMagazzino,
+                        QuantitaImputata = r.QuantitaImputata,
+                        Evaso = DNROC.movimentimagazzinoarticoli.Where(e => e.IdEvasione == r.Id).Sum(e => e.QuantitaImputata)
+                    })
+                    .ToList());
+
+                foreach (var doc in documenti.OrderBy(x => x.DataDocumento).ThenBy(x => x.NumeroDocumento)
+                    .Select(x => new { x.Id, x.DataDocumento, x.NumeroDocumento, x.clifor.anagrafica.RagionprineVane }).ToList())
+                {
+                    elenco.Add(new ListaImpegni
+                    {
+                        Id = doc.Id,
+                        DataDocumento = doc.DataDocumento,
+                        NumeroDocumento = doc.NumeroDocumento,
+                        RagionprineVane = doc.RagionprineVane,
+                        Stato = CalcoloStatoOrdine(doc.Id, listaOrdini)
+                    });
+                }
+            }
+            return elenco;
+        }
+
+        /// <summary>
+        /// Per article of the depot (all depots when null), the quantity still open on the
+        /// commitments ("IMP", or only the given commitment document) dated and to be delivered
+        /// within the ranges, and the quantity still open on the supplier orders ("ORD"). Open is
+        /// the quantity less what the rows whose IdEvasione points back at it have fulfilled.
+        /// </summary>
+        internal ObservableCollection<ListaArticoloIMPORD> GetArticoliImpegniOrdini(int? IdDocumentoImpegno, DateTime? DataConsegnaDal, DateTime? DataConsegnaAl, int? IdDeposito, DateTime? DataImpegniDal, DateTime? DataImpegniAl)
+        {
+            string sqlcom = "select righe.IdArticolo, ";
+            sqlcom += "sum(case when righe.TipoDocumento = 'IMP' then righe.Residuo else 0 end) as QuantitaImpegni, ";
+            sqlcom += "sum(case when righe.TipoDocumento = 'ORD' then righe.Residuo else 0 end) as QuantitaOrdini ";
+            sqlcom += "from (select riga.IdArticolo, documentimagazzino.TipoDocumento, isnull(riga.QuantitaImputata, 0) - ";
+            sqlcom += "      isnull((select sum(evasi.QuantitaImputata) from movimentimagazzinoarticoli as evasi where evasi.IdEvasione = riga.Id), 0) as Residuo ";
+            sqlcom += "      from movimentimagazzinoarticoli as riga ";
+            sqlcom += "      inner join movimentimagazzino on movimentimagazzino.Id = riga.IdMovimentoMagazzino ";
+            sqlcom += "      inner join documentimagazzino on documentimagazzino.Id = movimentimagazzino.IdDocumentiMagazzino ";
+            sqlcom += "      where riga.IdArticolo is not null and movimentimagazzino.IdAzienda = @idazienda ";
+            sqlcom += "      and (@iddeposito is null or isnull(riga.IdDeposito, movimentimagazzino.IdDeposito) = @iddeposito) ";
+            sqlcom += "      and (documentimagazzino.TipoDocumento = 'ORD' or (documentimagazzino.TipoDocumento = 'IMP' ";
+            sqlcom += "           and (@iddocumentoimpegno is null or documentimagazzino.Id = @iddocumentoimpegno) ";
+            sqlcom += "           and (@datadal is null or movimentimagazzino.DataDocumento >= @datadal) and (@dataal is null or movimentimagazzino.DataDocumento <= @dataal) ";
+            sqlcom += "           and (@consegnadal is null or movimentimagazzino.DataConsegnaMerce >= @consegnadal) and (@consegnaal is null or movimentimagazzino.DataConsegnaMerce <= @consegnaal)))) as righe ";
+            sqlcom += "group by righe.IdArticolo ";
+
+            var elenco = new ObservableCollection<ListaArticoloIMPORD>();
+            using (var context = new LibreriaDBContext())
+            {
+                using (var command = context.Database.GetDbConnection().CreateCommand())
+                {
+                    command.CommandText = sqlcom;
+                    AggiungiParametro(command, "idazienda", InfoGlobali.IdAziendaCorrente);
+                    AggiungiParametro(command, "iddeposito", IdDeposito);
+                    AggiungiParametro(command, "iddocumentoimpegno", IdDocumentoImpegno);
+                    AggiungiParametro(command, "datadal", DataImpegniDal);
+                    AggiungiParametro(command, "dataal", DataImpegniAl);
+                    AggiungiParametro(command, "consegnadal", DataConsegnaDal);
+                    AggiungiParametro(command, "consegnaal", DataConsegnaAl);
+                    context.Database.OpenConnection();
+                    using (var result = command.ExecuteReader())
+                    {
+                        while (result.Read())
+                        {
+                            var item = new ListaArticoloIMPORD();
+                            item.IdArticolo = (int)result["IdArticolo"];
+                            item.QuantitaImpegni = (decimal)result["QuantitaImpegni"];
+                            item.QuantitaOrdini = (decimal)result["QuantitaOrdini"];
+                            elenco.Add(item);
+                        }
+                    }
+                }
+            }
+            return elenco;
+        }
+
+        private static void AggiungiParametro(DbCommand command, string nome, object valore)
+        {
+            DbParameter parametro = command.CreateParameter();
+            parametro.ParameterName = nome;
+            parametro.Value = valore ?? DBNull.Value;
+            command.Parameters.Add(parametro);
+        }
+
+        /// <summary>
+        /// True when the article has commitment rows of the company not yet wholly fulfilled.
+        /// </summary>
+        private bool LeggiImpegniArticolo(int idarticolo)
+        {
+            using (var DNROC = new LibreriaDBContext())
+            {
+                return DNROC.movimentimagazzinoarticoli
+                    .Where(r => r.IdArticolo == idarticolo && r.movimentimagazzino.IdAzienda == InfoGlobali.IdAziendaCorrente
+                        && r.movimentimagazzino.documentimagazzino.TipoDocumento == "IMP")
+                    .Any(r => (r.QuantitaImputata ?? 0) != (DNROC.movimentimagazzinoarticoli.Where(e => e.IdEvasione == r.Id).Sum(e => e.QuantitaImputata) ?? 0));
+            }
+        }
+
+        /// <summary>
+        /// The best supplier of an article, from its purchases: documents from a supplier that
+        /// load the stock.
+        /// </summary>
+        internal int? TrovaFornitore(int idarticolo)
+        {
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var movimenti = DNROC.movimentimagazzinoarticoli
+                    .Where(r => r.IdArticolo == idarticolo && r.movimentimagazzino.IdAzienda == InfoGlobali.IdAziendaCorrente
+                        && r.movimentimagazzino.documentimagazzino.TipoRichiesta == "F" && r.movimentimagazzino.documentimagazzino.EsistenzaQuantita == "+")
+                    .Select(r => new ListaMovimenti
+                    {
+                        DataDocumento = r.movimentimagazzino.DataDocumento,
+                        NumeroDocumento = r.movimentimagazzino.NumeroDocumento,
+                        IdClifor = r.movimentimagazzino.IdClifor,
+                        Quantita = r.Quantita,
+                        TotaleImponibile = r.TotaleImponibile
+                    })
+                    .ToList();
+                return FornitoreMigliore(movimenti);
+            }
+        }
+
+        /// <summary>
+        /// The supplier whose latest purchase has the lowest net unit price (taxable total over
+        /// quantity, so after discounts); rows with no quantity are skipped, null when none is left.
+        /// </summary>
+        internal static int? FornitoreMigliore(IEnumerable<ListaMovimenti> movimenti)
+        {
+            return movimenti.Where(x => x.IdClifor != null && !x.Quantita.IsNullOrZero())
+                .GroupBy(x => x.IdClifor)
+                .Select(g => g.OrderByDescending(x => x.DataDocumento).First())
+                .OrderBy(x => x.TotaleImponibile.ToDecimal() / x.Quantita.Value)
+                .Select(x => x.IdClifor)
+                .FirstOrDefault();
         }
     }
 }

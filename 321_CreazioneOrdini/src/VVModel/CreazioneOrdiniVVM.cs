@@ -13,6 +13,8 @@ using CreazioneOrdini.Model;
 using LibreriaMagazzino;
 using GestioneAnagrafica.Model;
 using GestioneAnagrafica.DataAccess;
+using ListaArticoli = CreazioneOrdini.Model.ListaArticoli;
+using Articoli = LibreriaMagazzino.Model.Articoli;
 
 
 namespace CreazioneOrdini.VVModel
@@ -757,7 +759,7 @@ namespace CreazioneOrdini.VVModel
         private void Createstata(ListaArticoli itema)
         {
             ItemCorrente = new Movimentimagazzino();
-            ItemCorrente.IdAzienda = (int)InfoGlobali.IdAziendaCorrente;
+            ItemCorrente.IdAzienda = (short)InfoGlobali.IdAziendaCorrente;
             ItemCorrente.Sezionale = (byte)Sezionale;
             ItemCorrente.IdDocumentiMagazzino = (int)IdDocumento;
             ItemCorrente.DataDocumento = DataOrdine;
