@@ -59,12 +59,12 @@ namespace Stampamovimenti
 
         private void btnBrironia_Click(object sender, RoutedEventArgs e)
         {
-            model.Brironia();
+            model.Sutter();
         }
 
         private void btnBrateRo_Click(object sender, RoutedEventArgs e)
         {
-            model.Bratero();
+            model.Ecolab();
         }
     }
 

@@ -68,6 +68,7 @@ namespace Libreria.Model
         public string NumeroDocumento { get; set; }
         public bool? swFatturaRicevuta { get; set; }
         public bool? swSospeso { get; set; }
+        public string Utente { get; set; }
         public string UtenteModifica { get; set; }
         public int? EnowebIdMovimento { get; set; }
         public virtual aziende aziende { get; set; }
