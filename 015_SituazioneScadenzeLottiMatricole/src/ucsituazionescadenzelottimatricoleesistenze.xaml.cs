@@ -1,7 +1,6 @@
 using Controlli;
 using SituazioneScadenzeLottiMatricole.DataAccess;
 using SituazioneScadenzeLottiMatricole.Model;
-using SituazioneScadenzeLottiMatricole.View.Stampe;
 using SituazioneScadenzeLottiMatricole.VVModel;
 using System.Windows;
 using System.Windows.Controls;

@@ -283,6 +283,95 @@ namespace SituazioneScadenzeLottiMatricole.DataAccess
         }
 
         /// <summary>
+        /// restituisce i righi lotto/scadenza/matricola dei movimenti, filtrati per periodo, deposito,
+        /// articolo, cliente/fornitore, documento, scadenza, lotto e matricola (un filtro null o vuoto
+        /// non filtra); la ragione sociale del cliente/fornitore è presa dalla lista passata
+        /// </summary>
+        internal ObservableCollection<ListaMovimenti> GetMovimenti(DateTime? dalladata, DateTime? alladata, int? iddeposito, int? idarticolo, int? idclifor,
+                                                                   int? iddocumentomagazzino, DateTime? datascadenza, string lotto, string matricola,
+                                                                   ObservableCollection<ClientiFornitori> listaclientifornitori)
+        {
+            ObservableCollection<ListaMovimenti> ListaRit = new();
+            using LibreriaDBContext BRIRAFEN = new();
+            string Sql;
+            Sql = "select movimentazionearticoli.Id, movimentazionearticoli.IdMovimentiMagazzinoArticoli, movimentazionearticoli.DataScadenza, movimentazionearticoli.Lotto, ";
+            Sql += "movimentazionearticoli.Matricola, movimentazionearticoli.Quantita, movimentazionearticoli.IdReferente, movimentazionearticoli.CodiceOriginePesca, movimentazionearticoli.CodiceModalitaPesca, ";
+            Sql += "movimentimagazzinoarticoli.IdMovimentoMagazzino, movimentimagazzinoarticoli.Rigo, movimentimagazzinoarticoli.IdArticolo, movimentimagazzinoarticoli.IdDeposito, ";
+            Sql += "movimentimagazzino.DataDocumento, movimentimagazzino.NumeroDocumento, movimentimagazzino.IdClifor, ";
+            Sql += "articoli.Codice as ArticoloCodice, articoli.Descrizione as ArticoloDescrizione, produttori.Codice as Produttore, deposito.Codice as Deposito, ";
+            Sql += "documentimagazzino.Codice as Causale, documentimagazzino.TipoRichiesta, documentimagazzino.GestioneLotti ";
+            Sql += "from movimentazionearticoli ";
+            Sql += "inner join movimentimagazzinoarticoli on movimentimagazzinoarticoli.Id = movimentazionearticoli.IdMovimentiMagazzinoArticoli ";
+            Sql += "inner join movimentimagazzino on movimentimagazzino.Id = movimentimagazzinoarticoli.IdMovimentoMagazzino ";
+            Sql += "inner join articoli on articoli.Id = movimentimagazzinoarticoli.IdArticolo ";
+            Sql += "inner join documentimagazzino on documentimagazzino.Id = movimentimagazzinoarticoli.IdDocumentoMagazzino ";
+            Sql += "left outer join produttori on produttori.Id = articoli.IdProduttore ";
+            Sql += "left outer join deposito on deposito.Id = movimentimagazzinoarticoli.IdDeposito ";
+            Sql += "where movimentimagazzino.IdAzienda = @idazienda ";
+            Sql += "and (@dalladata is null or movimentimagazzino.DataDocumento >= @dalladata) and (@alladata is null or movimentimagazzino.DataDocumento <= @alladata) ";
+            Sql += "and (@iddeposito is null or movimentimagazzinoarticoli.IdDeposito = @iddeposito) and (@idarticolo is null or movimentimagazzinoarticoli.IdArticolo = @idarticolo) ";
+            Sql += "and (@idclifor is null or movimentimagazzino.IdClifor = @idclifor) and (@iddocumentomagazzino is null or movimentimagazzinoarticoli.IdDocumentoMagazzino = @iddocumentomagazzino) ";
+            Sql += "and (@datascadenza is null or movimentazionearticoli.DataScadenza = @datascadenza) and (@lotto is null or movimentazionearticoli.Lotto = @lotto) ";
+            Sql += "and (@matricola is null or movimentazionearticoli.Matricola = @matricola) ";
+            Sql += "order by movimentimagazzino.DataDocumento, movimentimagazzino.NumeroDocumento, movimentimagazzinoarticoli.Rigo ";
+
+            using (var command = BRIRAFEN.Database.GetDbConnection().CreateCommand())
+            {
+                command.CommandText = Sql;
+                command.Parameters.Add(Varie.ImpostaParametro("@idazienda", InfoGlobali.IdAziendaCorrente, System.Data.DbType.Int32));
+                command.Parameters.Add(Varie.ImpostaParametro("@dalladata", dalladata, System.Data.DbType.DateTime));
+                command.Parameters.Add(Varie.ImpostaParametro("@alladata", alladata, System.Data.DbType.DateTime));
+                command.Parameters.Add(Varie.ImpostaParametro("@iddeposito", FunzioniNumeriche.IsNullOrZero(iddeposito) ? null : iddeposito, System.Data.DbType.Int32));
+                command.Parameters.Add(Varie.ImpostaParametro("@idarticolo", FunzioniNumeriche.IsNullOrZero(idarticolo) ? null : idarticolo, System.Data.DbType.Int32));
+                command.Parameters.Add(Varie.ImpostaParametro("@idclifor", FunzioniNumeriche.IsNullOrZero(idclifor) ? null : idclifor, System.Data.DbType.Int32));
+                command.Parameters.Add(Varie.ImpostaParametro("@iddocumentomagazzino", FunzioniNumeriche.IsNullOrZero(iddocumentomagazzino) ? null : iddocumentomagazzino, System.Data.DbType.Int32));
+                command.Parameters.Add(Varie.ImpostaParametro("@datascadenza", datascadenza, System.Data.DbType.DateTime));
+                command.Parameters.Add(Varie.ImpostaParametro("@lotto", string.IsNullOrEmpty(lotto) ? null : lotto, System.Data.DbType.String));
+                command.Parameters.Add(Varie.ImpostaParametro("@matricola", string.IsNullOrEmpty(matricola) ? null : matricola, System.Data.DbType.String));
+
+                BRIRAFEN.Database.OpenConnection();
+                command.CommandTimeout = 600;
+
+                using (var result = command.ExecuteReader())
+                {
+                    while (result.Read())
+                    {
+                        ListaMovimenti item = new();
+                        item.Id = (int)result["Id"];
+                        item.IdMovimentoMagazzinoArticoli = (int)result["IdMovimentiMagazzinoArticoli"];
+                        item.IdMovimentoMagazzino = (int)result["IdMovimentoMagazzino"];
+                        item.DataMovimento = (DateTime)result["DataDocumento"];
+                        if (result["NumeroDocumento"] != DBNull.Value) item.NumeroDocumento = (string)result["NumeroDocumento"];
+                        item.Rigo = (int)result["Rigo"];
+                        item.IdArticolo = (int)result["IdArticolo"];
+                        item.ArticoloCodice = (string)result["ArticoloCodice"];
+                        if (result["ArticoloDescrizione"] != DBNull.Value) item.ArticoloDescrizione = (string)result["ArticoloDescrizione"];
+                        // come nelle finestre dei lotti: produttore, codice e descrizione
+                        item.Articolo = (result["Produttore"] != DBNull.Value ? ((string)result["Produttore"]).Trim() + " " : string.Empty) + item.ArticoloCodice.Trim() + " " + item.ArticoloDescrizione;
+                        item.Causale = (string)result["Causale"];
+                        if (result["TipoRichiesta"] != DBNull.Value) item.TipoRichiesta = (string)result["TipoRichiesta"];
+                        if (result["GestioneLotti"] != DBNull.Value) item.GestioneLotti = (string)result["GestioneLotti"];
+                        if (result["IdClifor"] != DBNull.Value) item.IdClifor = (int)result["IdClifor"];
+                        if (result["IdDeposito"] != DBNull.Value) item.IdDeposito = (int)result["IdDeposito"];
+                        if (result["Deposito"] != DBNull.Value) item.Deposito = (string)result["Deposito"];
+                        if (result["DataScadenza"] != DBNull.Value) item.DataScadenza = (DateTime)result["DataScadenza"];
+                        if (result["Lotto"] != DBNull.Value) item.Lotto = (string)result["Lotto"];
+                        if (result["Matricola"] != DBNull.Value) item.Matricola = (string)result["Matricola"];
+                        if (result["CodiceOriginePesca"] != DBNull.Value) item.CodiceOriginePesca = (string)result["CodiceOriginePesca"];
+                        if (result["CodiceModalitaPesca"] != DBNull.Value) item.CodiceModalitaPesca = (string)result["CodiceModalitaPesca"];
+                        if (result["Quantita"] != DBNull.Value) item.Quantita = (decimal)result["Quantita"];
+                        if (result["IdReferente"] != DBNull.Value) item.IdReferente = (int)result["IdReferente"];
+                        item.RagionprineVane = listaclientifornitori.FirstOrDefault(x => x.Id == item.IdClifor)?.RagionprineVane;
+                        ListaRit.Add(item);
+                    }
+                    result.Close();
+                }
+            }
+            foreach (ListaMovimenti item in ListaRit.Where(x => x.IdReferente != 0)) item.RagionprineVaneReferente = LeggiReferente(item.IdReferente);
+            return ListaRit;
+        }
+
+        /// <summary>
         /// restituisce una lista movimenti
         /// </summary>
         /// <returns></returns>
@@ -547,7 +636,7 @@ namespace SituazioneScadenzeLottiMatricole.DataAccess
             }
             ritorno.DataDocumento = rectestariga.DataDocumento;
             ritorno.IdDeposito = rectestariga.IdDeposito;
-            ritorno.IdDocumentiMagazzino = rectestariga.IdDocumentiMagazzino;
+            ritorno.IdDocumentiMagazzino = (int)rectestariga.IdDocumentiMagazzino;
             return ritorno;
         }
     }

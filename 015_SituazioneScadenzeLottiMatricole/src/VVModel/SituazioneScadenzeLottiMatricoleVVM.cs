@@ -563,7 +563,7 @@ namespace SituazioneScadenzeLottiMatricole.VVModel
         {
             int idmovimentomagazzino = movart.IdMovimentoMagazzino;
 
-            object page = Main.MainWindow.NuovaPagina("MovimentiMagazzino", "RichiamoEsterno", idmovimentomagazzino);
+            object page = Main.MainWindow.NuovaPagina("MovimentiMagazzino", "RichiamoEsterno", new object[] { idmovimentomagazzino });
         }
         internal void StampaProduzione(ListaMovimenti movprod)
         {
@@ -1511,7 +1511,7 @@ namespace SituazioneScadenzeLottiMatricole.VVModel
             /// </summary>
             LibreriaMagazzino.Model.Movimentimagazzino movimentocorrente = new LibreriaMagazzino.Model.Movimentimagazzino();
 
-            movimentocorrente.IdAzienda = (int)Libreria.InfoGlobali.IdAziendaCorrente;
+            movimentocorrente.IdAzienda = (short)Libreria.InfoGlobali.IdAziendaCorrente;
             movimentocorrente.Sezionale = 1;
             movimentocorrente.IdDocumentiMagazzino = (int)iddocumentomagazzino;
 
@@ -1819,7 +1819,9 @@ namespace SituazioneScadenzeLottiMatricole.VVModel
             ArticoloCorrente = ElencoArticoli.First(x => x.Id == ScaricoCorrente.IdArticolo);
             // The supplier is found by company name, so it can be null when none matches.
             CliforCorrente = ListaClientiFornitori.FirstOrDefault(x => x.RagionprineVane == ScaricoCorrente.Fornitore);
-            HaccpCorrente = ListaMovimentiHaccp.FirstOrDefault(x => x.IdArticoli == ScaricoCorrente.IdArticolo && x.Lotto == ScaricoCorrente.Lotto && x.Matricola == ScaricoCorrente.Matricola && x.DataScadenza == ScaricoCorrente.DataScadenza);
+            // A row with no HACCP record yet gets a new one (Id 0), which AggiornaHaccp inserts.
+            HaccpCorrente = ListaMovimentiHaccp.FirstOrDefault(x => x.IdArticoli == ScaricoCorrente.IdArticolo && x.Lotto == ScaricoCorrente.Lotto && x.Matricola == ScaricoCorrente.Matricola && x.DataScadenza == ScaricoCorrente.DataScadenza)
+                            ?? new Movimentihaccp { IdDeposito = DepositoCorrente.Id, IdArticoli = ScaricoCorrente.IdArticolo, Lotto = ScaricoCorrente.Lotto, Matricola = ScaricoCorrente.Matricola, DataScadenza = ScaricoCorrente.DataScadenza };
 
             WPFSituazioneScadenzeLottiMatricoleHaccp windowmodifica = new WPFSituazioneScadenzeLottiMatricoleHaccp(this);
             windowmodifica.ShowDialog();
@@ -1872,7 +1874,7 @@ namespace SituazioneScadenzeLottiMatricole.VVModel
             /// </summary>
             LibreriaMagazzino.Model.Movimentimagazzino movimentocorrente = new LibreriaMagazzino.Model.Movimentimagazzino();
 
-            movimentocorrente.IdAzienda = (int)Libreria.InfoGlobali.IdAziendaCorrente;
+            movimentocorrente.IdAzienda = (short)Libreria.InfoGlobali.IdAziendaCorrente;
             movimentocorrente.Sezionale = 1;
             movimentocorrente.IdDocumentiMagazzino = (int)IdRettiticaNegativa;
 
