@@ -638,7 +638,7 @@ namespace Statistichemensili.VVModel
                         clifor = ListaClientiFornitori.FirstOrDefault(x => x.Id == clifor.IdCliforAccorpaStames)!;
 
                     int _idclifor = clifor.Id;
-                    if (GestioneAnagrafica.Varie.ControlloFiltriClifor(FiltriClifor, clifor.Zona, clifor.Nazione, clifor.IdRegione, clifor.IdProvincia, clifor.IdSettoreAttivita, _idclifor))
+                    if (GestioneAnagrafica.Varie.ControlloFiltriClifor(FiltriClifor, clifor.Zona, clifor.Nazione, clifor.IdRegione, clifor.IdProvincia, clifor.IdSettoreAttivita, _idclifor, null))
                     {
                         // The exclusion is compared after merging. Excluding a merge target also
                         // drops every customer merged into it.

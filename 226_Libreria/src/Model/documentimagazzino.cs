@@ -24,6 +24,7 @@ namespace Libreria.Model
         public string Descrizione { get; set; }
         public string EsistenzaQuantita { get; set; }
         public bool? swCalcoloProvvigioni { get; set; }
+        public string StatisticheMensili { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }
         public virtual List<raccordihotel>? raccordihotel { get; set; }
         public virtual clifor clifor { get; set; }
