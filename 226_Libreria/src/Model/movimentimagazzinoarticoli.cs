@@ -57,7 +57,6 @@ namespace Libreria.Model
         public string DescrizioneRigo { get; set; }
         public string DescrizioneAggiuntiva { get; set; }
         public int Rigo { get; set; }
-        public string TipoRigo { get; set; }
         public DateTime? DataAbbattimento { get; set; }
         public int? DurataAbbattimento { get; set; }
         public DateTime? DataStoccaggio { get; set; }
