@@ -56,7 +56,6 @@ namespace Libreria.Model
         public string TipoRigo { get; set; }
         public string DescrizioneRigo { get; set; }
         public string DescrizioneAggiuntiva { get; set; }
-        public string TipoRigo { get; set; }
         public int Rigo { get; set; }
         public DateTime? DataAbbattimento { get; set; }
         public int? DurataAbbattimento { get; set; }
