@@ -118,7 +118,7 @@ namespace LibreriaMagazzino
 		/// stock sign of its document type, quantity, unit price and taxable total. Sezionale 0
 		/// takes every section.
 		/// </summary>
-		private static ObservableCollection<Movimentimagazzinofifo> GetMovimentiArticoliFiFo(int idarticolo, int esercizio, int iddeposito, int sezionale)
+		public static ObservableCollection<Movimentimagazzinofifo> GetMovimentiArticoliFiFo(int idarticolo, int esercizio, int iddeposito, int sezionale)
 		{
 			ObservableCollection<Movimentimagazzinofifo> lista = new ObservableCollection<Movimentimagazzinofifo>();
 			string sqlquery = "select movimentimagazzinoarticoli.Id, movimentimagazzinoarticoli.TipoRigo, movimentimagazzinoarticoli.IdDocumentoMagazzino, documentimagazzino.EsistenzaQuantita, ";

@@ -39,5 +39,16 @@ namespace Cmp.DataAccess
 
 			return item;
 		}
+
+		/// <summary>
+		/// The article's movements in the warehouse, fiscal year and sezionale up to the given date,
+		/// oldest first, as the average cost walk replays them; the library reads them newest first.
+		/// </summary>
+		internal ObservableCollection<Movimentimagazzinofifo> GetMovimenti(int StampaEsercizio, System.DateTime StampaDataFine, int StampaIdDeposito, int StampaIdArticolo, short StampaSezionale)
+		{
+			return new ObservableCollection<Movimentimagazzinofifo>(LibreriaMagazzino.Prezzi
+				.GetMovimentiArticoliFiFo(StampaIdArticolo, StampaEsercizio, StampaIdDeposito, StampaSezionale)
+				.Where(x => x.DataDocumento <= StampaDataFine).Reverse());
+		}
 	}
 }
