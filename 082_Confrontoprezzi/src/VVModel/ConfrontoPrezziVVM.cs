@@ -578,7 +578,7 @@ namespace Confrontoprezzi.VVModel
                 throw e.Error;
             }
 
-            AnagraficaStampe rs = Varie.GetAnagrafica(AziendaCorrente.IdAnagrafica);
+            AnagraficaStampe rs = GestioneAnagrafica.Varie.GetAnagrafica(AziendaCorrente.IdAnagrafica);
 
             List<ParametriReport> Parametri = new List<ParametriReport>();
             ParametriReport itemparam = new ParametriReport();
