@@ -3,7 +3,6 @@ using Controlli;
 using Etichette.DataAccess;
 using Etichette.VVModel;
 using Libreria;
-using Libreria.ViewModel;
 using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Media.Animation;

@@ -44,6 +44,11 @@ namespace System.Windows
             return Show(messageBoxText, null, MessageBoxButton.OK, MessageBoxImage.None);
         }
 
+        public static MessageBoxResult Show(string messageBoxText, string caption)
+        {
+            return Show(messageBoxText, caption, MessageBoxButton.OK, MessageBoxImage.None);
+        }
+
         public static MessageBoxResult Show(string messageBoxText, string caption, MessageBoxButton button, MessageBoxImage icon)
         {
             lock (Shown) Shown.Add(messageBoxText);

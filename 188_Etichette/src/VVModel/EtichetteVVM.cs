@@ -152,7 +152,18 @@ namespace Etichette.VVModel
 
         public ObservableCollection<Libreria.GestioneTabelle.Tabelle> ListaHandshake { get; set; }
 
-        public ObservableCollection<Segnalibri> ListaSegnalibriTipo { get; set; }
+        // ImpostaListaTipo replaces this list when the label type changes, so the field combo is
+        // told of it.
+        private ObservableCollection<Segnalibri> listasegnalibritipo;
+        public ObservableCollection<Segnalibri> ListaSegnalibriTipo
+        {
+            get { return listasegnalibritipo; }
+            set
+            {
+                listasegnalibritipo = value;
+                OnPropertyChanged("ListaSegnalibriTipo");
+            }
+        }
         public ObservableCollection<Segnalibri> ListaSegnalibri { get; set; }
 
         public ObservableCollection<Libreria.GestioneTabelle.Tabelle> ListaFont { get; set; }
