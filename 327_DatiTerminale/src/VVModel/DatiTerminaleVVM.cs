@@ -120,6 +120,8 @@ namespace DatiTerminale.VVModel
             // Only profile 3 touches the station table; every profile saves the terminal record.
             if (Libreria.InfoGlobali.ModuloUtente == 3) //Se 3: aggiorna anche la postazione del terminale
             {
+                // The station entry ties this terminal to the barcode reader chosen in the combo.
+                Postazioni.Codice = AccessiCorrente.NomeScanner;
                 //Vuol dire che sto modificando la postazione e non ero su una pregressa
                 if (string.IsNullOrEmpty(Postazioni.Codice))
                 {
