@@ -7,7 +7,6 @@ using InterrogazioneListini.DataAccess;
 using InterrogazioneListini.VVModel;
 using Microsoft.EntityFrameworkCore;
 using Libreria;
-using LibreriaMagazzino.Controlli;
 
 namespace InterrogazioneListini
 {

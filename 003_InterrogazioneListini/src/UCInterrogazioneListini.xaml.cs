@@ -5,7 +5,6 @@ using InterrogazioneListini.Model;
 using InterrogazioneListini.VVModel;
 using Microsoft.EntityFrameworkCore;
 using Libreria;
-using LibreriaMagazzino.Controlli;
 
 namespace InterrogazioneListini
 {

@@ -2,7 +2,6 @@ using System;
 using System.ComponentModel;
 using System.Linq;
 using System.Windows;
-using LibreriaMagazzino.Controlli;
 using LibreriaModelStampe;
 using LibreriaModelStampe.Model;
 

@@ -44,6 +44,7 @@ namespace InterrogazioneListini.DataAccess
                                 IdProduttore = Tarticoli.IdProduttore,
                                 Produttore = Tarticoli.produttori.Codice,
                                 TipoArticolo = Tarticoli.TipoArticolo,
+                                htlTipoServizio = Tarticoli.htlTipoServizio,
                                 IdGruppoMerce = Tarticoli.IdGruppoMerce,
                                 IdUnitaMisura = Tarticoli.IdUnitaMisura,
                                 CodiceIva = Tarticoli.CodiceIva,
@@ -68,6 +69,7 @@ namespace InterrogazioneListini.DataAccess
                     t.CodiceIva = item.CodiceIva;
                     t.DataFineUtilizzo = item.DataFineUtilizzo;
                     t.TipoArticolo = item.TipoArticolo;
+                    t.htlTipoServizio = item.htlTipoServizio;
                     t.IdGruppoMerce = item.IdGruppoMerce;
                     t.IdCategoriaScontoAcquisti = item.IdCategoriaScontoAcquisti;
                     t.IdCategoriaScontoVendita = item.IdCategoriaScontoVendita;
