@@ -408,6 +408,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (52, N'ModificaCedolini');
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (53, N'GPDipendentiPresentiAssenti'); -- 060_GPDipendentiPresentiAssenti
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (54, N'Certificazioni'); -- 061_Certificazioni
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (55, N'StampaMalattie'); -- 062_StampaMalattie
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1064, N'Fatturato.VVModel'); -- 064_FatturatoVVModel
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (56, N'Corrispettivi'); -- 065_Corrispettivi
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (57, N'DatiGeneraliEffetti'); -- 066_DatiGeneraliEffetti
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (58, N'Rubrica'); -- 067_Rubrica
@@ -717,6 +718,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (54, 100, 1, 53, 53, N'GPDipendentiPresentiAssenti'); -- 060_GPDipendentiPresentiAssenti
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (55, 100, 1, 54, 54, N'Certificazioni'); -- 061_Certificazioni
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (56, 100, 1, 55, 55, N'StampaMalattie'); -- 062_StampaMalattie
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1064, 100, 1, 1064, 55, N'Fatturato'); -- 064_FatturatoVVModel
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (57, 100, 1, 56, 56, N'Corrispettivi'); -- 065_Corrispettivi
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (58, 100, 1, 57, 57, N'DatiGeneraliEffetti'); -- 066_DatiGeneraliEffetti
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (59, 100, 1, 58, 58, N'Rubrica'); -- 067_Rubrica

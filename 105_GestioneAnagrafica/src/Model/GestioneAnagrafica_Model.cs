@@ -462,6 +462,7 @@ public class ClientiFornitori
     public string? CausalePagamento { get; set; }
     public string? CodiciIvaSpeseAnticipate { get; set; }
     public decimal? BaseImponibileEnasarco { get; set; }
+    public int? GiorniUltimaConsegna { get; set; }
 
     /// <summary>
     /// This is a WPF brush rather than stored data, so it only carries display colour alongside
