@@ -463,6 +463,13 @@ public class ClientiFornitori
     public string? CodiciIvaSpeseAnticipate { get; set; }
     public decimal? BaseImponibileEnasarco { get; set; }
     public int? GiorniUltimaConsegna { get; set; }
+    public int? IdListinoVendita { get; set; }
+    public string EsenzioneIva { get; set; }
+    public bool? swCalcoloSpeseFattura { get; set; }
+    public bool? swRaggruppamentoDDT { get; set; }
+    public bool? swRaggruppamentoOrdini { get; set; }
+    public bool? swRaggruppamentoDestinazioni { get; set; }
+    public byte? NumeroCopieFatture { get; set; }
 
     /// <summary>
     /// This is a WPF brush rather than stored data, so it only carries display colour alongside

@@ -13,6 +13,7 @@ using Libreria.GestioneTabelle;
 using LibreriaMagazzino;
 using LibreriaMagazzino.DataAccess;
 using LibreriaMagazzino.Model;
+using Articoli = LibreriaMagazzino.Model.Articoli;
 
 namespace Fatturazione.VVModel
 {

@@ -56,6 +56,7 @@ namespace LibreriaMagazzino.Model
         public int? IdSottocontoVendita { get; set; }
         public int? IdSottocontoAcquisti { get; set; }
         public int? IdArticoloFatturaDifferita { get; set; }
+        public int? IdArticoloCanone { get; set; }
         public int? IdCodiceArticoloVuoto { get; set; }
         public int? IdDepositoPreferenziale { get; set; }
         public int? FitoNumeroRegistrazione { get; set; }
