@@ -22,4 +22,22 @@ namespace Libreria
     {
         public const short Contabilita = 2;
     }
+
+    /// <summary>
+    /// Moduli della licenza (moduliattivi.IdModulo) che Varie.controlloattivazionemodulo controlla:
+    /// 79 è la gestione di taglie e colori, lo stesso numero che articoli e movimenti controllano.
+    /// </summary>
+    public enum Abilitazione
+    {
+        GestioneColori = 79
+    }
+
+    /// <summary>
+    /// Moduli dell'utente (InfoGlobali.ModuloUtente): 13 è il modulo semplificato, contabilità con
+    /// magazzino in un modulo solo.
+    /// </summary>
+    public enum TipoModulo
+    {
+        ModuloSemlicficato = 13
+    }
 }

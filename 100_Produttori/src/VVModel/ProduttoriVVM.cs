@@ -238,13 +238,12 @@ namespace Produttori.VVModel
 
         public void VediPageGestione()
         {
-            //Apro finestra di gestione
-            Libreria.InfoPage.VediPage<UCProduttoriGestione>(ListaUC, this);
-
-            // Commands are created after the view is shown, so bindings see them through their own
-            // refresh rather than a property change.
+            // Commands are created before the view takes the model, so its buttons bind them.
             CancellaCommand = new DelegateCommand((o) => Cancella(), (o) => AbilitaCancellaCommand());
             AggiornaCommand = new DelegateCommand((o) => Aggiorna(), (o) => AbilitaAggiornaCommand());
+
+            //Apro finestra di gestione
+            Libreria.InfoPage.VediPage<UCProduttoriGestione>(ListaUC, this);
         }
 
         protected void OnPropertyChanged(string propertyName)
