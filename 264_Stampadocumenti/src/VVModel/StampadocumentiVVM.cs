@@ -24,6 +24,7 @@ using System.Threading;
 using System.Windows;
 using System.Windows.Controls;
 using Archivi = LibreriaMagazzino.DataAccess.ArchiviProvider;
+using Articoli = LibreriaMagazzino.Model.Articoli;
 
 namespace Stampadocumenti.VVModel
 {
@@ -1103,16 +1104,14 @@ namespace Stampadocumenti.VVModel
             }
             else
             {
-                Deposito itemdepositoattivita = new Deposito();
+                Deposito itemdepositoattivita = null;
                 if (movimento.ListaMovimentiArticoli.Count() == 0)
                 {
                     itemdepositoattivita = ListaDepositi.Where(x => x.swDepositoPrincipale == true).FirstOrDefault();
                 }
                 else
                 {
-                    // FirstOrDefault returns null here when no line has a warehouse, and reading
-                    // IdDeposito from it then throws.
-                    int? iddepositoattivita = movimento.ListaMovimentiArticoli.Where(x => Libreria.FunzioniNumeriche.IsNullOrZero(x.IdDeposito) == false).FirstOrDefault().IdDeposito;
+                    int? iddepositoattivita = movimento.ListaMovimentiArticoli.Where(x => Libreria.FunzioniNumeriche.IsNullOrZero(x.IdDeposito) == false).FirstOrDefault()?.IdDeposito;
                     if (Libreria.FunzioniNumeriche.IsNullOrZero(iddepositoattivita) == false)
                         itemdepositoattivita = ListaDepositi.Where(x => x.Id == iddepositoattivita).FirstOrDefault();
                 }
