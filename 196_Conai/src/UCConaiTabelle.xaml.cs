@@ -2,7 +2,7 @@ using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Controls.Primitives;
 using System.Windows.Input;
-using Conai.Model;
+using LibreriaMagazzino.Model;
 using Conai.VVModel;
 using Controlli;
 using Libreria;

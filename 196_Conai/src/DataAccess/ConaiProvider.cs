@@ -1,4 +1,3 @@
-using Conai.Model;
 using Libreria;
 
 namespace Conai.DataAccess

@@ -4,7 +4,6 @@ using System.Collections.ObjectModel;
 using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
-using Conai.Model;
 using Conai.DataAccess;
 using Controlli;
 using Libreria;
