@@ -22,4 +22,18 @@ namespace Libreria
     {
         public const short Contabilita = 2;
     }
+
+    /// <summary>
+    /// Moduli di attivazione (moduliattivi.IdModulo) che Varie.controlloattivazionemodulo verifica:
+    /// 6 l'hotel, 73 le accise (UTF), 74 il SIAN, gli stessi numeri che le altre parti passano.
+    /// </summary>
+    public static class Enumeratore
+    {
+        public enum TipoModulo
+        {
+            HTL = 6,
+            UtfZENRELOR = 73,
+            DepositoSian = 74
+        }
+    }
 }

@@ -106,7 +106,7 @@ public class DepositoProvider
             rec.aziende = db.aziende.FirstOrDefault(a => a.Id == InfoGlobali.IdAziendaCorrente);
             rec.Codice = itemdarec.Codice;
             rec.Descrizione = itemdarec.Descrizione;
-            rec.IdAziendeAttivita = itemdarec.IdAziendeAttivita;
+            rec.IdAziendeAttivita = (int)itemdarec.IdAziendeAttivita;
             rec.swHtlIncidenzaColazione = itemdarec.swHtlIncidenzaColazione;
             rec.swHtlIncidenzaPranzo = itemdarec.swHtlIncidenzaPranzo;
             rec.swHtlIncidenzaCena = itemdarec.swHtlIncidenzaCena;

@@ -39,6 +39,7 @@ namespace Libreria.Model
         public string Sigla { get; set; }
         public string RilevazioneTemperatura { get; set; }
         public bool? LocaleSanificare { get; set; }
+        public string ColoreHaccp { get; set; }
         public virtual List<movimentihaccp>? movimentihaccp { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino_IdDepositoCollegato { get; set; }
