@@ -24,6 +24,7 @@ namespace Libreria
     }
 
     /// <summary>
+<<<<<<< HEAD
     /// Moduli della licenza (moduliattivi.IdModulo) che Varie.controlloattivazionemodulo controlla:
     /// 79 è la gestione di taglie e colori, lo stesso numero che articoli e movimenti controllano.
     /// </summary>
@@ -39,5 +40,18 @@ namespace Libreria
     public enum TipoModulo
     {
         ModuloSemlicficato = 13
+=======
+    /// Moduli di attivazione (moduliattivi.IdModulo) che Varie.controlloattivazionemodulo verifica:
+    /// 6 l'hotel, 73 le accise (UTF), 74 il SIAN, gli stessi numeri che le altre parti passano.
+    /// </summary>
+    public static class Enumeratore
+    {
+        public enum TipoModulo
+        {
+            HTL = 6,
+            UtfZENRELOR = 73,
+            DepositoSian = 74
+        }
+>>>>>>> part/196
     }
 }
