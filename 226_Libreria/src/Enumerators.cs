@@ -24,7 +24,6 @@ namespace Libreria
     }
 
     /// <summary>
-<<<<<<< HEAD
     /// Moduli della licenza (moduliattivi.IdModulo) che Varie.controlloattivazionemodulo controlla:
     /// 79 è la gestione di taglie e colori, lo stesso numero che articoli e movimenti controllano.
     /// </summary>
@@ -40,7 +39,9 @@ namespace Libreria
     public enum TipoModulo
     {
         ModuloSemlicficato = 13
-=======
+    }
+
+    /// <summary>
     /// Moduli di attivazione (moduliattivi.IdModulo) che Varie.controlloattivazionemodulo verifica:
     /// 6 l'hotel, 73 le accise (UTF), 74 il SIAN, gli stessi numeri che le altre parti passano.
     /// </summary>
@@ -52,6 +53,5 @@ namespace Libreria
             UtfZENRELOR = 73,
             DepositoSian = 74
         }
->>>>>>> part/196
     }
 }
