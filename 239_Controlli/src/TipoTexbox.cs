@@ -41,6 +41,8 @@ namespace Controlli
         /// <summary>An amount of money, the same as Decimale.</summary>
         Valuta = Decimale,
         /// <summary>Plain text, the same as Standard.</summary>
-        Stringa = Standard
+        Stringa = Standard,
+        /// <summary>A warehouse code (an article's code or barcode), typed as plain text, the same as Standard.</summary>
+        VCodiceMagazzino = Standard
     }
 }

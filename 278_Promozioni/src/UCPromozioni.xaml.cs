@@ -30,6 +30,8 @@ namespace Promozioni
 
         private void btnStampa_Click(object sender, RoutedEventArgs e)
         {
+            Main.ElsatixRepo repo = new Main.ElsatixRepo(model.ListaPromozioni, "Promozioni.rdlc");
+            repo.ShowDialog();
         }
 
         private void btnNuovo_Click(object sender, RoutedEventArgs e)

@@ -14,7 +14,7 @@ namespace Libreria.Model
         public int IdPromozioni { get; set; }
         public int? IdCliente { get; set; }
         public int? IdListinoVendita { get; set; }
-        public int IdArticolo { get; set; }
+        public int? IdArticolo { get; set; }
         public int? IdGruppoMerceologico { get; set; }
         public decimal? PrezzoVendita { get; set; }
         public decimal? Sconto01 { get; set; }

@@ -40,8 +40,8 @@ namespace Promozioni.VVModel
         public DelegateCommand AggiornaCommandDettaglio { get; private set; }
         public DelegateCommand CancellaCommandDettaglio { get; private set; }
         /// <summary>
-        /// Set by both a new promotion and a new detail line; Aggiorna passes it to the provider to
-        /// pick insert or update.
+        /// Set by both a new promotion and a new detail line; the header's save picks insert or
+        /// update by its Id, as the flag stays set after the first save and after a new line.
         /// </summary>
         public bool NuovoItem = false;
         public ICollectionView ListaPromozioniView;
@@ -85,7 +85,7 @@ namespace Promozioni.VVModel
 
         public ObservableCollection<Listinovendita> ListaListini { get; set; }
         public ObservableCollection<GruppiMerceologici> ListaGruppiMerceologici { get; set; }
-        public ObservableCollection<Articoli> ListaArticoli { get; set; }
+        public ObservableCollection<Promozioni.Model.Articoli> ListaArticoli { get; set; }
         public ObservableCollection<Libreria.GestioneTabelle.Tabelle> ListaTipiRigoMovmag { get; set; }
         public ObservableCollection<ListaBarcode> ElencoBarCode { get; set; }
 
@@ -241,7 +241,7 @@ namespace Promozioni.VVModel
 
         public void Aggiorna()
         {
-            bool flag = provider.Aggiorna(ItemCorrente, NuovoItem);
+            bool flag = provider.Aggiorna(ItemCorrente, ItemCorrente.Id == 0);
             // If saving fails, field flags keep their state so the user can correct and retry.
             if (!flag) return;
             // After a successful save, the detail section opens and all four target fields become
@@ -266,9 +266,7 @@ namespace Promozioni.VVModel
 
         public void VediPageGestione()
         {
-            // Commands are rebuilt after the page is shown, each opening, so their enable checks
-            // refer to the current promotion.
-            Libreria.InfoPage.VediPage<UCPromozioniGestione>(ListaUC, this);
+            // Commands are rebuilt at each opening, before the page that binds them is shown.
             CancellaCommand = new DelegateCommand(
                  new Action<object>(o => Cancella()),
                  new Func<object, bool>(o => this.AbilitaCancellaCommand()));
@@ -284,6 +282,7 @@ namespace Promozioni.VVModel
 
             //imposto lista dettaglio
             DettaglioCorrente = new Promozioni.Model.Promozioniarticoli();
+            Libreria.InfoPage.VediPage<UCPromozioniGestione>(ListaUC, this);
         }
 
         /// <summary>
