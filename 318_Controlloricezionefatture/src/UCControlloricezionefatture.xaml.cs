@@ -1,4 +1,3 @@
-using Controlli.Ricerca;
 using Controlloricezionefatture.DataAccess;
 using Controlloricezionefatture.VVModel;
 using System.Windows;

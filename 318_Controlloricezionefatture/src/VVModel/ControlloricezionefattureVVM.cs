@@ -1,6 +1,7 @@
 using Controlli.Command;
 using Controlloricezionefatture.DataAccess;
 using Controlloricezionefatture.Model;
+using Deposito = Controlloricezionefatture.Model.Deposito;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using Libreria;
