@@ -11,6 +11,7 @@ using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Windows;
 using System.Windows.Controls;
+using Produttori = ScontiFornitore.Model.Produttori;
 
 namespace ScontiFornitore.VVModel
 {
@@ -330,20 +331,20 @@ namespace ScontiFornitore.VVModel
         }
 
         /// <summary>
-        /// Commands are built after the page is pushed; they are made again on every opening
-        /// because EsciPageGestione disposes them.
+        /// Commands are made again on every opening because EsciPageGestione disposes them; the
+        /// page binds its buttons as it is built, so it is pushed once they exist.
         /// </summary>
         public void VediPageGestione()
         {
-            // Metto l'usercontrol all'interno di list<> UC
-            InfoPage.VediPage<UCScontiFornitoreGestione>(ListaUC, this);
-
             // Disposiziono i comandi
             AggiornaScontoCommand = new DelegateCommand(o => AggiornaSconto(), o => AbilitaAggiornaScontoCommand());
             CancellaScontoCommand = new DelegateCommand(o => CancellaSconto(), o => AbilitaCancellaScontoCommand());
 
             NuovoDettaglioCommand = new DelegateCommand(o => AggiungiDettaglio(), o => AbilitaNuovoDettaglioCommand());
             CancellaDettaglioCommand = new DelegateCommand(o => CancellaDettaglio(), o => AbilitaCancellaDettaglioCommand());
+
+            // Metto l'usercontrol all'interno di list<> UC
+            InfoPage.VediPage<UCScontiFornitoreGestione>(ListaUC, this);
         }
 
         #endregion Page
