@@ -18,6 +18,7 @@ using Libreria;
 using Libreria.GestioneTabelle;
 using Main;
 using Main.DataAccess;
+using Produttori = FasceSconto.Model.Produttori;
 
 namespace FasceSconto.VVModel
 {
@@ -378,10 +379,6 @@ namespace FasceSconto.VVModel
 
         public void VediPageGestione()
         {
-            // Page first, then commands; the bindings pick up the new commands through the control
-            // they are bound to.
-            InfoPage.VediPage<UCFasceScontoGestione>(ListaUC, this);
-
             AggiornaCommand = new DelegateCommand(o => Aggiorna(), o => AbilitaAggiornaCommand());
             CancellaCommand = new DelegateCommand(o => Cancella(), o => AbilitaCancellaCommand());
             StampaScontiCommand = new DelegateCommand(o => StampaSconti(), o => AbilitaStampaScontiCommand());
@@ -393,6 +390,9 @@ namespace FasceSconto.VVModel
 
             NuovoDettaglioCommand = new DelegateCommand(o => AggiungiDettaglio(), o => AbilitaNuovoDettaglioCommand());
             CancellaDettaglioCommand = new DelegateCommand(o => CancellaDettaglio(), o => AbilitaCancellaDettaglioCommand());
+
+            // The page binds its buttons as it is built, so it comes once its commands exist.
+            InfoPage.VediPage<UCFasceScontoGestione>(ListaUC, this);
         }
         internal void Duplica()
         {
