@@ -53,7 +53,7 @@ namespace Sian
         {
             // A double-click on empty list space also lands here; with no selected row the cast
             // yields null, and that null is passed to ModificaSede.
-            this.model.ModificaSede((Aziendesedi)this.lstSedi.SelectedItem);
+            this.model.ModificaSede((Sian.Model.Aziendesedi)this.lstSedi.SelectedItem);
         }
     }
 }

@@ -101,7 +101,7 @@ namespace LibreriaMagazzino.Model
         /// <summary>
         /// No change notification; assign before binding or the view will not pick it up.
         /// </summary>
-        public ObservableCollection<Opzioni> ListaOpzioni { get; set; }
+        public ObservableCollection<Opzioni> ListaOpzioni { get; set; } = new ObservableCollection<Opzioni>();
         public string Error
         {
             get { return null; }
