@@ -6,7 +6,6 @@ using System.Windows;
 using System.Windows.Input;
 using Agenti.Model;
 using Agenti.VVModel;
-using GestioneAnagrafica.Classi;
 using Libreria;
 
 namespace Agenti

@@ -9,6 +9,10 @@ using GestioneAnagrafica.Model;
 using Libreria;
 using Libreria.Model;
 using Libreria.DataContext;
+using Produttori = Agenti.Model.Produttori;
+using Articoli = Agenti.Model.Articoli;
+using Agenticlifor = Agenti.Model.Agenticlifor;
+using ClientiFornitori = Agenti.Model.ClientiFornitori;
 
 namespace Agenti.DataAccess
 {
@@ -21,6 +25,35 @@ namespace Agenti.DataAccess
 
         private void CaricaDati()
         {
+        }
+        /// <summary>
+        /// The agents of the current company, each with the code and name of its registry record,
+        /// sorted by name.
+        /// </summary>
+        public ObservableCollection<ListaAgenti> GetAgenti()
+        {
+            using (LibreriaDBContext db = new LibreriaDBContext())
+            {
+                var query = db.agenti.Where(a => a.IdAziende == InfoGlobali.IdAziendaCorrente)
+                    .Select(a => new ListaAgenti { Id = a.Id, Codice = a.clifor.Codice, RagionprineVane = a.clifor.anagrafica.RagionprineVane, Idclifor = a.IdClifor }).ToList();
+                return new ObservableCollection<ListaAgenti>(query.OrderBy(o => o.RagionprineVane));
+            }
+        }
+
+        /// <summary>
+        /// The customers linked to an agent, with the name of the customer and of its destination.
+        /// </summary>
+        internal ObservableCollection<Agenticlifor> GetAgentiCliente(int idagente)
+        {
+            ObservableCollection<Agenticlifor> outarray = new ObservableCollection<Agenticlifor>();
+            using (LibreriaDBContext db = new LibreriaDBContext())
+            {
+                var query = db.agenticlifor.Where(x => x.IdAgenti == idagente)
+                    .Select(x => new { x.Id, x.IdAgenti, x.IdClifor, x.IdDestinazione, x.clifor.anagrafica.RagionprineVane, Destinazione = x.clifordestinazioni.anagrafica.RagionprineVane }).ToList();
+                foreach (var row in query.OrderBy(o => o.RagionprineVane))
+                    outarray.Add(new Agenticlifor { Id = row.Id, IdAgenti = row.IdAgenti, IdClifor = row.IdClifor, IdDestinazione = row.IdDestinazione, RagionprineVane = row.RagionprineVane, Destinazione = row.Destinazione });
+                return outarray;
+            }
         }
         public ObservableCollection<Agenti.Model.ClientiFornitori> GetClientiFornitori()
         {

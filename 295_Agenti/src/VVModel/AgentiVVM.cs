@@ -572,7 +572,7 @@ namespace Agenti.VVModel
                     return;
                 Agenti.Model.Agenti ag = provider.LeggiAgente(ElencoAgenti.FirstOrDefault(x => x.Codice == cod).Id);
                 int nr = 0;
-                foreach (Agenticlifor cli in ag.ListaAgenticlifor)
+                foreach (Model.Agenticlifor cli in ag.ListaAgenticlifor)
                 {
                    // Only IdClifor is matched, so a client already linked here with a different
                    // delivery site is still skipped.
