@@ -1,5 +1,4 @@
 using Libreria;
-using LibreriaMagazzino.ViewModels;
 using LibreriaStampe;
 using System.Windows;
 using Venditabanco.VVModel;

@@ -4,20 +4,12 @@ using System.Collections.ObjectModel;
 using System.Linq;
 using System.Windows;
 using GestioneAnagrafica.Model;
-using GestioneAnagrafica.GestioneArticoli;
-using GestioneAnagrafica.GestioneFornitori;
 using Controlli;
 using System.ComponentModel;
 using Libreria.GestioneTabelle;
 using System.Windows.Data;
 using System.Windows.Input;
-using LibreriaMagazzino.ModelProiezioni;
-using GestioneAnagrafica.GestioneClienti;
 using System.Windows.Controls;
-using Libreria.GestioneDataTableConnection;
-using LibreriaMagazzino.GestioneQuery;
-using Venditabanco.GestioneVenditabanco;
-using Libreria.GestioneDataTableModel;
 using Libreria;
 
 namespace Venditabanco

@@ -1,13 +1,8 @@
 using System.Windows;
 using System.Windows.Controls;
 using Venditabanco.VVModel;
-using GestioneAnagrafica.BLConsegnaMerce;
 using Controlli;
-using BLMagazzino.ORM;
 
-using Comunicazioni.Tipi;
-using GestioneAnagrafica.Comunicazioni.Comandi;
-using GestioneAnagrafica.Comunicazioni.Stati;
 
 namespace Venditabanco
 {

@@ -43,6 +43,8 @@ namespace Controlli
         /// <summary>Plain text, the same as Standard.</summary>
         Stringa = Standard,
         /// <summary>A warehouse code (an article's code or barcode), typed as plain text, the same as Standard.</summary>
-        VCodiceMagazzino = Standard
+        VCodiceMagazzino = Standard,
+        /// <summary>Plain text, the same as Standard.</summary>
+        TestoNoDecimal = Standard
     }
 }

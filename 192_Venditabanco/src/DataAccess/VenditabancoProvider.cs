@@ -677,7 +677,7 @@ namespace Venditabanco.DataAccess
                         if (!item.IdTipoIncasso04.IsNullOrZero()) Rit += CalcoloRiporto(listaTipiIncasso, item.IdTipoIncasso04, item.ImportoIncasso04, incassotipo);
                         // A receipt with no payment split is taken as fully cash, so it is added
                         // only when the balance being computed is the cash one (incassotipo 1).
-                        if (item.IdTipoIncasso01.IsNullOrZero() && item.IdTipoIncasso02.IsNullOrZero() && item.IdTipoIncasso03.IsNullOrZero() && item.IdTipoIncasso04.IsNullOrZero() && incassotipo == 1) Rit += item.TotaleDocumento;
+                        if (item.IdTipoIncasso01.IsNullOrZero() && item.IdTipoIncasso02.IsNullOrZero() && item.IdTipoIncasso03.IsNullOrZero() && item.IdTipoIncasso04.IsNullOrZero() && incassotipo == 1) Rit += item.TotaleDocumento.GetValueOrDefault();
                     }
                 }
                 //dalla chiusura ulteriore degli scontrini per arrotondamento, prendo solo il saldo

@@ -8,7 +8,6 @@ using LibreriaMagazzino.DataAccess;
 using System.Collections.ObjectModel;
 using System.Collections.Generic;
 using Libreria;
-using Libreria.DataAccess;
 using GestioneAnagrafica;
 using System.Linq;
 using System.Linq.Expressions;
@@ -21,6 +20,7 @@ using LibreriaStampe;
 using System.Text.RegularExpressions;
 using Venditabanco.Model;
 using Venditabanco.DataAccess;
+using Varie = Libreria.Varie;
 namespace Venditabanco.VVModel
 {
     public partial class VenditabancoVVM : ZENRELORModel

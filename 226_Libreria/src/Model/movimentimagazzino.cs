@@ -62,6 +62,7 @@ namespace Libreria.Model
         public decimal? ContributoENPAMMensile { get; set; }
         public decimal? ContributoENPAMConguaglio { get; set; }
         public DateTime DataDocumento { get; set; }
+        public TimeSpan? OraRegistrazione { get; set; }
         public int? IdFatturaDifferita { get; set; }
         public byte Sezionale { get; set; }
         public int IdNumeratoreDocumenti { get; set; }
