@@ -1,4 +1,5 @@
 using Controlli;
+using Libreria;
 using Microsoft.EntityFrameworkCore;
 using System.Windows;
 using System.Windows.Controls;
@@ -59,11 +60,14 @@ namespace Venditabanco
 
         private void Button_Click(object sender, RoutedEventArgs e)
         {
-
+            if (string.IsNullOrEmpty(model.CampoTastiera))
+                return;
+            model.GestisciTastiera(((FrameworkElement)sender).Tag.ToString());
         }
 
         private void btnAttivaTotali_Click(object sender, RoutedEventArgs e)
         {
+            model.AttivaTotali();
         }
 
 
@@ -72,18 +76,40 @@ namespace Venditabanco
 
         private void txtCodiceArticolo_GotKeyboardFocus(object sender, KeyboardFocusChangedEventArgs e)
         {
+            model.TipoCampoTastiera = "S";
+            model.CampoTastiera = "CodiceArticolo";
+            model.LunghezzaTastiera = 18;
+            model.InteroTastiera = 18;
+            model.Decimalitastiera = 0;
+            model.ValoreStringa = model.CodiceArticolo;
+            txtFocusArticolo.IsEnabled = true;
         }
         private void txtFocusArticolo_GotKeyboardFocus(object sender, KeyboardFocusChangedEventArgs e)
         {
+            txtFocusArticolo.IsEnabled = false;
+            if (!model.DopoCodiceArticolo(true))
+                model.FocusArticolo();
         }
         private void txtCodiceArticoloBarCode_GotKeyboardFocus(object sender, KeyboardFocusChangedEventArgs e)
         {
+            model.TipoCampoTastiera = "S";
+            model.CampoTastiera = "CodiceArticolo";
+            model.LunghezzaTastiera = 13;
+            model.InteroTastiera = 13;
+            model.Decimalitastiera = 0;
+            model.ValoreStringa = model.CodiceArticolo;
+            txtFocusArticoloBarCode.IsEnabled = true;
         }
         private void txtCodiceArticoloBarCode_KeyUp(object sender, KeyEventArgs e)
         {
+            if (e.Key == Key.Enter)
+                txtFocusArticoloBarCode_GotKeyboardFocus(sender, null);
         }
         private void txtFocusArticoloBarCode_GotKeyboardFocus(object sender, KeyboardFocusChangedEventArgs e)
         {
+            txtFocusArticoloBarCode.IsEnabled = false;
+            if (!model.DopoCodiceArticolo(true))
+                model.FocusArticolo();
         }
 
 
@@ -93,36 +119,67 @@ namespace Venditabanco
 
         private void txtQuantita_GotKeyboardFocus(object sender, KeyboardFocusChangedEventArgs e)
         {
+            model.TipoCampoTastiera = "N";
+            model.CampoTastiera = "QuantitaArticolo";
+            model.LunghezzaTastiera = 6;
+            model.InteroTastiera = 3;
+            model.Decimalitastiera = 2;
+            model.ValoreStringa = FunzioniNumeriche.ToDecimal(model.QuantitaArticolo).ToString("###.00");
+            txtFocusQuantita.IsEnabled = true;
         }
         private void txtFocusQuantita_GotKeyboardFocus(object sender, KeyboardFocusChangedEventArgs e)
         {
+            model.DopoQuantita();
         }
         #region prezzo
 
         private void txtPrezzo_GotKeyboardFocus(object sender, KeyboardFocusChangedEventArgs e)
         {
+            model.TipoCampoTastiera = "N";
+            model.CampoTastiera = "PrezzoArticolo";
+            model.LunghezzaTastiera = 8;
+            model.InteroTastiera = 5;
+            model.Decimalitastiera = 2;
+            model.ValoreStringa = FunzioniNumeriche.ToDecimal(model.PrezzoArticolo).ToString("#####.00");
+            txtFocusPrezzo.IsEnabled = true;
         }
         private void txtFocusPrezzo_GotKeyboardFocus(object sender, KeyboardFocusChangedEventArgs e)
         {
+            model.DopoPrezzo();
         }
         #endregion
 
         #region sconto
         private void txtSconto_GotKeyboardFocus(object sender, KeyboardFocusChangedEventArgs e)
         {
+            model.TipoCampoTastiera = "N";
+            model.CampoTastiera = "ScontoArticolo";
+            model.LunghezzaTastiera = 5;
+            model.InteroTastiera = 2;
+            model.Decimalitastiera = 2;
+            model.ValoreStringa = FunzioniNumeriche.ToDecimal(model.ScontoArticolo).ToString("##.00");
+            txtFocusSconto.IsEnabled = true;
         }
         private void txtFocusSconto_GotKeyboardFocus(object sender, KeyboardFocusChangedEventArgs e)
         {
+            model.DopoSconto();
         }
         #endregion
         #region scontoimporto
         private void txtScontoImporto_GotKeyboardFocus(object sender, KeyboardFocusChangedEventArgs e)
         {
-
+            model.TipoCampoTastiera = "N";
+            model.CampoTastiera = "ScontoImportoArticolo";
+            model.LunghezzaTastiera = 8;
+            model.InteroTastiera = 5;
+            model.Decimalitastiera = 2;
+            model.ValoreStringa = FunzioniNumeriche.ToDecimal(model.ScontoImportoArticolo).ToString("#####.00");
+            txtFocusScontoImporto.IsEnabled = true;
         }
 
         private void txtFocusScontoImporto_GotKeyboardFocus(object sender, KeyboardFocusChangedEventArgs e)
         {
+            model.DopoScontoImporto();
         }
         #endregion
 
@@ -135,32 +192,34 @@ namespace Venditabanco
 
         private void btnRicerca_Click(object sender, RoutedEventArgs e)
         {
-
+            model.RicercaArticolo();
+            model.FocusArticolo();
         }
 
         private void BarcodeArticolo(object sender, RoutedEventArgs e)
         {
-
+            model.BarcodeArticolo(!model.swBarcode);
         }
 
         private void btnCancella_Click(object sender, RoutedEventArgs e)
         {
-            
+            if (model.RigoScontrino != null && model.RigoScontrino.Id != 0)
+                model.CancellaArticolo();
         }
 
         private void btnOmaggio_Click(object sender, RoutedEventArgs e)
         {
-            
+            model.RigoScontrino.TipoRigo = "M";
         }
 
         private void btnReso_Click(object sender, RoutedEventArgs e)
         {
-           
+            model.RigoScontrino.TipoRigo = "R";
         }
 
         private void btnAzzeraPrezzi_Click(object sender, RoutedEventArgs e)
         {
-         
+            model.swAzzeraPrezzi = !model.swAzzeraPrezzi;
         }
 
 

@@ -369,8 +369,8 @@ namespace Venditabanco
         #region Tastiera
         /// <summary>
         /// Keys do nothing until a field has set CampoTastiera. Handlers that clear it stop later
-        /// key presses from changing a value that has already been processed. The Tag ("0"-"9",
-        /// "00", ",", "-", "&lt;", "C", "E") is what gets sent, not the caption.
+        /// key presses from changing a value that has already been processed. The Tag ("0"-"9", "+",
+        /// ".", "-", "Sx", "Cancella", "Enter") is what gets sent, not the caption.
         /// </summary>
         private void Button_Click(object sender, RoutedEventArgs e)
         {

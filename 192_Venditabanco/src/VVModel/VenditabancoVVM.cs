@@ -3561,7 +3561,7 @@ public partial class VenditabancoVVM : ZENRELORModel
                     break;
                 case "IncassoCredito":
                     if (!string.IsNullOrEmpty(ValoreStringa))
-                        IncassoCredito = Convert.ToInt32(ValoreStringa);
+                        IncassoCredito = Convert.ToDecimal(ValoreStringa);
                     else
                         IncassoCredito = null;
                     break;
@@ -3648,7 +3648,7 @@ public partial class VenditabancoVVM : ZENRELORModel
                     break;
                 case "Importo":
                     if (!string.IsNullOrEmpty(ValoreStringa))
-                        MovimentoCorrente.Importo = Convert.ToInt32(ValoreStringa);
+                        MovimentoCorrente.Importo = Convert.ToDecimal(ValoreStringa);
                     else MovimentoCorrente.Importo = 0;
                     break;
             }
