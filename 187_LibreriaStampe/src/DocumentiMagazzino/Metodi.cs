@@ -31,6 +31,25 @@ namespace LibreriaStampe.DocumentiMagazzino
         }
 
         /// <summary>
+        /// The voucher of a counter sale (ControlloPersonalizzazioni "DocumentiMagazzino",
+        /// "BuonoCustom"): its lines, with number, date and total as parameters, printed at once on
+        /// the printer named on the receipt (the dialog asks for one where none is found).
+        /// </summary>
+        public static void BuonoCustom(LibreriaModelStampe.Model.RegistratoreCassa buono)
+        {
+            if (buono?.ListaArticoli == null || buono.ListaArticoli.Count == 0) return;
+            List<ParametriReport> parametri = new List<ParametriReport>
+            {
+                new ParametriReport { Nome = "NumeroDocumento", Valore = buono.NumeroDocumento ?? string.Empty },
+                new ParametriReport { Nome = "DataDocumento", Valore = buono.DataDocumento?.ToShortDateString() ?? string.Empty },
+                new ParametriReport { Nome = "TotaleDocumento", Valore = buono.TotaleDocumento.ToString("0.00") }
+            };
+            ElsatixRepo st = new ElsatixRepo("LibreriaStampe", buono.ListaArticoli, "BuonoCustom.rdlc", parametri);
+            st.NumeroCopie = (short)Math.Max(1, buono.NumeroCopie ?? 1);
+            st.StampaDiretta(buono.NomeStampante, false);
+        }
+
+        /// <summary>
         /// Consecutive pages of one print model go together; written as PDF, each document is its
         /// own file.
         /// </summary>
