@@ -1,6 +1,5 @@
 using ConsolidamentoCedolini.VVModel;
 using Controlli;
-using Controlli.ControlliGriglie;
 using System.Windows;
 using System.Windows.Controls;
 using static ConsolidamentoCedolini.VVModel.ConsolidamentoCedoliniVVM;

@@ -30,6 +30,8 @@ namespace Controlli
         Integer = Intero,
         /// <summary>A whole number, the same as Intero.</summary>
         Numero = Intero,
+        /// <summary>A whole number, the same as Intero.</summary>
+        NUMERO = Intero,
         /// <summary>A positive whole number (a code), the same as Intero.</summary>
         IntegerPositivo = Intero,
         /// <summary>Letters typed as plain text, the same as Standard.</summary>

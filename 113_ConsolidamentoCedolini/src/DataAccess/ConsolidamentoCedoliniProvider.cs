@@ -275,6 +275,238 @@ namespace ConsolidamentoCedolini.DataAccess
         }
         #endregion
 
+        #region Controlli del mese
+
+        /// <summary>
+        /// The company's payslips whose type has the month as competence month, of the chosen type
+        /// only when one is given.
+        /// </summary>
+        IQueryable<Libreria.Model.cedolini> CedoliniDelMese(LibreriaDBContext db, int idazienda, int anno, int mese, Model.Cedolinitipi cedolinitipi)
+        {
+            int mesecompetenza = anno * 100 + mese;
+            var query = db.cedolini.Where(z => z.rapportilavorovarianti.rapportilavoro.IdAzienda == idazienda &&
+                                               z.cedolinitipi.MeseCompetenza == mesecompetenza);
+            if (cedolinitipi != null)
+                query = query.Where(z => z.IdCedoliniTipi == cedolinitipi.Id);
+            return query;
+        }
+
+        /// <summary>
+        /// Employees in service in the month (hired by its last day, not dismissed before its first)
+        /// with no payslip of the company's ordinary period for the month.
+        /// </summary>
+        internal string VerificaMancanti(int idazienda, int AnnoCorrente, int MeseCorrente)
+        {
+            int idcedolinitipi = PrendiCedolinitipiCompatibile(idazienda, AnnoCorrente, MeseCorrente);
+            DateTime datainizio = new DateTime(AnnoCorrente, MeseCorrente, 1);
+            DateTime datafine = datainizio.AddMonths(1).AddDays(-1);
+            StringBuilder messaggio = new StringBuilder();
+            using var db = new LibreriaDBContext();
+            var query = from Trl in db.rapportilavoro
+                        where Trl.IdAzienda == idazienda && Trl.DataAssunzione <= datafine &&
+                              (Trl.DataLicenziamento == null || Trl.DataLicenziamento >= datainizio) &&
+                              !db.cedolini.Any(c => c.IdCedoliniTipi == idcedolinitipi && c.rapportilavorovarianti.IdRapportoLavoro == Trl.Id)
+                        orderby Trl.ProgressivoAssunzione
+                        select new { Trl.ProgressivoAssunzione, Trl.anagrafica.RagionprineVane };
+            foreach (var record in query.ToList())
+                messaggio.Append("Cedolino mancante: " + record.ProgressivoAssunzione + " " + record.RagionprineVane + Environment.NewLine);
+            return messaggio.ToString();
+        }
+
+        /// <summary>
+        /// Payslips of the month with no page numbered as a payslip (Tipo "C") in the book; the
+        /// period is named when the provider loaded it.
+        /// </summary>
+        internal string VerificaNonStampati(int idazienda, int AnnoCorrente, int MeseCorrente, Model.Cedolinitipi cedolinitipi)
+        {
+            StringBuilder messaggio = new StringBuilder();
+            using var db = new LibreriaDBContext();
+            var query = from Tced in CedoliniDelMese(db, idazienda, AnnoCorrente, MeseCorrente, cedolinitipi)
+                        where !db.cedolininumerazioni.Any(n => n.IdCedoliniTipi == Tced.IdCedoliniTipi &&
+                                                               n.IdRapportiLavoroVarianti == Tced.IdRapportoLavoroVarianti && n.Tipo == "C")
+                        orderby Tced.rapportilavorovarianti.rapportilavoro.ProgressivoAssunzione
+                        select new
+                        {
+                            Tced.IdCedoliniTipi,
+                            Tced.rapportilavorovarianti.rapportilavoro.ProgressivoAssunzione,
+                            Tced.rapportilavorovarianti.rapportilavoro.anagrafica.RagionprineVane
+                        };
+            foreach (var record in query.ToList())
+            {
+                var tipo = listacedolinitipi.FirstOrDefault(z => z.Id == record.IdCedoliniTipi);
+                messaggio.Append("Cedolino non stampato: " + record.ProgressivoAssunzione + " " + record.RagionprineVane +
+                                 (tipo == null ? "" : " (" + tipo.Descrizione + ")") + Environment.NewLine);
+            }
+            return messaggio.ToString();
+        }
+
+        /// <summary>
+        /// Deletes the numbering rows of the company's payslips of the month (of the chosen type),
+        /// so that the book numbers them again.
+        /// </summary>
+        internal string AzzeramentoNumerazione(int idazienda, int AnnoCorrente, int MeseCorrente, Model.Cedolinitipi cedolinitipi)
+        {
+            int mesecompetenza = AnnoCorrente * 100 + MeseCorrente;
+            using var db = new LibreriaDBContext();
+            var query = db.cedolininumerazioni.Where(n => n.rapportilavorovarianti.rapportilavoro.IdAzienda == idazienda &&
+                                                          n.cedolinitipi.MeseCompetenza == mesecompetenza);
+            if (cedolinitipi != null)
+                query = query.Where(n => n.IdCedoliniTipi == cedolinitipi.Id);
+            var lista = query.ToList();
+            if (lista.Count == 0)
+                return string.Empty;
+            db.cedolininumerazioni.RemoveRange(lista);
+            db.SaveChanges();
+            return "Numerazioni cancellate: " + lista.Count + Environment.NewLine;
+        }
+
+        internal string ConsolidamentoCedolini(int idazienda, int AnnoCorrente, int MeseCorrente, Model.Cedolinitipi cedolinitipi)
+        {
+            return ImpostaConsolidato(idazienda, AnnoCorrente, MeseCorrente, cedolinitipi, true);
+        }
+
+        internal string DeconsolidamentoCedolini(int idazienda, int AnnoCorrente, int MeseCorrente, Model.Cedolinitipi cedolinitipi)
+        {
+            return ImpostaConsolidato(idazienda, AnnoCorrente, MeseCorrente, cedolinitipi, false);
+        }
+
+        /// <summary>
+        /// Marks the month's payslips consolidated (or not); only those whose mark changes are
+        /// counted in the report.
+        /// </summary>
+        string ImpostaConsolidato(int idazienda, int anno, int mese, Model.Cedolinitipi cedolinitipi, bool consolidato)
+        {
+            using var db = new LibreriaDBContext();
+            var lista = CedoliniDelMese(db, idazienda, anno, mese, cedolinitipi)
+                        .Where(z => (z.swConsolidato == true) != consolidato).ToList();
+            if (lista.Count == 0)
+                return string.Empty;
+            foreach (var cedolino in lista)
+                cedolino.swConsolidato = consolidato;
+            db.SaveChanges();
+            return (consolidato ? "Cedolini consolidati: " : "Cedolini deconsolidati: ") + lista.Count + Environment.NewLine;
+        }
+
+        /// <summary>
+        /// Workforce of the company's INPS positions: the average of the six months before the month,
+        /// from the Uniemens filings, is written in ForzaSemestrePrecedente where it changes, unless
+        /// the position's workforce is locked.
+        /// </summary>
+        internal string CalcolaForza(int idazienda, int AnnoCorrente, int MeseCorrente)
+        {
+            using var db = new LibreriaDBContext();
+            StringBuilder messaggio = new StringBuilder();
+            var azienda = db.aziende.Include("anagrafica").First(x => x.Id == idazienda);
+            var enti = db.aziendeenti.Where(z => z.IdAziende == idazienda && z.TipoEnte == (int)InfoGlobali.TipoeEnte.INPS).ToList();
+            int annoprecedente = AnnoCorrente - 1;
+            var forze = (from u in db.uniemensazienda
+                         where u.aziendeenti.IdAziende == idazienda && u.Anno >= annoprecedente && u.Anno <= AnnoCorrente
+                         select new Model.CalcoloForza { anno = u.Anno, mese = u.Mese, forza = u.ForzaAziendale, idente = u.IdAziendeEnti }).ToList();
+            foreach (var ente in enti.Where(z => z.swBloccaForza != true))
+            {
+                int? media = MediaForza(forze.Where(z => z.idente == ente.Id), AnnoCorrente, MeseCorrente);
+                if (media == null || media == ente.ForzaSemestrePrecedente)
+                    continue;
+                messaggio.Append("Azienda " + azienda.anagrafica.RagionprineVane + ": Forza semestre precedente matricola " + ente.Matricola +
+                                 " variata da " + FunzioniNumeriche.ToInt(ente.ForzaSemestrePrecedente).ToString() + " a " + media.ToString());
+                messaggio.Append(Environment.NewLine);
+                ente.ForzaSemestrePrecedente = media;
+            }
+            db.SaveChanges();
+            return messaggio.ToString();
+        }
+
+        /// <summary>
+        /// Average workforce of the six months before the month (for March 2024, September 2023 to
+        /// February 2024) over the months that have a filing, rounded to units; null when none has.
+        /// </summary>
+        internal static int? MediaForza(IEnumerable<Model.CalcoloForza> forze, int anno, int mese)
+        {
+            DateTime inizio = new DateTime(anno, mese, 1).AddMonths(-6);
+            int annomesedal = inizio.Year * 100 + inizio.Month;
+            int annomeseal = anno * 100 + mese;
+            var semestre = forze.Where(z => z.annomese >= annomesedal && z.annomese < annomeseal).ToList();
+            if (semestre.Count == 0)
+                return null;
+            return (int)FunzioniNumeriche.Arrotonda(semestre.Sum(z => z.forza) / semestre.Count, 0);
+        }
+
+        /// <summary>
+        /// Gaps and repeats among the validation numbers of the studio's payslips of the month.
+        /// </summary>
+        internal string VerificaNumerazione(int idstudio, int AnnoCorrente, int MeseCorrente)
+        {
+            int mesecompetenza = AnnoCorrente * 100 + MeseCorrente;
+            using var db = new LibreriaDBContext();
+            var numeri = (from n in db.cedolininumerazioni
+                          where n.rapportilavorovarianti.rapportilavoro.aziende.Studio == idstudio &&
+                                n.cedolinitipi.MeseCompetenza == mesecompetenza
+                          select n.Numero).ToList();
+            return ControlloNumerazione(numeri);
+        }
+
+        /// <summary>
+        /// One line for each number given twice or more and for each run of missing numbers between
+        /// the lowest and the highest; empty when the numbers follow each other.
+        /// </summary>
+        internal static string ControlloNumerazione(IEnumerable<int> numeri)
+        {
+            StringBuilder messaggio = new StringBuilder();
+            int? precedente = null;
+            bool ripetuto = false;
+            foreach (int numero in numeri.OrderBy(z => z))
+            {
+                if (numero == precedente)
+                {
+                    if (!ripetuto)
+                        messaggio.Append("Numero " + numero + " ripetuto" + Environment.NewLine);
+                    ripetuto = true;
+                    continue;
+                }
+                ripetuto = false;
+                if (numero == precedente + 2)
+                    messaggio.Append("Manca il numero " + (numero - 1) + Environment.NewLine);
+                else if (numero > precedente + 2)
+                    messaggio.Append("Mancano i numeri da " + (precedente + 1) + " a " + (numero - 1) + Environment.NewLine);
+                precedente = numero;
+            }
+            return messaggio.ToString();
+        }
+
+        /// <summary>
+        /// The numbered pages of the studio's payslips of the month, in number order, for the
+        /// validation print.
+        /// </summary>
+        internal List<Model.ControlloVidimazione> GetVidimazioni(int idstudio, int AnnoCorrente, int MeseCorrente)
+        {
+            int mesecompetenza = AnnoCorrente * 100 + MeseCorrente;
+            using var db = new LibreriaDBContext();
+            var query = from n in db.cedolininumerazioni
+                        where n.rapportilavorovarianti.rapportilavoro.aziende.Studio == idstudio &&
+                              n.cedolinitipi.MeseCompetenza == mesecompetenza
+                        orderby n.Numero
+                        select new
+                        {
+                            Azienda = n.rapportilavorovarianti.rapportilavoro.aziende.anagrafica.RagionprineVane,
+                            Dipendente = n.rapportilavorovarianti.rapportilavoro.anagrafica.RagionprineVane,
+                            n.Numero,
+                            n.DataOra,
+                            n.Tipo,
+                            n.Pagina
+                        };
+            return query.ToList().Select(z => new Model.ControlloVidimazione
+            {
+                Azienda = z.Azienda,
+                Dipendente = z.Dipendente,
+                Vidimazione = z.Numero,
+                DataStampa = z.DataOra,
+                Tipo = z.Tipo,
+                Pagina = z.Pagina
+            }).ToList();
+        }
+
+        #endregion
+
 
         /// <summary>
         /// Calcola forza aziende

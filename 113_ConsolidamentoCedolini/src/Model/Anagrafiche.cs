@@ -1,4 +1,3 @@
-using Controlli.ControlliGriglie;
 using Libreria;
 using System;
 

@@ -468,7 +468,7 @@ namespace ConsolidamentoCedolini.VVModel
       UserControl uc = ListaUC.Peek();
       GestioneAnagrafica.UCSelezioniAnagrafiche ucsele = new GestioneAnagrafica.UCSelezioniAnagrafiche(lista, ListaUC);
       ListaUC.Push(ucsele);
-      Grid grid = uc.Parent as Grid;
+      System.Windows.Controls.Grid grid = uc.Parent as System.Windows.Controls.Grid;
       grid.Children.Remove(uc);
       grid.Children.Add(ucsele);
     }

@@ -71,6 +71,7 @@ namespace Libreria.Model
         public bool? swRateo730 { get; set; }
         public bool? swErogazioneTfr { get; set; }
         public bool? swEsclusioneDetrazione { get; set; }
+        public bool? swConsolidato { get; set; }
         public virtual List<cedolinieventiedilizia>? cedolinieventiedilizia { get; set; }
         public virtual List<cedolinienti>? cedolinienti { get; set; }
         public virtual List<cedoliniratei>? cedoliniratei { get; set; }

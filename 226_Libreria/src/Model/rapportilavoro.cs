@@ -58,6 +58,7 @@ namespace Libreria.Model
         public string IncentivoTipo2 { get; set; }
         public string IncentivoCodiceEnte2 { get; set; }
         public int? IncentivoScadenza2 { get; set; }
+        public bool? swEsclusioneForzaDisabili { get; set; }
         public virtual aziende aziende { get; set; }
         public virtual anagrafica anagrafica { get; set; }
         public virtual sindacatiprofili sindacatiprofili { get; set; }
