@@ -133,7 +133,7 @@ namespace Deleghe.DataAccess
                     itemelenco.CodiceAzienda = item.aziende.Codice;
                     itemelenco.RagionprineVane = item.aziende.anagrafica.RagionprineVane;
                     itemelenco.Numero = item.Numero;
-                    itemelenco.Importo = item.Saldo;
+                    itemelenco.Importo = item.Saldo.GetValueOrDefault();
                     // Every TipoVersamento must exist in table 80, or First throws. An empty
                     // tipoversamento lists all types.
                     itemelenco.TipoVersamento = listatabellevers.First(x => x.Codice == item.TipoVersamento).Descrizione;

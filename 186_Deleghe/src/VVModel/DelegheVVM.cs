@@ -1,3 +1,4 @@
+extern alias TributiParte;
 using Controlli.Command;
 using Deleghe.DataAccess;
 using Deleghe.Model;
@@ -12,7 +13,6 @@ using System.Text.RegularExpressions;
 using Main.DataAccess;
 using Main.ViewModel;
 using GestioneAnagrafica;
-using GestioneAnagrafica.ViewModel;
 using GestioneAnagrafica.Model;
 using Newtonsoft.Json;
 using System.Net;
@@ -310,8 +310,8 @@ namespace Deleghe.VVModel
             }
         }
 
-        private ObservableCollection<SelezioniAnagrafiche> listaselezionianagrafiche;
-        public ObservableCollection<SelezioniAnagrafiche> ListaSelezioniAnagrafiche
+        private ObservableCollection<Deleghe.Model.SelezioniAnagrafiche> listaselezionianagrafiche;
+        public ObservableCollection<Deleghe.Model.SelezioniAnagrafiche> ListaSelezioniAnagrafiche
         {
             get
             {
@@ -366,8 +366,8 @@ namespace Deleghe.VVModel
             }
         }
 
-        private SelezioniAnagrafiche selezionaanagrafica;
-        public SelezioniAnagrafiche SelezioniAnagrafica
+        private Deleghe.Model.SelezioniAnagrafiche selezionaanagrafica;
+        public Deleghe.Model.SelezioniAnagrafiche SelezioniAnagrafica
         {
             get
             {
@@ -1048,7 +1048,16 @@ namespace Deleghe.VVModel
         {
             string json = JsonConvert.SerializeObject(elenco);
             var data = Encoding.ASCII.GetBytes(json);
-            HttpWebRequest req = WebRequest.Create("http://203.0.113.10/Documenti/apiws/uploadcedolini") as HttpWebRequest;
+            // The documents service's address is the registry value IndirizzoDocumentiApp under the
+            // program's key (current user, then local machine), with no default.
+            object indirizzo = Regedit.LeggiChiave(Regedit.TipoRegistro.CurrentUser, Regedit.ChiaveRegistro(), "IndirizzoDocumentiApp")
+                ?? Regedit.LeggiChiave(Regedit.TipoRegistro.LocalMachine, Regedit.ChiaveRegistro(), "IndirizzoDocumentiApp");
+            if (indirizzo == null)
+            {
+                MessageBox.Show("Manca l'indirizzo del servizio documenti (IndirizzoDocumentiApp)", InfoGlobali.TitoloMessaggio);
+                return false;
+            }
+            HttpWebRequest req = WebRequest.Create(indirizzo.ToString().TrimEnd('/') + "/Documenti/apiws/uploadcedolini") as HttpWebRequest;
             req.Method = "POST";
             req.ContentType = "application/json";
             req.ContentLength = data.Length;
@@ -1274,13 +1283,14 @@ namespace Deleghe.VVModel
                             if (!string.IsNullOrEmpty(ibanprec))
                             {
                                 ScriviReccbiEF(sw, ref prg, ibanprec, codicesia, numerodeleghe, totalf24);
+                                sw.Close();
                                 prg = 0;
                                 numerodeleghe = 0;
                                 totalf24 = 0;
                             }
                             aziprec = delega.IdAzienda;
                             ibanprec = delega.Iban;
-                            if (TipoOperazione == "A") codicesia = StudioFiltro.Anagrafica.CodiceSia;
+                            if (TipoVersamentoFiltro == "A") codicesia = StudioFiltro.Anagrafica.CodiceSia;
                             else codicesia = delega.Azienda.AnagraficaAzienda.CodiceSia;
                             nomefile = cartella + "\\" + AnnoCorrente.ToString("0000") + MeseCorrente.ToString("00") + delega.Iban + ".F24";
                             if (File.Exists(nomefile)) File.Delete(nomefile);
@@ -1464,7 +1474,7 @@ namespace Deleghe.VVModel
             riga = " 50" + nrdeleghe.ToString("0000000") + "01" + delega.Iban.Substring(5, 22) + delega.Iban.Substring(4, 1);
             riga = riga + (delega.Saldo * 100).ToString("000000000000000");
             if (delega.Azienda.Rappresentante != null && (delega.Azienda.Rappresentante.Carica == 2 || delega.Azienda.Rappresentante.Carica == 3 || delega.Azienda.Rappresentante.Carica == 7)) riga = riga + "1  "; else riga = riga + "0  ";
-            if (TipoOperazione == "A")
+            if (TipoVersamentoFiltro == "A")
             {
                 riga = riga + FunzioniStringhe.PadRight(StudioFiltro.CodiceFiscale, 16);
                 riga = riga + (delega.Saldo == 0 ? "1" : "3");
@@ -1481,7 +1491,7 @@ namespace Deleghe.VVModel
             ScriviRecordCbi(sw, riga);
             prg = prg + 1;
             riga = " 50" + nrdeleghe.ToString("0000000") + "02";
-            if (TipoOperazione == "A")
+            if (TipoVersamentoFiltro == "A")
             {
                 riga = riga + FunzioniStringhe.PadRight(StudioFiltro.CodiceFiscale, 16) + "    " + StudioFiltro.Iban.Substring(5, 10) + FunzioniStringhe.PadRight(20) + "1" + FunzioniStringhe.PadRight(StudioFiltro.RagionprineVane, 45);
             }
@@ -2289,13 +2299,13 @@ namespace Deleghe.VVModel
         internal void AggiungiTributo()
         {
             // Preparazione per la ricerca tributo
-            Tributi.DataAccess.TributiProvider tributiprovider = new Tributi.DataAccess.TributiProvider();
-            Tributi.VVModel.TributiVVM tributivvm = new Tributi.VVModel.TributiVVM(tributiprovider);
+            TributiParte::Tributi.DataAccess.TributiProvider tributiprovider = new TributiParte::Tributi.DataAccess.TributiProvider();
+            TributiParte::Tributi.VVModel.TributiVVM tributivvm = new TributiParte::Tributi.VVModel.TributiVVM(tributiprovider);
             tributivvm.MeseCorrente = ItemCorrente.Mese;
             tributivvm.AnnoCorrente = ItemCorrente.Anno;
             tributivvm.AziendaCorrente = AziendaCorrente;
             // Procedura di ricerca tributo
-            Tributi.Model.Tributi tributo = tributivvm.AggiungiTributo();
+            TributiParte::Tributi.Model.Tributi tributo = tributivvm.AggiungiTributo();
             if (tributo == null) return;
             TributoCorrente = provider.CaricaTributo(tributo.Id);
             if (TributoCorrente == null) return;

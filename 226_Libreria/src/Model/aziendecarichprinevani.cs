@@ -15,6 +15,7 @@ namespace Libreria.Model
         public byte Carica { get; set; }
         public DateTime? DataAperturaFallimento { get; set; }
         public DateTime? DataNomina { get; set; }
+        public DateTime? DataFineNomina { get; set; }
         public virtual aziende aziende { get; set; }
         public virtual anagrafica anagrafica { get; set; }
     }

@@ -16,6 +16,9 @@ namespace Libreria.Model
         public int Mese { get; set; }
         public int Anno { get; set; }
         public string TipoVersamento { get; set; }
+        public DateTime? DataVersamento { get; set; }
+        public bool? swNoAnnoSolare { get; set; }
+        public string IdentificativoCommittente { get; set; }
         public bool? swBlocco { get; set; }
         public int Numero { get; set; }
         public bool? swStampa { get; set; }
