@@ -5,7 +5,6 @@ using Libreria;
 
 using Microsoft.EntityFrameworkCore;
 
-using static Libreria.Database;
 using static Libreria.InfoGlobali;
 using static Libreria.Varie;
 
@@ -20,12 +19,8 @@ using CheckBox = Controlli.CheckBox;
 using Image = System.Windows.Controls.Image;
 using TextBox = Controlli.TextBox;
 
-using Libreria.GestioneMagazzino;
 
-using DB = HACCP.DataBase.HACCPDB;
-using GestioneAnagrafica.Database;
 
-using Prm = Libreria.Parametri;
 
 namespace HACCP
 {

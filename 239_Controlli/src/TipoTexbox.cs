@@ -42,6 +42,8 @@ namespace Controlli
         TestoBreve = Standard,
         /// <summary>An amount of money, the same as Decimale.</summary>
         Valuta = Decimale,
+        /// <summary>A decimal number, the same as Decimale.</summary>
+        DECIMALE = Decimale,
         /// <summary>Plain text, the same as Standard.</summary>
         Stringa = Standard,
         /// <summary>A warehouse code (an article's code or barcode), typed as plain text, the same as Standard.</summary>

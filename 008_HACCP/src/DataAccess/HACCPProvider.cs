@@ -1,11 +1,8 @@
-using ControlliLibreria;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using HACCP.Model;
 using Libreria;
 using Libreria.DataContext;
-using Libreria.GestioneAnagrafiche;
-using Libreria.GestioneDB;
 using Libreria.GestioneTabelle;
 using Libreria.Model;
 using LibreriaMagazzino;
@@ -20,6 +17,11 @@ using System.Data.SqlTypes;
 using System.Linq;
 using System.Reflection;
 using System.Windows;
+using Deposito = HACCP.Model.Deposito;
+using Scadenze = HACCP.Model.Scadenze;
+using Documentiallegati = HACCP.Model.Documentiallegati;
+using Articoli = HACCP.Model.Articoli;
+using ClientiFornitori = HACCP.Model.ClientiFornitori;
 
 namespace HACCP.DataAccess
 {
@@ -663,7 +665,7 @@ namespace HACCP.DataAccess
                 var item = DNROC.movimentimagazzino.First(x => x.Id == idmovmag);
                 itemmov.DataDocumento = item.DataDocumento;
                 itemmov.IdDeposito = item.IdDeposito;
-                itemmov.IdDocumentiMagazzino = item.IdDocumentiMagazzino;
+                itemmov.IdDocumentiMagazzino = item.IdDocumentiMagazzino.ToInt();
             }
             return itemmov;
         }
@@ -1192,6 +1194,102 @@ namespace HACCP.DataAccess
         }
         #endregion
 
+        #region Movimenti Lotti
+        /// <summary>
+        /// Lot, expiry and serial lines of the movements of one article, filtered by warehouse,
+        /// expiry, lot and serial (a null or empty filter does not filter), with the document's
+        /// code and request type, the party's name and the contact's name.
+        /// </summary>
+        internal ObservableCollection<ListaMovimenti> GetMovimenti(int? iddeposito, int? idarticolo, DateTime? datascadenza, string lotto, string matricola)
+        {
+            ObservableCollection<ListaMovimenti> ListaMovimenti = new ObservableCollection<ListaMovimenti>();
+            string query = string.Empty;
+            query += "select movimentazionearticoli.Id, movimentazionearticoli.IdMovimentiMagazzinoArticoli, movimentazionearticoli.DataScadenza, movimentazionearticoli.Lotto, ";
+            query += "       movimentazionearticoli.Matricola, movimentazionearticoli.Quantita, movimentazionearticoli.IdReferente, ";
+            query += "       movimentimagazzinoarticoli.IdMovimentoMagazzino, movimentimagazzinoarticoli.Rigo, movimentimagazzinoarticoli.IdArticolo, movimentimagazzinoarticoli.IdDeposito, ";
+            query += "       movimentimagazzino.DataDocumento, movimentimagazzino.NumeroDocumento, movimentimagazzino.IdClifor, anagrafica.RagionprineVane, ";
+            query += "       articoli.Codice as ArticoloCodice, articoli.Descrizione as ArticoloDescrizione, deposito.Descrizione as Deposito, ";
+            query += "       documentimagazzino.Codice as Causale, documentimagazzino.TipoRichiesta, documentimagazzino.GestioneLotti ";
+            query += "from movimentazionearticoli ";
+            query += "inner join movimentimagazzinoarticoli on movimentimagazzinoarticoli.Id = movimentazionearticoli.IdMovimentiMagazzinoArticoli ";
+            query += "inner join movimentimagazzino on movimentimagazzino.Id = movimentimagazzinoarticoli.IdMovimentoMagazzino ";
+            query += "inner join articoli on articoli.Id = movimentimagazzinoarticoli.IdArticolo ";
+            query += "inner join documentimagazzino on documentimagazzino.Id = movimentimagazzinoarticoli.IdDocumentoMagazzino ";
+            query += "left outer join deposito on deposito.Id = movimentimagazzinoarticoli.IdDeposito ";
+            query += "left outer join clifor on clifor.Id = movimentimagazzino.IdClifor ";
+            query += "left outer join anagrafica on anagrafica.Id = clifor.IdAnagrafica ";
+            query += "where movimentimagazzino.IdAzienda = @idazienda and movimentimagazzinoarticoli.IdArticolo = @idarticolo ";
+            query += "      and (@iddeposito is null or movimentimagazzinoarticoli.IdDeposito = @iddeposito) ";
+            query += "      and (@datascadenza is null or movimentazionearticoli.DataScadenza = @datascadenza) ";
+            query += "      and (@lotto is null or movimentazionearticoli.Lotto = @lotto) and (@matricola is null or movimentazionearticoli.Matricola = @matricola) ";
+            query += "order by movimentimagazzino.DataDocumento, movimentimagazzino.NumeroDocumento, movimentimagazzinoarticoli.Rigo ";
+
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                using (System.Data.Common.DbCommand cmd = DNROC.Database.GetDbConnection().CreateCommand())
+                {
+                    cmd.CommandText = query;
+                    cmd.Parameters.Add(Varie.ImpostaParametro("@idazienda", InfoGlobali.IdAziendaCorrente, DbType.Int32));
+                    cmd.Parameters.Add(Varie.ImpostaParametro("@idarticolo", idarticolo, DbType.Int32));
+                    cmd.Parameters.Add(Varie.ImpostaParametro("@iddeposito", iddeposito.IsNullOrZero() ? null : iddeposito, DbType.Int32));
+                    cmd.Parameters.Add(Varie.ImpostaParametro("@datascadenza", datascadenza, DbType.DateTime));
+                    cmd.Parameters.Add(Varie.ImpostaParametro("@lotto", string.IsNullOrEmpty(lotto) ? null : lotto, DbType.String));
+                    cmd.Parameters.Add(Varie.ImpostaParametro("@matricola", string.IsNullOrEmpty(matricola) ? null : matricola, DbType.String));
+
+                    DNROC.Database.OpenConnection();
+                    cmd.CommandTimeout = 600;
+                    using (System.Data.Common.DbDataReader dr = cmd.ExecuteReader())
+                    {
+                        while (dr.Read())
+                        {
+                            ListaMovimenti item = new ListaMovimenti();
+                            item.Id = (int)dr["Id"];
+                            item.IdMovimentoMagazzinoArticoli = (int)dr["IdMovimentiMagazzinoArticoli"];
+                            item.IdMovimentoMagazzino = (int)dr["IdMovimentoMagazzino"];
+                            item.DataMovimento = (DateTime)dr["DataDocumento"];
+                            if (!(dr["NumeroDocumento"] == DBNull.Value))
+                                item.NumeroDocumento = (string)dr["NumeroDocumento"];
+                            item.Rigo = (int)dr["Rigo"];
+                            item.IdArticolo = (int)dr["IdArticolo"];
+                            item.ArticoloCodice = (string)dr["ArticoloCodice"];
+                            if (!(dr["ArticoloDescrizione"] == DBNull.Value))
+                                item.ArticoloDescrizione = (string)dr["ArticoloDescrizione"];
+                            item.Articolo = item.ArticoloCodice.Trim() + " " + item.ArticoloDescrizione;
+                            item.Causale = (string)dr["Causale"];
+                            if (!(dr["TipoRichiesta"] == DBNull.Value))
+                                item.TipoRichiesta = (string)dr["TipoRichiesta"];
+                            if (!(dr["GestioneLotti"] == DBNull.Value))
+                                item.GestioneLotti = (string)dr["GestioneLotti"];
+                            if (!(dr["IdClifor"] == DBNull.Value))
+                                item.IdClifor = (int)dr["IdClifor"];
+                            if (!(dr["RagionprineVane"] == DBNull.Value))
+                                item.RagionprineVane = (string)dr["RagionprineVane"];
+                            if (!(dr["IdDeposito"] == DBNull.Value))
+                                item.IdDeposito = (int)dr["IdDeposito"];
+                            if (!(dr["Deposito"] == DBNull.Value))
+                                item.Deposito = (string)dr["Deposito"];
+                            if (!(dr["DataScadenza"] == DBNull.Value))
+                                item.DataScadenza = (DateTime)dr["DataScadenza"];
+                            if (!(dr["Lotto"] == DBNull.Value))
+                                item.Lotto = (string)dr["Lotto"];
+                            if (!(dr["Matricola"] == DBNull.Value))
+                                item.Matricola = (string)dr["Matricola"];
+                            if (!(dr["Quantita"] == DBNull.Value))
+                                item.Quantita = (decimal)dr["Quantita"];
+                            if (!(dr["IdReferente"] == DBNull.Value))
+                                item.IdReferente = (int)dr["IdReferente"];
+                            ListaMovimenti.Add(item);
+                        }
+                        dr.Close();
+                    }
+                }
+            }
+            foreach (ListaMovimenti item in ListaMovimenti.Where(x => x.IdReferente != 0))
+                item.RagionprineVaneReferente = LeggiReferente(item.IdReferente);
+            return ListaMovimenti;
+        }
+        #endregion
+
         #region Registrazione Magazzino
         /// <summary>
         /// Movement headers of one document type for the given month and year, taken from
@@ -1315,6 +1413,34 @@ namespace HACCP.DataAccess
                     itemdep.Codice = item.deposito.Codice;
                     itemdep.Descrizione = item.deposito.Descrizione;
 
+                    ListaPulizie.Add(itemdep);
+                }
+            }
+
+            return ListaPulizie;
+        }
+
+        /// <summary>
+        /// Cleaning tasks of one storage unit, each with the code and description of its cleaning
+        /// type, in the order of the type's code.
+        /// </summary>
+        internal ObservableCollection<Depositopulizie> GetDepositoPulizie(int iddeposito)
+        {
+            ObservableCollection<Depositopulizie> ListaPulizie = new ObservableCollection<Depositopulizie>();
+
+            using (LibreriaDBContext DNROC = new LibreriaDBContext())
+            {
+                var qry = from deppul in DNROC.depositopulizie
+                          join tipo in DNROC.tabellaparametri on deppul.IdTipoPulizia equals tipo.Id
+                          where deppul.IdDeposito == iddeposito
+                          orderby tipo.Codice
+                          select new { deppul, tipo };
+                foreach (var item in qry.ToList())
+                {
+                    var itemdep = new Depositopulizie();
+                    GestioneDB.CopiaProprieta<Libreria.Model.depositopulizie, Depositopulizie>(item.deppul, itemdep);
+                    itemdep.Codice = item.tipo.Codice;
+                    itemdep.Descrizione = item.tipo.Descrizione;
                     ListaPulizie.Add(itemdep);
                 }
             }

@@ -50,7 +50,7 @@ namespace HACCP.VVModel
             AnnoCorrente = DateTime.Now.Year;
             MeseCorrente = DateTime.Now.Month;
             DataOraria = DateTime.Now.Date;
-            InfoPage.CambiaPage<Controlli.UCHACCPTemperature>(ListaUC, this);
+            InfoPage.CambiaPage<UCHACCPTemperature>(ListaUC, this);
         }
 
         /// <summary>
@@ -82,7 +82,7 @@ namespace HACCP.VVModel
             swRistampaProduzione = false;
             swCreaProduzione = true;
             swXlsProduzione = false;
-            InfoPage.CambiaPage<Controlli.UCHACCPProduzione>(ListaUC, this);
+            InfoPage.CambiaPage<UCHACCPProduzione>(ListaUC, this);
         }
 
         /// <summary>
@@ -96,7 +96,7 @@ namespace HACCP.VVModel
             NumeroColli = 0;
             // Expiries are loaded for the year of today's date before the page is shown.
             CaricaScadenze(DataOdierna.Year);
-            InfoPage.CambiaPage<Controlli.UCHACCPScadenze>(ListaUC, this);
+            InfoPage.CambiaPage<UCHACCPScadenze>(ListaUC, this);
         }
 
         /// <summary>
@@ -114,7 +114,7 @@ namespace HACCP.VVModel
             ListaStampanti = new ObservableCollection<string>(ListaStampanti.OrderBy(x => x));
             CopieSchedaProduzione = 1;
             swXlsProduzione = false;
-            InfoPage.CambiaPage<Controlli.UCHACCPAbbatimentoStoccaggio>(ListaUC, this);
+            InfoPage.CambiaPage<UCHACCPAbbatimentoStoccaggio>(ListaUC, this);
         }
 
         /// <summary>
@@ -130,7 +130,7 @@ namespace HACCP.VVModel
             DataInizioScadenze = null;
             DataFineScadenze = null;
             CaricaInizialeScadenzearticoli();
-            InfoPage.CambiaPage<Controlli.UCHACCPScadenzeAttrezzature>(ListaUC, this);
+            InfoPage.CambiaPage<UCHACCPScadenzeAttrezzature>(ListaUC, this);
         }
 
         /// <summary>
@@ -144,7 +144,7 @@ namespace HACCP.VVModel
             DataInizioScadenze = null;
             DataFineScadenze = null;
             swManutenzione = false;
-            InfoPage.CambiaPage<Controlli.UCHACCPManutenzioni>(ListaUC, this);
+            InfoPage.CambiaPage<UCHACCPManutenzioni>(ListaUC, this);
             CaricaManutenzioni();
         }
 
@@ -169,7 +169,7 @@ namespace HACCP.VVModel
             // Clearing the pickup list ensures no items from a previous non-conforming form carry
             // over.
             ListaRitiro = null;
-            InfoPage.CambiaPage<Controlli.UCHACCPMerceNonConforme>(ListaUC, this);
+            InfoPage.CambiaPage<UCHACCPMerceNonConforme>(ListaUC, this);
         }
 
         /// <summary>
@@ -180,7 +180,7 @@ namespace HACCP.VVModel
             // Only rooms flagged for sanitising are offered; a null flag counts as not flagged.
             ListaDepositiPulizia = new ObservableCollection<Model.Deposito>(ListaDepositi.Where(x => x.LocaleSanificare == true));
             ImpostaInizioLavoroPulizia();
-            InfoPage.CambiaPage<Controlli.UCHACCPLavoriPulizia>(ListaUC, this);
+            InfoPage.CambiaPage<UCHACCPLavoriPulizia>(ListaUC, this);
         }
 
         /// <summary>
@@ -192,7 +192,7 @@ namespace HACCP.VVModel
             ListaDepositoUtilizzo = new ObservableCollection<Model.Deposito>(ListaDepositi.Where(x => x.LocaleSanificare == true).OrderBy(z => z.Descrizione));
             AnnoCorrente = DateTime.Now.Year;
             MeseCorrente = DateTime.Now.Month;
-            InfoPage.CambiaPage<Controlli.UCHACCPSanificazioni>(ListaUC, this);
+            InfoPage.CambiaPage<UCHACCPSanificazioni>(ListaUC, this);
         }
     }
 }
