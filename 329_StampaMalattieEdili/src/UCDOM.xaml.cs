@@ -1,4 +1,3 @@
-using Data;
 using DocumentFormat.OpenXml.Spreadsheet;
 using DocumentFormat.OpenXml.Wordprocessing;
 using System.Windows;

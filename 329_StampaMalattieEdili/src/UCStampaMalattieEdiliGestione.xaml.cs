@@ -4,7 +4,6 @@ using System.Windows.Controls;
 using Libreria;
 using Microsoft.EntityFrameworkCore.Infrastructure;
 using Controlli.Command;
-using Controlli.Campi;
 using Microsoft.EntityFrameworkCore;
 using System.Security.Principal;
 using Microsoft.EntityFrameworkCore.ChangeTracking;
