@@ -9,7 +9,6 @@ using Presenze.Model;
 using Presenze.VVModel;
 using System.Windows;
 using System.Windows.Controls;
-using LibreriaPaghe.Modello;
 
 namespace Presenze
 {

@@ -1,5 +1,4 @@
 using Controlli;
-using GestioneAnagrafica.Controlli;
 using GestioneAnagrafica.Model;
 using Libreria;
 using LibreriaPaghe;
@@ -10,7 +9,6 @@ using Presenze.ControlliPresenze;
 using Presenze.LibreriaPresenze;
 using Presenze.Model;
 using Presenze.VVModel;
-using Presenze.Visualizza;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Windows;

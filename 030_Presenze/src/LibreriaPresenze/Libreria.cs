@@ -1,5 +1,6 @@
 using System.Windows;
 using System.Windows.Controls;
+using System.Windows.Media;
 
 namespace Presenze.LibreriaPresenze
 {
@@ -36,6 +37,17 @@ namespace Presenze.LibreriaPresenze
         /// Serve per il focus in quanto aprendo la combo si sposta il fuoco
         /// </summary>
         public static bool ClickMousecmbCodice { get; set; }
+
+        /// <summary>
+        /// Primo elemento di tipo T risalendo l'albero visuale a partire dal padre di figlio; null se non c'è
+        /// </summary>
+        public static T FindVisualParent<T>(DependencyObject figlio) where T : DependencyObject
+        {
+            DependencyObject padre = figlio == null ? null : VisualTreeHelper.GetParent(figlio);
+            while (padre != null && padre is not T)
+                padre = VisualTreeHelper.GetParent(padre);
+            return padre as T;
+        }
 
         /// <summary>
         /// Explicit values start at 1, so the default 0 of the field matches no named member until

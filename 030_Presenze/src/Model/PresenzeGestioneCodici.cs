@@ -23,6 +23,8 @@ namespace Presenze.Model
             set { codicepresenza = value; OnPropertyChanged(nameof(CodicePresenza)); }
         }
 
+        public int? IdCodicePresenza => CodicePresenza?.Id;
+
         /// <summary>
         /// Valore is nullable, so an entry can exist with a code and no amount yet.
         /// </summary>

@@ -100,5 +100,12 @@ namespace Presenze.Model
             get { return swgestionealtrocantiere; }
             set { swgestionealtrocantiere = value; OnPropertyChanged(nameof(swGestioneAltroCantiere)); }
         }
+
+        private int? idcodiceaggregatore;
+        public int? IdCodiceAggregatore
+        {
+            get { return idcodiceaggregatore; }
+            set { idcodiceaggregatore = value; OnPropertyChanged(nameof(IdCodiceAggregatore)); }
+        }
     }
 }

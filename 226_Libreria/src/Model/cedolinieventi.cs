@@ -30,6 +30,7 @@ namespace Libreria.Model
         public int? CISOANumGiornLavMP { get; set; }
         public string CISOATipoRetrLav { get; set; }
         public bool? swIncludiFestivitaCIG { get; set; }
+        public bool? swPartoGemellare { get; set; }
         public virtual List<cedolinieventiedilizia>? cedolinieventiedilizia { get; set; }
         public virtual rapportilavoro rapportilavoro { get; set; }
         public virtual List<cedolinieventicalcoli>? cedolinieventicalcoli { get; set; }

@@ -11,6 +11,11 @@ namespace Libreria.Model
     {
         public int Id { get; set; }
         public int? ElementoScatti { get; set; }
+        public int? CodPresFestivitaGoduta { get; set; }
+        public int? CodPresFestivitaNonGoduta { get; set; }
+        public int? CodPresLavoroFestivo { get; set; }
+        public int? CodPresLavoroDomenicale { get; set; }
+        public int? CodPresRiposo { get; set; }
         public virtual elementiretributivi elementiretributivi { get; set; }
     }
 }

@@ -19,6 +19,7 @@ namespace Libreria.Model
         public bool? swEsclusioneGGFiscali { get; set; }
         public string TipoEventoCollegato { get; set; }
         public bool? swGestioneAltroCantiere { get; set; }
+        public int? IdCodiceAggregatore { get; set; }
         public virtual List<vocipaga>? vocipaga { get; set; }
         public virtual List<presenze>? presenze { get; set; }
         public virtual List<giustificativiassenze>? giustificativiassenze { get; set; }

@@ -12,8 +12,8 @@ namespace Libreria.Model
         public int Id { get; set; }
         public int IdRapportiLavoro { get; set; }
         public int? IdCodicePresenza { get; set; }
-        public int? IdCommesse { get; set; }
-        public decimal? Valore { get; set; }
+        public int IdCommesse { get; set; }
+        public decimal Valore { get; set; }
         public DateTime Data { get; set; }
         public virtual rapportilavoro rapportilavoro { get; set; }
         public virtual presenzecodici presenzecodici { get; set; }

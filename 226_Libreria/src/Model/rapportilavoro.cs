@@ -59,6 +59,8 @@ namespace Libreria.Model
         public string IncentivoCodiceEnte2 { get; set; }
         public int? IncentivoScadenza2 { get; set; }
         public bool? swEsclusioneForzaDisabili { get; set; }
+        public byte? TipoPresenze { get; set; }
+        public bool? swEsclusioneDetrazione { get; set; }
         public virtual aziende aziende { get; set; }
         public virtual anagrafica anagrafica { get; set; }
         public virtual sindacatiprofili sindacatiprofili { get; set; }
