@@ -1713,7 +1713,8 @@ namespace Presenze.VVModel
                 riga = riga + progressivo.ToString("00000000") + FunzioniStringhe.PadRight(pg.CodicePresenza.Codice, 4);
                 // pg.Valore.Value throws if a code has no value.
                 int ore = (int)pg.Valore.Value;
-                int minuti = (int)(FunzioniNumeriche.ToDecimal(pg.Valore) - ore) * 60 / 100;
+                // The hundredths become minutes, as the file gives them: 8.50 is 8 hours 30 minutes.
+                int minuti = (int)((FunzioniNumeriche.ToDecimal(pg.Valore) - ore) * 100) * 60 / 100;
 
                 // Hours take 3 digits. A value of 1000 or more widens the line and shifts every
                 // later field.
@@ -1733,7 +1734,7 @@ namespace Presenze.VVModel
                     FunzioniStringhe.PadRight(16) + "2" + anno.ToString("0000") + mese.ToString("00");
                 riga = riga + progressivo.ToString("00000000") + "OL  ";
                 int ore = (int)presimport.PresenzaDettaglio.Valore;
-                int minuti = (int)(FunzioniNumeriche.ToDecimal(presimport.PresenzaDettaglio.Valore) - ore) * 60 / 100;
+                int minuti = (int)((FunzioniNumeriche.ToDecimal(presimport.PresenzaDettaglio.Valore) - ore) * 100) * 60 / 100;
 
                 riga = riga + ore.ToString("000") + minuti.ToString("00");
                 riga = riga + FunzioniStringhe.PadRight(44) + FunzioniStringhe.PadRight(37, '0') + FunzioniStringhe.PadRight(65);
