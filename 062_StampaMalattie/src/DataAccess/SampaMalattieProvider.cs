@@ -190,7 +190,7 @@ namespace StampaMalattie.DataAccess
             int feste = 0, ferie = 0, permessi = 0, altre = 0;
             foreach (var giorno in presenze.GroupBy(p => p.Data.Date))
             {
-                if ((giorno.Where(p => p.Tipo == null).Sum(p => p.Valore) ?? 0) == 0) continue;
+                if (giorno.Where(p => p.Tipo == null).Sum(p => p.Valore) == 0) continue;
                 var tipi = giorno.Select(p => p.Tipo).ToList();
                 if (tipi.Contains(7)) feste++;
                 else if (tipi.Contains(4)) ferie++;
