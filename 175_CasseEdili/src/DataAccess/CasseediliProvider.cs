@@ -173,7 +173,7 @@ namespace CasseEdili.DataAccess
                     contiCorrenti.Add(new Casseediliconticorrenti()
                     {
                         Id = item.Id,
-                        IdCassaEdile = item.IdCassaEdile,
+                        IdCassaEdile = (int)item.IdCassaEdile,
                         Iban = item.Iban
                     });
                 }

@@ -407,6 +407,16 @@ namespace CasseEdili.VVModel
             AggiungiBottonePannello("Mimimi Convenzionali");
         }
 
+        private void AggiungiBottonePannello(string testo)
+        {
+            Controlli.Button btn = new Controlli.Button();
+            btn.Content = testo;
+            btn.HorizontalAlignment = HorizontalAlignment.Stretch;
+            btn.Click += btn_Click;
+            btn.Command = PannelloCommand;
+            Pannello.Children.Add(btn);
+        }
+
         /// <summary>
         /// Resets every panel button to normal weight, bolds the pressed one and records bridator label
         /// as the active panel.
