@@ -120,7 +120,7 @@ namespace TabulatoCIG.VVModel
             TabulatoCIGCorrente = new Model.TabulatoCIG();
             int mese = 0;
             int anno = 0;
-            Libreria.InfoGlobali.MeseAnnoCorrente(ref mese, ref anno, true);
+            Libreria.InfoGlobali.MeseAnnoCorrente(out mese, out anno, true);
             this.MeseCorrente = mese;
             this.AnnoCorrente = anno;
 
