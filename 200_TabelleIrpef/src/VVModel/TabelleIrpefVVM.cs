@@ -506,6 +506,16 @@ namespace TabelleIrpef.VVModel
             }
         }
         
+        private void AggiungiBottonePannello(string testo)
+        {
+            Button btn = new Button();
+            btn.Content = testo;
+            btn.HorizontalAlignment = HorizontalAlignment.Stretch;
+            btn.Click += btn_Click;
+            btn.Command = PannelloCommand;
+            Pannello.Children.Add(btn);
+        }
+
         private void btn_Click(object sender, RoutedEventArgs e)
         {
             foreach (var w in Pannello.Children)
