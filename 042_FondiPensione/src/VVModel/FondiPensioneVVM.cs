@@ -233,8 +233,8 @@ namespace FondiPensione.VVModel
 
         private bool AbilitaAggiornaProfiloCommand()
         {
-            // Saving a profile is enabled on the fund's validity.
-            return ItemCorrente.IsValid;
+            // Saving a profile is enabled on the profile's validity (its percentages and bases).
+            return ProfiloCorrente.IsValid;
         }
 
         private bool AbilitaCancellaProfiloCommand()
