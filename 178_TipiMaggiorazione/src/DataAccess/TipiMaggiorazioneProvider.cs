@@ -1,8 +1,6 @@
 using Libreria;
 using Libreria.DataContext;
 using Libreria.GestioneTabelle;
-using Libreria.Enum;
-using Libreria.PopUp;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
 using System.Linq;
