@@ -30,6 +30,11 @@ namespace LibreriaPaghe
         Coniugato,
         Vedovo,
         Separato,
-        Divorziato
+        Divorziato,
+        /// <summary>
+        /// No spouse for another reason (191's "mancanza coniuge"): the deductions treat it as
+        /// Separato and Divorziato, with no lone-parent rule.
+        /// </summary>
+        Altra_Condizione
     }
 }

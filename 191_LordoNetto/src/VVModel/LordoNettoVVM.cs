@@ -73,12 +73,12 @@ namespace LordoNetto.VVModel
             LordoNettoCorrente.ImponibileIrpef = Math.Round(LordoNettoCorrente.RetribuzioneLorda - LordoNettoCorrente.RitenutprineVani, 2);
             decimal imponibile = LordoNettoCorrente.RetribuzioneLorda - LordoNettoCorrente.RitenutprineVani;
             var fam = new LibreriaPaghe.NucleoFamiliare(null, InfoGlobali.AnnoCorrente);
-            fam.TipoCalcoloDetrazioni = LibreriaPaghe.TipoCalcoloDetrazioni.DipendenteTempoIndenterminato;
+            fam.TipoCalcoloDetrazioni = LibreriaPaghe.TipoCalcoloDetrazioni.MensileGiorni;
             fam.NumeroFigli = LordoNettoCorrente.NumeroFigli;
             fam.NumeroFigli3Anni = LordoNettoCorrente.NumeroFigliMinori;
             fam.NumeroAltri = LordoNettoCorrente.NumeroAscendenti;
             ///determino lo stato civile
-            fam.StatoCivile = LibreriaPaghe.StatoCivile.Celibe_Nubile;
+            fam.StatoCivile = LibreriaPaghe.StatoCivile.CelibeNubile;
             if (LordoNettoCorrente.swDetrazioneConiuge)
             {
                 fam.swConiuge = true;
@@ -97,7 +97,7 @@ namespace LordoNetto.VVModel
             fam.CalcoloDetrazioni();
             LordoNettoCorrente.TotaleDetrazioni = fam.DetrazioneTotale;
             LordoNettoCorrente.ImpostaNetta = LibreriaPaghe.CalcoloImposte.ImpostaOrdinaria(InfoGlobali.AnnoCorrente,
-                LibreriaPaghe.TipoCalcolo.PagheTempoIndetermianto, LordoNettoCorrente.ImponibileIrpef);
+                LibreriaPaghe.TipoCalcolo.Mensile, LordoNettoCorrente.ImponibileIrpef);
             LordoNettoCorrente.ImpostaNetta = LordoNettoCorrente.ImpostaNetta - LordoNettoCorrente.TotaleDetrazioni.Value;
             LordoNettoCorrente.NettoMensile = LordoNettoCorrente.ImponibileIrpef;
             // Net is taxable income less tax after deductions. The family allowance is added only
@@ -117,12 +117,12 @@ namespace LordoNetto.VVModel
             // holds.
             int mensilita = 12;
             var fam = new LibreriaPaghe.NucleoFamiliare(null, InfoGlobali.AnnoCorrente);
-            fam.TipoCalcoloDetrazioni = LibreriaPaghe.TipoCalcoloDetrazioni.DipendenteTempoIndenterminato;
+            fam.TipoCalcoloDetrazioni = LibreriaPaghe.TipoCalcoloDetrazioni.MensileGiorni;
             fam.NumeroFigli = LordoNettoCorrente.NumeroFigli;
             fam.NumeroFigli3Anni = LordoNettoCorrente.NumeroFigliMinori;
             fam.NumeroAltri = LordoNettoCorrente.NumeroAscendenti;
             ///determino lo stato civile
-            fam.StatoCivile = LibreriaPaghe.StatoCivile.Celibe_Nubile;
+            fam.StatoCivile = LibreriaPaghe.StatoCivile.CelibeNubile;
             if (LordoNettoCorrente.swDetrazioneConiuge)
             {
                 fam.swConiuge = true;
@@ -157,7 +157,7 @@ namespace LordoNetto.VVModel
                     imponibile += incrementa;
                     System.Console.WriteLine(imponibile);
                     LordoNettoCorrente.ImpostaNetta = LibreriaPaghe.CalcoloImposte.ImpostaOrdinaria(InfoGlobali.AnnoCorrente,
-              LibreriaPaghe.TipoCalcolo.PagheTempoIndetermianto, imponibile);
+              LibreriaPaghe.TipoCalcolo.Mensile, imponibile);
                     imponibile_annuo = imponibile * LordoNettoCorrente.NumeroMensilita;
                     fam.Reddito = imponibile_annuo;
                     fam.NumeroGiorni = 31;
@@ -187,7 +187,7 @@ namespace LordoNetto.VVModel
             ///parte di calcoli aggiuntivi
             LordoNettoCorrente.CostoAnnuoNetto = netto_mensile * LordoNettoCorrente.NumeroMensilita + LordoNettoCorrente.AssegnoNucleoFamiliare.ToDecimal() * 12;
             // Yearly withholding uses the Pagamento calculation on yearly taxable income.
-            LordoNettoCorrente.CostoAnnuoRitenute = LibreriaPaghe.CalcoloImposte.ImpostaOrdinaria(InfoGlobali.AnnoCorrente, LibreriaPaghe.TipoCalcolo.Pagamento, imponibile * LordoNettoCorrente.NumeroMensilita);
+            LordoNettoCorrente.CostoAnnuoRitenute = LibreriaPaghe.CalcoloImposte.ImpostaOrdinaria(InfoGlobali.AnnoCorrente, LibreriaPaghe.TipoCalcolo.Annuale, imponibile * LordoNettoCorrente.NumeroMensilita);
             // fam still holds the monthly deductions of the last value tried in the search, taken
             // here for 12 months.
             LordoNettoCorrente.CostoAnnuoRitenute = LordoNettoCorrente.CostoAnnuoRitenute - (fam.DetrazioneTotale * 12);
