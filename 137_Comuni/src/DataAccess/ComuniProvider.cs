@@ -139,8 +139,8 @@ namespace Comuni.DataAccess {
         ObservableCollection<Libreria.Model.comuni> listacomuni = new(db.comuni.Where(x => !x.CodiceCatastale.StartsWith("Z")));
 
         string[] tabella = Libreria.Varie.SceltaFile("\\\\fileserver.example\\ESTERNO\\archivio\\comuni", "xls");
-        // An empty first path means the file dialog was cancelled, and nothing is changed.
-        if (string.IsNullOrEmpty(tabella[0])) {
+        // No file (the dialog cancelled) or an empty first path: nothing is changed.
+        if (tabella == null || string.IsNullOrEmpty(tabella[0])) {
           return;
         }
 
