@@ -16,10 +16,9 @@ using System.Runtime.CompilerServices;
 using System.Windows.Input;
 using System.Windows.Media;
 using System.Windows.Media.Effects;
-using QuickAccess;
-using QuickAccess.ModelStd;
 using System.Windows.Threading;
 using System.Collections;
+using StackPanel = System.Windows.Controls.StackPanel;
 
 namespace Prenotazioni
 {

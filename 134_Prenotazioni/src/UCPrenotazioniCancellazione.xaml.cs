@@ -8,9 +8,7 @@ using Controlli;
 using Prenotazioni.Model;
 using Libreria.GestioneTabelle;
 using Libreria;
-using PresentationControls;
 using LibreriaWS;
-using Libreria.LetturaHotel;
 
 namespace Prenotazioni
 {

@@ -9,10 +9,8 @@ using GestioneAnagrafica;
 using GestioneAnagrafica.Model;
 using GestioneAnagrafica.DataAccess;
 using Libreria;
-using Prenotazioni.Forms;
 using Prenotazioni.Model;
 using Libreria.GestioneTabelle;
-using StampeNew;
 
 namespace Prenotazioni
 {

@@ -4,7 +4,7 @@ using System.Collections.ObjectModel;
 using Prenotazioni.Model;
 using System;
 using System.Linq;
-using Libreria.GestioneDB;
+using static Libreria.GestioneDB;
 
 namespace Prenotazioni.DataAccess
 {

@@ -1,5 +1,4 @@
 using Libreria.DataContext;
-using Prenotazioni.BusinessLayer;
 using Prenotazioni.Model;
 using System;
 using System.Linq;
@@ -7,25 +6,13 @@ using LibreriaHotel.Model;
 using System.Collections.ObjectModel;
 using Libreria;
 using Newtonsoft.Json.Linq;
-using Libreria.GestioneAudit;
-using Libreria.GestioneFileDocumenti;
-using LibreriaHotel.Calcoli_Prezzi;
-using Libreria.GestioneEmailBase;
 using System.Windows.Media.Media3D;
 using System.Windows;
-using Controlli.VistaHtml;
 using LibreriaStampe;
-using LibreriaStampe.FlussoStampe;
 using LibreriaModelStampe;
-using LibreriaStampe.ConvertitoreStampe;
-using Libreria.StampaEmail;
-using LibreriaWS.Model;
-using Libreria.Utility;
 using Planning.Model;
 using Libreria.Model;
-using Libreria.GestioneDB;
-using Prenotazioni.Model.Enumerators;
-using GestioneAnagrafica.Enumeratori;
+using static Libreria.GestioneDB;
 
 namespace Prenotazioni.DataAccess
 {

@@ -2,7 +2,6 @@ using Controlli;
 using Libreria;
 using Libreria.DataContext;
 using Libreria.GestioneTabelle;
-using Libreria.LibrerieGenerali;
 using Libreria.Model;
 using LibreriaModelStampe;
 using Microsoft.EntityFrameworkCore;
@@ -10,15 +9,10 @@ using Newtonsoft.Json;
 using System;
 using System.Linq;
 using System.Windows;
-using Main.TitoliColonne;
 using Prenotazioni.Model;
 using System.Collections.ObjectModel;
-using LibreriaStampe.Model.Normali;
 using Planning.Model;
-using GestioneAnagrafica.Schede;
 using GestioneAnagrafica.DataAccess;
-using Prenotazioni.StampeModel;
-using LibreriaWS.WSModel;
 
 namespace Prenotazioni.DataAccess
 {

@@ -9,7 +9,6 @@ using Libreria.Model;
 using Prenotazioni.Model;
 using Libreria;
 using System.Data;
-using Controlli.Calendario.Model;
 using GestioneAnagrafica.Model;
 using Microsoft.EntityFrameworkCore;
 using System.Security.Cryptography;

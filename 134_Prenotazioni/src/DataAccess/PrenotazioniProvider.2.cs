@@ -8,13 +8,12 @@ using System.Collections.ObjectModel;
 using System.Windows;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
-using Wecfg = Libreria.WindowsEasyConfig;
 
 
 
 namespace Prenotazioni.DataAccess
 {
-    public class PrenotazioniProvider
+    public partial class PrenotazioniProvider
     {
         internal ObservableCollection<Model.Prenotazioni> GetPrenotazioni(DateTime? DataInizioFiltro, DateTime? DataFineFiltro, string DescrizioneFiltro, Prenotazioni.Model.Clifor CliforFiltro, Anagrafica ReferenteFiltro, Model.Canali MercatoFiltro, Model.Canali CanaleFiltro, ObservableCollection<Libreria.GestioneTabelle.Tabelle> ListaStatoFiltro, int? IdStrutturaRicettivaFiltro, bool swCamereDaAssegnare, string VoucherFiltro, bool swSoloDateArrivo, bool swSoloScadute, bool swSoloGruppi, Model.Tipologierisorse tipologiafiltro, Model.Risorse risorsafiltro, Prenotazioni.Model.Clifor IntermediarioFiltro, string PackageFiltro)
         {

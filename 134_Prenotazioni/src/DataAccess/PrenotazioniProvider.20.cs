@@ -5,18 +5,14 @@ using System.Linq;
 using Libreria;
 using Libreria.DataContext;
 using Libreria.GestioneTabelle;
-using Libreria.GestioneTabelle.Modelli;
 using Libreria.Model;
 using Microsoft.EntityFrameworkCore;
 using Newtonsoft.Json;
 using Prenotazioni.Model;
 using LibreriaWS.WSAttivazioni;
-using LibreriaWS.WSHotel;
 using System.IO.Packaging;
-using Controlli.GestioneControlli;
 using Model2 = Prenotazioni.Model;
 using Libreria2 = Libreria.Model;
-using static Libreria.GestioneTabelle.GestioneTabelle;
 
 namespace Prenotazioni.DataAccess
 {

@@ -5,7 +5,6 @@ using System;
 using System.Data;
 using System.Linq;
 using System.Windows;
-using LibreriaWS.DataAccess;
 using System.Collections.ObjectModel;
 
 namespace Prenotazioni.DataAccess

@@ -1,6 +1,5 @@
 using Libreria;
 using Libreria.DataContext;
-using Libreria.Funzioni;
 using Libreria.Model;
 using Microsoft.EntityFrameworkCore;
 using Prenotazioni.Model;

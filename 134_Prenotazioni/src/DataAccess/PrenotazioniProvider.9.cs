@@ -7,22 +7,17 @@ using Microsoft.EntityFrameworkCore;
 using Libreria.DataContext;
 using Libreria;
 using Libreria.Model;
-using GestioneAnagrafica.DataContext;
 using Planning.DataAccess;
 using Planning.Model;
 using Prenotazioni.Model;
 using GestioneAnagrafica.Model;
-using Controlli.resxPublics.Traduzioni;
 using System.Windows.Documents;
 using System.Windows.Controls;
 using System.Windows.Controls.Primitives;
 using Microsoft.Data.SqlClient;
 using LibreriaWS;
 using GestioneAnagrafica.DataAccess;
-using Prenotazioni.Windows;
 using System.Data;
-using Prenotazioni.UserControls;
-using LibreriaWS.Sistema;
 using GestioneAnagrafica;
 
 namespace Prenotazioni.DataAccess

@@ -1,6 +1,6 @@
 using Libreria;
 using Libreria.DataContext;
-using Libreria.GestioneDB;
+using static Libreria.GestioneDB;
 using Prenotazioni.Model;
 using System;
 using System.Collections.ObjectModel;

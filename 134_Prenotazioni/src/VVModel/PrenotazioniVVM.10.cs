@@ -8,15 +8,10 @@ using System.Linq.Expressions;
 using System.Runtime.CompilerServices;
 using System.Windows;
 using System.Windows.Controls;
-using MessageBox = Controlli.MessageBox;
-using LibreriaDatiStampa = LibreriaStampe.LibreriaDatiStampa;
 using Obvitix = LibreriaHotel.Model.Obvitix;
 using System.Collections.ObjectModel;
 using Newtonsoft.Json;
-using Libreria.Hotel;
-using Libreria.DataAccess;
 using Libreria.Model;
-using Controlli.Controlli;
 using Microsoft.Data.SqlClient;
 
 namespace Prenotazioni.VVModel

@@ -11,7 +11,6 @@ using System.Linq;
 using System.Runtime.CompilerServices;
 using System.Windows;
 using System.Windows.Controls;
-using static Libreria.FunzioneWPF;
 namespace Prenotazioni.VVModel
 {
     public partial class PrenotazioniVVM: INotifyPropertyChanged

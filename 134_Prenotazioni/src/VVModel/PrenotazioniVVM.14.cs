@@ -8,14 +8,10 @@ using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Windows;
 using System.Windows.Controls;
-using Prenotazioni.Base;
 using LibreriaHotel.Model;
-using LibreriaHotel.Base;
-using LibreriaWS.Base;
 using System.Linq;
-using Prenotazioni.View;
 using Newtonsoft.Json;
-using GestioneAnagrafica.View;
+using Servizi = Prenotazioni.Model.Servizi;
 
 namespace Prenotazioni.VVModel
 {

@@ -1,14 +1,13 @@
 using System;
 using System.Linq;
 using Libreria;
-using Libreria.Ms;
 using System.Runtime.CompilerServices;
 using System.Windows;
 using System.ComponentModel;
 using GestioneAnagrafica.Model;
-using Main.ModelIntegration;
 using LibreriaHotel.Model;
 using Prenotazioni.Model;
+using Servizi = Prenotazioni.Model.Servizi;
 
 namespace Prenotazioni.VVModel
 {

@@ -11,7 +11,6 @@ using Libreria;
 using GestioneAnagrafica.Model;
 using LibreriaStampe;
 using LibreriaModelStampe;
-using LibreriaStampe.StampaIrtDocumentoFiscale;
 using Microsoft.Win32;
 
 namespace Prenotazioni.VVModel

@@ -1,6 +1,4 @@
 using Libreria;
-using Libreria.ModelView;
-using Planning.Planning;
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;

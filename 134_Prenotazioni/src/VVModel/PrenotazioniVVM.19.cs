@@ -5,7 +5,6 @@ using LibreriaModelStampe.Model;
 using LibreriaStampe;
 using Prenotazioni.DataAccess;
 using Prenotazioni.Model;
-using Prenotazioni.View;
 using System;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
@@ -13,7 +12,6 @@ using System.Data;
 using System.Linq;
 using System.Linq.Expressions;
 using System.Windows;
-using IntestazioneDocumento = LibreriaModelStampe.Model.IntestazioneDocumento;
 
 namespace Prenotazioni.VVModel
 {

@@ -5,20 +5,15 @@ using Prenotazioni.VVModel;
 using GestioneAnagrafica.VVModel;
 using System.Collections.ObjectModel;
 using Prenotazioni.Model;
-using GestioneAnagrafica.WSComuni;
-using LibreriaMsg;
 using Libreria;
 using System.Windows;
 using System.Resources;
 using System.ComponentModel;
-using System.Print.Gestore;
 using System.Xml.Serialization;
 using LibreriaModelStampe.Model;
 using Libreria.GestioneTabelle;
 using System.Windows.Controls;
-using Prenotazioni.CustomControl;
 using System.Windows.Media.Media3D;
-using WinRT;
 using System.Xml.Linq;
 
 namespace Prenotazioni.VVModel

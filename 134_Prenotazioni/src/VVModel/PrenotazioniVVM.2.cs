@@ -1,7 +1,5 @@
 using Libreria.GestioneTabelle;
 using Prenotazioni.Model;
-using Prenotazioni.ViewModel;
-using Prenotazioni.ViewModel.Prenotazioni;
 using System;
 using System.Collections.ObjectModel;
 using System.ComponentModel;

@@ -1,11 +1,8 @@
 using Libreria;
-using Libreria.Controllo;
 using LibreriaHotel;
 using LibreriaHotel.Model;
 using Microsoft.Win32;
 using Prenotazioni.DataAccess;
-using Prenotazioni.DataContext;
-using Prenotazioni.FunzioniProprieModel;
 using Prenotazioni.Model;
 using System;
 using System.Collections.ObjectModel;
@@ -14,13 +11,8 @@ using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
 using Controlli;
-using Libreria.InfoGlobali2;
 using WW = System.Windows;
-using Prenotazioni.VVModel.EF;
-using Controlli.Convertitori;
 using LibreriaStampe;
-using static Controlli.MessaggiMB;
-using static Prenotazioni.VVModel.CheckinOutVVM;
 
 namespace Prenotazioni.VVModel
 {

@@ -1,10 +1,7 @@
 using GestioneAnagrafica.Model;
 using GestioneAnagrafica.VVModel;
 using Libreria;
-using Libreria.Database;
-using Libreria.FormRicerca;
 using Libreria.GestioneTabelle;
-using Libreria.ListeGrid;
 using Prenotazioni.Model;
 using System;
 using System.Collections.Generic;

@@ -15,16 +15,8 @@ using System.Windows.Documents;
 using System.Windows.Input;
 using System.Collections.ObjectModel;
 using LibreriaModelStampe;
-using Libreria.WebServices;
-using Libreria.DataAccess;
-using Libreria.GestioneStampe;
-using Libreria.GestioneExcel;
-using StatoAttribute = Libreria.StatoAttribute;
-using CommonAttribute = Libreria.CommonAttribute;
-using CreaEmailViewModel = GestioneAnagrafica.VVM.CreaEmailViewModel;
 using Anagrafica = GestioneAnagrafica.Model.Anagrafica;
 using System.ComponentModel.DataAnnotations;
-using Velocity;
 using MenuItem = Controlli.MenuItem;
 
 namespace Prenotazioni.VVModel

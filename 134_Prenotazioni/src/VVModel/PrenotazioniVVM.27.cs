@@ -380,7 +380,6 @@ public partial class PrenotazioniVVM : INotifyPropertyChanged
 
     #region declarations
 
-    public bool NuovoItem;
 
     #endregion declarations
 }

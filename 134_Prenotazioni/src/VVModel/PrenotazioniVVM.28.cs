@@ -9,15 +9,12 @@ using System.Linq;
 using System.Text.RegularExpressions;
 using System.Windows;
 using System.Windows.Controls;
-using Main.VVModel;
-using QUALARA.Prenotazioni.Controller;
 using LibreriaHotel;
 using LibreriaHotel.DataAccess;
 using Libreria.GestioneTabelle;
 using LibreriaStampe;
 using Prenotazioni.Model;
 using GestioneAnagrafica.DataAccess;
-using LibreriaModelStampe.Controller;
 using System.Reflection;
 
 namespace Prenotazioni.VVModel

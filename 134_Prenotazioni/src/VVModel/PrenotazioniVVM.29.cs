@@ -12,7 +12,6 @@ using Controlli;
 using Libreria;
 using Prenotazioni.Model;
 using Prenotazioni.DataAccess;
-using WPFpages;
 using StackPanel = Controlli.StackPanel;
 using CheckBox = Controlli.CheckBox;
 using TextBlock = Controlli.TextBlock;

@@ -7,7 +7,7 @@ using GestioneAnagrafica.Model;
 using Libreria.GestioneTabelle;
 using LibreriaModelStampe.Model;
 using Libreria;
-using Libreria.Email;
+using static Libreria.Email;
 
 namespace Prenotazioni.VVModel
 {
@@ -28,7 +28,6 @@ namespace Prenotazioni.VVModel
         /// property name exactly, because renaming the property alone would break the binding
         /// without any compile error.
         /// </summary>
-        private int numeroadultipreventivi;
         /// <summary>
         /// No range check is made here, so zero or a negative count is stored and announced as
         /// given. The same holds for the infant, child and teen counts below.
@@ -46,7 +45,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private int numeroinfantipreventivi;
         public int NumeroInfantiPreventivi
         {
             get
@@ -60,7 +58,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private int numerobambinipreventivi;
         public int NumeroBambiniPreventivi
         {
             get
@@ -74,7 +71,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private int numeroragazzipreventivi;
         public int NumeroRagazziPreventivi
         {
             get
@@ -93,7 +89,6 @@ namespace Prenotazioni.VVModel
         /// inner members of the quote rebind through the new instance, while edits made inside the
         /// same instance depend on the model's own notifications.
         /// </summary>
-        private PreventivoPrenotazione preventivocorrente;
         public PreventivoPrenotazione PreventivoCorrente
         {
             get
@@ -108,7 +103,6 @@ namespace Prenotazioni.VVModel
         }
 
 
-        private PrezziPreventivi prezzipreventivicorrente;
         public PrezziPreventivi PrezziPreventiviCorrente
         {
             get
@@ -122,7 +116,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private Preventivistorico preventivostoricocorrente;
         public Preventivistorico PreventivoStoricoCorrente
         {
             get
@@ -140,7 +133,6 @@ namespace Prenotazioni.VVModel
         /// The bounds are nullable and nothing here checks that the start date comes before the end
         /// date.
         /// </summary>
-        private DateTime? datainiziopreventivifiltro;
         public DateTime? DataInizioPreventiviFiltro
         {
             get
@@ -154,7 +146,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private DateTime? datafinepreventivifiltro;
         public DateTime? DataFinePreventiviFiltro
         {
             get
@@ -168,7 +159,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private string descrizionepreventivifiltro;
         public string DescrizionePreventiviFiltro
         {
             get
@@ -187,7 +177,6 @@ namespace Prenotazioni.VVModel
         /// items in the existing collection is reported by ObservableCollection itself, and this
         /// setter is not called.
         /// </summary>
-        private ObservableCollection<Tabelle> listatipodate;
         public ObservableCollection<Tabelle> ListaTipoDate
         {
             get
@@ -205,7 +194,6 @@ namespace Prenotazioni.VVModel
         /// This holds the chosen entry from ListaTipoDate. Nothing here ties the two together, so
         /// assigning a new ListaTipoDate leaves this selection as it was.
         /// </summary>
-        private Tabelle tipodatepreventivi;
         public Tabelle TipoDatePreventivi
         {
             get
@@ -219,7 +207,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private Anagrafica referentepreventivifiltro;
         public Anagrafica ReferentePreventiviFiltro
         {
             get
@@ -233,7 +220,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private ObservableCollection<Tabelle> listastatopreventivofiltro;
         public ObservableCollection<Tabelle> ListaStatoPreventivoFiltro
         {
             get
@@ -250,7 +236,6 @@ namespace Prenotazioni.VVModel
         /// <summary>
         /// Null is kept as null and announced; the setter gives it no special handling.
         /// </summary>
-        private int? idstrutturaricettivapreventivifiltro;
         public int? IdStrutturaRicettivaPreventiviFiltro
         {
             get
@@ -264,7 +249,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private ObservableCollection<PreventivoPrenotazione> listapreventivi;
         public ObservableCollection<PreventivoPrenotazione> ListaPreventivi
         {
             get
@@ -278,7 +262,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private ObservableCollection<Tabelle> listatipicontatto;
         public ObservableCollection<Tabelle> ListaTipiContatto
         {
             get
@@ -292,7 +275,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private ObservableCollection<Preventivistorico> listastoricopreventivo;
 
         public ObservableCollection<Preventivistorico> ListaStoricoPreventivo
         {
@@ -307,7 +289,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private ObservableCollection<Tabelle> listacambistato;
         public ObservableCollection<Tabelle> ListaCambiStato
         {
             get
@@ -332,7 +313,6 @@ namespace Prenotazioni.VVModel
         /// These e-mail filter dates are separate from the quote filter dates above, so setting one
         /// pair leaves the other pair unchanged.
         /// </summary>
-        private DateTime? datainizioemailfiltro;
         public DateTime? DataInizioEmailFiltro
         {
             get
@@ -346,7 +326,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private DateTime? datafineemailfiltro;
         public DateTime? DataFineEmailFiltro
         {
             get
@@ -360,7 +339,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private string descrizioneemailfiltro;
         public string DescrizioneEmailFiltro
         {
             get
@@ -374,7 +352,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private ObservableCollection<Tabelle> listatipodateemail;
         public ObservableCollection<Tabelle> ListaTipoDateEmail
         {
             get
@@ -392,7 +369,6 @@ namespace Prenotazioni.VVModel
         /// This holds the chosen entry from ListaTipoDateEmail, and it is not cleared when that
         /// list is replaced.
         /// </summary>
-        private Tabelle tipodateemail;
         public Tabelle TipoDateEmail
         {
             get
@@ -406,7 +382,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private int? idstrutturaricettivaemailfiltro;
         public int? IdStrutturaRicettivaEmailFiltro
         {
             get
@@ -420,7 +395,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private ObservableCollection<Tabelle> listacanaliemailfiltro;
         public ObservableCollection<Tabelle> ListaCanaliEmailFiltro
         {
             get
@@ -438,7 +412,6 @@ namespace Prenotazioni.VVModel
         /// The type is fully qualified because the namespace Prenotazioni and the model class
         /// Prenotazioni share the same name.
         /// </summary>
-        private ObservableCollection<Prenotazioni.Model.Prenotazioni> listaprenotazioniemail;
         public ObservableCollection<Prenotazioni.Model.Prenotazioni> ListaPrenotazioniEmail
         {
             get
@@ -452,7 +425,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private ObservableCollection<AccountUtente> listaaccount;
         public ObservableCollection<AccountUtente> ListaAccount
         {
             get
@@ -470,7 +442,6 @@ namespace Prenotazioni.VVModel
         /// This holds the chosen entry from ListaAccount and stays unchanged if that list is
         /// reassigned.
         /// </summary>
-        private AccountUtente accountselezionato;
         public AccountUtente AccountSelezionato
         {
             get
@@ -484,7 +455,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private ObservableCollection<Tabelle> listatipiemail;
         public ObservableCollection<Tabelle> ListaTipiEmail
         {
             get
@@ -502,7 +472,6 @@ namespace Prenotazioni.VVModel
         /// This holds the chosen entry from ListaTipiEmail and stays unchanged if that list is
         /// reassigned.
         /// </summary>
-        private Tabelle tipoemailselezionato;
         public Tabelle TipoEmailSelezionato
         {
             get
@@ -516,7 +485,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private bool selezioneemail;
         public bool SelezioneEmail
         {
             get
@@ -530,7 +498,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private Tipiincassi tipoincassobonusvacanza;
         public Tipiincassi TipoIncassoBonusVacanza
         {
             get
@@ -544,7 +511,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private string codicebonus;
         public string CodiceBonus
         {
             get
@@ -562,7 +528,6 @@ namespace Prenotazioni.VVModel
         /// The type is nullable decimal, so null and zero are distinct values and both are stored
         /// as given.
         /// </summary>
-        private decimal? importobonus;
         public decimal? ImportoBonus
         {
             get
@@ -576,7 +541,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private ObservableCollection<Colazioni> listacolazioni;
         public ObservableCollection<Colazioni> ListaColazioni
         {
             get
@@ -590,7 +554,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private PagamentiOnline pagamentoonlinecorrente;
         public PagamentiOnline PagamentoOnlineCorrente
         {
             get
@@ -614,7 +577,6 @@ namespace Prenotazioni.VVModel
         /// The name passed to OnPropertyChanged must match this property's name exactly, lowercase
         /// first letter included, or bound screens never refresh.
         /// </summary>
-        private bool swpdf;
         public bool swPdf
         {
             get
@@ -628,7 +590,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private string emailpdf;
         public string EmailPdf
         {
             get
@@ -642,7 +603,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private TestiAcconti testoaccontocorrente;
         public TestiAcconti TestoAccontoCorrente
         {
             get
@@ -660,7 +620,6 @@ namespace Prenotazioni.VVModel
         /// This flag is independent of TestoAccontoCorrente; changing the current text does not
         /// reset it.
         /// </summary>
-        private bool abilitamodificatestoacconto;
         public bool AbilitaModificaTestoAcconto
         {
             get
@@ -674,7 +633,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private ObservableCollection<TestiAcconti> listatestiacconti;
         public ObservableCollection<TestiAcconti> ListaTestiAcconti
         {
             get
@@ -692,7 +650,6 @@ namespace Prenotazioni.VVModel
         /// This is a plain List, so adding or removing items raises no change event; bound screens
         /// see a new set only when the whole list is reassigned through this setter.
         /// </summary>
-        private List<StrutturericettiveInterfacciamenti> interfacciamentipo;
         public List<StrutturericettiveInterfacciamenti> InterfacciamentiPO
         {
             get
@@ -710,7 +667,6 @@ namespace Prenotazioni.VVModel
         /// Replacing this collection and ListaComponentiAttivita raises one change each. Screens
         /// that show both lists update in the order the two setters are called.
         /// </summary>
-        private ObservableCollection<Prenotazionirisorse> listacamereattivita;
         public ObservableCollection<Prenotazionirisorse> ListaCamereAttivita
         {
             get
@@ -724,7 +680,6 @@ namespace Prenotazioni.VVModel
             }
         }
 
-        private ObservableCollection<Prenotazionicomponenti> listacomponentiattivita;
         public ObservableCollection<Prenotazionicomponenti> ListaComponentiAttivita
         {
             get
@@ -742,7 +697,6 @@ namespace Prenotazioni.VVModel
         /// This shares bridator element type with ListaPrenotazioniEmail, but the two properties are
         /// separate fields, so filling one does not fill the other.
         /// </summary>
-        private ObservableCollection<Prenotazioni.Model.Prenotazioni> listaacconti;
         public ObservableCollection<Prenotazioni.Model.Prenotazioni> ListaAcconti
         {
             get

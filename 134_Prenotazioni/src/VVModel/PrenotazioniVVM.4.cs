@@ -1,12 +1,10 @@
 using Controlli.Command;
-using Controlli.Controls.OverlayNotification;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using Libreria;
 using Libreria.GestioneTabelle;
 using LibreriaHotel;
 using LibreriaHotel.DataAccess;
-using Prenotazioni.BusinessLogic;
 using Prenotazioni.DataAccess;
 using Prenotazioni.Model;
 using System;

@@ -8,29 +8,20 @@ using Controlli;
 using System.Windows;
 using System.ComponentModel;
 using System.Diagnostics;
-using Libreria.Commands;
-using Libreria.VVM;
 using Libreria;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
-using LibreriaWS.DataAccess;
 using GestioneAnagrafica;
 using GestioneAnagrafica.VVModel;
 using LibreriaHotel;
-using LibreriaWS.VVModel;
 using System.Windows.Media.Effects;
 using System.Windows.Interop;
 using System.Windows.Documents;
 using Windows = System.Windows;
 using System.IO;
-using Libreria.ModelliStampe.Conteggi;
-using Libreria.ModelliStampe.Modulistica;
-using Libreria.ModelliStampe;
 using Libreria.GestioneTabelle;
 using Planning.VVModel;
 using Planning.DataAccess;
-using Planning.ClassiDiSupporto;
-using Libreria.ModelliStampe.Prenotazioni;
 
 namespace Prenotazioni.VVModel
 {

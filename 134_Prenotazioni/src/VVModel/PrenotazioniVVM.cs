@@ -2,24 +2,12 @@
 
 using Controlli;
 using Controlli.Command;
-using Controlli.Documenti;
-using Controlli.FlussoApplicativo;
-using Controlli.Speech;
 using GestioneAnagrafica.Model;
-using Libreria.AccessoDati;
-using Libreria.Base;
-using Libreria.Base.Enums;
-using Libreria.Base.ViewModel;
-using Libreria.BaseViewModel;
-using Libreria.Email;
-using Libreria.Eventi;
+using static Libreria.Email;
 using Libreria.GestioneTabelle;
-using Libreria.GestioneTabelle.Model;
-using Libreria.Stampe;
 using Planning.Model;
 using Prenotazioni.DataAccess;
 using Prenotazioni.Model;
-using Prenotazioni.Report;
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
@@ -28,8 +16,11 @@ using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Markup;
 using System.Windows.Media.Imaging;
-using GestioneAnagrafica.ViewModel;
 using System.Windows.Documents;
+using Tipologierisorse = Prenotazioni.Model.Tipologierisorse;
+using StrutturericettiveInterfacciamenti = Prenotazioni.Model.StrutturericettiveInterfacciamenti;
+using Prenotazioniattivita = Prenotazioni.Model.Prenotazioniattivita;
+using Canali = Prenotazioni.Model.Canali;
 
 #endregion
 
@@ -215,7 +206,7 @@ namespace Prenotazioni.VVModel
 
         private UserControl uccomponenti;
 
-        private WPFPrenotazioniRoomingTotale wpfrooming;
+        private WPFPrenotazioniRooming wpfrooming;
 
         private ObservableCollection<Comuni> listacomuni;
 

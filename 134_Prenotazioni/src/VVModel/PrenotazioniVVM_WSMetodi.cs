@@ -4,7 +4,6 @@ using System.Threading.Tasks;
 using System.ComponentModel;
 using Prenotazioni.Model;
 using System.Windows;
-using GestioneAnagrafica.WSComuni;
 using Libreria;
 using System.Windows.Controls;
 using System.Linq.Expressions;
@@ -13,30 +12,17 @@ using System.Printing;
 using Libreria.GestioneTabelle;
 using LibreriaHotel.Model;
 using GestioneAnagrafica.Model;
-using LibreriaMsg;
-using Core.Models;
 using System.Security.Cryptography;
 using Controlli;
 using System.Xml.Serialization;
-using Prenotazioni.WSDisponibilita;
-using Prenotazioni.WSVendite;
-using Prenotazioni.CustomControl;
-using Prenotazioni.WSLQPrenotazioni;
 using System.Net.NetworkInformation;
-using Libreria.Objects;
-using Libreria.Custom;
 using Planning.VVModel;
-using Libreria.Classi;
 using LibreriaStampe;
-using Libreria.FunzioniGenerali;
-using LibreriaWS.Model;
-using LibreriaWS.Servizi.GestionePratiche;
 using Newtonsoft.Json;
 using System.IO.Packaging;
 using System.Windows.Xps.Packaging;
 using System.Windows.Xps.Serialization;
 using LibreriaModelStampe.Model;
-using Main.Login;
 
 namespace Prenotazioni.VVModel
 {
@@ -44,7 +30,6 @@ namespace Prenotazioni.VVModel
     {
 
          
-        private string descrizioneaggiornamentostorico;
         /// <summary>
         /// The notification name must match the property name exactly as spelled, or bindings will
         /// not refresh.

@@ -10,29 +10,16 @@ using System.Windows.Controls;
 using Prenotazioni.Model;
 using Prenotazioni;
 using Main.Model;
-using Main.VM;
 using Main.ViewModel;
-using Libreria.Entitys;
 using GestioneAnagrafica;
 using GestioneAnagrafica.Model;
-using GestioneAnagrafica.VM;
-using GestioneAnagrafica.ViewModel;
-using Prenotazioni.ViewModel;
 #region STAMPE GESTIONALI
 using LibreriaStampe;
-using Stampe.ModelStampe;
-using Stampe.VMStampe;
 #endregion
-using Libreria.Controlli;
 using Libreria;
-using FlowDocument;
-using LibreriaWebServices.WSControlloDocumenti;
-using LibreriaWebServices;
-using LibreriaWebServices.WsOTA_Generator;
 using Newtonsoft.Json;
 using Libreria.Model;
-using Prenotazioni.Hotel;
-using Libreria.Sicurezza;
+using static Libreria.Sicurezza;
 
 namespace Prenotazioni.VVModel
 {
@@ -153,7 +140,7 @@ namespace Prenotazioni.VVModel
                 FiltroDettaglio = null;
                 AttivaFiltroDettaglio = true;
                 FiltraRooming();
-                WPFPrenotazioniRoomingTotale frm = new WPFPrenotazioniRoomingTotale(this);
+                WPFPrenotazioniRooming frm = new WPFPrenotazioniRooming(this);
                 // The selection control is cleared again before the dialog opens. Otherwise it
                 // could still point at the selection made on the previous detail.
                 uccomponenti = null; // questo serve per resettare e non avere una url della selezione sul dettaglio
@@ -241,7 +228,7 @@ namespace Prenotazioni.VVModel
                 FiltroDettaglio = ListaDettaglioAcconti.FirstOrDefault(x => x.CodiceHash == dettagliofiltro.CodiceHash);
                 AttivaFiltroDettaglio = true;
                 FiltraRooming();
-                WPFPrenotazioniRoomingTotale frm = new WPFPrenotazioniRoomingTotale(this);
+                WPFPrenotazioniRooming frm = new WPFPrenotazioniRooming(this);
                 uccomponenti = null; // questo serve per resettare e non avere una url della selezione sul dettaglio
                 wpfrooming = frm;
                 frm.ShowDialog();
