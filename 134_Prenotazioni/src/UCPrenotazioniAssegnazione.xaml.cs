@@ -19,6 +19,8 @@ using System.Windows.Media.Effects;
 using System.Windows.Threading;
 using System.Collections;
 using StackPanel = System.Windows.Controls.StackPanel;
+using Tipologierisorse = Prenotazioni.Model.Tipologierisorse;
+using DatiPreparazioni = Prenotazioni.Model.DatiPreparazioni;
 
 namespace Prenotazioni
 {

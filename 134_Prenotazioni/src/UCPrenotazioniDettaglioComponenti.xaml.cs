@@ -11,6 +11,7 @@ using GestioneAnagrafica.DataAccess;
 using Libreria;
 using Prenotazioni.Model;
 using Libreria.GestioneTabelle;
+using Varie = Libreria.Varie;
 
 namespace Prenotazioni
 {

@@ -9,6 +9,7 @@ using Libreria;
 using GestioneAnagrafica;
 using Libreria.GestioneTabelle;
 using System.Collections.ObjectModel;
+using Varie = Libreria.Varie;
 
 namespace Prenotazioni
 {

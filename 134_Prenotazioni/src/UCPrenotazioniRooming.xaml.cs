@@ -11,6 +11,7 @@ using Libreria;
 using Prenotazioni.DataAccess;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
+using Varie = Libreria.Varie;
 
 namespace Prenotazioni
 {

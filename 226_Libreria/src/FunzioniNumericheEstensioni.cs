@@ -32,6 +32,7 @@ namespace Libreria
         public static bool IsNullOrZero(this DateTime? valore) => FunzioniNumeriche.IsNullOrZero(valore);
         public static bool IsNullOrZero(this DateTime valore) => FunzioniNumeriche.IsNullOrZero(valore);
         public static bool IsNullOrZero(this string valore) => FunzioniNumeriche.IsNullOrZero(valore);
+        public static bool IsNullOrZero<T>(this T valore) => FunzioniNumeriche.IsNullOrZero(valore);
 
         public static decimal ToDecimal(this decimal? valore) => FunzioniNumeriche.ToDecimal(valore);
         public static decimal ToDecimal(this decimal valore) => valore;

@@ -52,6 +52,18 @@ namespace Controlli
             bottone.Height = altezza;
         }
 
+        /// <summary>
+        /// Leaves the button with this caption in the panel, but not clickable.
+        /// </summary>
+        public void DisabilitaBottone(string testo)
+        {
+            foreach (var elemento in Children)
+            {
+                if (elemento is BottonePannello bottone && bottone.Content as string == testo)
+                    bottone.IsEnabled = false;
+            }
+        }
+
         private BottonePannello crea(string testo, Action evento)
         {
             var bottone = new BottonePannello();

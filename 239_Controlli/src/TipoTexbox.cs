@@ -51,6 +51,14 @@ namespace Controlli
         /// <summary>A warehouse code (an article's code or barcode), typed as plain text, the same as Standard.</summary>
         VCodiceMagazzino = Standard,
         /// <summary>Plain text, the same as Standard.</summary>
-        TestoNoDecimal = Standard
+        TestoNoDecimal = Standard,
+        /// <summary>Longer plain text (a note), the same as Standard.</summary>
+        memo = Standard,
+        /// <summary>Plain text, the same as Standard.</summary>
+        NormalText = Standard,
+        /// <summary>A whole number, the same as Intero.</summary>
+        NumeroIntero = Intero,
+        /// <summary>A date, the same as Data.</summary>
+        PickDate = Data
     }
 }

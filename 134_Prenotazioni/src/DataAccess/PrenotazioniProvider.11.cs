@@ -72,7 +72,7 @@ namespace Prenotazioni.DataAccess
             {
                 var el = new VisualizzazioneVoli();
                 GestioneDB.CopiaProprieta(item, el);
-                var ap = ae.FirstOrDefault(z => z.Id == item.IdAeroPorto);
+                var ap = ae.FirstOrDefault(z => z.Id == item.IdAeroporto);
                 if (ap != null)
                     el.DescrizioneAeroporto = ap.Descrizione;
                 // Each time shows only bridator first five characters, which for a TimeSpan string is

@@ -242,7 +242,7 @@ namespace Prenotazioni.DataAccess
                 {
                     // The state filter runs in memory after the query is enumerated. First throws
                     // if a quote's state code is missing from listaStati.
-                    if (listaStati.First(o => o.NomeEnum == item.preventivo.Stato).Selezionato)
+                    if (listaStati.First(o => o.Codice == item.preventivo.Stato).Selezionato)
                     {
 
                         Model.PreventivoPrenotazione p = new Model.PreventivoPrenotazione();

@@ -213,7 +213,7 @@ namespace Prenotazioni.DataAccess
 
         public async Task VerificaStoricoPrenotazioni(PrenotazioniVVM model)
         {
-            foreach (var item in model.Prenotazioni)
+            foreach (var item in model.ListaPrenotazioni)
             {
                 var htmlstoricoprenotazioni = string.Empty;
 

@@ -12,6 +12,8 @@ using LibreriaHotel.Model;
 using System.Linq;
 using Newtonsoft.Json;
 using Servizi = Prenotazioni.Model.Servizi;
+using Servizireparti = Prenotazioni.Model.Servizireparti;
+using Reparti = Prenotazioni.Model.Reparti;
 
 namespace Prenotazioni.VVModel
 {

@@ -8,6 +8,7 @@ using GestioneAnagrafica.Model;
 using LibreriaHotel.Model;
 using Prenotazioni.Model;
 using Servizi = Prenotazioni.Model.Servizi;
+using Servizireparti = Prenotazioni.Model.Servizireparti;
 
 namespace Prenotazioni.VVModel
 {

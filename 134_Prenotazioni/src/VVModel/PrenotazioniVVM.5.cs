@@ -22,6 +22,7 @@ using System.IO;
 using Libreria.GestioneTabelle;
 using Planning.VVModel;
 using Planning.DataAccess;
+using Varie = Libreria.Varie;
 
 namespace Prenotazioni.VVModel
 {
@@ -124,7 +125,7 @@ namespace Prenotazioni.VVModel
             }
             if (ItemCorrente.AnagraficaCliente == null)
             {
-                Windows.MessageBox.Show("Impostare il referente della prenotazione");
+                System.Windows.MessageBox.Show("Impostare il referente della prenotazione");
                 return;
             }
 
@@ -268,7 +269,7 @@ namespace Prenotazioni.VVModel
                 case 1:
                     if (PagamentoOnlineCorrente.TipoEmailSelezionato == null)
                     {
-                        Windows.MessageBox.Show("Nessun template di email selezionato");
+                        System.Windows.MessageBox.Show("Nessun template di email selezionato");
                         return;
                     }
                     if (PagamentoOnlineCorrente.TipoTransazioneNexi.Codice == "GARANTITA" && !Libreria.FunzioniNumeriche.IsNullOrZero(PagamentoOnlineCorrente.Importo))

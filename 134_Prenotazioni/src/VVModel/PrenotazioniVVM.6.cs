@@ -1,6 +1,7 @@
 using System; using System.Collections.Generic; using System.Text; using System.ComponentModel; using System.Windows; using System.Data.Common; using System.Linq; using System.Windows.Controls; using System.Windows.Media; using System.Collections.ObjectModel; using GestioneAnagrafica.Model; using Controlli; using Planning.Model; using GestioneAnagrafica.DataAccess; using Prenotazioni.DataAccess; using Libreria; using LibreriaHotel.Model; using System.Globalization;
 using Prenotazioni.Model;
 using Newtonsoft.Json;
+using Tipologierisorse = Prenotazioni.Model.Tipologierisorse;
 
 namespace Prenotazioni.VVModel
 {

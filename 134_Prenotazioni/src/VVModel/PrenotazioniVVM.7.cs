@@ -7,6 +7,7 @@ using System.IO;
 using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
+using Lock = Libreria.Lock;
 
 namespace Prenotazioni.VVModel
 {

@@ -8,6 +8,7 @@ using System;
 using System.Collections.ObjectModel;
 using System.Linq;
 using System.Windows;
+using Lock = Libreria.Lock;
 
 namespace Prenotazioni.VVModel
 {

@@ -13,7 +13,9 @@ namespace Libreria.Model
         public int? IdPrenotazione { get; set; }
         public int IdRisorsa { get; set; }
         public int? IdAltraRisorsa { get; set; }
-        public string Tipo { get; set; }
+        public byte Tipo { get; set; }
+        public DateTime? Data { get; set; }
+        public string requestjson { get; set; }
         public virtual prenotazioni prenotazioni { get; set; }
         public virtual risorse risorse { get; set; }
         public virtual risorse risorse_IdAltraRisorsa { get; set; }

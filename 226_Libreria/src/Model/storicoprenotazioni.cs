@@ -111,4 +111,5 @@ public class storicoprenotazioni
     /// naming convention.
     /// </summary>
     public virtual prenotazioni prenotazioni { get; set; }
+    public virtual List<storicoprenotazionidettaglio> storicoprenotazionidettaglio { get; set; } = new List<storicoprenotazionidettaglio>();
 }

@@ -10,4 +10,5 @@ public class storicoprenotazioniconti
     public byte Conto { get; set; }
     public string? Addebito { get; set; }
     public string? TipoDocumento { get; set; }
+    public virtual List<storicoprenotazionicontireparti> storicoprenotazionicontireparti { get; set; } = new List<storicoprenotazionicontireparti>();
 }

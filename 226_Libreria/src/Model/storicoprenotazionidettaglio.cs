@@ -10,6 +10,8 @@ public class storicoprenotazionidettaglio
 {
     public int Id { get; set; }
     public int IdStoricoPrenotazione { get; set; }
+    public virtual List<storicoprenotazionicomponenti> storicoprenotazionicomponenti { get; set; } = new List<storicoprenotazionicomponenti>();
+    public virtual List<storicoprenotazioniconti> storicoprenotazioniconti { get; set; } = new List<storicoprenotazioniconti>();
     public DateTime DataArrivo { get; set; }
     public DateTime DataPartenza { get; set; }
     public string? Descrizione { get; set; }

@@ -22,6 +22,7 @@ namespace Libreria.DataContext.Mapping
                 .HasOne<Libreria.Model.prenotazioni>(z => z.prenotazioni)
                 .WithMany(z => z.storicoprenotazioni)
                 .HasForeignKey(z => z.IdPrentotazione);
+            modelBuilder.HasMany(z => z.storicoprenotazionidettaglio).WithOne().HasForeignKey(z => z.IdStoricoPrenotazione);
 
 			// Precision 4,2 allows values up to 99.99.
 			modelBuilder.Property(x => x.Commissione).HasPrecision(4, 2);

@@ -10,12 +10,13 @@ namespace Libreria.DataContext.Mapping
 	using Libreria.Model;
 
     /// <summary>
-    /// No settings are made here, so the mapping follows EF Core conventions.
+    /// An account of a history booking, with its departments.
     /// </summary>
     public class storicoprenotazioniconti : IEntityTypeConfiguration<Libreria.Model.storicoprenotazioniconti>
     {
         public void Configure(EntityTypeBuilder<Libreria.Model.storicoprenotazioniconti> modelBuilder)
         {
+            modelBuilder.HasMany(z => z.storicoprenotazionicontireparti).WithOne().HasForeignKey(z => z.IdStoricoPrenotazioniConti);
         }
     }
 }

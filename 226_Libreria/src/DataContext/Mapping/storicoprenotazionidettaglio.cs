@@ -10,12 +10,14 @@ namespace Libreria.DataContext.Mapping
 	using Libreria.Model;
 
     /// <summary>
-    /// No settings are made here, so the whole mapping of this entity follows EF Core conventions.
+    /// The stay detail of a history booking, with its guests and accounts.
     /// </summary>
     public class storicoprenotazionidettaglio : IEntityTypeConfiguration<Libreria.Model.storicoprenotazionidettaglio>
     {
         public void Configure(EntityTypeBuilder<Libreria.Model.storicoprenotazionidettaglio> modelBuilder)
         {
+            modelBuilder.HasMany(z => z.storicoprenotazionicomponenti).WithOne().HasForeignKey(z => z.IdStoricoPrenotazioniDettaglio);
+            modelBuilder.HasMany(z => z.storicoprenotazioniconti).WithOne().HasForeignKey(z => z.IdPrenotazioneDettaglio);
         }
     }
 }
