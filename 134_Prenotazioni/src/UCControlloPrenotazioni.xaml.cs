@@ -83,7 +83,7 @@ namespace Prenotazioni
 
                 // The archive is extracted into the same folder, and the .pnt file it holds is
                 // then read as XML.
-                Zip.UnZipFiles(destinazione + nomezip, destinazione);
+                Zip.UnZipFiles(destinazione + nomezip, destinazione, null, false);
                 using (System.IO.Stream file = new System.IO.FileStream(destinazione + nomefile, FileMode.Open, FileAccess.Read))
                     model.ItemStorico = serializer.Deserialize(file) as Prenotazioni.Model.Prenotazioni;
             }

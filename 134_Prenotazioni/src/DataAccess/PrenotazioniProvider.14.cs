@@ -57,7 +57,7 @@ namespace Prenotazioni.DataAccess
                 if (datilistino != null)
                 {
                     decimal sconlocamera = 0;
-                    importo = datilistino.Valore;
+                    importo = datilistino.Valore.ToDecimal();
 
                     if (!supplemento.IsNullOrZero()) importo += supplemento.ToDecimal();
 

@@ -403,7 +403,7 @@ namespace Prenotazioni.DataAccess
                 var q = DNROC.ctrhotelprezziservizi.FirstOrDefault(x => x.IdServizi == servizio.Id && x.IdCtrhotelStagioni == cd.IdCtrHotelStagioni);
                 if(q != null)
                 {
-                    result = q.Prezzo;
+                    result = q.Prezzo.ToDecimal();
                 }
                 
                 
@@ -422,7 +422,7 @@ namespace Prenotazioni.DataAccess
                 var q = DNROC.ctrhotelprezziservizi.FirstOrDefault(x => x.IdCtrhotelStagioni == idCtrHotelStagioni && x.IdServizi == idservizio);
                 if (q != null)
                 {
-                    result = q.Prezzo;
+                    result = q.Prezzo.ToDecimal();
                 }
 
 

@@ -18,7 +18,7 @@ namespace Prenotazioni.DataAccess
             {
                 ctrhoteltipologie listino = dbcontext.ctrhoteltipologie.FirstOrDefault(x => x.Id == idtipologialistino);
                 if (listino != null)
-                    idtipologia = listino.IdTipologieRisorse;
+                    idtipologia = listino.IdTipologieRisorse ?? 0;
             };
             return idtipologia;
         }
@@ -31,7 +31,7 @@ namespace Prenotazioni.DataAccess
             {
                 // Throws when no resource has this code, since the property is read from a null
                 // result.
-                idtipologiarisorsa = dbcontext.risorse.FirstOrDefault(x => x.Codice == codicerisorsa).IdTipologieRisorse;
+                idtipologiarisorsa = dbcontext.risorse.FirstOrDefault(x => x.Codice == codicerisorsa).IdTipologieRisorse ?? 0;
             };
 
             return idtipologiarisorsa;

@@ -195,6 +195,7 @@ namespace Prenotazioni.VVModel
             conto.DataArrivo = ItemCorrente.DataInizio;
             conto.DataPartenza = ItemCorrente.DataFine;
             conto.NumeroOspiti = (short)ItemCorrente.TotaleOspiti;
+            LibreriaStampe.ControlloPersonalizzazioni.RichiamoMetodo(this, allconti, "Hotel.PrecontoHotel", "StampaDocumento");
         }
 
         public void EffettuaEntrataOspiti(Prenotazionidettaglio itemd, int numeroospiti, DateTime? datamin, DateTime? datamax)

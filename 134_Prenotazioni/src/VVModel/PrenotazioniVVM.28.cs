@@ -191,7 +191,7 @@ namespace Prenotazioni.VVModel
                     ContiHotel ch = new ContiHotel();
                     ch.IntestazioneDocumento = ListaTipiAcconto.First(x => x.Codice == PenaleCorrente.TipoDocumento).Descrizione.CapitalizzaStringa();
                     string suffisso = string.Empty;
-                    ch.IntestazioneDocumento += " nr. " + VarieHotel.FormaNumeroDocumento(ItemCorrente.IdStrutturaRicettiva, cassa.NumeroDocumento, cassa.Sezionale, ref suffisso) + " del " + cassa.DataDocumento.ToShortDateString();
+                    ch.IntestazioneDocumento += " nr. " + VarieHotel.FormaNumeroDocumento(ItemCorrente.IdStrutturaRicettiva.Value, cassa.NumeroDocumento, cassa.Sezionale, ref suffisso) + " del " + cassa.DataDocumento.ToShortDateString();
                     ch.Suffisso = suffisso;
                     ch.Sezionale = (int)cassa.Sezionale;
                     ch.TipoCalcolo = cassa.TipoCalcolo;
@@ -319,11 +319,11 @@ namespace Prenotazioni.VVModel
                                 ObservableCollection<Cassaincassi> Lco = new ObservableCollection<Cassaincassi>(cassa.ListaIncassi);
                                 cassa.ListaIncassi = new ObservableCollection<Cassaincassi>(cassa.ListaIncassi.Concat(Lincs));
                                 cassa.ListaIncassi = new ObservableCollection<Cassaincassi>(cassa.ListaIncassi.Where(x => (x.Valore != 0)));
-                                LibreriaStampe.ControlloPersonalizzazioni.RichiamoMetodo(this, cassa, "Hotel.ContoHotel", "StampaScontrinoRT", ref RispostaStampa);
+                                LibreriaStampe.ControlloPersonalizzazioni.RichiamoMetodo(this, cassa, "Hotel.ContoHotel", "StampaScontrinoRT", out RispostaStampa);
                                 cassa.ListaIncassi = Lco;
                             } 
                             else
-                                LibreriaStampe.ControlloPersonalizzazioni.RichiamoMetodo(this, cassa, "Hotel.ContoHotel", "StampaScontrinoRT", ref RispostaStampa);
+                                LibreriaStampe.ControlloPersonalizzazioni.RichiamoMetodo(this, cassa, "Hotel.ContoHotel", "StampaScontrinoRT", out RispostaStampa);
                             RispostaRT = new RispostaRT();
                             Libreria.GestioneDB.CopiaProprieta(RispostaStampa, RispostaRT);
                             // Any text in Risposta means the fiscal printer reported an error. The
@@ -343,11 +343,11 @@ namespace Prenotazioni.VVModel
                                 ObservableCollection<Cassaincassi> Lco = new ObservableCollection<Cassaincassi>(cassa.ListaIncassi);
                                 cassa.ListaIncassi = new ObservableCollection<Cassaincassi>(cassa.ListaIncassi.Concat(Lincs));
                                 cassa.ListaIncassi = new ObservableCollection<Cassaincassi>(cassa.ListaIncassi.Where(x => (x.Valore != 0)));
-                                LibreriaStampe.ControlloPersonalizzazioni.RichiamoMetodo(this, cassa, "Hotel.ContoHotel", "StampaScontrinoRidottoRT", ref RispostaStampa);
+                                LibreriaStampe.ControlloPersonalizzazioni.RichiamoMetodo(this, cassa, "Hotel.ContoHotel", "StampaScontrinoRidottoRT", out RispostaStampa);
                                 cassa.ListaIncassi = Lco;
                             }
                             else
-                                LibreriaStampe.ControlloPersonalizzazioni.RichiamoMetodo(this, cassa, "Hotel.ContoHotel", "StampaScontrinoRidottoRT", ref RispostaStampa);
+                                LibreriaStampe.ControlloPersonalizzazioni.RichiamoMetodo(this, cassa, "Hotel.ContoHotel", "StampaScontrinoRidottoRT", out RispostaStampa);
                             RispostaRT = new RispostaRT();
                             Libreria.GestioneDB.CopiaProprieta(RispostaStampa, RispostaRT);
                             if (!String.IsNullOrEmpty(RispostaStampa.Risposta))

@@ -63,7 +63,7 @@ namespace Prenotazioni.VVModel
             {
                 // The receipt data is written first, then read back so the PDF and email choice
                 // can be stored on the saved record.
-                var v = LibreriaStampe.RegistratoreCassa.DatiRT.AggiornaDatiRT("H", cassa.Id, cassa.DataDocumento, (int)cassa.Sezionale, RispostaRT);
+                LibreriaStampe.RegistratoreCassa.DatiRT.AggiornaDatiRT("H", cassa.Id, cassa.DataDocumento, (int)cassa.Sezionale, RispostaRT);
 
                 //stampa pdf
                 Libreria.Model.datirt rt = LibreriaStampe.RegistratoreCassa.DatiRT.LeggiRT("H", cassa.Id);

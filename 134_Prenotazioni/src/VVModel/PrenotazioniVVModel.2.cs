@@ -382,7 +382,7 @@ namespace Prenotazioni.VVModel
                                     return;
                             }
                         ContiHotel CH = new ContiHotel();
-                        CH.IntestazioneDocumento = ListaTipiAcconto.First(x => x.Codice == AccontoCorrente.TipoDocumento).Descrizione.CapitalizzaStringa() + " nr. " + VarieHotel.FormaNumeroDocumento(ItemCorrente.IdStrutturaRicettiva, Cassa.NumeroDocumento, Cassa.Sezionale, out string suffisso) + " del " + Cassa.DataDocumento.ToShortDateString();
+                        string suffisso = string.Empty; CH.IntestazioneDocumento = ListaTipiAcconto.First(x => x.Codice == AccontoCorrente.TipoDocumento).Descrizione.CapitalizzaStringa() + " nr. " + VarieHotel.FormaNumeroDocumento(ItemCorrente.IdStrutturaRicettiva.Value, Cassa.NumeroDocumento, Cassa.Sezionale, ref suffisso) + " del " + Cassa.DataDocumento.ToShortDateString();
                         CH.Suffisso = suffisso;
                         CH.Sezionale = Cassa.Sezionale;
                         CH.TipoCalcolo = Cassa.TipoCalcolo;
@@ -583,7 +583,7 @@ namespace Prenotazioni.VVModel
                 string Clifordescrizione = string.Empty;
                 decimal ImportoLordo = 0;
                 DateTime? DataDocumentoOriginale = null;
-                Libreria.PartiteAperte.CreaPartita(CodiceAzienda, Sottoconto, TipoPartita, DataRegistrazione, NumeroDocumento, DataDocumento, Causale, Importo, IdCassa, IdRegistrazioneContabile, IdPrimanota, Annotazioni, Clifordescrizione, ImportoLordo, DataDocumentoOriginale);
+                Libreria.PartiteAperte.CreaPartita(CodiceAzienda, Sottoconto, TipoPartita, DataDocumento, NumeroDocumento, DataDocumento, Causale, Importo, IdCassa, IdRegistrazioneContabile, IdPrimanota, string.Empty, "AN", 0, null, true);
             }
             AggiornaDatiRT(Conto);
             ItemCorrente.swModificato = true;

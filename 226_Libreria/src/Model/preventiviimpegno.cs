@@ -17,8 +17,8 @@ namespace Libreria.Model
         public int? IdRisorsa { get; set; }
         public decimal? Valore { get; set; }
         public string Tipo { get; set; }
-        public DateTime DataInizio { get; set; }
-        public DateTime DataFine { get; set; }
+        public DateTime? DataInizio { get; set; }
+        public DateTime? DataFine { get; set; }
         public int? Adulti { get; set; }
         public int? Infanti { get; set; }
         public int? Bambini { get; set; }
