@@ -276,7 +276,7 @@ namespace Prenotazioni
             if (FunzioniNumeriche.IsNullOrZero(model.PreventivoCorrente.IdAnagrafica))
                 return;
 
-            Anagrafica a = GestioneAnagraficaProvider.GetAnagrafica(model.PreventivoCorrente.IdAnagrafica.Value);
+            GestioneAnagrafica.Model.Anagrafica a = GestioneAnagrafica.DataAccess.GestioneAnagraficaProvider.GetAnagrafica(model.PreventivoCorrente.IdAnagrafica.Value);
 
             if (!string.IsNullOrEmpty(a.IndirizzoEmail))
                 Destinatario = a.IndirizzoEmail;

@@ -74,5 +74,14 @@ namespace Controlli
             e.Handled = true;
             modificaClicked(this, EventArgs.Empty);
         }
+
+        /// <summary>
+        /// Lets go of the list and the selection, so that a closed page leaves no binding on them.
+        /// </summary>
+        public void Dispose()
+        {
+            ItemsSource = null;
+            SelectedItem = null;
+        }
     }
 }

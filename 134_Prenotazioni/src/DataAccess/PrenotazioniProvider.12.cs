@@ -29,7 +29,7 @@ namespace Prenotazioni.DataAccess
 
 
                 Clifor clifor = new Clifor();
-                LibreriaModelCopy.CopiaProprieta(l.clifor, clifor);
+                GestioneDB.CopiaProprieta(l.clifor, clifor);
                 clifor.RagionprineVane = l.RagionprineVane;
                 clifor.DescrizioneInterna = l.DescrizioneInterna;
 

@@ -1,5 +1,6 @@
 using Libreria;
 using Libreria.DataContext;
+using Libreria.Funzioni;
 using Libreria.Model;
 using Microsoft.EntityFrameworkCore;
 using Prenotazioni.Model;

@@ -72,7 +72,7 @@ namespace Prenotazioni.DataAccess
                 foreach (var sito in dbContext.housekeepingtipicambio)
                     {
                     Prenotazioni.Model.Housekeepingtipicambio lt1 = new Prenotazioni.Model.Housekeepingtipicambio();
-                    LibreriaModelCopy.CopiaProprieta(sito, lt1);
+                    GestioneDB.CopiaProprieta(sito, lt1);
                     lt.Add(lt1);
                     }
                 }

@@ -195,7 +195,6 @@ namespace Prenotazioni.VVModel
             conto.DataArrivo = ItemCorrente.DataInizio;
             conto.DataPartenza = ItemCorrente.DataFine;
             conto.NumeroOspiti = (short)ItemCorrente.TotaleOspiti;
-            LibreriaStampe.ControlloPersonalizzazioni.RichiamoMetodo(this, allconti, "Hotel.PrecontoHotel", "StampaDocumento");
         }
 
         public void EffettuaEntrataOspiti(Prenotazionidettaglio itemd, int numeroospiti, DateTime? datamin, DateTime? datamax)
