@@ -70,8 +70,8 @@ namespace Prenotazioni.DataAccess
                 var pasti = DNROC.prenotazionipasti.AsNoTracking().Where(x => iddettagli.Contains(x.IdPrenotazioniDettaglio)).OrderBy(x => x.Id).ToList();
                 var componenti = DNROC.prenotazionicomponenti.AsNoTracking().Where(x => iddettagli.Contains(x.IdPrenotazioniDettaglio)).OrderBy(x => x.Id).ToList();
                 var idcomponenti = componenti.Select(x => x.Id).ToList();
-                var componentirisorse = DNROC.prenotazionicomponentirisorse.AsNoTracking().Where(x => idcomponenti.Contains(x.IdPrenotazioniComponenti)).OrderBy(x => x.Id).ToList();
-                var conti = DNROC.prenotazioniconti.AsNoTracking().Where(x => iddettagli.Contains(x.IdPrenotazioneDettaglio)).OrderBy(x => x.Id).ToList();
+                var componentirisorse = DNROC.prenotazionicomponentirisorse.AsNoTracking().Where(x => x.IdPrenotazioniComponenti != null && idcomponenti.Contains(x.IdPrenotazioniComponenti.Value)).OrderBy(x => x.Id).ToList();
+                var conti = DNROC.prenotazioniconti.AsNoTracking().Where(x => x.IdPrenotazioneDettaglio != null && iddettagli.Contains(x.IdPrenotazioneDettaglio.Value)).OrderBy(x => x.Id).ToList();
                 var idconti = conti.Select(x => x.Id).ToList();
                 var contireparti = DNROC.prenotazionicontireparti.AsNoTracking().Where(x => idconti.Contains(x.IdPrenotazioniConti)).ToList();
 
