@@ -191,5 +191,71 @@ namespace Prenotazioni.DataAccess
                 return item;
             }
         }
+
+        /// <summary>
+        /// The price lists, portal ones (TipoListino "P") or the others, each with its periods, their
+        /// seasons (dates, room types with their prices, charges and discounts) and all its dates,
+        /// ordered by start.
+        /// </summary>
+        internal ObservableCollection<Ctrhotel> GetCtrHotel(bool swportali)
+        {
+            ObservableCollection<Ctrhotel> listini = new ObservableCollection<Ctrhotel>();
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var testate = DNROC.ctrhotel.AsNoTracking().Where(x => swportali ? x.TipoListino == "P" : (x.TipoListino == null || x.TipoListino != "P")).OrderBy(x => x.Descrizione).ToList();
+                var riferimenti = DNROC.ctrhotelriferimenti.AsNoTracking().ToList();
+                var stagioni = DNROC.ctrhotelstagioni.AsNoTracking().ToList();
+                var date = DNROC.ctrhoteldate.AsNoTracking().OrderBy(x => x.DataInizio).ToList();
+                var tipologie = DNROC.ctrhoteltipologie.AsNoTracking().ToList();
+                var prezzi = DNROC.ctrhotelprezzi.AsNoTracking().ToList();
+                var addebiti = DNROC.ctrhoteladdebiti.AsNoTracking().ToList();
+                var sconti = DNROC.ctrhotelsconti.AsNoTracking().ToList();
+                foreach (var testata in testate)
+                {
+                    Ctrhotel listino = GestioneDB.CopiaProprieta(testata, new Ctrhotel());
+                    listino.ListaRiferimenti = new ObservableCollection<Ctrhotelriferimenti>();
+                    listino.ListaDate = new ObservableCollection<Ctrhoteldate>();
+                    foreach (var rif in riferimenti.Where(x => x.IdCtrHotel == testata.Id).OrderBy(x => x.DataInizio))
+                    {
+                        Ctrhotelriferimenti riferimento = GestioneDB.CopiaProprieta(rif, new Ctrhotelriferimenti());
+                        riferimento.ListaStagioni = new ObservableCollection<Ctrhotelstagioni>();
+                        foreach (var sta in stagioni.Where(x => x.IdCtrHotelRiferimenti == rif.Id))
+                        {
+                            Ctrhotelstagioni stagione = GestioneDB.CopiaProprieta(sta, new Ctrhotelstagioni());
+                            stagione.ListaDate = new ObservableCollection<Ctrhoteldate>(date.Where(x => x.IdCtrHotelStagioni == sta.Id).Select(x => GestioneDB.CopiaProprieta(x, new Ctrhoteldate())));
+                            foreach (var data in stagione.ListaDate)
+                                listino.ListaDate.Add(data);
+                            stagione.ListaTipologie = new ObservableCollection<Ctrhoteltipologie>();
+                            foreach (var tip in tipologie.Where(x => x.IdCtrHotelStagioni == sta.Id))
+                            {
+                                Ctrhoteltipologie tipologia = GestioneDB.CopiaProprieta(tip, new Ctrhoteltipologie());
+                                tipologia.ListaPrezzi = new ObservableCollection<Ctrhotelprezzi>(prezzi.Where(x => x.IdCtrHotelTipologie == tip.Id).Select(x => GestioneDB.CopiaProprieta(x, new Ctrhotelprezzi())));
+                                stagione.ListaTipologie.Add(tipologia);
+                            }
+                            stagione.ListaAddebiti = new ObservableCollection<Ctrhoteladdebiti>();
+                            foreach (var add in addebiti.Where(x => x.IdCtrHotelStagioni == sta.Id))
+                            {
+                                Ctrhoteladdebiti addebito = GestioneDB.CopiaProprieta(add, new Ctrhoteladdebiti());
+                                addebito.Servizio = listaservizi.FirstOrDefault(x => x.Id == add.IdServizi);
+                                addebito.Reparto = listareparti.FirstOrDefault(x => x.Id == add.IdReparti);
+                                stagione.ListaAddebiti.Add(addebito);
+                            }
+                            stagione.ListaSconti = new ObservableCollection<Ctrhotelsconti>();
+                            foreach (var sco in sconti.Where(x => x.IdCtrHotelStagioni == sta.Id))
+                            {
+                                Ctrhotelsconti sconto = GestioneDB.CopiaProprieta(sco, new Ctrhotelsconti());
+                                sconto.Sconto = listasconti.FirstOrDefault(x => x.Id == sco.IdScontiSupplementi);
+                                stagione.ListaSconti.Add(sconto);
+                            }
+                            riferimento.ListaStagioni.Add(stagione);
+                        }
+                        listino.ListaRiferimenti.Add(riferimento);
+                    }
+                    listino.ListaDate = new ObservableCollection<Ctrhoteldate>(listino.ListaDate.OrderBy(x => x.DataInizio));
+                    listini.Add(listino);
+                }
+            }
+            return listini;
+        }
     }
 }
