@@ -257,5 +257,42 @@ namespace Prenotazioni.DataAccess
             }
             return listini;
         }
+
+        /// <summary>
+        /// The first day, from dataarrivo on, on which a booking that is not cancelled holds this
+        /// room; null when none does.
+        /// </summary>
+        internal DateTime? CaricaImpegnoCamera(DateTime dataarrivo, int idrisorsa)
+        {
+            using (var DNROC = new LibreriaDBContext())
+            {
+                return (from Tris in DNROC.prenotazionirisorse
+                        join Tdett in DNROC.prenotazionidettaglio on Tris.IdPrenotazioniDettaglio equals Tdett.Id
+                        join Tpren in DNROC.prenotazioni on Tdett.IdPrenotazione equals Tpren.Id
+                        where Tris.IdRisorsa == idrisorsa && Tpren.Stato != "CA"
+                              && (Tris.DataInizio ?? Tdett.DataArrivo) >= dataarrivo
+                        select (DateTime?)(Tris.DataInizio ?? Tdett.DataArrivo)).Min();
+            }
+        }
+
+        /// <summary>
+        /// The stays in the rooms around the period (arriving by the day after datafine, leaving
+        /// from datainizio on), with each room's housekeeping note, for the assignment panels.
+        /// </summary>
+        internal ObservableCollection<DatiPreparazioni> GetPreparazioni(DateTime datainizio, DateTime datafine)
+        {
+            using (var DNROC = new LibreriaDBContext())
+            {
+                DateTime limite = datafine.AddDays(1);
+                var righe = (from Tris in DNROC.prenotazionirisorse
+                             join Tdett in DNROC.prenotazionidettaglio on Tris.IdPrenotazioniDettaglio equals Tdett.Id
+                             join Tpren in DNROC.prenotazioni on Tdett.IdPrenotazione equals Tpren.Id
+                             where Tpren.Stato != "CA"
+                                   && (Tris.DataInizio ?? Tdett.DataArrivo) <= limite
+                                   && (Tris.DataFine ?? Tdett.DataPartenza) >= datainizio
+                             select new { Tris.IdRisorsa, Camera = Tris.risorse.Codice, DataArrivo = Tris.DataInizio ?? Tdett.DataArrivo, Tris.NoteGovernante }).ToList();
+                return new ObservableCollection<DatiPreparazioni>(righe.Select(x => new DatiPreparazioni { IdRisorsa = x.IdRisorsa, Camera = x.Camera, DataArrivo = x.DataArrivo, Nota = x.NoteGovernante }));
+            }
+        }
     }
 }
