@@ -44,10 +44,10 @@ namespace Prenotazioni.DataAccess
                         GestioneDB.CopiaProprieta(itemadd.pacchettiaddebiti, pacchettiadd);
                         pacchettiadd.Servizio = new Servizi();
                         // The service and department come in as lists because of the Where in the
-                        // query. CopiaProprieta receives those lists, not single rows.
-                        GestioneDB.CopiaProprieta(itemadd.articoli, pacchettiadd.Servizio);
+                        // query; their first row is the one copied.
+                        GestioneDB.CopiaProprieta(itemadd.articoli[0], pacchettiadd.Servizio);
                         pacchettiadd.Reparto = new Reparti();
-                        GestioneDB.CopiaProprieta(itemadd.reparti, pacchettiadd.Reparto);
+                        GestioneDB.CopiaProprieta(itemadd.reparti[0], pacchettiadd.Reparto);
                         pacchetti.ListaAddebiti.Add(pacchettiadd);
                     }
                 }
