@@ -61,6 +61,7 @@ namespace Libreria.Model
         public bool? sianswInviato { get; set; }
         public string TipoBlackList { get; set; }
         public bool? htlswDocumentoRF { get; set; }
+        public bool? htlswArrotondaSconto { get; set; }
         public bool? swSplitPayment { get; set; }
         public bool? swFattureVenditaRA { get; set; }
         public string htlColoreTableau { get; set; }

@@ -19,6 +19,7 @@ namespace Libreria.Model
         public string Descrizione { get; set; }
         public TimeSpan? OraArrivo { get; set; }
         public string PastoArrivo { get; set; }
+        public TimeSpan? OraColazione { get; set; }
         public virtual List<prenotazionitipologie>? prenotazionitipologie { get; set; }
         public virtual tabellaparametri tabellaparametri_IdVoloArrivo { get; set; }
         public virtual tabellaparametri tabellaparametri_IdVoloPartenza { get; set; }
