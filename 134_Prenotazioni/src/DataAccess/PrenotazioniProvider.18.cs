@@ -26,6 +26,7 @@ using Prenotazioni;
 using System.Security.Policy;
 using Planning.Model;
 using LibreriaStampe;
+using Prenotazioni.Stampe;
 using Document = MigraDoc.DocumentObjectModel.Document;
 using MigraDoc.Rendering;
 using Newtonsoft.Json.Linq;
