@@ -86,12 +86,18 @@ namespace Prenotazioni.VVModel
                 listapreconti[0].Acconto = acconti;
 
             if (!swnascosto && listapreconti.Count != 0)
-            {
-                Cassa scelta = listapreconti.Count == 1 ? listapreconti[0] : new WPFPrenotazioniPreconti(this, listapreconti).ShowDialog();
-                if (scelta != null)
-                    StampaPreconto(scelta);
-            }
+                ScegliPreconto(listapreconti);
             return swnettoacconti ? totale - acconti : totale;
+        }
+
+        /// <summary>
+        /// Prints the pre-bill, asking which one when the charges go to several accounts.
+        /// </summary>
+        private void ScegliPreconto(ObservableCollection<Cassa> listapreconti)
+        {
+            Cassa scelta = listapreconti.Count == 1 ? listapreconti[0] : new WPFPrenotazioniPreconti(this, listapreconti).ShowDialog();
+            if (scelta != null)
+                StampaPreconto(scelta);
         }
     }
 }
