@@ -468,6 +468,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (108, N'Fatturazione'); --
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (109, N'StatisticaVociCedolino'); -- 131_StatisticaVociCedolino
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (110, N'Addebiti'); -- 132_Addebiti
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (111, N'AnticipoPrenotazioni'); -- 133_AnticipoPrenotazioni
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1134, N'Prenotazioni'); -- 134_Prenotazioni
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (112, N'TipologiaPasti'); -- 135_TipologiaPasti
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (113, N'CalcoliMensili'); -- 136_CalcoliMensili
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (114, N'Comuni'); -- 137_Comuni
@@ -780,6 +781,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (111, 100, 83, 109, 28, N'StatisticaVociCedolino'); -- 131_StatisticaVociCedolino
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (112, 100, 83, 110, 29, N'Addebiti'); -- 132_Addebiti
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (113, 100, 83, 111, 30, N'AnticipoPrenotazioni'); -- 133_AnticipoPrenotazioni
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1134, 100, 83, 1134, 30, N'Prenotazioni'); -- 134_Prenotazioni
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (114, 100, 83, 112, 31, N'TipologiaPasti'); -- 135_TipologiaPasti
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (115, 100, 83, 113, 32, N'CalcoliMensili'); -- 136_CalcoliMensili
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (116, 100, 83, 114, 33, N'Comuni'); -- 137_Comuni
