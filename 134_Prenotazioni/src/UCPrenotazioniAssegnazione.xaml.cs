@@ -16,10 +16,11 @@ using System.Runtime.CompilerServices;
 using System.Windows.Input;
 using System.Windows.Media;
 using System.Windows.Media.Effects;
-using QuickAccess;
-using QuickAccess.ModelStd;
 using System.Windows.Threading;
 using System.Collections;
+using StackPanel = System.Windows.Controls.StackPanel;
+using Tipologierisorse = Prenotazioni.Model.Tipologierisorse;
+using DatiPreparazioni = Prenotazioni.Model.DatiPreparazioni;
 
 namespace Prenotazioni
 {

@@ -9,10 +9,9 @@ using GestioneAnagrafica;
 using GestioneAnagrafica.Model;
 using GestioneAnagrafica.DataAccess;
 using Libreria;
-using Prenotazioni.Forms;
 using Prenotazioni.Model;
 using Libreria.GestioneTabelle;
-using StampeNew;
+using Varie = Libreria.Varie;
 
 namespace Prenotazioni
 {

@@ -4,7 +4,7 @@ using System.Collections.ObjectModel;
 using Prenotazioni.Model;
 using System;
 using System.Linq;
-using Libreria.GestioneDB;
+using static Libreria.GestioneDB;
 
 namespace Prenotazioni.DataAccess
 {
@@ -29,7 +29,7 @@ namespace Prenotazioni.DataAccess
 
 
                 Clifor clifor = new Clifor();
-                LibreriaModelCopy.CopiaProprieta(l.clifor, clifor);
+                GestioneDB.CopiaProprieta(l.clifor, clifor);
                 clifor.RagionprineVane = l.RagionprineVane;
                 clifor.DescrizioneInterna = l.DescrizioneInterna;
 

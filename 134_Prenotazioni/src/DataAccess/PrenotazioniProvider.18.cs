@@ -4,9 +4,6 @@ using Libreria;
 using Libreria.DataContext;
 using Libreria.GestioneTabelle;
 using Libreria.Model;
-using Libreria.MVVM;
-using MVVMVelreRio.ViewModel;
-using MVVMVelreRio;
 using Newtonsoft.Json;
 using System;
 using System.Collections.ObjectModel;
@@ -15,61 +12,24 @@ using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
 using Prenotazioni.DataAccess;
-using Prenotazioni.Controlli;
 using System.Xml.Linq;
-using LibreriaStampe.Stampa;
 using LibreriaWS;
 using LibreriaWS.WSAttivazioni;
-using LibreriaWS.WSPrenotazioni;
 using System.Threading.Tasks;
-using Prenotazioni.Interfacce;
-using Planning.Planning;
-using Libreria.GestioneCache;
-using Prenotazioni.ViewModel;
-using static Libreria.GestioneTabelle.GestioneTabelle;
-using Planning.Menu;
 using Microsoft.EntityFrameworkCore;
-using Prenotazioni.Stampe;
 using Planning.DataAccess;
-using Prenotazioni.Classi.BancaDati;
 using LibreriaHotel;
-using LibreriaHotel.Interfacce;
-using LibreriaHotel.TipiParametriFunzioni;
-using LibreriaHotel.Model.Contabilita.IIFimporter;
 using System.Collections.Generic;
 using System.Xml;
-using LibreriaHotel.Syscheck;
-using LibreriaHotel.MessaggioTelefonate;
-using LibreriaHotel.Model.ConfigCheckin;
 using System.Net.Http;
-using LibreriaHotel.GestioneLog;
-using Library.CustomStore;
-using GestioneAnagrafica.Stampa;
-using LibreriaHotel.FoResources;
 using Prenotazioni;
-using LibreriaHotel.Classi.Provider;
 using System.Security.Policy;
-using LibreriaWS.WSWebHook;
-using LibreriaHotel.JsonSerializzabili.PrenotazioniJSON;
 using Planning.Model;
-using LibreriaHotel.JsonSerializzabili.InvioDatiFP;
-using LibreriaHotel.JsonSerializzabili.RispostaValidaloginQualazo;
-using Libreria.JsonSerializzabili.RispostaValidaloginQualazo;
-using LibreriaHotel.JsonSerializzabili.PrenotazioniChannelManager;
-using static LibreriaHotel.TipiEnumerazioni.TipiEnumerazioni;
 using LibreriaStampe;
-using LibreriaHotel.FunzioniExtra;
-using LibreriaHotel.JsonSerializzabili.DorvelixWeb;
-using OfficeOpenXml;
+using Prenotazioni.Stampe;
 using Document = MigraDoc.DocumentObjectModel.Document;
-using MigraDoc.DocumentObjectModel.Tables;
-using MigraDoc.DocumentObjectModel.Shapes;
-using MigraDoc.DocumentObjectModel;
 using MigraDoc.Rendering;
-using LibreriaHotel.JsonSerializzabili.RispostaApiCreaFoglionoleggio;
-using LibreriaHotel.FunzioniQuery;
 using Newtonsoft.Json.Linq;
-using LibreriaHotel.Classi.Provider;
 
 namespace Prenotazioni.DataAccess
 {
@@ -254,7 +214,7 @@ namespace Prenotazioni.DataAccess
 
         public async Task VerificaStoricoPrenotazioni(PrenotazioniVVM model)
         {
-            foreach (var item in model.Prenotazioni)
+            foreach (var item in model.ListaPrenotazioni)
             {
                 var htmlstoricoprenotazioni = string.Empty;
 

@@ -9,7 +9,6 @@ using Libreria.Model;
 using Prenotazioni.Model;
 using Libreria;
 using System.Data;
-using Controlli.Calendario.Model;
 using GestioneAnagrafica.Model;
 using Microsoft.EntityFrameworkCore;
 using System.Security.Cryptography;
@@ -404,7 +403,7 @@ namespace Prenotazioni.DataAccess
                 var q = DNROC.ctrhotelprezziservizi.FirstOrDefault(x => x.IdServizi == servizio.Id && x.IdCtrhotelStagioni == cd.IdCtrHotelStagioni);
                 if(q != null)
                 {
-                    result = q.Prezzo;
+                    result = q.Prezzo.ToDecimal();
                 }
                 
                 
@@ -423,7 +422,7 @@ namespace Prenotazioni.DataAccess
                 var q = DNROC.ctrhotelprezziservizi.FirstOrDefault(x => x.IdCtrhotelStagioni == idCtrHotelStagioni && x.IdServizi == idservizio);
                 if (q != null)
                 {
-                    result = q.Prezzo;
+                    result = q.Prezzo.ToDecimal();
                 }
 
 

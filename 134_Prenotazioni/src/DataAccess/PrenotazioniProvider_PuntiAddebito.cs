@@ -1,6 +1,6 @@
 using Libreria;
 using Libreria.DataContext;
-using Libreria.GestioneDB;
+using static Libreria.GestioneDB;
 using Prenotazioni.Model;
 using System;
 using System.Collections.ObjectModel;
@@ -72,7 +72,7 @@ namespace Prenotazioni.DataAccess
                 foreach (var sito in dbContext.housekeepingtipicambio)
                     {
                     Prenotazioni.Model.Housekeepingtipicambio lt1 = new Prenotazioni.Model.Housekeepingtipicambio();
-                    LibreriaModelCopy.CopiaProprieta(sito, lt1);
+                    GestioneDB.CopiaProprieta(sito, lt1);
                     lt.Add(lt1);
                     }
                 }

@@ -8,29 +8,21 @@ using Controlli;
 using System.Windows;
 using System.ComponentModel;
 using System.Diagnostics;
-using Libreria.Commands;
-using Libreria.VVM;
 using Libreria;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
-using LibreriaWS.DataAccess;
 using GestioneAnagrafica;
 using GestioneAnagrafica.VVModel;
 using LibreriaHotel;
-using LibreriaWS.VVModel;
 using System.Windows.Media.Effects;
 using System.Windows.Interop;
 using System.Windows.Documents;
 using Windows = System.Windows;
 using System.IO;
-using Libreria.ModelliStampe.Conteggi;
-using Libreria.ModelliStampe.Modulistica;
-using Libreria.ModelliStampe;
 using Libreria.GestioneTabelle;
 using Planning.VVModel;
 using Planning.DataAccess;
-using Planning.ClassiDiSupporto;
-using Libreria.ModelliStampe.Prenotazioni;
+using Varie = Libreria.Varie;
 
 namespace Prenotazioni.VVModel
 {
@@ -133,7 +125,7 @@ namespace Prenotazioni.VVModel
             }
             if (ItemCorrente.AnagraficaCliente == null)
             {
-                Windows.MessageBox.Show("Impostare il referente della prenotazione");
+                System.Windows.MessageBox.Show("Impostare il referente della prenotazione");
                 return;
             }
 
@@ -277,7 +269,7 @@ namespace Prenotazioni.VVModel
                 case 1:
                     if (PagamentoOnlineCorrente.TipoEmailSelezionato == null)
                     {
-                        Windows.MessageBox.Show("Nessun template di email selezionato");
+                        System.Windows.MessageBox.Show("Nessun template di email selezionato");
                         return;
                     }
                     if (PagamentoOnlineCorrente.TipoTransazioneNexi.Codice == "GARANTITA" && !Libreria.FunzioniNumeriche.IsNullOrZero(PagamentoOnlineCorrente.Importo))

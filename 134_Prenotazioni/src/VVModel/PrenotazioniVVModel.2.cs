@@ -9,26 +9,19 @@ using System.Windows.Threading;
 using Prenotazioni.Model;
 using GestioneAnagrafica.Model;
 using Libreria;
-using Libreria.DataAccessLayer;
-using Libreria.DataAccess;
 using Libreria.GestioneTabelle;
-using Libreria.ViewModel;
 using System.ComponentModel;
 using Prenotazioni.DataAccess;
 using System.Text.RegularExpressions;
 using GestioneAnagrafica.DataAccess;
-using GestioneAnagrafica.Model.BindingModel;
 using Controlli;
 using System.Windows.Controls.Primitives;
 using LibreriaStampe;
 using System.Xml.Linq;
-using LibreriaStampe.Model;
 using Newtonsoft.Json.Linq;
 using Newtonsoft.Json;
-using Libreria.DataAccessLayer.Versione;
 using System.Xml.Serialization;
 using System.Windows.Controls.Ribbon;
-using LibreriaHotel.DataAccessLayer;
 using LibreriaModelStampe.Model;
 using LibreriaHotel.DataAccess;
 using LibreriaHotel;
@@ -37,10 +30,7 @@ using System.Windows.Markup;
 using ControlC = Controlli;
 using System.Net.Http;
 using System.Net.Http.Headers;
-using PrenotazioniVVModel;
 using System.Windows.Xps;
-using Libreria.AstraHotel;
-using Prenotazioni.Model.PrenotazioniMod;
 using Planning.DataAccess;
 
 namespace Prenotazioni.VVModel
@@ -392,7 +382,7 @@ namespace Prenotazioni.VVModel
                                     return;
                             }
                         ContiHotel CH = new ContiHotel();
-                        CH.IntestazioneDocumento = ListaTipiAcconto.First(x => x.Codice == AccontoCorrente.TipoDocumento).Descrizione.CapitalizzaStringa() + " nr. " + VarieHotel.FormaNumeroDocumento(ItemCorrente.IdStrutturaRicettiva, Cassa.NumeroDocumento, Cassa.Sezionale, out string suffisso) + " del " + Cassa.DataDocumento.ToShortDateString();
+                        string suffisso = string.Empty; CH.IntestazioneDocumento = ListaTipiAcconto.First(x => x.Codice == AccontoCorrente.TipoDocumento).Descrizione.CapitalizzaStringa() + " nr. " + VarieHotel.FormaNumeroDocumento(ItemCorrente.IdStrutturaRicettiva.Value, Cassa.NumeroDocumento, Cassa.Sezionale, ref suffisso) + " del " + Cassa.DataDocumento.ToShortDateString();
                         CH.Suffisso = suffisso;
                         CH.Sezionale = Cassa.Sezionale;
                         CH.TipoCalcolo = Cassa.TipoCalcolo;
@@ -593,7 +583,7 @@ namespace Prenotazioni.VVModel
                 string Clifordescrizione = string.Empty;
                 decimal ImportoLordo = 0;
                 DateTime? DataDocumentoOriginale = null;
-                Libreria.PartiteAperte.CreaPartita(CodiceAzienda, Sottoconto, TipoPartita, DataRegistrazione, NumeroDocumento, DataDocumento, Causale, Importo, IdCassa, IdRegistrazioneContabile, IdPrimanota, Annotazioni, Clifordescrizione, ImportoLordo, DataDocumentoOriginale);
+                Libreria.PartiteAperte.CreaPartita(CodiceAzienda, Sottoconto, TipoPartita, DataDocumento, NumeroDocumento, DataDocumento, Causale, Importo, IdCassa, IdRegistrazioneContabile, IdPrimanota, string.Empty, "AN", 0, null, true);
             }
             AggiornaDatiRT(Conto);
             ItemCorrente.swModificato = true;
