@@ -51,6 +51,8 @@ namespace Controlli
         /// <summary>A warehouse code (an article's code or barcode), typed as plain text, the same as Standard.</summary>
         VCodiceMagazzino = Standard,
         /// <summary>Plain text, the same as Standard.</summary>
-        TestoNoDecimal = Standard
+        TestoNoDecimal = Standard,
+        /// <summary>A whole number of zero or more (a count of pieces), the same as Intero.</summary>
+        IntPositivo = Intero
     }
 }

@@ -17,6 +17,8 @@ using LibreriaMagazzino.Model;
 using Libreria;
 using GestioneAnagrafica.DataAccess;
 
+using Aziendesedi = Accise.Model.Aziendesedi;
+using Clifor = Accise.Model.Clifor;
 namespace Accise.DataAccess
 {
 	/// <summary>
@@ -282,7 +284,7 @@ namespace Accise.DataAccess
         {
             ObservableCollection<Movimentimagazzinoarticoli> lista = new();
             List<movimentimagazzinoarticoli> datidaleggere;
-            int idazienda = InfoGlobali.IdAziendaCorrente;
+            int idazienda = InfoGlobali.IdAziendaCorrente.Value;
             using (var DNROC = new LibreriaDBContext())
             {
                 var movimentiarticoli = DNROC.movimentimagazzinoarticoli;
@@ -304,6 +306,42 @@ namespace Accise.DataAccess
                 Movimentimagazzinoarticoli movmagart = new Movimentimagazzinoarticoli();
                 GestioneDB.CopiaProprieta(item, movmagart);
                 lista.Add(movmagart);
+            }
+            return lista;
+        }
+        /// <summary>
+        /// Righe di scarico delle accise (documento della riga con AcciseTipoMovimento "S") con
+        /// capacità, dell'azienda corrente nel periodo: la stampa le raggruppa per documento ("DD")
+        /// o per giorno ("RG"); l'utilizzo dei contrassegni ("UC") prende le sole righe di articoli
+        /// con un tipo di contrassegno.
+        /// </summary>
+        internal ObservableCollection<MovimentiStampe> LeggiMovimenti(DateTime datainizio, DateTime datafine, string tipo)
+        {
+            ObservableCollection<MovimentiStampe> lista = new();
+            int idazienda = InfoGlobali.IdAziendaCorrente.Value;
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var righe = from movart in DNROC.movimentimagazzinoarticoli
+                            join mov in DNROC.movimentimagazzino on movart.IdMovimentoMagazzino equals mov.Id
+                            join doc in DNROC.documentimagazzino on movart.IdDocumentoMagazzino equals (int?)doc.Id
+                            join art in DNROC.articoli on movart.IdArticolo equals (int?)art.Id
+                            where mov.IdAzienda == idazienda && mov.DataDocumento >= datainizio && mov.DataDocumento <= datafine
+                                && doc.AcciseTipoMovimento == "S" && movart.utifCapacita != null
+                                && (tipo != "UC" || (art.UtfTipoContrassegno != null && art.UtfTipoContrassegno != ""))
+                            select new MovimentiStampe
+                            {
+                                DataDocumento = mov.DataDocumento,
+                                NumeroDocumento = mov.NumeroDocumento,
+                                EsenzioneIVA = mov.EsenzioneIva,
+                                Capacita = movart.utifCapacita,
+                                Grado01 = movart.utifGrado01,
+                                Grado02 = movart.utifGrado02,
+                                Quantita = movart.Quantita,
+                                CoefficienteVendita = art.CoefficienteVendita,
+                                Igp = art.UtfswIGP
+                            };
+                foreach (var riga in righe)
+                    lista.Add(riga);
             }
             return lista;
         }

@@ -25,6 +25,18 @@ namespace Libreria.Model
         public string EsistenzaQuantita { get; set; }
         public bool? swCalcoloProvvigioni { get; set; }
         public string StatisticheMensili { get; set; }
+        public int? DocumentoCollegato { get; set; }
+        public string Suffisso { get; set; }
+        public string TipoNumerazione { get; set; }
+        public string ResiClientiQuantita { get; set; }
+        public string OrdineCalcoloPrezzo { get; set; }
+        public bool? swPrezzoIvato { get; set; }
+        public string AcciseRegistro { get; set; }
+        public string AcciseTipoDocumento { get; set; }
+        public string AcciseTipoMovimento { get; set; }
+        public string AcciseCausale { get; set; }
+        public string AcciseTipoRichiesta { get; set; }
+        public string AcciseStoccaggio { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }
         public virtual List<raccordihotel>? raccordihotel { get; set; }
         public virtual clifor clifor { get; set; }

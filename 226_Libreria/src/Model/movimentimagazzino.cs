@@ -72,6 +72,11 @@ namespace Libreria.Model
         public string Utente { get; set; }
         public string UtenteModifica { get; set; }
         public int? EnowebIdMovimento { get; set; }
+        public string utifCodiceUfficio { get; set; }
+        public string utifPosizioneFiscale { get; set; }
+        public string utifRegistro { get; set; }
+        public string utifStoccaggio { get; set; }
+        public string utifNumeroDasXE { get; set; }
         public virtual aziende aziende { get; set; }
         public virtual documentimagazzino documentimagazzino { get; set; }
         public virtual clifor clifor { get; set; }
