@@ -24,8 +24,9 @@ namespace Accise
       {
       InitializeComponent();
       this.model = model;
-      DataContext = this.model;
+      // Registered before the binding selects the current table, whose editor goes into this grid.
       model.UCAT = this;
+      DataContext = this.model;
       }
 
     private void UserControl_Loaded( object sender, RoutedEventArgs e)
@@ -40,7 +41,7 @@ namespace Accise
 
     private void btnAggiorna_Click(object sender, RoutedEventArgs e)
       {
-
+      model.AggiornaTabella();
       }
 
     /// <summary>

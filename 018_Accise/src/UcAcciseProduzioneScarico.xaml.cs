@@ -18,10 +18,11 @@ namespace Accise
         {
             this.InitializeComponent();
             this.model = model;
-            this.DataContext = this.model;
             // Registers this screen with the model; loading and creating here act on the same
-            // production data as the production screen.
+            // production data as the production screen. It comes before the binding, which ticks
+            // the tax-stamp box and so redraws this screen's grid.
             model.UCAPS = this;
+            this.DataContext = this.model;
         }
 
         private void UserControl_Loaded(object sender, RoutedEventArgs e)
@@ -43,7 +44,7 @@ namespace Accise
         }
 
         /// <summary>
-        /// Runs only on Checked, so unticking the box does not call the model.
+        /// Runs on Checked and Unchecked: the model picks the documents for either state.
         /// </summary>
         private void CheckBox_Checked(object sender, RoutedEventArgs e)
         {

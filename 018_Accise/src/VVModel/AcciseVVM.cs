@@ -2402,6 +2402,19 @@ namespace Accise.VVModel
         }
 
         /// <summary>
+        /// Saves the rows of the table shown as they were edited in its list; a row added there
+        /// takes the table's type.
+        /// </summary>
+        public void AggiornaTabella()
+        {
+            foreach (var riga in TabellaAccise)
+            {
+                if (string.IsNullOrEmpty(riga.TipoTabelle)) riga.TipoTabelle = TipoTabella;
+                DataAccess.Accise.AggiornaTabelleaccise(riga);
+            }
+            VisualizzaTabella();
+        }
+        /// <summary>
         /// Lets the user edit which stamp types one size row is compatible with, then saves the
         /// change.
         /// </summary>
@@ -3770,11 +3783,11 @@ namespace Accise.VVModel
 			pr.Add(p);
 			p = new ParametriReport();
 			p.Nome = "DallaData";
-			p.Valore = StampaDataDal.ToShortDateString();
+			p.Valore = ContrassegnoDal.ToShortDateString();
 			pr.Add(p);
 			p = new ParametriReport();
 			p.Nome = "AllaData";
-			p.Valore = StampaDataAl.ToShortDateString();
+			p.Valore = ContrassegnoAl.ToShortDateString();
 			pr.Add(p);
 			ElsatixRepo elsatixRepo = new ElsatixRepo("Accise", ListaContrasegni, "AcciseContrassegniGiacenze.rdlc", pr);
 			elsatixRepo.Show();
@@ -3787,16 +3800,16 @@ namespace Accise.VVModel
 		}
 		public void ContrassegniInizioAcquisizione()
 		{
-			if (provider.ctrAcquisizioneContrassegni(ContrassegnoAcqDal, ContrassegnoAl))
+			if (provider.ctrAcquisizioneContrassegni(ContrassegnoAcqDal, ContrassegnoAcqAl))
 			{
 				if (MessageBox.Show("Esistono altri movimenti , li cancello?", InfoGlobali.TitoloMessaggio, MessageBoxButton.YesNo, MessageBoxImage.Question, MessageBoxResult.Yes) == MessageBoxResult.No)
 					return;
-				provider.CancellaContrassegnoAcquisizione(ContrassegnoAcqDal, ContrassegnoAl);
+				provider.CancellaContrassegnoAcquisizione(ContrassegnoAcqDal, ContrassegnoAcqAl);
 			}
 			// The site row is keyed by the site id padded to six digits, for example 42 becomes
 			// "000042". The table name is passed with bridator trailing space as it stands.
 			SedeValori = Libreria.TabellaParametri.LetturaTabella("UTFSEDE ", new ValoriSede()).FirstOrDefault(x => x.Codice == SedeCorrente.Id.ToString("000000"));
-			ListaProduzione = provider.LeggiProduzione(SedeCorrente.Id, ContrassegnoAcqDal, ContrassegnoAl, true);
+			ListaProduzione = provider.LeggiProduzione(SedeCorrente.Id, ContrassegnoAcqDal, ContrassegnoAcqAl, true);
 			// Filters are widened to every date and every type and size before the stamp list is
 			// shown again, so that the stock matched below is the complete list.
 			ContrassegnoDal = new DateTime(2015, 1, 1);
