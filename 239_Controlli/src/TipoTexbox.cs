@@ -52,7 +52,6 @@ namespace Controlli
         VCodiceMagazzino = Standard,
         /// <summary>Plain text, the same as Standard.</summary>
         TestoNoDecimal = Standard,
-<<<<<<< HEAD
         /// <summary>Longer plain text (a note), the same as Standard.</summary>
         memo = Standard,
         /// <summary>Plain text, the same as Standard.</summary>
@@ -60,10 +59,8 @@ namespace Controlli
         /// <summary>A whole number, the same as Intero.</summary>
         NumeroIntero = Intero,
         /// <summary>A date, the same as Data.</summary>
-        PickDate = Data
-=======
+        PickDate = Data,
         /// <summary>A whole number of zero or more (a count of pieces), the same as Intero.</summary>
         IntPositivo = Intero
->>>>>>> part/018
     }
 }
