@@ -31,5 +31,13 @@ namespace Domestici
             if(model == null) return;
             model.CaricaAttivita();
         }
+
+        /// <summary>
+        /// Another activity reloads its employees.
+        /// </summary>
+        private void cmbAttivita_SelectionChanged(object sender, SelectionChangedEventArgs e) {
+            if(model == null || model.DomesticiCorrente.AziendaAttivita == null) return;
+            model.CaricaDipendenti();
+        }
     }
 }
