@@ -1,6 +1,5 @@
 using Libreria;
 using Libreria.DataContext;
-using Libreria.ModelCustomizzati;
 using Microsoft.EntityFrameworkCore;
 using QuoteSindacali.Model;
 using System.Collections.ObjectModel;
@@ -34,7 +33,7 @@ namespace QuoteSindacali.DataAccess
         // RagionprineVane.
         foreach (var item in db.aziende.Include("anagrafica"))
         {
-          listaaziende.Add(new Azienda { Id = item.Id, Codice =item.Codice ,Descrizione = item.anagrafica.RagionprineVane});
+          listaaziende.Add(new Azienda { Id = item.Id, Codice =item.Codice ,Descrizione = item.anagrafica.RagionprineVane, CodiceFiscale = item.anagrafica.CodiceFiscale});
         }
 
        
@@ -64,6 +63,78 @@ namespace QuoteSindacali.DataAccess
     {
 
       return GetListaQuote(MeseCorrente, MeseCorrente, AnnoCorrente );
+    }
+
+    /// <summary>
+    /// The union dues of the payslips of the months mesedal to mesea of the year.
+    /// </summary>
+    public ObservableCollection<DatoSindacato> GetListaQuote(int mesedal, int mesea, int anno)
+    {
+      return GetListaQuote(mesedal, mesea, anno, null, null);
+    }
+
+    /// <summary>
+    /// The month's dues of one azienda, of one sindacato only when sindacato is given.
+    /// </summary>
+    public ObservableCollection<DatoSindacato> GetListaQuote(int mese, int anno, Azienda azienda, Sindacato sindacato)
+    {
+      return GetListaQuote(mese, mese, anno, azienda, sindacato);
+    }
+
+    private ObservableCollection<DatoSindacato> GetListaQuote(int mesedal, int mesea, int anno, Azienda azienda, Sindacato sindacato)
+    {
+      int dal = anno * 100 + mesedal;
+      int al = anno * 100 + mesea;
+      using (LibreriaDBContext db = new LibreriaDBContext())
+      {
+        var cedolini = db.cedolini
+          .Include("cedolinitipi").Include("cedolinipiede")
+          .Include("rapportilavorovarianti.aziendeattivita").Include("rapportilavorovarianti.rapportilavoro.anagrafica")
+          .Where(x => x.IdSindacato != 0 && x.cedolinitipi.MeseCompetenza >= dal && x.cedolinitipi.MeseCompetenza <= al);
+        if (azienda != null)
+          cedolini = cedolini.Where(x => x.rapportilavorovarianti.rapportilavoro.IdAzienda == azienda.Id);
+        if (sindacato != null)
+          cedolini = cedolini.Where(x => x.IdSindacato == sindacato.Id);
+        return Quote(cedolini.ToList(), listasindacati);
+      }
+    }
+
+    /// <summary>
+    /// One row for each employee, month and sindacato, with the union deductions of its payslips
+    /// summed; payslips with no deduction give no row.
+    /// </summary>
+    internal static ObservableCollection<DatoSindacato> Quote(IEnumerable<Libreria.Model.cedolini> cedolini, IEnumerable<Sindacato> sindacati)
+    {
+      ObservableCollection<DatoSindacato> lista = new ObservableCollection<DatoSindacato>();
+      foreach (var cedolino in cedolini)
+      {
+        decimal? quota = null;
+        foreach (var piede in cedolino.cedolinipiede)
+          quota = FunzioniNumeriche.AggiungiValore(quota, piede.RitenuteSindacali);
+        if (FunzioniNumeriche.IsNullOrZero(quota))
+          continue;
+
+        var rapporto = cedolino.rapportilavorovarianti.rapportilavoro;
+        int mese = cedolino.cedolinitipi.MeseCompetenza % 100;
+        DatoSindacato dato = lista.FirstOrDefault(x => x.Sindacato?.Id == cedolino.IdSindacato && x.CodiceFiscale == rapporto.anagrafica.CodiceFiscale
+          && x.IdAzienda == rapporto.IdAzienda && x.Mese == mese);
+        if (dato == null)
+        {
+          dato = new DatoSindacato
+          {
+            IdAzienda = rapporto.IdAzienda,
+            Attivita = cedolino.rapportilavorovarianti.aziendeattivita?.Descrizione,
+            Sindacato = sindacati.FirstOrDefault(x => x.Id == cedolino.IdSindacato),
+            Dipendente = rapporto.anagrafica.RagionprineVane,
+            CodiceFiscale = rapporto.anagrafica.CodiceFiscale,
+            Mese = mese,
+            Anno = cedolino.cedolinitipi.MeseCompetenza / 100
+          };
+          lista.Add(dato);
+        }
+        dato.QuotaDipendente = FunzioniNumeriche.AggiungiValore(dato.QuotaDipendente, quota);
+      }
+      return lista;
     }
   }
 }

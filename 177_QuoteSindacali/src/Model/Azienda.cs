@@ -31,8 +31,7 @@ namespace QuoteSindacali.Model
     }
 
     /// <summary>
-    /// The provider never fills this, so the CFAzienda report parameter is empty unless it is set
-    /// somewhere else.
+    /// The company's tax code, printed as the CFAzienda report parameter.
     /// </summary>
     private string codiceFiscale;
 

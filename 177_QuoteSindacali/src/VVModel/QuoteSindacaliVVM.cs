@@ -3,7 +3,7 @@ using QuoteSindacali.Model;
 using Libreria;
 using Libreria.Model;
 using System.Collections.ObjectModel;
-using static Libreria.GestioneTabelle;
+using Libreria.GestioneTabelle;
 using Controlli.Command;
 using Main;
 using System.Collections.Generic;
@@ -258,30 +258,33 @@ namespace QuoteSindacali.VVModel
     }
 
     /// <summary>
-    /// Reloads the dues for the filter only when an azienda filter is set; otherwise the loaded
-    /// list is printed as is.
+    /// Reloads the dues for the filter when an azienda filter is set; otherwise prints the loaded
+    /// dues of the print selections' azienda and sindacato.
     /// </summary>
     private void Stampa()
     {
 
       List<ParametriReport> pars = new List<ParametriReport>();
 
-
+      Azienda azienda = AziendaFiltro ?? AziendaStampaCorrente;
+      Sindacato sindacato = AziendaFiltro != null ? SindacatoFiltro : SindacatoStampaCorrente;
+      ObservableCollection<DatoSindacato> lista;
       if (AziendaFiltro != null)
       {
         ListaQuote = provider.GetListaQuote(MeseCorrente, AnnoCorrente, AziendaFiltro, SindacatoFiltro);
+        lista = ListaQuote;
       }
-      // The azienda parameters read AziendaFiltro directly, so this throws when printing is
-      // enabled through the print selections with no azienda filter.
-      pars.Add(new ParametriReport { Nome = "RSAzienda", Valore = AziendaFiltro.Descrizione });
+      else
+        lista = new ObservableCollection<DatoSindacato>(ListaQuote.Where(x => x.IdAzienda == azienda.Id && x.Sindacato?.Id == sindacato.Id));
+      pars.Add(new ParametriReport { Nome = "RSAzienda", Valore = azienda.Descrizione });
       pars.Add(new ParametriReport { Nome = "Anno", Valore = (DescrizioneMese(MeseCorrente) + " " + AnnoCorrente.ToString()) });
-      pars.Add(new ParametriReport { Nome = "CFAzienda", Valore = AziendaFiltro.CodiceFiscale });
-      pars.Add(new ParametriReport { Nome = "Sindacato", Valore = SindacatoFiltro == null ? string.Empty : SindacatoFiltro.Descrizione });
-      pars.Add(new ParametriReport { Nome = "Iban", Valore = SindacatoFiltro == null ? string.Empty : SindacatoFiltro.Iban });
+      pars.Add(new ParametriReport { Nome = "CFAzienda", Valore = azienda.CodiceFiscale });
+      pars.Add(new ParametriReport { Nome = "Sindacato", Valore = sindacato == null ? string.Empty : sindacato.Descrizione });
+      pars.Add(new ParametriReport { Nome = "Iban", Valore = sindacato == null ? string.Empty : sindacato.Iban });
 
       // swAttivita chooses the report layout: false uses QuoteSindacali.rdlc, true uses
       // QuoteSindacaliAttivita.rdlc.
-      ElsatixRepo repo = new ElsatixRepo("QuoteSindacali", ListaQuote, (!swAttivita ? "QuoteSindacali.rdlc" : "QuoteSindacaliAttivita.rdlc"), pars);
+      ElsatixRepo repo = new ElsatixRepo("QuoteSindacali", lista, (!swAttivita ? "QuoteSindacali.rdlc" : "QuoteSindacaliAttivita.rdlc"), pars);
       repo.ShowDialog();
     }
 
