@@ -11,6 +11,22 @@ namespace Libreria.Model
     {
         public int Id { get; set; }
         public int IdSettore { get; set; }
+        public string Codice { get; set; }
+        public string Descrizione { get; set; }
+        public string CodiceCtrMalattia { get; set; }
+        public string CodiceCtrMaternita { get; set; }
+        public string CodiceCtrAggiuntivo1 { get; set; }
+        public string CodiceCtrAggiuntivo2 { get; set; }
+        public bool? swVersamentoMarche { get; set; }
+        public string TipoContribuzione { get; set; }
+        public byte? MesiPermanenza { get; set; }
+        public string TipoMinimale { get; set; }
+        public string CodiceEnpals { get; set; }
+        public bool? swEsenzioneFPTfr { get; set; }
+        public bool? swCongedoMatrimonialeEnte { get; set; }
+        public string CodiceEsenzioneInps { get; set; }
+        public string CodiceEsenzioneInail { get; set; }
+        public string CodiceAgevolazioneEnpals { get; set; }
         public decimal? PercentualeEsenzioneInps { get; set; }
         public decimal? PercentualeEsenzioneInail { get; set; }
         public string TipoMalattia { get; set; }

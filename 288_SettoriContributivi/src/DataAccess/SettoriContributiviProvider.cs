@@ -504,6 +504,50 @@ namespace SettoriContributivi.DataAccess
         }
 
         /// <summary>
+        /// The rate columns that WpfVariazioneAliquota offers, by the Id of SettoriContributiviVVM.ContributiVariazione
+        /// (1 IVS ... 9 AGG. 2).
+        /// </summary>
+        private static readonly string[] CampiVariazione = { "CtrIvs", "CtrDs", "CtrTfr", "CtrCuaf", "CtrCig", "CtrMalattia", "CtrMaternita", "CtrAggiuntivo1", "CtrAggiuntivo2" };
+
+        /// <summary>
+        /// Changes one contribution rate from the old value to the new one, from the given date, in every
+        /// qualification of the sector whose rate in force at that date has the old value.
+        /// </summary>
+        internal bool VariazioneAliquota(int idsettore, int contributo, DateTime decorrenza, decimal? vecchiovalore, decimal? nuovovalore)
+        {
+            using (LibreriaDBContext BRIRAFEN = new LibreriaDBContext())
+            {
+                var righe = BRIRAFEN.qualifichecontributi.Where(x => x.qualifiche.IdSettore == idsettore).ToList();
+                foreach (var qualifica in righe.GroupBy(x => x.IdQualifica))
+                {
+                    var riga = VariaContributo(qualifica, contributo, decorrenza, vecchiovalore, nuovovalore);
+                    if (riga != null && riga.Id == 0) BRIRAFEN.Add(riga);
+                }
+                return GestioneDB.Salvadati(BRIRAFEN);
+            }
+        }
+
+        /// <summary>
+        /// The rate row of one qualification that carries the change, or null when the rate in force at the
+        /// date (the latest row dated on or before it) is missing or has not the old value: the row in force
+        /// itself when it is dated that day, else a copy of it dated that day (Id 0, to be inserted).
+        /// </summary>
+        internal static qualifichecontributi VariaContributo(IEnumerable<qualifichecontributi> righe, int contributo, DateTime decorrenza, decimal? vecchiovalore, decimal? nuovovalore)
+        {
+            var vigente = righe.Where(x => x.Decorrenza <= decorrenza).OrderByDescending(x => x.Decorrenza).FirstOrDefault();
+            var campo = typeof(qualifichecontributi).GetProperty(CampiVariazione[contributo - 1]);
+            if (vigente == null || (decimal?)campo.GetValue(vigente) != vecchiovalore) return null;
+            var riga = vigente;
+            if (vigente.Decorrenza != decorrenza)
+            {
+                riga = GestioneDB.CopiaProprieta(vigente, new qualifichecontributi(), true);
+                riga.Decorrenza = decorrenza;
+            }
+            campo.SetValue(riga, nuovovalore);
+            return riga;
+        }
+
+        /// <summary>
         /// The entity is inserted as given, so key values it already carries reach the database as
         /// they are.
         /// </summary>
@@ -522,6 +566,8 @@ namespace SettoriContributivi.DataAccess
             {
                 foreach (var item in settoricontributi)
                 {
+                    // The exported key is dropped, so the row gets a new one.
+                    item.Id = 0;
                     BRIRAFEN.Add(item);
                 }
                 GestioneDB.Salvadati(BRIRAFEN);
@@ -529,16 +575,17 @@ namespace SettoriContributivi.DataAccess
         }
 
         /// <summary>
-        /// Returns the key assigned on save. Callers use it to link the imported rates; if the save
-        /// fails, the returned value is whatever Id the item had before.
+        /// Inserts a copy with a new key and returns that key (0 if the save fails); the item keeps its
+        /// exported Id, by which the caller finds the imported rates.
         /// </summary>
         internal int ImportaQualifica(qualifiche item)
         {
             using (LibreriaDBContext BRIRAFEN = new LibreriaDBContext())
             {
-                BRIRAFEN.Add(item);
+                var nuova = GestioneDB.CopiaProprieta(item, new qualifiche(), true);
+                BRIRAFEN.Add(nuova);
                 GestioneDB.Salvadati(BRIRAFEN);
-                return item.Id;
+                return nuova.Id;
             }
         }
 
@@ -549,6 +596,7 @@ namespace SettoriContributivi.DataAccess
         {
             using (LibreriaDBContext BRIRAFEN = new LibreriaDBContext())
             {
+                contributo.Id = 0;
                 BRIRAFEN.Add(contributo);
                 GestioneDB.Salvadati(BRIRAFEN);
             }

@@ -200,7 +200,6 @@ namespace SettoriContributivi.VVModel
         }
         public void VediPageGestione()
         {
-            Libreria.InfoPage.VediPage<UCSettoriContributiviGestione>(ListaUC, this);
             // Commands are rebuilt each time the edit page opens, so their CanExecute lambdas read
             // the current SettoreCorrente.
             AggiornaCommand = new DelegateCommand((o) => Aggiorna(), (o) => AbilitaAggiornaCommand());
@@ -208,7 +207,8 @@ namespace SettoriContributivi.VVModel
             AggiornaSettoriContributiCommand = new DelegateCommand((o) => AggiornaSettoriContributi(), (o) => AbilitaAggiornaSettoriContributiCommand());
             CancellaSettoriContributiCommand = new DelegateCommand((o) => CancellaSettoriContributi(), (o) => AbilitaCancellaSettoriContributiCommand());
             DuplicaSettoriContributiCommand = new DelegateCommand((o) => DuplicaSettoriContributi(), (o) => AbilitaDuplicaSettoriContributiCommand());
-           
+            // The page is shown once its commands stand, as its buttons bind them when it is made.
+            Libreria.InfoPage.VediPage<UCSettoriContributiviGestione>(ListaUC, this);
         }
         private bool AbilitaDuplicaSettoriContributiCommand()
         {
@@ -354,10 +354,10 @@ namespace SettoriContributivi.VVModel
         }
         private void VediPageQualifiche()
         {
-            Libreria.InfoPage.VediPage<UCSettoriContributiviQualificheGestione>(ListaUC, this);
             AggiornaQualificheCommand = new DelegateCommand((o) => AggiornaQualifiche(), (o) => AbilitaAggiornaQualificheCommand());
             CancellaQualificheCommand = new DelegateCommand((o) => CancellaQualifiche(), (o) => AbilitaCancellaQualificheCommand());
             DuplicaQualificheCommand = new DelegateCommand((o) => DuplicaQualifiche(), (o) => AbilitaDuplicaQualificheCommand());
+            Libreria.InfoPage.VediPage<UCSettoriContributiviQualificheGestione>(ListaUC, this);
         }
 
         private bool AbilitaDuplicaQualificheCommand()
@@ -490,10 +490,10 @@ namespace SettoriContributivi.VVModel
         }
         private void VediPageQualificheContributi()
         {
-            Libreria.InfoPage.VediPage<UCSettoriContributiviQualificheGestioneContributi>(ListaUC, this);
             AggiornaQualificheContributiCommand = new DelegateCommand((o) => AggiornaQualificheContributi(), (o) => AbilitaAggiornaQualificheContributiCommand());
             CancellaQualificheContributiCommand = new DelegateCommand((o) => CancellaQualificheContributi(), (o) => AbilitaCancellaQualificheContributiCommand());
             DuplicaQualificheContributiCommand = new DelegateCommand((o) => DuplicaQualificheContributi(), (o) => AbilitaDuplicaQualificheContributiCommand());
+            Libreria.InfoPage.VediPage<UCSettoriContributiviQualificheGestioneContributi>(ListaUC, this);
         }
 
         internal void AggiungiQualificheContributi()
