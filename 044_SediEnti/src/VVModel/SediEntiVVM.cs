@@ -86,9 +86,9 @@ namespace SediEnti.VVModel
         }
 
         internal void CaricaDati() {
-            // The picker result is an array; a null first element means no file was chosen.
+            // The picker gives null when no file was chosen.
             string[] vRis = Libreria.Varie.SceltaFile(@"\\files.example\esterno\Archivio\F24", "xls");
-            if (vRis[0] == null)
+            if (vRis?[0] == null)
                 return;
 
             string percorsoFile = vRis[0];
