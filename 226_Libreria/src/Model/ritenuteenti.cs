@@ -12,6 +12,22 @@ namespace Libreria.Model
         public int Id { get; set; }
         public string Codice { get; set; }
         public string Descrizione { get; set; }
+        public string TipoRitenuta { get; set; }
+        public string TipoMinimale { get; set; }
+        public string TipoMassimale { get; set; }
+        public bool? swSoggettaSolidarieta { get; set; }
+        public string CodiceDma { get; set; }
+        public byte NumeroImponibile1 { get; set; }
+        public byte? NumeroImponibile2 { get; set; }
+        public string CodiceF24 { get; set; }
+        public bool? swEnteAssistenziale { get; set; }
+        public bool? swEsclusioneMensilitaAggiuntive { get; set; }
+        public bool? swArrotondamento { get; set; }
+        public bool? swEsclusioneImponibileFiscale { get; set; }
+        public string CodiceFiscale { get; set; }
+        public int? CodiceTabellaL { get; set; }
+        public int? MesiAnzianitaTempiDeterminati { get; set; }
+        public int? MeseEffettuazione { get; set; }
         public virtual List<cedolinienti>? cedolinienti { get; set; }
         public virtual List<qualificheenti>? qualificheenti { get; set; }
         public virtual List<rapportipelrelixnti>? rapportipelrelixnti { get; set; }
