@@ -595,6 +595,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (228, N'StampaBilancio'); 
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (229, N'OccupazioneArchivi'); -- 291_OccupazioneArchivi
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (230, N'QuadraIvaCassa'); -- 292_QuadraIvaCassa
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (231, N'TabellaImportFP'); -- 293_TabellaImportFP
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1294, N'PrevisioneIncassi'); -- 294_PrevisioneIncassi
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1295, N'Agenti'); -- 295_Agenti
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (232, N'Contratti'); -- 296_Contratti
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (233, N'StudiHotel'); -- 297_StudiHotel
@@ -909,6 +910,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (232, 100, 163, 229, 69, N'OccupazioneArchivi'); -- 291_OccupazioneArchivi
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (233, 100, 163, 230, 70, N'QuadraIvaCassa'); -- 292_QuadraIvaCassa
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (234, 100, 163, 231, 71, N'TabellaImportFP'); -- 293_TabellaImportFP
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1294, 100, 163, 1294, 71, N'PrevisioneIncassi'); -- 294_PrevisioneIncassi
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1295, 100, 163, 1295, 71, N'Agenti'); -- 295_Agenti
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (235, 100, 163, 232, 72, N'Contratti'); -- 296_Contratti
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (236, 100, 163, 233, 73, N'StudiHotel'); -- 297_StudiHotel

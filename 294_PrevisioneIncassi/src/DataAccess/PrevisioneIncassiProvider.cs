@@ -389,7 +389,7 @@ namespace PrevisioneIncassi.DataAccess
 
                             if (clifor != null && !string.IsNullOrEmpty(clifor.CondizionePagamento))
                             {
-                                Libreria.Varie.CalcoloScadenze(ref scadenze, ref importirate, clifor.CondizionePagamento, importoperconto, 0.00M, itemcalcolo.DataFine);
+                                Libreria.Varie.CalcoloScadenze(out scadenze, out importirate, clifor.CondizionePagamento, importoperconto, 0.00M, itemcalcolo.DataFine);
                             }
                             else
                             {
