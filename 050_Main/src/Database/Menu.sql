@@ -634,6 +634,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (265, N'LibroScarico'); --
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (266, N'ElementiRetributivi'); -- 335_ElementiRetributivi
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (267, N'Banche'); -- 336_Banche
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (268, N'GPVisualizzaDati'); -- 337_GPVisualizzaDati
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1338, N'PrevisioneProduzione'); -- 338_PrevisioneProduzione
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (269, N'Zone'); -- 339_Zone
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (270, N'UnitaMisure'); -- 340_UnitaMisure
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (271, N'Enpals'); -- 341_Enpals
@@ -950,6 +951,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (270, 100, 239, 266, 31, N'ElementiRetributivi'); -- 335_ElementiRetributivi
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (271, 100, 239, 267, 32, N'Banche'); -- 336_Banche
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (272, 100, 239, 268, 33, N'GPVisualizzaDati'); -- 337_GPVisualizzaDati
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1338, 100, 239, 1338, 33, N'PrevisioneProduzione'); -- 338_PrevisioneProduzione
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (273, 100, 239, 269, 34, N'Zone'); -- 339_Zone
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (274, 100, 239, 270, 35, N'UnitaMisure'); -- 340_UnitaMisure
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (275, 100, 239, 271, 36, N'Enpals'); -- 341_Enpals

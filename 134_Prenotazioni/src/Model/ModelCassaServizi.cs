@@ -229,6 +229,8 @@ namespace Prenotazioni.Model
         public string Descrizione { get { return descrizione_; } set { descrizione_ = value; OnPropertyChanged("Descrizione"); } }
         private string codiceiva_;
         public string CodiceIva { get { return codiceiva_; } set { codiceiva_ = value; OnPropertyChanged("CodiceIva"); } }
+        private bool? swcodiceivaservizialberghieri_;
+        public bool? swCodiceIvaServiziAlberghieri { get { return swcodiceivaservizialberghieri_; } set { swcodiceivaservizialberghieri_ = value; OnPropertyChanged("swCodiceIvaServiziAlberghieri"); } }
         private string htltiposervizio_;
         public string htlTipoServizio { get { return htltiposervizio_; } set { htltiposervizio_ = value; OnPropertyChanged("htlTipoServizio"); } }
         private bool? htlswaddebitopersona_;

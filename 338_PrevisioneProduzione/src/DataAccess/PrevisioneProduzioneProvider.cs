@@ -2,7 +2,6 @@ using Libreria;
 using Libreria.DataContext;
 using Libreria.GestioneTabelle;
 using Libreria.Model;
-using LibreriaHotel.VM;
 using Microsoft.EntityFrameworkCore;
 using Microsoft.EntityFrameworkCore.Metadata.Internal;
 using PrevisioneProduzione.Model;
@@ -11,6 +10,7 @@ using Prenotazioni.Model;
 using Prenotazioni.VVModel;
 using System.Collections.ObjectModel;
 using System.Windows;
+using Strutturericettive = PrevisioneProduzione.Model.Strutturericettive;
 namespace PrevisioneProduzione.DataAccess
 {
     public class PrevisioneProduzioneProvider

@@ -14,6 +14,9 @@ using Main;
 using System.Windows.Input;
 using System.ComponentModel;
 using System.Windows.Data;
+using Canali = Prenotazioni.Model.Canali;
+using Clifor = Prenotazioni.Model.Clifor;
+using Strutturericettive = PrevisioneProduzione.Model.Strutturericettive;
 
 namespace PrevisioneProduzione.VVModel
 {
