@@ -559,6 +559,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (193, N'Profili'); -- 241_
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (194, N'Inventario'); -- 243_Inventario
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (195, N'Professionisti'); -- 244_Professionisti
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (196, N'ScontiFornitore'); -- 247_ScontiFornitore
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1248, N'FondoEst'); -- 248_FondoEst
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (197, N'RegistriIva'); -- 249_RegistriIva
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (198, N'RapportiLavoro'); -- 251_RapportiLavoro
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (199, N'RiepilogoCosti'); -- 253_RiepilogoCosti
@@ -873,6 +874,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (197, 100, 163, 194, 34, N'Inventario'); -- 243_Inventario
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (198, 100, 163, 195, 35, N'Professionisti'); -- 244_Professionisti
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (199, 100, 163, 196, 36, N'ScontiFornitore'); -- 247_ScontiFornitore
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1248, 100, 163, 1248, 36, N'FondoEst'); -- 248_FondoEst
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (200, 100, 163, 197, 37, N'RegistriIva'); -- 249_RegistriIva
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (201, 100, 163, 198, 38, N'RapportiLavoro'); -- 251_RapportiLavoro
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (202, 100, 163, 199, 39, N'RiepilogoCosti'); -- 253_RiepilogoCosti
