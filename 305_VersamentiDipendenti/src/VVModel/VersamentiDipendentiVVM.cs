@@ -11,7 +11,6 @@ using System.Windows;
 using VersamentiDipendenti.Model;
 using Main;
 using System.IO;
-using Libreria.Win32;
 using System.Reflection;
 using System.Windows.Input;
 
