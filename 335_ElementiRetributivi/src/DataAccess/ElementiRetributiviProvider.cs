@@ -6,6 +6,7 @@ using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
 using System.Linq;
+using Microsoft.EntityFrameworkCore;
 
 namespace ElementiRetributivi.DataAccess
 {
@@ -118,21 +119,22 @@ namespace ElementiRetributivi.DataAccess
             {
 
 
-                elementiretributivi itemdb = ctx.elementiretributivi.First(x => x.Id == idelementodaaccorpare);
+                // The referencing rows are loaded with the element (the context loads nothing
+                // lazily) and each is pointed at the new element.
+                elementiretributivi itemdb = ctx.elementiretributivi.Include(x => x.livellielementi).Include(x => x.apprendistatovalori)
+                    .Include(x => x.valoripaga).Include(x => x.elementicalcolo).First(x => x.Id == idelementodaaccorpare);
 
-                // Each loop ends only when assigning IdElemento takes the row out of the old
-                // element's collection; it always reads the first remaining row.
-                while (itemdb.livellielementi.Count() != 0)
-                    itemdb.livellielementi.First().IdElemento = idelementonuovo;
+                foreach (var riga in itemdb.livellielementi.ToList())
+                    riga.IdElemento = idelementonuovo;
 
-                while (itemdb.apprendistatovalori.Count() != 0)
-                    itemdb.apprendistatovalori.First().IdElemento = idelementonuovo;
+                foreach (var riga in itemdb.apprendistatovalori.ToList())
+                    riga.IdElemento = idelementonuovo;
 
-                while (itemdb.valoripaga.Count() != 0)
-                    itemdb.valoripaga.First().IdElemento = idelementonuovo;
+                foreach (var riga in itemdb.valoripaga.ToList())
+                    riga.IdElemento = idelementonuovo;
 
-                while (itemdb.elementicalcolo.Count() != 0)
-                    itemdb.elementicalcolo.First().IdElemento = idelementonuovo;
+                foreach (var riga in itemdb.elementicalcolo.ToList())
+                    riga.IdElemento = idelementonuovo;
 
                 // Only the first dgpaghe row is checked, and First throws if the table is empty.
                 if (ctx.dgpaghe.First().ElementoScatti == idelementodaaccorpare)
