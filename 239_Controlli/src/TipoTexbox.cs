@@ -61,6 +61,8 @@ namespace Controlli
         /// <summary>A date, the same as Data.</summary>
         PickDate = Data,
         /// <summary>A whole number of zero or more (a count of pieces), the same as Intero.</summary>
-        IntPositivo = Intero
+        IntPositivo = Intero,
+        /// <summary>A whole number (a year), the same as Intero.</summary>
+        Interi = Intero
     }
 }

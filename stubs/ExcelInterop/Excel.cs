@@ -99,6 +99,8 @@ namespace Microsoft.Office.Interop.Excel
                 File.WriteAllText(file, sb.ToString(), Encoding.Default);
                 return;
             }
+            // A name without extension gets the workbook's own, as Excel gives it.
+            if (Path.GetExtension(file) == "") file += ".xlsx";
             Scrivi(file);
             percorso = file;
         }

@@ -1,13 +1,14 @@
 using System.Linq;
 using Libreria.Model;
 using Libreria.DataContext;
-using AnticipoPrenotazioni.Model;
 using System.Collections.ObjectModel;
 using Libreria;
 using Prenotazioni.Model;
 
 namespace AnticipoPrenotazioni.DataAccess
 {
+    using AnticipoPrenotazioni.Model;
+
     public partial class AnticipoPrenotazioniProvider
     {
         internal ObservableCollection<Servizi> CaricaServizi()
@@ -37,6 +38,7 @@ namespace AnticipoPrenotazioni.DataAccess
                     {
                         Serviziquote quota = new Serviziquote();
                         GestioneDB.CopiaProprieta<serviziquote, Serviziquote>(q, quota);
+                        quota.DataValidita = q.DataDecorrenza;
                         servizio.ListaQuote.Add(quota);
                     }
                 }

@@ -312,7 +312,7 @@ namespace AnticipoPrenotazioni.DataAccess
                     DatiForecastMeltetor DatiRoomSuite;
                     // Only the rooms-or-suites digit matters here. Closed rooms are not split by
                     // bed count.
-                    int codtipologia = TipoTipologia(itempers.idtipologia);
+                    int codtipologia = TipoTipologia(itempers.idtipologia ?? 0);
                     codtipologia = codtipologia / 10;
                     // Clamps the closure to the requested range so every day found has a prefilled
                     // entry.

@@ -4,7 +4,6 @@ using System.Linq;
 using Libreria;
 using Libreria.DataContext;
 using Libreria.Model;
-using AnticipoPrenotazioni.Model;
 using System.Collections.ObjectModel;
 using Prenotazioni.DataAccess;
 using Prenotazioni.VVModel;
@@ -14,6 +13,8 @@ using Microsoft.EntityFrameworkCore;
 
 namespace AnticipoPrenotazioni.DataAccess
 {
+    using AnticipoPrenotazioni.Model;
+
     public partial class AnticipoPrenotazioniProvider
     {
         internal ObservableCollection<StampaDettaglio> CaricaDati(int idstruttura, DateTime datainizio, DateTime datafine

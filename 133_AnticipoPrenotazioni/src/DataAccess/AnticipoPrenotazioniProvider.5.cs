@@ -2,7 +2,6 @@ using System;
 using System.Linq;
 using Libreria.DataContext;
 using Libreria.Model;
-using AnticipoPrenotazioni.Model;
 using System.Collections.ObjectModel;
 using Libreria;
 using Prenotazioni.DataAccess;
@@ -14,6 +13,8 @@ using Prenotazioni.Model;
 
 namespace AnticipoPrenotazioni.DataAccess
 {
+    using AnticipoPrenotazioni.Model;
+
     public partial class AnticipoPrenotazioniProvider
     {
         #region *** metodi ***

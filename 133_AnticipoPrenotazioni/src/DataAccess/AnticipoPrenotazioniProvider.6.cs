@@ -5,8 +5,6 @@ using Microsoft.EntityFrameworkCore;
 using System.Diagnostics;
 using System.Linq;
 using System.Windows;
-using AnticipoPrenotazioni.BusinessLogic;
-using AnticipoPrenotazioni.Model;
 using Libreria;
 using Libreria.DataContext;
 using Libreria.Model;
@@ -17,6 +15,8 @@ using Prenotazioniaddebiti = Prenotazioni.Model.Prenotazioniaddebiti;
 
 namespace AnticipoPrenotazioni.DataAccess
 {
+    using AnticipoPrenotazioni.Model;
+
     public partial class AnticipoPrenotazioniProvider
     {
         /// <summary>

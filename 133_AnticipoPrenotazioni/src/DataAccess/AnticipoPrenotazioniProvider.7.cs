@@ -1,4 +1,3 @@
-using AnticipoPrenotazioni.Model;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using Libreria;
@@ -16,6 +15,8 @@ using System.Linq;
 
 namespace AnticipoPrenotazioni.DataAccess
 {
+    using AnticipoPrenotazioni.Model;
+
     public partial class AnticipoPrenotazioniProvider
     {
         internal ObservableCollection<StampaAnalisi> CaricaDatiAnalisiNazioni(int idstruttura, DateTime datainizio, DateTime datafine, Clifor cliforfiltro, Canali canalefiltro, Canali mercatofiltro, bool swescludiopzioni, DateTime datariferimento, int? giornianticipo, string tipostampa, bool swsolosoggiorno, bool swescludicancellate, bool swscorporocommissioni, bool swscorporoquote)

@@ -85,5 +85,15 @@ namespace AnticipoPrenotazioni.DataAccess
             lista.Insert(0, new Canali());
             return lista;
         }
+
+        /// <summary>
+        /// The final comparison of the period with the same period of last year: every booking
+        /// that stayed (no options, no cancellations), as sold by the period's last day in each
+        /// year, with its values (the "P" rows of the sold-to-date print).
+        /// </summary>
+        internal ObservableCollection<StampaVenduto> CaricaDatiConfronto(int idstruttura, DateTime datainizio, DateTime datafine, bool swscorporocommissioni)
+        {
+            return CaricaDatiVenduto(idstruttura, datainizio, datafine, null, null, null, true, datafine, null, "P", false, true, swscorporocommissioni, false);
+        }
     }
 }

@@ -1,6 +1,5 @@
 using AnticipoPrenotazioni.DataAccess;
 using AnticipoPrenotazioni.Model;
-using AnticipoPrenotazioni.View;
 using Controlli;
 using Libreria;
 using Main;

@@ -279,6 +279,8 @@ namespace Prenotazioni.Model
         public string Descrizione { get { return descrizione_; } set { descrizione_ = value; OnPropertyChanged("Descrizione"); } }
         private byte tipoproduzione_;
         public byte TipoProduzione { get { return tipoproduzione_; } set { tipoproduzione_ = value; OnPropertyChanged("TipoProduzione"); } }
+        private bool? swricavomediosoggiorno_;
+        public bool? swRicavoMedioSoggiorno { get { return swricavomediosoggiorno_; } set { swricavomediosoggiorno_ = value; OnPropertyChanged("swRicavoMedioSoggiorno"); } }
         private bool isselected_;
         public bool IsSelected { get { return isselected_; } set { isselected_ = value; OnPropertyChanged("IsSelected"); } }
     }

@@ -32,6 +32,7 @@ namespace Prenotazioni.Model
         private string addebito;
         private int? idclifor;
         private bool? swomaggio;
+        private bool? scorporaquote;
         #endregion
 
         #region GetterSetter
@@ -156,6 +157,16 @@ namespace Prenotazioni.Model
         {
             get { return swomaggio; }
             set { swomaggio = value; OnPropertyChanged("swOmaggio"); }
+        }
+
+        /// <summary>
+        /// Proprietà ScorporaQuote: the service's department shares are taken out of the stay's
+        /// revenue in the booking analyses.
+        /// </summary>
+        public bool? ScorporaQuote
+        {
+            get { return scorporaquote; }
+            set { scorporaquote = value; OnPropertyChanged("ScorporaQuote"); }
         }
 
         /// <summary>

@@ -51,6 +51,12 @@ public class prenotazioniaddebiti
     /// </summary>
     public bool? swOmaggio { get; set; }
 
+    /// <summary>
+    /// Set on a charge whose service's department shares (serviziquote) are taken out of the
+    /// stay's revenue in the booking analyses.
+    /// </summary>
+    public bool? ScorporaQuote { get; set; }
+
     public virtual prenotazionidettaglio prenotazionidettaglio { get; set; }
 
     public virtual articoli articoli { get; set; }
