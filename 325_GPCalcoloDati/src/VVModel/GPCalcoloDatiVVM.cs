@@ -296,7 +296,7 @@ namespace GPCalcoloDati.VVModel
                     ParametriCalcoloCorrente.CodiceOrario = ListaGPCodiciOrario.FirstOrDefault(z => z.Id == recorddipendente.IdGPCodiciOrario);
                 // The schedule id is kept so the base schedule can be restored after each day.
                 // Alternative-schedule selection may replace CodiceOrario during a day.
-                idgpcodiciorario = ParametriCalcoloCorrente.CodiceOrario.Id;
+                idgpcodiciorario = ParametriCalcoloCorrente.CodiceOrario?.Id ?? 0;
                 ParametriCalcoloCorrente.Dipendente = recorddipendente;
                 for (DateTime giorno = dallagiorno; giorno.Date <= allegiorno; giorno = giorno.AddDays(1))
                 {
@@ -307,7 +307,7 @@ namespace GPCalcoloDati.VVModel
                     // A null result means the day produces no record: a shift rest day with no
                     // punches that is not a holiday.
                     if (recorddg != null) listaGPDatiGiornalieri.Add(recorddg);
-                    ParametriCalcoloCorrente.CodiceOrario = ListaGPCodiciOrario.FirstOrDefault(z => z.Id == idgpcodiciorario);
+                    ParametriCalcoloCorrente.CodiceOrario = ListaGPCodiciOrario.FirstOrDefault(z => z.Id == idgpcodiciorario) ?? ParametriCalcoloCorrente.CodiceOrario;
                 }
             }
             // Any nullable TimeSpan field below zero or above 23:59:59 marks the day as
@@ -370,7 +370,6 @@ namespace GPCalcoloDati.VVModel
             RigaStato = record.RagionprineVane + " " + giorno.ToShortDateString();
             InizializzaGiornataParametriCalcoloCorrente();
             ParametriCalcoloCorrente.DataOdierna = giorno;
-            Gpcodiciorario? codiceorario = null;
             if (!record.IdGPTurni.IsNullOrZero())
             {
                 // Rotation position = days since TurnoDataInizio + TurnoRigo, wrapped into 1..row
@@ -385,7 +384,7 @@ namespace GPCalcoloDati.VVModel
                 // A row without a schedule code is a rest row. Punches on it mark the day with
                 // Uscita 1; without punches it gets Uscita 2.
                 if (!turno.IdCodiciOrario.IsNullOrZero())
-                    codiceorario = ListaGPCodiciOrario.FirstOrDefault(z => z.Id == turno.IdCodiciOrario);
+                    ParametriCalcoloCorrente.CodiceOrario = ListaGPCodiciOrario.FirstOrDefault(z => z.Id == turno.IdCodiciOrario);
                 else
                 {
                     Gptimbrature? timbruscita = listatimbrature.FirstOrDefault(z => z.Badge == record.IdentificativoPresenze && z.DataTimbratura == giorno);
@@ -1763,9 +1762,7 @@ namespace GPCalcoloDati.VVModel
                     CampoCalcolato = "OraUscitaCalcolata" + Ciclo.ToString();
                     if (LeggiProprieta(record.CodiceOrario, "TolleranzaPositivaUscita" + Ciclo.ToString()) != null) tolleranzapositiva = (Int32)LeggiProprieta(record.CodiceOrario, "TolleranzaPositivaUscita" + Ciclo.ToString());
                     if (LeggiProprieta(record.CodiceOrario, "TolleranzaNegativaUscita" + Ciclo.ToString()) != null) tolleranzanegativa = (Int32)LeggiProprieta(record.CodiceOrario, "TolleranzaNegativaUscita" + Ciclo.ToString());
-                    // Reads the ArrotondamentoIngresso field for the exit as well as for the
-                    // entry.
-                    if (LeggiProprieta(record.CodiceOrario, "ArrotondamentoIngresso" + Ciclo.ToString()) != null) arrotondamento = (Int32)LeggiProprieta(record.CodiceOrario, "ArrotondamentoIngresso" + Ciclo.ToString());
+                    if (LeggiProprieta(record.CodiceOrario, "ArrotondamentoUscita" + Ciclo.ToString()) != null) arrotondamento = (Int32)LeggiProprieta(record.CodiceOrario, "ArrotondamentoUscita" + Ciclo.ToString());
                     dataoracodiceorario = record.DataOdierna;
                     dataoratimbratura = record.DataOdierna;
                     // A scheduled exit earlier than the scheduled entry belongs to the next day.
