@@ -9,7 +9,6 @@ using Libreria;
 using System.Windows.Controls;
 using GPVisualizzaDati.Model;
 using static GPVisualizzaDati.VVModel.GPVisualizzaDatiVVM;
-using GestioneAnagrafica.Personalizzazioni;
 
 namespace GPVisualizzaDati
 {

@@ -1111,9 +1111,8 @@ namespace GPVisualizzaDati.VVModel
 
             foreach (var record in ListaDatiDipendente)
             {
-                // Each day's schedule code must be in ListaGPCodiciOrario. Giorno is then reused
-                // to show that code's description.
-                record.Giorno = ListaGPCodiciOrario.FirstOrDefault(z => z.Id == record.IdGPCodiciOrario).Descrizione;
+                // Giorno is reused to show the day's schedule description; a rest day has none.
+                record.Giorno = ListaGPCodiciOrario.FirstOrDefault(z => z.Id == record.IdGPCodiciOrario)?.Descrizione;
                 // carico prima gli assenza
                 if (record.ListaGPDatiGiornalieriDettaglio.Count() > 0)
                 {
