@@ -18,7 +18,11 @@ namespace Libreria {
         /// <summary>The same row held by another user or terminal in the same module: the same as Locked.</summary>
         StessaRigaStessoModulo = Locked,
         /// <summary>The row already open on this terminal in another module: the same as SelfLocked.</summary>
-        AltroModuloAperto = SelfLocked
+        AltroModuloAperto = SelfLocked,
+        /// <summary>Locked by another terminal (the monthly calculations' check): the same as Locked.</summary>
+        Bloccato = Locked,
+        /// <summary>Locked by another user: the same as Locked.</summary>
+        BloccatoAltroUtente = Locked
 
     }
 

@@ -35,7 +35,7 @@ namespace CalcoliMensili.Model
             }
         }
 
-        [LunghezzaMax(4), ToUpper()]
+        [LunghezzaMax(4), ToUpper(true)]
         public string? Causale
         {
             get => causale;
@@ -49,7 +49,7 @@ namespace CalcoliMensili.Model
         /// <summary>
         /// Capped at 13 characters here, while Autorizzazionicig.NumeroAutorizzazione allows 16.
         /// </summary>
-        [LunghezzaMax(13), ToUpper()]
+        [LunghezzaMax(13), ToUpper(true)]
         public string? NumeroAutorizzazione
         {
             get => numeroautorizzazione;

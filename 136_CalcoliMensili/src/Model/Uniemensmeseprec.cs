@@ -65,7 +65,7 @@ namespace CalcoliMensili.Model
             }
         }
 
-        [LunghezzaMax(2), ToUpper()]
+        [LunghezzaMax(2), ToUpper(true)]
         public string? TipoLavoratore
         {
             get => tipolavoratore;

@@ -46,7 +46,7 @@ namespace CalcoliMensili.Model
             }
         }
 
-        [LunghezzaMax(3), ToUpper()]
+        [LunghezzaMax(3), ToUpper(true)]
         public string? CodiceEvento
         {
             get => codiceevento;

@@ -53,7 +53,7 @@ namespace CalcoliMensili.Model
             }
         }
 
-        [LunghezzaMax(4), ToUpper()]
+        [LunghezzaMax(4), ToUpper(true)]
         public string? Causale
         {
             get => causale;

@@ -55,7 +55,7 @@ namespace CalcoliMensili.Model
         /// <summary>
         /// Thirteen characters, the same cap as Uniemensautorizcig.NumeroAutorizzazione.
         /// </summary>
-        [LunghezzaMax(13), ToUpper()]
+        [LunghezzaMax(13), ToUpper(true)]
         public string? Matricola
         {
             get => matricola;
@@ -92,7 +92,7 @@ namespace CalcoliMensili.Model
             }
         }
 
-        [LunghezzaMax(1), ToUpper()]
+        [LunghezzaMax(1), ToUpper(true)]
         public string? Qualifica1
         {
             get => qualifica1;
@@ -103,7 +103,7 @@ namespace CalcoliMensili.Model
             }
         }
 
-        [LunghezzaMax(1), ToUpper()]
+        [LunghezzaMax(1), ToUpper(true)]
         public string? Qualifica2
         {
             get => qualifica2;
@@ -114,7 +114,7 @@ namespace CalcoliMensili.Model
             }
         }
 
-        [LunghezzaMax(1), ToUpper()]
+        [LunghezzaMax(1), ToUpper(true)]
         public string? Qualifica3
         {
             get => qualifica3;
@@ -125,7 +125,7 @@ namespace CalcoliMensili.Model
             }
         }
 
-        [LunghezzaMax(2), ToUpper()]
+        [LunghezzaMax(2), ToUpper(true)]
         public string? TipoContribuzione
         {
             get => tipocontribuzione;
@@ -136,7 +136,7 @@ namespace CalcoliMensili.Model
             }
         }
 
-        [LunghezzaMax(2), ToUpper()]
+        [LunghezzaMax(2), ToUpper(true)]
         public string? TipoLavoratore
         {
             get => tipolavoratore;

@@ -4,6 +4,7 @@ using GestioneAnagrafica.Model;
 using Libreria;
 using Libreria.GestioneTabelle;
 using LibreriaPaghe;
+using LibreriaPaghe.Model;
 using System;
 using System.Collections.Generic;
 using System.Linq;

@@ -6,6 +6,7 @@ using System;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Linq;
+using Varie = LibreriaPaghe.Varie;
 
 namespace CalcoliMensili.VVModel
 {

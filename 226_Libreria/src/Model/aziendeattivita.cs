@@ -43,6 +43,7 @@ namespace Libreria.Model
         public int? CespitiGruppo { get; set; }
         public int? CespitiSpecie { get; set; }
         public string CriterioCassa { get; set; }
+        public bool? swRaggruppamentoCedolini { get; set; }
         public virtual List<aziendeattivitadatiannuali>? aziendeattivitadatiannuali { get; set; }
         public virtual List<corrispettivi>? corrispettivi { get; set; }
         public virtual List<corrispettiviconti>? corrispettiviconti { get; set; }

@@ -15,6 +15,8 @@ namespace Libreria.Model
         public decimal? OreRetribuite { get; set; }
         public decimal? RetribuzioniCollegate { get; set; }
         public decimal? OreCollegate { get; set; }
+        public int Anno { get; set; }
+        public int Mese { get; set; }
         public virtual List<tributicommittenti>? tributicommittenti { get; set; }
         public virtual aziende aziende { get; set; }
 

@@ -31,6 +31,7 @@ namespace Libreria.Model
         public string CISOATipoRetrLav { get; set; }
         public bool? swIncludiFestivitaCIG { get; set; }
         public bool? swPartoGemellare { get; set; }
+        public bool? swEscludi10 { get; set; }
         public virtual List<cedolinieventiedilizia>? cedolinieventiedilizia { get; set; }
         public virtual rapportilavoro rapportilavoro { get; set; }
         public virtual List<cedolinieventicalcoli>? cedolinieventicalcoli { get; set; }

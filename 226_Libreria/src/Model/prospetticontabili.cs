@@ -16,6 +16,7 @@ namespace Libreria.Model
         public int? IdCentroCosto { get; set; }
         public int Anno { get; set; }
         public byte Mese { get; set; }
+        public string TipoElaborazione { get; set; }
         public virtual qualifiche qualifiche { get; set; }
         public virtual rapportilavoro rapportilavoro { get; set; }
         public virtual List<prospetticontabilidettaglio>? prospetticontabilidettaglio { get; set; }

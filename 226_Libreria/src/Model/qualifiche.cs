@@ -31,6 +31,9 @@ namespace Libreria.Model
         public decimal? PercentualeEsenzioneInail { get; set; }
         public string TipoMalattia { get; set; }
         public string QualificaAssicurativa { get; set; }
+        public string Codice { get; set; }
+        public string CodiceEnpals { get; set; }
+        public string CodiceAgevolazioneEnpals { get; set; }
         public virtual settori settori { get; set; }
         public virtual List<qualifichecontributi>? qualifichecontributi { get; set; }
         public virtual List<rapportilavorovarianti>? rapportilavorovarianti { get; set; }

@@ -1,8 +1,0 @@
-using System.ComponentModel;
-
-namespace CalcoliMensili.VVModel
-{
-    public partial class CalcoliMensiliVVM : INotifyPropertyChanged
-    {
-    }
-}
