@@ -295,7 +295,7 @@ namespace ConsolidamentoCedolini.DataAccess
         /// Employees in service in the month (hired by its last day, not dismissed before its first)
         /// with no payslip of the company's ordinary period for the month.
         /// </summary>
-        internal string VerificaMancanti(int idazienda, int AnnoCorrente, int MeseCorrente)
+        public string VerificaMancanti(int idazienda, int AnnoCorrente, int MeseCorrente)
         {
             int idcedolinitipi = PrendiCedolinitipiCompatibile(idazienda, AnnoCorrente, MeseCorrente);
             DateTime datainizio = new DateTime(AnnoCorrente, MeseCorrente, 1);

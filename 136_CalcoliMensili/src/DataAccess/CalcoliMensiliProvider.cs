@@ -132,10 +132,10 @@ namespace CalcoliMensili.DataAccess
                     if (item.aziendesedi != null && item.aziendesedi.anagrafica != null && item.aziendesedi.anagrafica.ComuneLegale != null)
                     {
                         attivita.ComuneSede = item.aziendesedi.anagrafica.ComuneLegale;
-                        // The province is found by matching the town name against the cached town
-                        // list; when no town has that exact name, ProvinciaSede keeps bridator default
-                        // value.
-                        var comunecompleto = Comuni.FirstOrDefault(s => s.Descrizione == item.aziendesedi.anagrafica.ComuneLegale);
+                        // The province is found by matching the town's cadastral code against the
+                        // cached town list; when no town has that code, ProvinciaSede keeps bridator
+                        // default value.
+                        var comunecompleto = Comuni.FirstOrDefault(s => s.CodiceCatastale == item.aziendesedi.anagrafica.ComuneLegale);
                         if (comunecompleto != null)
                             attivita.ProvinciaSede = (int)comunecompleto.IdProvincia;
                         attivita.CapSede = item.aziendesedi.anagrafica.CapLegale;
