@@ -72,6 +72,10 @@ namespace Libreria.Model
         public bool? swErogazioneTfr { get; set; }
         public bool? swEsclusioneDetrazione { get; set; }
         public bool? swConsolidato { get; set; }
+        public string TabellaAssegni { get; set; }
+        public int? NucleoAnf { get; set; }
+        public int? LivelloAnf { get; set; }
+        public string TipoAlqApprendista { get; set; }
         public virtual List<cedolinieventiedilizia>? cedolinieventiedilizia { get; set; }
         public virtual List<cedolinienti>? cedolinienti { get; set; }
         public virtual List<cedoliniratei>? cedoliniratei { get; set; }

@@ -17,6 +17,9 @@ namespace Libreria.Model
         public decimal? OreCollegate { get; set; }
         public int Anno { get; set; }
         public int Mese { get; set; }
+        public string CodiceFiscaleCommittente { get; set; }
+        public int IdCedolini { get; set; }
+        public string CodiceFiscaleDipendente { get; set; }
         public virtual List<tributicommittenti>? tributicommittenti { get; set; }
         public virtual aziende aziende { get; set; }
 

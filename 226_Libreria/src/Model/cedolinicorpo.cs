@@ -16,6 +16,10 @@ namespace Libreria.Model
         public decimal? Moltiplicatore { get; set; }
         public decimal? Prodotto { get; set; }
         public decimal? ResiduoRateo { get; set; }
+        public DateTime? PreavvisoDal { get; set; }
+        public DateTime? PreavvisoAl { get; set; }
+        public int? PreavvisoSettimane { get; set; }
+        public int? PreavvisoSettimaneUtili { get; set; }
         public virtual cedolini cedolini { get; set; }
         public virtual vocipaga vocipaga { get; set; }
     }

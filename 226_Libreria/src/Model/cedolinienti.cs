@@ -27,6 +27,7 @@ namespace Libreria.Model
         public decimal? ContributoApe { get; set; }
         public decimal? ContributoFSN { get; set; }
         public string Tipo { get; set; }
+        public string CodiceF24Ente { get; set; }
         public virtual cedolini cedolini { get; set; }
         public virtual ritenuteenti ritenuteenti { get; set; }
     }

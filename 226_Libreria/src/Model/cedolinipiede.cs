@@ -190,6 +190,7 @@ namespace Libreria.Model
         public decimal? EsoneroArretratoParitaGenere { get; set; }
         public decimal? BonusNatale { get; set; }
         public decimal? BonusFiscale { get; set; }
+        public bool? swMancatoRispettoMinimale { get; set; }
         public virtual cedolini cedolini { get; set; }
     }
 }

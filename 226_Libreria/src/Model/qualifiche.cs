@@ -34,6 +34,8 @@ namespace Libreria.Model
         public string Codice { get; set; }
         public string CodiceEnpals { get; set; }
         public string CodiceAgevolazioneEnpals { get; set; }
+        public string Descrizione { get; set; }
+        public string TipoContribuzione { get; set; }
         public virtual settori settori { get; set; }
         public virtual List<qualifichecontributi>? qualifichecontributi { get; set; }
         public virtual List<rapportilavorovarianti>? rapportilavorovarianti { get; set; }

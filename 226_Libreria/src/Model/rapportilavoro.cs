@@ -61,6 +61,21 @@ namespace Libreria.Model
         public bool? swEsclusioneForzaDisabili { get; set; }
         public byte? TipoPresenze { get; set; }
         public bool? swEsclusioneDetrazione { get; set; }
+        public int? IdSindacato { get; set; }
+        public string TipoAssunzioneUniemens { get; set; }
+        public string TipoLicenziamentoUniemens { get; set; }
+        public string TipoLavoratoreUniemens { get; set; }
+        public string TipoLavoratoreStatisticoUniemens { get; set; }
+        public DateTime? DataSceltaTfr { get; set; }
+        public string TipoSceltaTfr { get; set; }
+        public string MatricolaProvenienza { get; set; }
+        public int? IncentivoDecorrenza { get; set; }
+        public bool? swRSA { get; set; }
+        public int? IncentivoDecorrenza2 { get; set; }
+        public string DmagUnilavCodice { get; set; }
+        public DateTime? DataRientroMaternita { get; set; }
+        public string IncentivoProtocollo { get; set; }
+        public string IncentivoProtocollo2 { get; set; }
         public virtual aziende aziende { get; set; }
         public virtual anagrafica anagrafica { get; set; }
         public virtual sindacatiprofili sindacatiprofili { get; set; }

@@ -143,6 +143,7 @@ namespace Libreria.Model
         public string CodiceLivelloApprendistaUnilav { get; set; }
         public string Note { get; set; }
         public string CP2021 { get; set; }
+        public string TipologiaLavoroAgricoli { get; set; }
         public virtual rapportilavoro rapportilavoro { get; set; }
         public virtual aziendeattivita aziendeattivita { get; set; }
         public virtual contratti contratti { get; set; }

@@ -33,6 +33,7 @@ namespace Libreria.Model
         /// </summary>
         public int TotaleADebito { get; set; }
         public int TotaleACredito { get; set; }
+        public int Saldo { get; set; }
     
         public virtual aziendeenti aziendeenti { get; set; }
         public virtual List<uniemenstag> uniemenstag { get; set; }

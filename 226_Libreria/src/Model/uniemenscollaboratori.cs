@@ -27,6 +27,7 @@ namespace Libreria.Model
         public Nullable<decimal> Imponibile { get; set; }
         public string AltraAssicurazione { get; set; }
         public string CodCalamita { get; set; }
+        public string Cap { get; set; }
     
         public virtual aziende aziende { get; set; }
     }

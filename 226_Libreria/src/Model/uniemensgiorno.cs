@@ -12,6 +12,11 @@ namespace Libreria.Model
         public int Id { get; set; }
         public int IdUniemensdipendenti { get; set; }
         public int? IdUniemensmeseprec { get; set; }
+        public short Giorno { get; set; }
+        public string TipoCopertura { get; set; }
+        public bool Lavorato { get; set; }
+        public short? NumeroOreCig { get; set; }
+        public bool swIntegrazioneDitta { get; set; }
         public virtual uniemensdipendenti uniemensdipendenti { get; set; }
         public virtual uniemensmeseprec uniemensmeseprec { get; set; }
         public virtual List<uniemensgiornodettaglio>? uniemensgiornodettaglio { get; set; }

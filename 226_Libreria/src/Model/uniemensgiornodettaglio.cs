@@ -11,6 +11,11 @@ namespace Libreria.Model
     {
         public int Id { get; set; }
         public int IdUniemensGiorno { get; set; }
+        public string CodiceEvento { get; set; }
+        public int? NumeroOreEvento { get; set; }
+        public string IdentEventoCigTipo { get; set; }
+        public string IdentEventoCigNumero { get; set; }
+        public string InfoAggEvento { get; set; }
         public virtual uniemensgiorno uniemensgiorno { get; set; }
     }
 }

@@ -14,6 +14,8 @@ namespace Libreria.Model
         public decimal? Importo { get; set; }
         public string AnnoMese { get; set; }
         public string CodiceCausale { get; set; }
+        public string Identificativo { get; set; }
+        public int? BaseRif { get; set; }
         public virtual uniemensdipendenti uniemensdipendenti { get; set; }
     }
 }

@@ -11,6 +11,12 @@ namespace Libreria.Model
     {
         public int Id { get; set; }
         public int? IdUniemenspaposizione { get; set; }
+        public string CodiceFiscale { get; set; }
+        public int? CidaCodatrice { get; set; }
+        public string UnilavCod { get; set; }
+        public int? AccantonamentoParziale { get; set; }
+        public int? AccantonamentoTotale { get; set; }
+        public string TipoManodopera { get; set; }
         public virtual uniemenspaposizione uniemenspaposizione { get; set; }
         public virtual List<uniemenspadipendentiretribuzione>? uniemenspadipendentiretribuzione { get; set; }
 

@@ -15,6 +15,11 @@ namespace Libreria.Model
         public short Anno { get; set; }
         public byte Mese { get; set; }
         public string TipoManodopera { get; set; }
+        public int? QuadraturaNumLav { get; set; }
+        public bool FlagAutRisPreInt { get; set; }
+        public bool DichBeneficiContributivi { get; set; }
+        public bool DichTrattQuotaLav { get; set; }
+        public bool PiuDi50Dipendenti { get; set; }
         public virtual aziendeenti aziendeenti { get; set; }
         public virtual List<uniemenspadipendenti>? uniemenspadipendenti { get; set; }
 
