@@ -43,26 +43,7 @@ namespace CalcoliMensili.VVModel
             AggiungiaResoconto("Cedolini del mese: " + listacedolini.Count);
 
             foreach (Cedolini cedolino in listacedolini)
-            {
-                // Payslips carried over from hours have no footer and are not calculated.
-                if (cedolino.Piede == null || cedolino.TipoCedolino == null) continue;
-                AttivitaCorrente = ListaAttivita.FirstOrDefault(z => z.Id == cedolino.Variante.IdAziendeAttivita);
-                if (AttivitaCorrente == null)
-                {
-                    AggiungiaResoconto("Attività non trovata per il dipendente " + cedolino.NomeDipendente);
-                    continue;
-                }
-                DelegaPrefissata = NumeroDelegaF24(AttivitaCorrente.Id);
-                prospettocorrente = IdentificaProspettiContabili(cedolino);
-                RegistraProspettoCedolino(cedolino);
-
-                Aziendeenti enteinps = AttivitaCorrente.ListaEnti.FirstOrDefault(swEnteInps);
-                if (enteinps != null) CalcolaUniemensCedolino(enteinps, cedolino, listapresenzecodici);
-                Aziendeenti entedmag = AttivitaCorrente.ListaEnti.FirstOrDefault(z => z.TipoEnte == 1216 && !string.IsNullOrEmpty(z.DAComune));
-                if (entedmag != null) CalcolaDmagCedolino(entedmag, cedolino);
-                CalcolaEntiCedolino(idazienda, cedolino);
-                CalcolaTributiCedolino(idazienda, cedolino);
-            }
+                CalcolaCedolino(idazienda, cedolino, listapresenzecodici);
 
             // The decontribution given back for January 2021 is taken out of the summaries.
             if (swEscludiDecontribuzioneSUD)
@@ -91,6 +72,32 @@ namespace CalcoliMensili.VVModel
         }
 
         /// <summary>
+        /// One payslip of the month: its activity, F24 form number and accounting summary, then its
+        /// Uniemens, agricultural, bodies' and tax lines.
+        /// </summary>
+        internal void CalcolaCedolino(int idazienda, Cedolini cedolino, ObservableCollection<Presenzecodici> listapresenzecodici)
+        {
+            // Payslips carried over from hours have no footer and are not calculated.
+            if (cedolino.Piede == null || cedolino.TipoCedolino == null) return;
+            AttivitaCorrente = ListaAttivita.FirstOrDefault(z => z.Id == cedolino.Variante.IdAziendeAttivita);
+            if (AttivitaCorrente == null)
+            {
+                AggiungiaResoconto("Attività non trovata per il dipendente " + cedolino.NomeDipendente);
+                return;
+            }
+            DelegaPrefissata = NumeroDelegaF24(AttivitaCorrente.Id);
+            prospettocorrente = IdentificaProspettiContabili(cedolino);
+            RegistraProspettoCedolino(cedolino);
+
+            Aziendeenti enteinps = AttivitaCorrente.ListaEnti.FirstOrDefault(swEnteInps);
+            if (enteinps != null) CalcolaUniemensCedolino(enteinps, cedolino, listapresenzecodici);
+            Aziendeenti entedmag = AttivitaCorrente.ListaEnti.FirstOrDefault(z => z.TipoEnte == 1216 && !string.IsNullOrEmpty(z.DAComune));
+            if (entedmag != null) CalcolaDmagCedolino(entedmag, cedolino);
+            CalcolaEntiCedolino(idazienda, cedolino);
+            CalcolaTributiCedolino(idazienda, cedolino);
+        }
+
+        /// <summary>
         /// The INPS position of the entity, created with its empty return the first time.
         /// </summary>
         private Posizioni PrendiPosizione(Aziendeenti ente)
@@ -114,7 +121,6 @@ namespace CalcoliMensili.VVModel
                     UniemensCIGAzienda = new ObservableCollection<Uniemenscigazienda>()
                 }
             };
-            posizione.Autorizzazionicig = provider.CaricaAutorizzazioniCig(ente.Id, AnnoCorrente, MeseCorrente);
             ListaPosizioni.Add(posizione);
             return posizione;
         }
@@ -319,7 +325,7 @@ namespace CalcoliMensili.VVModel
                         PosizioniEnpals enpals = ListaPosizioniEnpals.FirstOrDefault(z => z.Posizione.Id == enteenpals.Id);
                         if (enpals == null)
                         {
-                            enpals = new PosizioniEnpals { Posizione = enteenpals };
+                            enpals = new PosizioniEnpals { Posizione = enteenpals, Cedoenti = new ObservableCollection<Cedolinienti>() };
                             ListaPosizioniEnpals.Add(enpals);
                         }
                         enpals.Importo += azienda + dipendenti;
@@ -453,11 +459,12 @@ namespace CalcoliMensili.VVModel
         /// wage-subsidy authorisations turned into the employees' and the company's lines, the DM
         /// totals, and the balance as the INPS line of the F24.
         /// </summary>
-        private void ChiudiPosizione(int idazienda, Posizioni posizione)
+        internal void ChiudiPosizione(int idazienda, Posizioni posizione)
         {
             PosizioneCalcolo = posizione;
             prospettocorrente = null;
-            foreach (Autorizzazionicig autorizzazione in posizione.Autorizzazionicig ?? new ObservableCollection<Autorizzazionicig>())
+            if (posizione.Autorizzazionicig == null) posizione.Autorizzazionicig = provider.CaricaAutorizzazioniCig(posizione.Posizione.Id, AnnoCorrente, MeseCorrente);
+            foreach (Autorizzazionicig autorizzazione in posizione.Autorizzazionicig)
             {
                 Uniemenscigazienda cigazienda = null;
                 foreach (Autorizzazionecigdettaglio dettaglio in autorizzazione.Autorizzazionecigdettaglio)
