@@ -103,14 +103,14 @@ namespace CalcoliMensili.DataAccess
                         PresenzeEmens giorno = new PresenzeEmens
                         {
                             Data = presenza.Data,
-                            Valore = presenza.Valore ?? 0,
+                            Valore = presenza.Valore,
                             IdCodicePresenza = presenza.IdCodicePresenza,
                             swLavorato = presenza.IdCodicePresenza == null && !FunzioniNumeriche.IsNullOrZero(presenza.Valore),
                             swRetribuito = !FunzioniNumeriche.IsNullOrZero(presenza.Valore)
                         };
                         if (presenza.Data < primogiorno) cedolino.PresenzeEmensMesePrecedente.Add(giorno);
                         else cedolino.PresenzeEmens.Add(giorno);
-                        cedolino.Presenze.Add(new Presenze { Data = presenza.Data, Valore = presenza.Valore ?? 0 });
+                        cedolino.Presenze.Add(new Presenze { Data = presenza.Data, Valore = presenza.Valore });
                     }
 
                     cedolino.ListaCedoliniDMAG = new ObservableCollection<Cedolinidmag>();
