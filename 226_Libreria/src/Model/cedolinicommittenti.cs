@@ -15,6 +15,11 @@ namespace Libreria.Model
         public decimal? OreRetribuite { get; set; }
         public decimal? RetribuzioniCollegate { get; set; }
         public decimal? OreCollegate { get; set; }
+        public int Anno { get; set; }
+        public int Mese { get; set; }
+        public string CodiceFiscaleCommittente { get; set; }
+        public int IdCedolini { get; set; }
+        public string CodiceFiscaleDipendente { get; set; }
         public virtual List<tributicommittenti>? tributicommittenti { get; set; }
         public virtual aziende aziende { get; set; }
 
