@@ -77,7 +77,7 @@ namespace Paghe.Tests
             // The model has no provider: reaching the save would throw.
             Chiama(model, "AggiornaCasseediliContributi");
             lock (System.Windows.MessageBox.Shown)
-                Assert.Contains("esistono già i dati per questa decorrenza", System.Windows.MessageBox.Shown[prima]);
+                Assert.Contains(System.Windows.MessageBox.Shown.Skip(prima), m => m.Contains("esistono già i dati per questa decorrenza"));
         }
 
         [Fact]
