@@ -612,6 +612,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (242, N'Intrastat'); -- 30
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (243, N'AbilitazioneSoftware'); -- 308_AbilitazioneSoftware
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (244, N'Reparti'); -- 309_Reparti
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (245, N'MovimentiParcellazione'); -- 310_MovimentiParcellazione
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1311, N'DatiStatistici'); -- 311_DatiStatistici
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (246, N'GestoreStampe'); -- 312_GestoreStampe
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (247, N'CondizioniPagamento'); -- 313_CondizioniPagamento
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (248, N'CarteAddebito'); -- 314_CarteAddebito
@@ -930,6 +931,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (247, 100, 239, 243, 8, N'AbilitazioneSoftware'); -- 308_AbilitazioneSoftware
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (248, 100, 239, 244, 9, N'Reparti'); -- 309_Reparti
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (249, 100, 239, 245, 10, N'MovimentiParcellazione'); -- 310_MovimentiParcellazione
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1311, 100, 239, 1311, 10, N'DatiStatistici'); -- 311_DatiStatistici
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (250, 100, 239, 246, 11, N'GestoreStampe'); -- 312_GestoreStampe
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (251, 100, 239, 247, 12, N'CondizioniPagamento'); -- 313_CondizioniPagamento
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (252, 100, 239, 248, 13, N'CarteAddebito'); -- 314_CarteAddebito

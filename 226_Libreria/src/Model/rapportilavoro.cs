@@ -76,6 +76,8 @@ namespace Libreria.Model
         public DateTime? DataRientroMaternita { get; set; }
         public string IncentivoProtocollo { get; set; }
         public string IncentivoProtocollo2 { get; set; }
+        public string TipoMaturazioneFerie { get; set; }
+        public string TipoMaturazionePermessi { get; set; }
         public virtual aziende aziende { get; set; }
         public virtual anagrafica anagrafica { get; set; }
         public virtual sindacatiprofili sindacatiprofili { get; set; }

@@ -2,6 +2,7 @@ using DatiStatistici.Model;
 using DatiStatistici.VVModel;
 using System;
 using System.Collections.ObjectModel;
+using Microsoft.EntityFrameworkCore;
 using System.Linq;
 
 namespace DatiStatistici.DataAccess

@@ -5,7 +5,6 @@ using Libreria.GestioneTabelle;
 using DatiStatistici.DataAccess;
 using DatiStatistici;
 using DatiStatistici.Model;
-using Libreria.Misc;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
 using System.Linq;
@@ -1053,7 +1052,7 @@ namespace DatiStatistici.VVModel
 
 
                     // calcolo tabella 2.4 cessazioni
-                    ObservableCollection<Tabelle> listabiennalicod24 = GestoreTabelle.GetTabelle((int)EnumTabelle.TipoLicenziamentoAnno);
+                    ObservableCollection<Tabelle> listabiennalicod24 = GestoreTabelle.GetTabelle("TIPOLICUNIEMENS");
                     
                     // Table 2.4 has one row per exit reason that actually occurs, in order of
                     // first appearance. Reasons with no exits are absent, not printed as zero.
