@@ -14,6 +14,9 @@ namespace Libreria.Model
         public decimal? Premio { get; set; }
         public decimal? RiduzioneL1472013 { get; set; }
         public string CodiceFiscale { get; set; }
+        public DateTime? DataInizio { get; set; }
+        public DateTime? DataFine { get; set; }
+        public int? RetribuzioneConvenzionale { get; set; }
         public virtual aziendeinailposizioni aziendeinailposizioni { get; set; }
         public virtual List<inail10smartigiani>? inail10smartigiani { get; set; }
         public virtual List<aziendeinailartigianianno>? aziendeinailartigianianno { get; set; }

@@ -14,6 +14,7 @@ namespace Libreria.Model
         public decimal? Premio { get; set; }
         public decimal? RiduzioneL1472013 { get; set; }
         public int Anno { get; set; }
+        public int? RetribuzioneConvenzionale { get; set; }
         public virtual aziendeinailartigiani aziendeinailartigiani { get; set; }
     }
 }

@@ -17,6 +17,9 @@ namespace Libreria.Model
         public decimal? QuotaFissa { get; set; }
         public decimal? ImportoAnticipato { get; set; }
         public string Sigla { get; set; }
+        public string Descrizione { get; set; }
+        public int? CodiceF24 { get; set; }
+        public int? FormaEsazione { get; set; }
         public virtual List<inail10smcontributiassociativi>? inail10smcontributiassociativi { get; set; }
         public virtual aziendeinailposizioni aziendeinailposizioni { get; set; }
 

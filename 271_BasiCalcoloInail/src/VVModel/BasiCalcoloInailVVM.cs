@@ -59,7 +59,7 @@ namespace BasiCalcoloInail.VVModel
 				if (!Directory.Exists(tempfolder)) Directory.CreateDirectory(tempfolder);
 				foreach (var item in Directory.GetFiles(tempfolder)) File.Delete(item);
 				var zipfilename = pp[0];
-				Libreria.Zip.UnZipFiles(zipfilename, tempfolder,"");
+				Libreria.Zip.UnZipFiles(zipfilename, tempfolder, "", false);
 				var trovato = false;
 				foreach (var item in Directory.GetFiles(tempfolder))
 				{
