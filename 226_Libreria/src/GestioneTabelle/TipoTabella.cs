@@ -19,5 +19,6 @@ namespace Libreria.GestioneTabelle
         public const int DocumentiC = 0;
         public const int Questura = 0;
         public const int MotiviPermessoSoggiorno = 0;
+        public const int CCNLANPAL = 0;
     }
 }

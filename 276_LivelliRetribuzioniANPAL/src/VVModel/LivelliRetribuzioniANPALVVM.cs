@@ -101,7 +101,7 @@ namespace LivelliRetribuzioniANPAL.VVModel
         public LivelliRetribuzioniANPALVVM(LivelliRetribuzioniANPALProvider provider)
         {
             this.provider = provider;
-            Contratti = GestoreTabelle.GetTabelle(Libreria.TabelleStandard.CCNLANPAL);
+            Contratti = GestoreTabelle.GetTabelle(TipoTabella.CCNLANPAL);
             LivelliRetribuzioni = provider.GetLivelliRetribuzioni();
         }
 
