@@ -31,7 +31,6 @@ namespace Libreria.Model
         public decimal? PercentualeEsenzioneInail { get; set; }
         public string TipoMalattia { get; set; }
         public string QualificaAssicurativa { get; set; }
-        public string Descrizione { get; set; }
         public virtual settori settori { get; set; }
         public virtual List<qualifichecontributi>? qualifichecontributi { get; set; }
         public virtual List<rapportilavorovarianti>? rapportilavorovarianti { get; set; }
