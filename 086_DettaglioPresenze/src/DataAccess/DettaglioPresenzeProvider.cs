@@ -3,7 +3,7 @@ using System.Data;
 using System.Linq;
 using DettaglioPresenze.Model;
 using Libreria;
-using Libreria.GestioneDB;
+using static Libreria.GestioneDB;
 using Libreria.DataContext;
 using Libreria.Model;
 using System.Linq.Expressions;
