@@ -133,8 +133,8 @@ namespace GPEsportazionePresenze.VVModel
 
         }
         /// <summary>
-        /// Sets only the global company id and name from the search dialog; a cancelled dialog
-        /// leaves them unchanged.
+        /// Sets the global company id and name from the search dialog, and the current company
+        /// from the list; a cancelled dialog leaves them unchanged.
         /// </summary>
         public void RicercaAziende()
         {
@@ -143,6 +143,7 @@ namespace GPEsportazionePresenze.VVModel
             if (az == null) return;
             InfoGlobali.IdAziendaCorrente = (short)az.Id;
             InfoGlobali.AziendaCorrente = az.RagionprineVane;
+            CaricaAzienda((short)az.Id);
         }
         /// <summary>
         /// Sets AziendaCorrente to null when the id is not in LAziende.
