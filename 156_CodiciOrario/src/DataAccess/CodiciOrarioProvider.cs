@@ -3,6 +3,7 @@ using Libreria;
 using Libreria.DataContext;
 using Libreria.GestioneTabelle;
 using Libreria.Model;
+using Microsoft.EntityFrameworkCore;
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
