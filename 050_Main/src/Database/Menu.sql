@@ -532,6 +532,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (168, N'ControlliTelematic
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (169, N'ListaNetti'); -- 209_ListaNetti
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (170, N'CodiciPresenza'); -- 211_CodiciPresenza
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (171, N'SituazioneFerie'); -- 213_SituazioneFerie
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1214, N'GPStampaCartellino'); -- 214_GPStampaCartellino
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (172, N'Arrivi'); -- 215_Arrivi
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (173, N'Numerazioni'); -- 216_Numerazioni
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (174, N'EsportaWeb'); -- 217_EsportaWeb
@@ -850,6 +851,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (172, 100, 163, 169, 9, N'ListaNetti'); -- 209_ListaNetti
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (173, 100, 163, 170, 10, N'CodiciPresenza'); -- 211_CodiciPresenza
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (174, 100, 163, 171, 11, N'SituazioneFerie'); -- 213_SituazioneFerie
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1214, 100, 163, 1214, 11, N'GPStampaCartellino'); -- 214_GPStampaCartellino
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (175, 100, 163, 172, 12, N'Arrivi'); -- 215_Arrivi
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (176, 100, 163, 173, 13, N'Numerazioni'); -- 216_Numerazioni
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (177, 100, 163, 174, 14, N'EsportaWeb'); -- 217_EsportaWeb

@@ -7,8 +7,8 @@ using Libreria.Model;
 using Libreria;
 using Libreria.DataContext;
 using Microsoft.EntityFrameworkCore;
-using static LibreriaPaghe.libreriapaghe;
 using System.Printing;
+using static LibreriaPaghe.Varie;
 
 namespace GPStampaCartellino.DataAccess
 {
@@ -174,6 +174,140 @@ namespace GPStampaCartellino.DataAccess
             }
 
             return Lista;
+        }
+
+        /// <summary>
+        /// One time card a employee with a presence identifier, in the chosen company, activity,
+        /// cost centre and employee (each filter only when chosen), for the chosen month: the
+        /// registry and the terms of the variant in force, the daily stamps and hours of
+        /// gpdatigiornalieri and their period totals.
+        /// </summary>
+        public ObservableCollection<CartellinoTampone> CaricaCartellinoTampone(Model.GPStampaCartellino TGPStampaCartellino)
+        {
+            ObservableCollection<CartellinoTampone> Lista = new ObservableCollection<CartellinoTampone>();
+            DateTime iniziomese = new DateTime(TGPStampaCartellino.AnnoCorrente, TGPStampaCartellino.MeseCorrente, 1);
+            DateTime finemese = iniziomese.AddMonths(1).AddDays(-1);
+
+            using (LibreriaDBContext dbcontext = new LibreriaDBContext())
+            {
+                var query = dbcontext.rapportilavoro.Include(z => z.anagrafica)
+                    .Where(z => z.IdAzienda == TGPStampaCartellino.Azienda.Id && z.IdentificativoPresenze != null
+                        && z.DataAssunzione <= finemese && (z.DataLicenziamento == null || z.DataLicenziamento >= iniziomese));
+                if (TGPStampaCartellino.Dipendente != null)
+                    query = query.Where(z => z.Id == TGPStampaCartellino.Dipendente.IdRapportoLavoro);
+
+                foreach (rapportilavoro rl in query.ToList())
+                {
+                    rapportilavorovarianti variante = dbcontext.rapportilavorovarianti
+                        .Where(z => z.IdRapportoLavoro == rl.Id && z.Decorrenza <= finemese && (z.DataFine == null || z.DataFine >= iniziomese))
+                        .OrderByDescending(z => z.Decorrenza).FirstOrDefault();
+                    if (TGPStampaCartellino.AziendeAttivita != null && (variante == null || variante.IdAziendeAttivita != TGPStampaCartellino.AziendeAttivita.Id))
+                        continue;
+                    if (TGPStampaCartellino.CentroCosto != null && (variante == null || variante.IdCentroCosto != TGPStampaCartellino.CentroCosto.Id))
+                        continue;
+
+                    TGPStampaCartellino.RigaStato = rl.anagrafica?.RagionprineVane;
+                    CartellinoTampone ct = new CartellinoTampone
+                    {
+                        IdRapportoLavoro = rl.Id,
+                        RagionprineVaneAzienda = TGPStampaCartellino.Azienda.RagionprineVane,
+                        Indirizzo = TGPStampaCartellino.Azienda.Indirizzo,
+                        Localita = TGPStampaCartellino.Azienda.Localita,
+                        CodiceFiscale = TGPStampaCartellino.Azienda.CodiceFiscale,
+                        Periodo = iniziomese.ToString("MMMM yyyy", new System.Globalization.CultureInfo("it-IT")).ToUpper(),
+                        RagionprineVaneDipendente = rl.anagrafica?.RagionprineVane,
+                        CodiceFiscaleDipendente = rl.anagrafica?.CodiceFiscale,
+                        Matricola = (int)rl.IdentificativoPresenze,
+                        CodiceDipendente = rl.ProgressivoAssunzione.ToString(),
+                        DataAssunzione = rl.DataAssunzione,
+                        DataLicenziamento = rl.DataLicenziamento,
+                    };
+                    int? patrono = null;
+                    if (variante != null)
+                    {
+                        ct.Mansioni = variante.Mansioni;
+                        ct.Livello = listalivelli.FirstOrDefault(z => z.Id == variante.IdLivello)?.Descrizione;
+                        ct.DescrizioneCentroCosto = listacentricosto.FirstOrDefault(z => z.Id == variante.IdCentroCosto)?.Descrizione;
+                        ct.NumeroPosizione = listaposizioniinail.FirstOrDefault(z => z.Id == variante.IdPosizioneInail)?.Descrizione;
+                        int giornopatrono = listaaziendeattivitasedi.FirstOrDefault(z => z.Id == variante.IdAziendeAttivita)?.IdTabella ?? 0;
+                        if (giornopatrono != 0) patrono = giornopatrono;
+                    }
+
+                    var giorni = dbcontext.gpdatigiornalieri.Include(z => z.gpdatigiornalieridettaglio)
+                        .Where(z => z.IdRapportiLavoro == rl.Id && z.DataOdierna >= iniziomese && z.DataOdierna <= finemese).ToList();
+                    CompilaGiorni(ct, iniziomese, patrono, giorni);
+                    Lista.Add(ct);
+                }
+            }
+
+            TGPStampaCartellino.RigaStato = string.Empty;
+            if (TGPStampaCartellino.swOrdineDipendenti)
+                return new ObservableCollection<CartellinoTampone>(Lista.OrderBy(z => z.RagionprineVaneDipendente));
+            return new ObservableCollection<CartellinoTampone>(Lista.OrderBy(z => z.Matricola));
+        }
+
+        /// <summary>
+        /// Fills the 31 day blocks of the month that starts on iniziomese: the day and its
+        /// weekday, holidays and Sundays marked, the two stamp pairs, ordinary hours and every
+        /// kind of overtime, up to three absence codes (Tipo G) and four premium codes (Tipo M),
+        /// and adds them all to the period totals.
+        /// </summary>
+        void CompilaGiorni(CartellinoTampone ct, DateTime iniziomese, int? patrono, System.Collections.Generic.IEnumerable<gpdatigiornalieri> giorni)
+        {
+            System.Globalization.CultureInfo it = new System.Globalization.CultureInfo("it-IT");
+            for (DateTime data = iniziomese; data.Month == iniziomese.Month; data = data.AddDays(1))
+            {
+                string gg = data.Day.ToString("00");
+                Imposta(ct, "Giorno" + gg, gg + " " + data.ToString("ddd", it));
+                Imposta(ct, "swDomenica" + gg, data.DayOfWeek == DayOfWeek.Sunday || GiornoFestivo(data, patrono));
+
+                gpdatigiornalieri dg = giorni.FirstOrDefault(z => z.DataOdierna.Date == data);
+                if (dg == null)
+                    continue;
+                Imposta(ct, "Entrata1_" + gg, Orario(dg.OraIngressoTimbratura1));
+                Imposta(ct, "Uscita1_" + gg, Orario(dg.OraUscitaTimbratura1));
+                Imposta(ct, "Entrata2_" + gg, Orario(dg.OraIngressoTimbratura2));
+                Imposta(ct, "Uscita2_" + gg, Orario(dg.OraUscitaTimbratura2));
+
+                Imposta(ct, "OreOrdinarie_" + gg, ConvertiOre(dg.OreLavorate));
+                ct.TotaleOrdinarie = SommaOre(ct.TotaleOrdinarie, dg.OreLavorate);
+                decimal? straordinario = null;
+                foreach (TimeSpan? ore in new[] { dg.OreStraordinario, dg.OreStraordinarioSuccessivo, dg.OreStraordinarioFestive,
+                    dg.OreStraordinarioFestiveNotturno, dg.OreStraordinarioNotturno, dg.OreStraordinarioNotturnoSuccessivo,
+                    dg.OreStraordinarioSabato, dg.OreStraordinarioSabatoSuccessivo })
+                {
+                    straordinario = SommaOre(straordinario, ore);
+                    ct.TotaleStraordinarie = SommaOre(ct.TotaleStraordinarie, ore);
+                }
+                if (straordinario != null)
+                    Imposta(ct, "OreStraordinarie_" + gg, ((decimal)straordinario).ToString("0.00").Replace(",", "."));
+
+                int g = 0, m = 0;
+                foreach (gpdatigiornalieridettaglio det in dg.gpdatigiornalieridettaglio)
+                {
+                    Presenzecodici pc = listapresenzecodici.FirstOrDefault(z => z.Id == det.IdPresenzeCodici);
+                    if (pc == null)
+                        continue;
+                    string tipo = det.Tipo == "G" ? "Giustificativo" : "Maggiorazione";
+                    AggiungiGiustificativiMaggiorazioni(ct, pc, tipo == "Giustificativo" ? "Giustificativi" : "Maggiorazioni", det.Ore);
+                    // The day holds three absence and four premium codes; the rest count in the totals only.
+                    int n = det.Tipo == "G" ? ++g : ++m;
+                    if (n > (det.Tipo == "G" ? 3 : 4))
+                        continue;
+                    Imposta(ct, "Codice" + tipo + n + "_" + gg, pc.Codice);
+                    Imposta(ct, "Quantita" + tipo + n + "_" + gg, ConvertiOre(det.Ore));
+                }
+            }
+        }
+
+        static void Imposta(CartellinoTampone ct, string nome, object valore)
+        {
+            ct.GetType().GetProperty(nome).SetValue(ct, valore, null);
+        }
+
+        static string Orario(TimeSpan? ora)
+        {
+            return ora.IsNullOrZero() ? null : ((TimeSpan)ora).ToString(@"hh\:mm");
         }
 
         /// <summary>

@@ -174,9 +174,9 @@ namespace GPStampaCartellino.VVModel
             btnIsEnabled = true;
 
             Main.ElsatixRepo rpt = new Main.ElsatixRepo(
-                                    nomePratica: "GPStampaCartellino",
-                                    obj: cartellini,
-                                    nomeReport: "Cartellino.rdlc");
+                                    assembly: "GPStampaCartellino",
+                                    dati: cartellini,
+                                    nomereport: "Cartellino.rdlc");
 
             rpt.ShowDialog();
         }
