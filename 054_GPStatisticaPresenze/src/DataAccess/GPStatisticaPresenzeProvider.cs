@@ -71,5 +71,33 @@ namespace GPStatisticaPresenze.DataAccess
             var lst2 = new ObservableCollection<Tabelle>(lst.OrderBy(z => z.Descrizione));
             return lst2;
         }
+        /// <summary>
+        /// The daily data from DallaData to AllaData of the company's employees, each day with its
+        /// codes and the cost centre of the variant in force that day, sorted by name and day.
+        /// With a chosen attendance code, only the days that hold it.
+        /// </summary>
+        public ObservableCollection<GPDatiGiornalieri> CaricaGPDatiGiornalieri(GPStatisticaPresenze.Model.GPStatisticaPresenze filtro)
+        {
+            var lst = new ObservableCollection<GPDatiGiornalieri>();
+            using var z = new LibreriaDBContext();
+            var giorni = z.gpdatigiornalieri.Include(e => e.gpdatigiornalieridettaglio).Include(e => e.rapportilavoro).ThenInclude(e => e.anagrafica)
+                .Where(e => e.rapportilavoro.IdAzienda == filtro.Azienda.Id && e.DataOdierna >= filtro.DallaData && e.DataOdierna <= filtro.AllaData);
+            if (filtro.CodicePresenza != null)
+                giorni = giorni.Where(e => e.gpdatigiornalieridettaglio.Any(d => d.IdPresenzeCodici == filtro.CodicePresenza.Id));
+            var varianti = z.rapportilavorovarianti.Where(e => e.rapportilavoro.IdAzienda == filtro.Azienda.Id && e.Decorrenza <= filtro.AllaData).ToList();
+            foreach (var g in giorni.ToList().OrderBy(e => e.rapportilavoro.anagrafica?.RagionprineVane).ThenBy(e => e.IdRapportiLavoro).ThenBy(e => e.DataOdierna))
+            {
+                var y = new GPDatiGiornalieri();
+                GestioneDB.CopiaProprieta(g, y);
+                y.IdRapportoLavoro = g.IdRapportiLavoro;
+                y.ProgressivoAssunzione = g.rapportilavoro.ProgressivoAssunzione;
+                y.RagionprineVane = g.rapportilavoro.anagrafica?.RagionprineVane;
+                y.IdCentroCosto = varianti.Where(e => e.IdRapportoLavoro == g.IdRapportiLavoro && e.Decorrenza <= g.DataOdierna)
+                    .OrderByDescending(e => e.Decorrenza).FirstOrDefault()?.IdCentroCosto;
+                y.GPDatiGiornalieriDettaglio = g.gpdatigiornalieridettaglio.Select(d => new GPDatiGiornalieriDettaglio { Tipo = d.Tipo, IdPresenzeCodici = d.IdPresenzeCodici, Ore = d.Ore }).ToList();
+                lst.Add(y);
+            }
+            return lst;
+        }
     }
 }
