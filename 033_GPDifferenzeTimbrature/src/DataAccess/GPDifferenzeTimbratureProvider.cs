@@ -42,7 +42,7 @@ namespace GPDifferenzeTimbrature.DataAccess
         /// <summary>
         /// One row a day from DallaData to AllaData for each employee of the company with a
         /// presence identifier, whose day has a time code and a difference in a chosen direction
-        /// (excess, shortfall), sorted by name or by identifier, then by day.
+        /// (excess, shortfall), sorted by name or by number, then by day.
         /// </summary>
         public List<StampaGPDifferenzeTimbrature> CaricaDatiStampa(Model.GPDifferenzeTimbrature filtro)
         {
@@ -59,7 +59,7 @@ namespace GPDifferenzeTimbrature.DataAccess
                     filtro.RigaStato = dg.rapportilavoro.anagrafica?.RagionprineVane;
                     StampaGPDifferenzeTimbrature riga = new StampaGPDifferenzeTimbrature
                     {
-                        Matricola = (int)dg.rapportilavoro.IdentificativoPresenze,
+                        Matricola = dg.rapportilavoro.ProgressivoAssunzione,
                         RagionprineVaneDipendente = dg.rapportilavoro.anagrafica?.RagionprineVane,
                         IdCentroCosto = varianti.Where(z => z.IdRapportoLavoro == dg.IdRapportiLavoro && z.Decorrenza <= dg.DataOdierna)
                             .OrderByDescending(z => z.Decorrenza).FirstOrDefault()?.IdCentroCosto,

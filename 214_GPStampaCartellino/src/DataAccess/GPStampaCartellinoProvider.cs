@@ -217,8 +217,8 @@ namespace GPStampaCartellino.DataAccess
                         Periodo = iniziomese.ToString("MMMM yyyy", new System.Globalization.CultureInfo("it-IT")).ToUpper(),
                         RagionprineVaneDipendente = rl.anagrafica?.RagionprineVane,
                         CodiceFiscaleDipendente = rl.anagrafica?.CodiceFiscale,
-                        Matricola = (int)rl.IdentificativoPresenze,
-                        CodiceDipendente = rl.ProgressivoAssunzione.ToString(),
+                        Matricola = rl.ProgressivoAssunzione,
+                        CodiceDipendente = rl.IdentificativoPresenze.ToString(),
                         DataAssunzione = rl.DataAssunzione,
                         DataLicenziamento = rl.DataLicenziamento,
                     };
