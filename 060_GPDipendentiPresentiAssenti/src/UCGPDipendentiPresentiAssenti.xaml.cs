@@ -1,5 +1,3 @@
-using Controlli.Attributes;
-using Controlli.MessageBox;
 using GPDipendentiPresentiAssenti.VVModel;
 using System.Windows;
 using System.Windows.Controls;

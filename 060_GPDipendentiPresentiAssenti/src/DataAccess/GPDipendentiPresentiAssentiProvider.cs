@@ -2,7 +2,6 @@ using GPDipendentiPresentiAssenti.Model;
 using Libreria;
 using Libreria.DataContext;
 using Libreria.Model;
-using Libreria.Validation;
 using Microsoft.EntityFrameworkCore;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
@@ -62,6 +61,7 @@ namespace GPDipendentiPresentiAssenti.DataAccess
                                 (o, Tana) => new { o, Tana })
                                 .Where(z => z.o.Trl.IdAzienda == TGPDipendentiPresentiAssenti.Azienda.Id);
 
+                DateTime giorno = TGPDipendentiPresentiAssenti.Data.Date;
                 // Each employee runs separate queries for variants, clock-ins and cost centre, so
                 // time grows with headcount.
                 foreach (var record in tmpEstr)
@@ -78,12 +78,12 @@ namespace GPDipendentiPresentiAssenti.DataAccess
                     GPDipendentiPresentiAssenti.Model.StampaGPDipendentiPresentiAssenti sgpdpa;
                     if (TGPDipendentiPresentiAssenti.swOrdineDipendenti)
                     {
-                        // Clock-ins match on the badge in IdentificativoPresenze and are limited
-                        // to those at or before Ora; this filter does not look at the date.
-                        tmpGpTimbrature = ldc.gptimbrature.Where(z => z.Badge == record.o.Trl.IdentificativoPresenze && z.OraTimbratura <= TGPDipendentiPresentiAssenti.Ora).ToList();
+                        // Clock-ins of the chosen day match on the company and the badge in
+                        // IdentificativoPresenze and are limited to those at or before Ora.
+                        tmpGpTimbrature = ldc.gptimbrature.Where(z => z.IdAzienda == record.o.Trl.IdAzienda && z.Badge == record.o.Trl.IdentificativoPresenze && z.DataTimbratura >= giorno && z.DataTimbratura < giorno.AddDays(1) && z.OraTimbratura <= TGPDipendentiPresentiAssenti.Ora).ToList();
                         var trlv = lrlv.FirstOrDefault(z => z.Decorrenza <= TGPDipendentiPresentiAssenti.Data && z.DataFine == null);
                         if (trlv != null)
-                            ccdip = ldc.centricosto.FirstOrDefault(z => z.Id == trlv.IdCentriCosto);
+                            ccdip = ldc.centricosto.FirstOrDefault(z => z.Id == trlv.IdCentroCosto);
                         else
                             ccdip = null;
                         // "P" keeps employees with at least one clock-in, "A" those with none;
@@ -93,7 +93,7 @@ namespace GPDipendentiPresentiAssenti.DataAccess
                         {
                             sgpdpa = new GPDipendentiPresentiAssenti.Model.StampaGPDipendentiPresentiAssenti()
                             {
-                                Matricola = record.o.Trl.Matricola,
+                                Matricola = record.o.Trl.ProgressivoAssunzione,
                                 IdCentroCosto = ccdip != null ? ccdip.Id : 0,
                                 DescrizioneCentroCosto = ccdip != null ? ccdip.Descrizione : "",
                                 RagionprineVaneDipendente = record.Tana.RagionprineVane,
@@ -104,11 +104,11 @@ namespace GPDipendentiPresentiAssenti.DataAccess
                     }
                     else
                     {
-                        // Without the hour limit every clock-in for the badge counts, at any time.
-                        tmpGpTimbrature = ldc.gptimbrature.Where(z => z.Badge == record.o.Trl.IdentificativoPresenze).ToList();
+                        // Without the hour limit every clock-in of the chosen day for the badge counts.
+                        tmpGpTimbrature = ldc.gptimbrature.Where(z => z.IdAzienda == record.o.Trl.IdAzienda && z.Badge == record.o.Trl.IdentificativoPresenze && z.DataTimbratura >= giorno && z.DataTimbratura < giorno.AddDays(1)).ToList();
                         var trlv = lrlv.FirstOrDefault(z => z.Decorrenza <= TGPDipendentiPresentiAssenti.Data && z.DataFine == null);
                         if (trlv != null)
-                            ccdip = ldc.centricosto.FirstOrDefault(z => z.Id == trlv.IdCentriCosto);
+                            ccdip = ldc.centricosto.FirstOrDefault(z => z.Id == trlv.IdCentroCosto);
                         else
                             ccdip = null;
                         t = (TGPDipendentiPresentiAssenti.TipoStampa.Codice == "P" && tmpGpTimbrature.Count > 0) || (TGPDipendentiPresentiAssenti.TipoStampa.Codice == "A" && tmpGpTimbrature.Count == 0);
@@ -116,7 +116,7 @@ namespace GPDipendentiPresentiAssenti.DataAccess
                         {
                             sgpdpa = new GPDipendentiPresentiAssenti.Model.StampaGPDipendentiPresentiAssenti()
                             {
-                                Matricola = record.o.Trl.Matricola,
+                                Matricola = record.o.Trl.ProgressivoAssunzione,
                                 IdCentroCosto = ccdip != null ? ccdip.Id : 0,
                                 DescrizioneCentroCosto = ccdip != null ? ccdip.Descrizione : "",
                                 RagionprineVaneDipendente = record.Tana.RagionprineVane,
