@@ -1,17 +1,9 @@
 using Controlli;
-using Controlli.Avvisi;
-using Controlli.Controlli.Core;
-using EsportazioneCP.Classi;
 using EsportazioneCP.Model;
 using EsportazioneCP.VVModel;
-using GestioneAnagrafica.Classi;
-using GestioneAnagrafica.Classi.TabelleAppoggio;
-using MenuGest;
-using ModalitaLavoro;
 using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Ink;
-using Utility;
 
 namespace EsportazioneCP
 {

@@ -1,17 +1,9 @@
 using EsportazioneCP.VVModel;
 using System.Collections.Generic;
 using System.Windows.Controls;
-using MenuGest;
-using GestioneAnagrafica.Messaggi;
 using EsportazioneCP.Model;
 using Controlli;
-using Controlli.Avvisi;
-using Utility;
-using ModalitaLavoro;
 using System.Collections;
-using GestioneAnagrafica.Classi.TabelleAppoggio;
-using GestioneAnagrafica.Classi;
-using EsportazioneCP.Classi;
 using EsportazioneCP.DataAccess;
 using System.Windows;
 

@@ -55,3 +55,19 @@ namespace Libreria
         }
     }
 }
+
+namespace Libreria
+{
+    /// <summary>
+    /// Cariche sociali (aziendecarichprinevani.Carica) di chi rappresenta l'azienda: gli stessi
+    /// numeri che le altre parti cercano per il rappresentante (1, 2, 3, 7, 13).
+    /// </summary>
+    public enum TipiCarica
+    {
+        Titolare = 1,
+        RappresentanteLegale = 2,
+        Amministratore = 3,
+        LiquidatorePersonaFisica = 7,
+        CuratoreFallimentarePersonaFisica = 13
+    }
+}

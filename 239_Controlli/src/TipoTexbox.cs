@@ -63,6 +63,8 @@ namespace Controlli
         /// <summary>A whole number of zero or more (a count of pieces), the same as Intero.</summary>
         IntPositivo = Intero,
         /// <summary>A whole number (a year), the same as Intero.</summary>
-        Interi = Intero
+        Interi = Intero,
+        /// <summary>A whole number (a short code), the same as Intero.</summary>
+        K4 = Intero
     }
 }

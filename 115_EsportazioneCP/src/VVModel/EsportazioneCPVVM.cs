@@ -14,6 +14,7 @@ using Controlli;
 using Newtonsoft.Json;
 using GestioneAnagrafica.DataAccess;
 using Libreria.Model;
+using Aziende = EsportazioneCP.Model.Aziende;
 
 namespace EsportazioneCP.VVModel
 {

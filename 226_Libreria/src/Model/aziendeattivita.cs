@@ -12,6 +12,7 @@ namespace Libreria.Model
         public int Id { get; set; }
         public int? EntiBilateraliSigla { get; set; }
         public int IdSede { get; set; }
+        public string InailIndicPat { get; set; }
         public int? IdCentroCosto { get; set; }
         public int? IdRitenuteEnti { get; set; }
         public short IdAziende { get; set; }

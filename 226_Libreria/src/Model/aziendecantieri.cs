@@ -12,6 +12,11 @@ namespace Libreria.Model
         public int Id { get; set; }
         public short IdAzienda { get; set; }
         public string Descrizione { get; set; }
+        public int? TipoIndirizzo { get; set; }
+        public string Indirizzo { get; set; }
+        public string NumeroCivico { get; set; }
+        public string Comune { get; set; }
+        public string Localita { get; set; }
         public virtual List<corrispettiviconti>? corrispettiviconti { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }
         public virtual List<sezionaliiva>? sezionaliiva { get; set; }

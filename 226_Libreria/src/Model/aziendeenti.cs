@@ -57,6 +57,7 @@ namespace Libreria.Model
         public bool? swFondoBilaterale { get; set; }
         public bool? swVersamentoCIGS { get; set; }
         public int? IdFondoSolidarietaINPS { get; set; }
+        public int? CodiceTravaso { get; set; }
         public virtual List<uniemensazienda>? uniemensazienda { get; set; }
         public virtual List<uniemensdipendenti>? uniemensdipendenti { get; set; }
         public virtual aziende aziende { get; set; }

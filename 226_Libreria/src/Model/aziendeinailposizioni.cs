@@ -19,6 +19,7 @@ namespace Libreria.Model
         public byte? ControCodice { get; set; }
         public byte? Tipo { get; set; }
         public int? InailSede { get; set; }
+        public int? CodiceTravaso { get; set; }
         public virtual List<inail10sm>? inail10sm { get; set; }
         public virtual List<cedolini>? cedolini { get; set; }
         public virtual List<aziendeinailcontributi>? aziendeinailcontributi { get; set; }

@@ -12,5 +12,6 @@ namespace Libreria.Model
         public int Id { get; set; }
         public string CodiceTabella { get; set; }
         public int CodiceCampo { get; set; }
+        public string Descrizione { get; set; }
     }
 }
