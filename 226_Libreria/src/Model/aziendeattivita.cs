@@ -13,6 +13,7 @@ namespace Libreria.Model
         public int? EntiBilateraliSigla { get; set; }
         public int IdSede { get; set; }
         public string InailIndicPat { get; set; }
+        public string DAComuneLavoro { get; set; }
         public int? IdCentroCosto { get; set; }
         public int? IdRitenuteEnti { get; set; }
         public short IdAziende { get; set; }

@@ -11,6 +11,8 @@ namespace Libreria.Model
     {
         public int Id { get; set; }
         public int IdAziendeEnti { get; set; }
+        public string CodiceFiscale { get; set; }
+        public int Cida { get; set; }
         public virtual List<cedolinidmag>? cedolinidmag { get; set; }
         public virtual aziendeenti aziendeenti { get; set; }
 

@@ -20,6 +20,7 @@ namespace Libreria.Model
         public decimal? OreLavorate { get; set; }
         public decimal? GiorniLavorati { get; set; }
         public int? GiorniDetrazioni { get; set; }
+        public int? GiorniAnf { get; set; }
         public decimal? PercentualePartTime { get; set; }
         public decimal? CoefficienteFerie { get; set; }
         public decimal? CoefficientePermessi { get; set; }
