@@ -35,18 +35,10 @@ namespace Libreria.Model
         public decimal? RestituzioneDecontribuzioneSUD { get; set; }
         public decimal? InpdapAspettativaSindacaleL30070 { get; set; }
         public int? MesiAnzianita2000TempoPieno { get; set; }
-        public string MatricolaProvenienza { get; set; }
-        public string TipoAssunzioneUniemens { get; set; }
-        public string TipoLicenziamentoUniemens { get; set; }
-        public string TipoLavoratoreUniemens { get; set; }
         public bool? swEsclusioneBonusDL662014 { get; set; }
         public bool? swBonusAConguaglio { get; set; }
         public bool? swEsclusioneBonusFiscale { get; set; }
         public bool? swBonusFiscaleAConguaglio { get; set; }
-        public string TipoMaturazioneFerie { get; set; }
-        public string TipoMaturazionePermessi { get; set; }
-        public string TipoSceltaTfr { get; set; }
-        public DateTime? DataSceltaTfr { get; set; }
         public DateTime? DataIscrizionePrevidenzaObbligatoria { get; set; }
         public string TipoIscrizioneFondo { get; set; }
         public DateTime? DataLicenziamento { get; set; }
