@@ -2,6 +2,7 @@ using System.Collections.Generic;
 using System.Linq;
 using System.Xml.Serialization;
 using System.IO;
+using System.Globalization;
 using System.Collections.ObjectModel;
 using System;
 
@@ -15,6 +16,7 @@ using LibreriaWS.WSAttivazioni;
 using StatisticaVociCedolino.VVModel;
 using LibreriaWS;
 using Libreria.GestioneTabelle;
+using System.Linq.Expressions;
 
 namespace StatisticaVociCedolino.DataAccess
 {
@@ -439,6 +441,252 @@ namespace StatisticaVociCedolino.DataAccess
                         lista.Add(item);
                     }
                 }
+            }
+            return lista;
+        }
+        public ObservableCollection<Model.Dipendenti> CaricaDipendenti(int idattivita, DateTime periodo)
+        {
+            using (var DNROC = new LibreriaDBContext())
+            {
+                // The employees of the activity whose variant is in force on the given day.
+                var query = from Trlv in DNROC.rapportilavorovarianti
+                            join Trl in DNROC.rapportilavoro on Trlv.IdRapportoLavoro equals Trl.Id
+                            where Trlv.IdAziendeAttivita == idattivita && Trlv.Decorrenza <= periodo
+                            && (Trlv.DataFine == null || Trlv.DataFine >= periodo)
+                            orderby Trl.anagrafica.RagionprineVane
+                            select new Model.Dipendenti
+                            {
+                                IdRapportoLavoro = Trl.Id,
+                                IdRapportoLavoroVarianti = Trlv.Id,
+                                Progressivo = Trl.ProgressivoAssunzione,
+                                Nominativo = Trl.anagrafica.RagionprineVane
+                            };
+                return new ObservableCollection<Model.Dipendenti>(query.ToList());
+            }
+        }
+
+        /// <summary>
+        /// One value of a layout line on one payslip: the employee, the month (1 to 12), the line
+        /// and, for the all-items line, the item it comes from.
+        /// </summary>
+        internal class ValoreTabulato
+        {
+            public int IdRapportoLavoro;
+            public int? Matricola;
+            public string RagionprineVane;
+            public int Mese;
+            public Model.TabulatoDettaglio Dettaglio;
+            public int IdRef;
+            public string DescrizioneVoce;
+            public decimal? Valore;
+        }
+
+        public ObservableCollection<Model.DatiStampaTabulato> CaricaDatiTabulato(Model.StatisticaVociCedolino statisticavocicedolino, ObservableCollection<Model.Segnalibri> segnalibri, string tipostampa, Model.Tabulato tabulato)
+        {
+            return ComponiCDR(LeggiValoriTabulato(statisticavocicedolino, segnalibri, tabulato));
+        }
+
+        public ObservableCollection<Model.DatiStampaTabulatoSV> CaricaDatiTabulatoSV(Model.StatisticaVociCedolino statisticavocicedolino, ObservableCollection<Model.Segnalibri> segnalibri, string tipostampa, Model.Tabulato tabulato)
+        {
+            return ComponiSV(LeggiValoriTabulato(statisticavocicedolino, segnalibri, tabulato), tipostampa);
+        }
+
+        /// <summary>
+        /// The amount of a payslip line for the value type: P product, D base figure, M
+        /// multiplier; any other code gives nothing.
+        /// </summary>
+        internal static decimal? ValoreVoce(cedolinicorpo riga, string tipovalore)
+        {
+            switch (tipovalore)
+            {
+                case "P": return riga.Prodotto;
+                case "D": return riga.DatoBase;
+                case "M": return riga.Moltiplicatore;
+            }
+            return null;
+        }
+
+        /// <summary>
+        /// The bookmark's field read from a row of its table, as an amount; a missing field, a
+        /// null or a value that isn't a number gives nothing (a flag counts as 1 or 0).
+        /// </summary>
+        internal static decimal? ValoreCampo(object riga, string nomecampo)
+        {
+            var pi = riga == null || string.IsNullOrEmpty(nomecampo) ? null
+                : riga.GetType().GetProperty(nomecampo, System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.IgnoreCase);
+            object valore = pi?.GetValue(riga);
+            if (valore is bool b) return b ? 1 : 0;
+            if (valore == null || valore is string || valore is DateTime || !(valore is IConvertible)) return null;
+            return Convert.ToDecimal(valore, CultureInfo.InvariantCulture);
+        }
+
+        /// <summary>
+        /// Reads, for the company (or only the activity), the cost centre and the employee chosen,
+        /// every payslip of the month range and the value of each layout line on it, in the print
+        /// order (name, or hiring progressive for "P").
+        /// </summary>
+        List<ValoreTabulato> LeggiValoriTabulato(Model.StatisticaVociCedolino statisticavocicedolino, ObservableCollection<Model.Segnalibri> segnalibri, Model.Tabulato tabulato)
+        {
+            var valori = new List<ValoreTabulato>();
+            var dettagli = tabulato.TabulatoDettaglio.OrderBy(x => x.Ordine).ToList();
+            using (var DNROC = new LibreriaDBContext())
+            {
+                DNROC.Database.SetCommandTimeout(300);
+                int anno = statisticavocicedolino.AnnoCorrente;
+                int mesecompetenzadal = anno * 100 + statisticavocicedolino.DalMese;
+                int mesecompetenzaal = anno * 100 + statisticavocicedolino.AlMese;
+                int idazienda = statisticavocicedolino.Azienda.Id;
+                int? idattivita = statisticavocicedolino.Attivita?.Id;
+                int? idcentrocosto = statisticavocicedolino.CentroCosto?.Id;
+                int? idrapporto = statisticavocicedolino.Dipendente?.IdRapportoLavoro;
+
+                var cedolini = (from c in DNROC.cedolini
+                                join Trlv in DNROC.rapportilavorovarianti on c.IdRapportoLavoroVarianti equals Trlv.Id
+                                join Trl in DNROC.rapportilavoro on Trlv.IdRapportoLavoro equals Trl.Id
+                                join ct in DNROC.cedolinitipi on c.IdCedoliniTipi equals ct.Id
+                                where Trlv.aziendeattivita.IdAziende == idazienda
+                                && (idattivita == null || Trlv.IdAziendeAttivita == idattivita)
+                                && (idcentrocosto == null || Trlv.IdCentroCosto == idcentrocosto)
+                                && (idrapporto == null || Trl.Id == idrapporto)
+                                && ct.MeseCompetenza >= mesecompetenzadal && ct.MeseCompetenza <= mesecompetenzaal
+                                select new
+                                {
+                                    IdCedolino = c.Id,
+                                    IdRapportoLavoro = Trl.Id,
+                                    Trl.ProgressivoAssunzione,
+                                    Trl.anagrafica.RagionprineVane,
+                                    ct.MeseCompetenza
+                                }).ToList();
+                var ordinati = statisticavocicedolino.OrdineStampa?.Codice == "P"
+                    ? cedolini.OrderBy(z => z.ProgressivoAssunzione).ThenBy(z => z.MeseCompetenza)
+                    : cedolini.OrderBy(z => z.RagionprineVane).ThenBy(z => z.IdRapportoLavoro).ThenBy(z => z.MeseCompetenza);
+
+                var descrizioni = new Dictionary<int, string>();
+                foreach (var ced in ordinati)
+                {
+                    List<cedolinicorpo> corpo = null;
+                    foreach (var dett in dettagli)
+                    {
+                        var valore = new ValoreTabulato
+                        {
+                            IdRapportoLavoro = ced.IdRapportoLavoro,
+                            Matricola = ced.ProgressivoAssunzione,
+                            RagionprineVane = ced.RagionprineVane,
+                            Mese = ced.MeseCompetenza - anno * 100,
+                            Dettaglio = dett,
+                            IdRef = dett.IdRef
+                        };
+                        if (dett.Tipo == "S")
+                        {
+                            var segnalibro = segnalibri.FirstOrDefault(x => x.Id == dett.IdRef);
+                            if (segnalibro == null) continue;
+                            valore.DescrizioneVoce = segnalibro.Codice;
+                            valore.Valore = SommaCampo(DNROC, segnalibro, ced.IdCedolino);
+                            valori.Add(valore);
+                            continue;
+                        }
+                        corpo ??= DNROC.cedolinicorpo.Where(z => z.IdCedolini == ced.IdCedolino).ToList();
+                        // IdRef 0 stands for every item of the payslip, each on its own row.
+                        foreach (var riga in corpo.Where(z => dett.IdRef == 0 || z.IdVoce == dett.IdRef))
+                        {
+                            if (!descrizioni.ContainsKey(riga.IdVoce)) descrizioni[riga.IdVoce] = DescrizioneVoce(riga.IdVoce);
+                            valori.Add(new ValoreTabulato
+                            {
+                                IdRapportoLavoro = valore.IdRapportoLavoro,
+                                Matricola = valore.Matricola,
+                                RagionprineVane = valore.RagionprineVane,
+                                Mese = valore.Mese,
+                                Dettaglio = dett,
+                                IdRef = riga.IdVoce,
+                                DescrizioneVoce = descrizioni[riga.IdVoce],
+                                Valore = ValoreVoce(riga, dett.TipoValore ?? "P")
+                            });
+                        }
+                    }
+                }
+            }
+            return valori;
+        }
+
+        /// <summary>
+        /// The bookmark's field summed over the payslip's rows of its table (the payslip itself
+        /// for "cedolini", the rows with its IdCedolini for the others); null where the table is
+        /// not in the model or has no such row.
+        /// </summary>
+        static decimal? SommaCampo(LibreriaDBContext DNROC, Model.Segnalibri segnalibro, int idcedolino)
+        {
+            var tipo = DNROC.Model.GetEntityTypes().Select(e => e.ClrType)
+                .FirstOrDefault(t => string.Equals(t.Name, segnalibro.NomeTabella, StringComparison.OrdinalIgnoreCase));
+            string chiave = tipo == typeof(cedolini) ? "Id" : "IdCedolini";
+            if (tipo == null || tipo.GetProperty(chiave) == null) return null;
+            var x = Expression.Parameter(tipo, "x");
+            var filtro = Expression.Lambda(Expression.Equal(Expression.Property(x, chiave), Expression.Constant(idcedolino)), x);
+            var set = (IQueryable)typeof(DbContext).GetMethod("Set", Type.EmptyTypes).MakeGenericMethod(tipo).Invoke(DNROC, null);
+            var righe = set.Provider.CreateQuery(Expression.Call(typeof(Queryable), "Where", new[] { tipo }, set.Expression, Expression.Quote(filtro)));
+            decimal? somma = null;
+            foreach (var riga in righe)
+            {
+                var v = ValoreCampo(riga, segnalibro.NomeCampo);
+                if (v != null) somma = (somma ?? 0) + v;
+            }
+            return somma;
+        }
+
+        /// <summary>
+        /// The summary payslip: one row per employee and layout line (and item, for the all-items
+        /// line), the values in the columns of their months and in the total.
+        /// </summary>
+        internal static ObservableCollection<Model.DatiStampaTabulato> ComponiCDR(List<ValoreTabulato> valori)
+        {
+            var lista = new ObservableCollection<Model.DatiStampaTabulato>();
+            foreach (var v in valori)
+            {
+                var item = lista.FirstOrDefault(z => z.IdRapportoLavoro == v.IdRapportoLavoro && z.Ordine == v.Dettaglio.Ordine && z.IdRef == v.IdRef);
+                if (item == null)
+                {
+                    item = new Model.DatiStampaTabulato
+                    {
+                        IdRapportoLavoro = v.IdRapportoLavoro,
+                        Matricola = v.Matricola,
+                        RagionprineVane = v.RagionprineVane,
+                        Ordine = v.Dettaglio.Ordine,
+                        Tipo = v.Dettaglio.Tipo,
+                        IdRef = v.IdRef,
+                        DescrizioneVoce = v.DescrizioneVoce,
+                        Totali = 0
+                    };
+                    lista.Add(item);
+                }
+                if (v.Valore == null) continue;
+                var pi = item.GetType().GetProperty("Mese" + v.Mese.ToString("00"));
+                if (pi == null) continue;
+                pi.SetValue(item, ((decimal?)pi.GetValue(item) ?? 0) + v.Valore);
+                item.Totali += v.Valore;
+            }
+            // Each employee's rows stay together, in the print order, by layout line and item.
+            var dipendenti = lista.Select(z => z.IdRapportoLavoro).Distinct().ToList();
+            return new ObservableCollection<Model.DatiStampaTabulato>(lista.OrderBy(z => dipendenti.IndexOf(z.IdRapportoLavoro)).ThenBy(z => z.Ordine).ThenBy(z => z.IdRef));
+        }
+
+        /// <summary>
+        /// The item statistics: one row per employee and month ("SVM"), or per employee with month
+        /// 0 for the whole period ("SVT"); the layout line of Ordine NN fills ColonnaNN (1 to 20).
+        /// </summary>
+        internal static ObservableCollection<Model.DatiStampaTabulatoSV> ComponiSV(List<ValoreTabulato> valori, string tipostampa)
+        {
+            var lista = new ObservableCollection<Model.DatiStampaTabulatoSV>();
+            foreach (var v in valori)
+            {
+                int mese = tipostampa == "SVT" ? 0 : v.Mese;
+                var item = lista.FirstOrDefault(z => z.IdRapportoLavoro == v.IdRapportoLavoro && z.Mese == mese);
+                if (item == null)
+                {
+                    item = new Model.DatiStampaTabulatoSV { IdRapportoLavoro = v.IdRapportoLavoro, Matricola = v.Matricola, RagionprineVane = v.RagionprineVane, Mese = mese };
+                    lista.Add(item);
+                }
+                var pi = v.Dettaglio.Ordine >= 1 && v.Dettaglio.Ordine <= 20 ? item.GetType().GetProperty("Colonna" + v.Dettaglio.Ordine.ToString("00")) : null;
+                if (pi == null || v.Valore == null) continue;
+                pi.SetValue(item, ((decimal?)pi.GetValue(item) ?? 0) + v.Valore);
             }
             return lista;
         }
