@@ -4,7 +4,7 @@ using Microsoft.EntityFrameworkCore;
 using System.Collections.ObjectModel;
 using System.Data;
 using Libreria.Model;
-using Libreria.PartiteAperte;
+using static Libreria.PartiteAperte;
 using static Libreria.GestioneDB;
 using ExportCPAzienda.Model;
 
@@ -211,6 +211,45 @@ namespace ExportCPAzienda.DataAccess
             }
 
             return Lista;
+        }
+
+        /// <summary>
+        /// The balances of the year of every account of the given type (C customers, F and S
+        /// suppliers, G sub-accounts) moved by the company's journal lines, one row an account.
+        /// </summary>
+        internal ObservableCollection<SaldiContabili> CalcoloSaldi(int idazienda, int esercizio, string tipoconto)
+        {
+            using (var Db = new LibreriaDBContext())
+            {
+                var righe = (from Tpnc in Db.primanotaconti
+                             join Tpn in Db.primanota on Tpnc.IdPrimaNota equals Tpn.Id
+                             join Tcau in Db.causalicontabili on Tpn.IdCausaleContabile equals Tcau.Id
+                             join Tmod in Db.modellicontabili on Tcau.IdModellicontabili equals Tmod.Id
+                             where Tpn.IdAzienda == idazienda && Tpn.Esercizio == esercizio && Tpnc.TipoConto == tipoconto && Tpnc.IdScheda != 0
+                             orderby Tpnc.IdScheda
+                             select new { Tpnc.IdScheda, Tmod.AggiornamentoPco, Tmod.TipoModello, Tpnc.ImportoDare, Tpnc.ImportoAvere }).ToList();
+                return SommaSaldi(righe.Select(r => (r.IdScheda, r.AggiornamentoPco, r.TipoModello, r.ImportoDare, r.ImportoAvere)), esercizio, tipoconto);
+            }
+        }
+
+        /// <summary>
+        /// One balance an account, in the order the accounts first come, each line moving it as
+        /// AggiornaSaldi says.
+        /// </summary>
+        internal ObservableCollection<SaldiContabili> SommaSaldi(IEnumerable<(int IdScheda, string AggiornamentoPco, string TipoModello, decimal? Dare, decimal? Avere)> righe, int esercizio, string tipoconto)
+        {
+            var lista = new ObservableCollection<SaldiContabili>();
+            foreach (var riga in righe)
+            {
+                var saldoconto = lista.FirstOrDefault(x => x.IdConto == riga.IdScheda);
+                if (saldoconto == null)
+                {
+                    saldoconto = new SaldiContabili { Esercizio = esercizio, TipoConto = tipoconto, IdConto = riga.IdScheda };
+                    lista.Add(saldoconto);
+                }
+                AggiornaSaldi(saldoconto, riga.AggiornamentoPco, riga.TipoModello, riga.Dare, riga.Avere);
+            }
+            return lista;
         }
 
         /// <summary>

@@ -3,9 +3,9 @@ using ExportCPAzienda.Model;
 using GestioneAnagrafica;
 using GestioneAnagrafica.DataAccess;
 using Libreria;
-using Libreria.FunzioniExcel;
+using static Libreria.FunzioniExcel;
 using Libreria.GestioneTabelle;
-using Libreria.PartiteAperte;
+using static Libreria.PartiteAperte;
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
@@ -293,7 +293,7 @@ namespace ExportCPAzienda.VVModel
 					// The copied TipoSoggetto code is replaced by bridator description, so the code
 					// must exist in table 6.
 					clexp.TipoSoggetto = ListaTipoSoggetto.First(x => x.Codice == clexp.TipoSoggetto).Descrizione;
-					clexp.IndirizzoLegale = Varie.IndirizzoComuneCompleto(anagrafica.TipologiaIndirizzoLegale, anagrafica.IndirizzoLegale, anagrafica.NumeroCivicoLegale);
+					clexp.IndirizzoLegale = GestioneAnagrafica.Varie.IndirizzoComuneCompleto(anagrafica.TipologiaIndirizzoLegale, anagrafica.IndirizzoLegale, anagrafica.NumeroCivicoLegale);
 					if(!string.IsNullOrEmpty(anagrafica.ComuneLegale))
                     {
 						// The legal municipality is looked up by bridator cadastral code. Both the name
