@@ -7,6 +7,7 @@ using Tabulato.DataAccess;
 using GestioneAnagrafica.DataAccess;
 using Libreria;
 using GestioneAnagrafica.Model;
+using Aziende = GestioneAnagrafica.Model.Aziende;
 using Controlli.Command;
 using Main;
 using System.IO;
