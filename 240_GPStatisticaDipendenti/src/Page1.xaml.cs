@@ -5,13 +5,10 @@ using GPStatisticaDipendenti.DataAccess;
 using GPStatisticaDipendenti.VVModel;
 using Libreria;
 using Libreria.GestioneTabelle;
-using MenuZENRELOR;
 using Microsoft.EntityFrameworkCore;
 using System.Security.Cryptography;
 using System.Windows;
 using System.Windows.Controls;
-using static GestioneAnagrafica.StampaReportAziende;
-using static Libreria.ZENRELORLogin;
 
 namespace GPStatisticaDipendenti
 {

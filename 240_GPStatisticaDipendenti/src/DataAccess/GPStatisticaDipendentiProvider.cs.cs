@@ -4,6 +4,7 @@ using System.Collections.ObjectModel;
 using System.Linq;
 using Libreria;
 using Libreria.Model;
+using Microsoft.EntityFrameworkCore;
 using GPStatisticaDipendenti.Model;
 
 namespace GPStatisticaDipendenti.DataAccess
@@ -100,6 +101,84 @@ namespace GPStatisticaDipendenti.DataAccess
             // Returns a new collection ordered by Descrizione; the loaded collection itself is
             // left unsorted.
             return new ObservableCollection<Libreria.GestioneTabelle.Tabelle>((from z in r orderby z.Descrizione select z));
+        }
+        /// <summary>
+        /// The print's rows: each day of the period on which an employee of the company (or the one
+        /// chosen, or those of the chosen cost centre) clocked in and was present within the hours
+        /// asked, with the day's punches and the minutes worked between them.
+        /// </summary>
+        public ObservableCollection<GPStatisticaDipendentiStampa> GPStatisticaDipendentiStampa(GPStatisticaDipendenti.Model.GPStatisticaDipendenti criteri)
+        {
+            ObservableCollection<GPStatisticaDipendentiStampa> r = new ObservableCollection<GPStatisticaDipendentiStampa>();
+            int idazienda = criteri.Azienda.Id;
+            int iddipendente = criteri.Dipendente?.Id ?? 0;
+            int idcentrocosto = criteri.CentroCosto?.Id ?? 0;
+
+            using (var Db = new Libreria.DataContext.LibreriaDBContext())
+            {
+                var giorni = (from g in Db.gpdatigiornalieri
+                              where g.rapportilavoro.IdAzienda == idazienda
+                              && g.DataOdierna >= criteri.DallaData.Date && g.DataOdierna <= criteri.AllaData.Date
+                              && (iddipendente == 0 || g.IdRapportiLavoro == iddipendente)
+                              select new
+                              {
+                                  g.DataOdierna,
+                                  g.rapportilavoro.ProgressivoAssunzione,
+                                  Nome = g.rapportilavoro.anagrafica.RagionprineVane,
+                                  IdCentroCosto = g.rapportilavoro.rapportilavorovarianti
+                                      .Where(z => z.aziendeattivita.TipoPaghe == null).Select(z => z.IdCentroCosto).FirstOrDefault(),
+                                  g.OraIngressoTimbratura1, g.OraUscitaTimbratura1, g.OraIngressoTimbratura2, g.OraUscitaTimbratura2
+                              }).ToList();
+
+                foreach (var g in criteri.swOrdineDipendenti ? giorni.OrderBy(z => z.Nome).ThenBy(z => z.DataOdierna) : giorni.OrderBy(z => z.DataOdierna).ThenBy(z => z.Nome))
+                {
+                    if (idcentrocosto != 0 && g.IdCentroCosto != idcentrocosto) continue;
+                    GPStatisticaDipendentiStampa riga = RigaStampa(criteri, g.DataOdierna, g.OraIngressoTimbratura1, g.OraUscitaTimbratura1, g.OraIngressoTimbratura2, g.OraUscitaTimbratura2);
+                    if (riga == null) continue;
+                    riga.ProgressivoAssunzione = g.ProgressivoAssunzione;
+                    riga.IdCentroCosto = g.IdCentroCosto;
+                    riga.RagionprineVane = criteri.Azienda.RagionprineVane;
+                    riga.Dipendente = g.Nome;
+                    r.Add(riga);
+                }
+            }
+
+            return r;
+        }
+
+        /// <summary>
+        /// One day's row, or null when the employee didn't clock in or wasn't present within the
+        /// hours asked: from DallOra on the first day, up to AllOra on the last. An open shift (in
+        /// with no out) counts as present to the end of the day and adds no minutes.
+        /// </summary>
+        public static GPStatisticaDipendentiStampa RigaStampa(GPStatisticaDipendenti.Model.GPStatisticaDipendenti criteri, DateTime data,
+            TimeSpan? ingresso1, TimeSpan? uscita1, TimeSpan? ingresso2, TimeSpan? uscita2)
+        {
+            if (ingresso1 == null) return null;
+            TimeSpan inizio = data.Date == criteri.DallaData.Date ? criteri.DallOra : TimeSpan.Zero;
+            TimeSpan fine = data.Date == criteri.AllaData.Date ? criteri.AllOra : new TimeSpan(23, 59, 59);
+
+            bool presente = false;
+            double minuti = 0;
+            foreach ((TimeSpan? dentro, TimeSpan? fuori) in new[] { (ingresso1, uscita1), (ingresso2, uscita2) })
+            {
+                if (dentro == null) continue;
+                TimeSpan uscita = fuori ?? new TimeSpan(23, 59, 59);
+                if (dentro <= fine && uscita >= inizio) presente = true;
+                if (fuori != null && fuori > dentro) minuti += (fuori.Value - dentro.Value).TotalMinutes;
+            }
+            if (!presente) return null;
+
+            return new GPStatisticaDipendentiStampa
+            {
+                Data = data.Date,
+                Giorno = data.ToString("dddd", new System.Globalization.CultureInfo("it-IT")),
+                OraIngresso1 = ingresso1?.ToString(@"hh\:mm"),
+                OraUscita1 = uscita1?.ToString(@"hh\:mm"),
+                OraIngresso2 = ingresso2?.ToString(@"hh\:mm"),
+                OraUscita2 = uscita2?.ToString(@"hh\:mm"),
+                TotaliMinuti = minuti
+            };
         }
     }
 }

@@ -1,5 +1,4 @@
 using Controlli.Command;
-using Controlli.Util;
 using GestioneAnagrafica;
 using GPStatisticaDipendenti.DataAccess;
 using GPStatisticaDipendenti.Model;
