@@ -20,6 +20,7 @@ namespace Libreria.Model
         public string TipoEventoCollegato { get; set; }
         public bool? swGestioneAltroCantiere { get; set; }
         public int? IdCodiceAggregatore { get; set; }
+        public Nullable<System.DateTime> DataUltimaModifica { get; set; }
         public virtual List<vocipaga>? vocipaga { get; set; }
         public virtual List<presenze>? presenze { get; set; }
         public virtual List<giustificativiassenze>? giustificativiassenze { get; set; }
