@@ -1,5 +1,4 @@
 using Controlli;
-using Controlli.Dati;
 using GiustificativiAssenze.VVModel;
 using Libreria;
 using GiustificativiAssenze.Model;

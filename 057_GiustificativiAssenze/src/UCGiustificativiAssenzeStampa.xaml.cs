@@ -1,4 +1,3 @@
-using Controlli.Dati;
 using GiustificativiAssenze.VVModel;
 using Libreria;
 using GiustificativiAssenze.Model;

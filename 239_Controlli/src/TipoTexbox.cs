@@ -63,6 +63,10 @@ namespace Controlli
         /// <summary>A whole number of zero or more (a count of pieces), the same as Intero.</summary>
         IntPositivo = Intero,
         /// <summary>A whole number (a year), the same as Intero.</summary>
-        Interi = Intero
+        Interi = Intero,
+        /// <summary>Text in capitals (a tax code), taken as plain text, the same as Standard.</summary>
+        StringaMaiuscola = Standard,
+        /// <summary>A date, the same as Data.</summary>
+        date = Data
     }
 }

@@ -181,7 +181,7 @@ namespace GiustificativiAssenze.DataAccess
             // If either bound of the range is unset, the whole current month is used instead, so a
             // half-filled range is ignored.
             if (iniziomese == DateTime.MinValue || finemese == DateTime.MinValue)
-                InfoGlobali.DateMese(gga.MeseCorrente, gga.AnnoCorrente, ref iniziomese, ref finemese);
+                InfoGlobali.DateMese(gga.MeseCorrente, gga.AnnoCorrente, out iniziomese, out finemese);
             ObservableCollection<Giustificativiassenze> listagiustificativi = new ObservableCollection<Giustificativiassenze>();
 
             bool swsel;
@@ -309,7 +309,7 @@ namespace GiustificativiAssenze.DataAccess
             // Same fallback as the on-screen list: either unset bound switches to the whole
             // current month.
             if (iniziomese == DateTime.MinValue || finemese == DateTime.MinValue)
-                InfoGlobali.DateMese(gga.MeseCorrente, gga.AnnoCorrente, ref iniziomese, ref finemese);
+                InfoGlobali.DateMese(gga.MeseCorrente, gga.AnnoCorrente, out iniziomese, out finemese);
 
             ObservableCollection<GiustificativiAssenzeStampa> listagiustificativi = new ObservableCollection<GiustificativiAssenzeStampa>();
             GiustificativiAssenzeStampa record;

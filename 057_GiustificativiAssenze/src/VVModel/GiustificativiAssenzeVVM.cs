@@ -1,6 +1,5 @@
 using Controlli;
 using Controlli.Command;
-using Controlli.GestioCombo;
 using System;
 using System.Collections.Generic;
 using System.Linq;
