@@ -65,6 +65,10 @@ namespace Controlli
         /// <summary>A whole number (a year), the same as Intero.</summary>
         Interi = Intero,
         /// <summary>A whole number (a short code), the same as Intero.</summary>
-        K4 = Intero
+        K4 = Intero,
+        /// <summary>Text in capitals (a tax code), taken as plain text, the same as Standard.</summary>
+        StringaMaiuscola = Standard,
+        /// <summary>A date, the same as Data.</summary>
+        date = Data
     }
 }
