@@ -55,7 +55,7 @@ namespace AutorizzazioniCIG.DataAccess
                                        {
                                            dettagli.cedolinieventicalcoli.cedolinieventi.DataInizio,
                                            dettagli.cedolinieventicalcoli.cedolinieventi.DataFine,
-                                           dettagli.cedolinieventicalcoli.cedolini.rapportilavorovarianti.rapportilavoro.anagrafica.Dipendente,
+                                           Dipendente = dettagli.cedolinieventicalcoli.cedolini.rapportilavorovarianti.rapportilavoro.anagrafica,
                                            dettaglio = dettagli
                                        }
                                };
@@ -709,5 +709,442 @@ namespace AutorizzazioniCIG.DataAccess
             }
         }
 
+            // The CIG events (Tipo "C") of the employees whose activity is tied to the institute's
+        // position.
+        private static IQueryable<Libreria.Model.cedolinieventicalcoli> EventiCIGEnte(LibreriaDBContext DNROC, int idaziendaente)
+        {
+            return DNROC.cedolinieventicalcoli.Where(x => x.Tipo == "C" && x.cedolinieventi.Tipo == "C" &&
+                x.cedolini.rapportilavorovarianti.aziendeattivita.aziendeattivitaenti.Any(e => e.IdAziendeEnti == idaziendaente));
+        }
+
+        private ObservableCollection<Evase> CaricaEventiCIGEvase(int idazienda)
+        {
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var query = from a in DNROC.autorizzazionicig
+                            where a.aziendeenti.IdAziende == idazienda && a.Tipo == "A"
+                            orderby a.Anno, a.Mese, a.NumeroAutorizzazione
+                            select new Evase
+                            {
+                                RagionprineVaneAzienda = a.aziendeenti.aziende.anagrafica.RagionprineVane,
+                                Azienda = a.aziendeenti.aziende.Codice,
+                                Matricola = a.aziendeenti.Matricola,
+                                Autorizzazione = a.NumeroAutorizzazione,
+                                Anno = a.Anno,
+                                Mese = a.Mese,
+                                OreAutorizzate = a.autorizzazionecigdettaglio.Sum(d => (decimal?)d.Ore) ?? 0,
+                                OreRichieste = a.autorizzazionecigdettaglio.Sum(d => d.cedolinieventicalcoli.AssenzaLavoro)
+                            };
+                return new ObservableCollection<Evase>(query.ToList());
+            }
+        }
+
+        // The CIG events that no authorization covers yet, by institute position, month and type.
+        private ObservableCollection<Inevase> CaricaEventiCIGInevase()
+        {
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var query = from c in DNROC.cedolinieventicalcoli
+                            where c.Tipo == "C" && c.cedolinieventi.Tipo == "C" && !c.autorizzazionecigdettaglio.Any(d => d.autorizzazionicig.Tipo == "A")
+                            from e in c.cedolini.rapportilavorovarianti.aziendeattivita.aziendeattivitaenti
+                            where e.aziendeenti.TipoEnte == 1215
+                            select new
+                            {
+                                e.aziendeenti.aziende.anagrafica.RagionprineVane,
+                                e.aziendeenti.aziende.Codice,
+                                e.IdAziendeEnti,
+                                e.aziendeenti.Matricola,
+                                c.cedolini.cedolinitipi.MeseCompetenza,
+                                c.cedolinieventi.SottoTipo,
+                                Ore = c.AssenzaLavoro ?? c.cedolinieventi.OreIndennita
+                            };
+                var lista = query.ToList()
+                    .GroupBy(x => new { x.IdAziendeEnti, x.MeseCompetenza, x.SottoTipo })
+                    .OrderBy(g => g.First().Codice).ThenBy(g => g.Key.MeseCompetenza)
+                    .Select(g => new Inevase
+                    {
+                        RagionprineVaneAzienda = g.First().RagionprineVane,
+                        Azienda = g.First().Codice,
+                        IdAziendeEnti = g.Key.IdAziendeEnti,
+                        Matricola = g.First().Matricola,
+                        Anno = g.Key.MeseCompetenza / 100,
+                        Mese = g.Key.MeseCompetenza % 100,
+                        SottoTipo = g.Key.SottoTipo,
+                        OreIndennita = g.Sum(x => x.Ore)
+                    });
+                return new ObservableCollection<Inevase>(lista);
+            }
+        }
+
+        /// <summary>
+        /// The month's CIG events of the position (of one activity and one event type when given),
+        /// each with the hours still free of other requests of the same type; the rows already in
+        /// the current request come back selected, with their hours.
+        /// </summary>
+        private ObservableCollection<AppoggioEventi> CaricaEventi(int idaziendaentecorrente, int anno, int mese, Autorizzazionicig autorizzazionecig, int idaziendaattivitacorrente, Tabelle tipoeventocorrente)
+        {
+            int mesecompetenza = anno * 100 + mese;
+            string sottotipo = tipoeventocorrente == null || tipoeventocorrente.Codice == "T" ? null : tipoeventocorrente.Codice;
+            string tipo = autorizzazionecig?.Tipo;
+            int idautorizzazione = autorizzazionecig?.Id ?? 0;
+            var lista = new ObservableCollection<AppoggioEventi>();
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var query = from c in EventiCIGEnte(DNROC, idaziendaentecorrente)
+                            where c.cedolini.cedolinitipi.MeseCompetenza == mesecompetenza
+                               && (idaziendaattivitacorrente == 0 || c.cedolini.rapportilavorovarianti.IdAziendeAttivita == idaziendaattivitacorrente)
+                               && (sottotipo == null || c.cedolinieventi.SottoTipo == sottotipo)
+                            let anagrafica = c.cedolini.rapportilavorovarianti.rapportilavoro.anagrafica
+                            orderby anagrafica.RagionprineVane, c.DataInizio
+                            select new
+                            {
+                                c.Id,
+                                IdDipendente = anagrafica.Id,
+                                anagrafica.RagionprineVane,
+                                anagrafica.CodiceFiscale,
+                                DataInizio = c.DataInizio ?? c.cedolinieventi.DataInizio,
+                                DataFine = c.DataFine ?? c.cedolinieventi.DataFine,
+                                Ore = c.AssenzaLavoro ?? c.cedolinieventi.OreIndennita,
+                                OreAltre = c.autorizzazionecigdettaglio.Where(d => d.autorizzazionicig.Tipo == tipo && d.IdAutorizzazioneCIG != idautorizzazione).Sum(d => (decimal?)d.Ore) ?? 0
+                            };
+                foreach (var x in query.ToList())
+                {
+                    var record = new AppoggioEventi
+                    {
+                        Id = x.Id,
+                        IdDipendente = x.IdDipendente,
+                        Dipendente = x.RagionprineVane,
+                        CodiceFiscale = x.CodiceFiscale,
+                        DataInizio = x.DataInizio,
+                        DataFine = x.DataFine ?? x.DataInizio,
+                        OreIndennita = x.Ore,
+                        OreDisponibili = (x.Ore ?? 0) - x.OreAltre,
+                        IdCedoliniEventiCalcoli = x.Id,
+                        Anno = anno,
+                        Mese = mese,
+                        AutCigDett = new ObservableCollection<Autorizzazionecigdettaglio>()
+                    };
+                    var dettagli = autorizzazionecig?.AutorizzazioneCIGDettaglio?.Where(d => d.IdCedoliniEventiCalcoli == x.Id).ToList();
+                    if (dettagli != null && dettagli.Count > 0)
+                    {
+                        var d = dettagli[0];
+                        record.Seleziona = true;
+                        record.Autorizzate = d.Ore;
+                        record.NonAutorizzate = d.OreNonAutorizzate;
+                        record.ImportoANF = d.ImportoANF;
+                        record.TrattenutaPensionati = d.TrattenutaPensionati;
+                        record.swIBAN = d.swIBAN;
+                        record.swTrattenutaSindacato = d.swTrattenutaSindacato;
+                        record.swAnteDlgs1482015 = d.swDlgs1482015;
+                        record.AutCigDett = new ObservableCollection<Autorizzazionecigdettaglio>(dettagli);
+                    }
+                    else if (record.OreDisponibili <= 0)
+                        continue;
+                    lista.Add(record);
+                }
+            }
+            return lista;
+        }
+
+        // The company's employees in force in the month, for a new event.
+        internal ObservableCollection<Dipendenti> CaricaDipendenti(int idazienda, int mese, int anno)
+        {
+            DateTime inizio = new DateTime(anno, mese, 1);
+            DateTime fine = inizio.AddMonths(1).AddDays(-1);
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var query = from v in DNROC.rapportilavorovarianti
+                            where v.rapportilavoro.IdAzienda == idazienda && v.Decorrenza <= fine && (v.DataFine == null || v.DataFine >= inizio)
+                               && v.rapportilavoro.DataAssunzione <= fine && (v.rapportilavoro.DataLicenziamento == null || v.rapportilavoro.DataLicenziamento >= inizio)
+                            orderby v.rapportilavoro.anagrafica.RagionprineVane
+                            select new Dipendenti
+                            {
+                                IdRapportoLavoroVarianti = v.Id,
+                                IdRapportoLavoro = v.IdRapportoLavoro,
+                                Nome = v.rapportilavoro.anagrafica.RagionprineVane,
+                                Matricola = v.rapportilavoro.ProgressivoAssunzione,
+                                DataAssunzione = v.rapportilavoro.DataAssunzione,
+                                DataLicenziamento = v.rapportilavoro.DataLicenziamento
+                            };
+                return new ObservableCollection<Dipendenti>(query.ToList());
+            }
+        }
+
+        /// <summary>
+        /// The position's employees (of one activity when given) in force in the month, with the
+        /// data of the CIGO request: the registry, the insurance qualification, the duty, the weekly
+        /// contract hours and the part-time percentage.
+        /// </summary>
+        internal ObservableCollection<RichiestaCig> GetDipendentiCig(int idaziendaente, Tabelle attivita, int anno, int mese)
+        {
+            DateTime inizio = new DateTime(anno, mese, 1);
+            DateTime fine = inizio.AddMonths(1).AddDays(-1);
+            int idattivita = attivita?.Id ?? 0;
+            var lista = new ObservableCollection<RichiestaCig>();
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var query = from v in DNROC.rapportilavorovarianti
+                            where v.aziendeattivita.aziendeattivitaenti.Any(e => e.IdAziendeEnti == idaziendaente)
+                               && (idattivita == 0 || v.IdAziendeAttivita == idattivita)
+                               && v.Decorrenza <= fine && (v.DataFine == null || v.DataFine >= inizio)
+                               && v.rapportilavoro.DataAssunzione <= fine && (v.rapportilavoro.DataLicenziamento == null || v.rapportilavoro.DataLicenziamento >= inizio)
+                            orderby v.rapportilavoro.anagrafica.RagionprineVane, v.Decorrenza descending
+                            select new { v, r = v.rapportilavoro, a = v.rapportilavoro.anagrafica, q = v.qualifiche, OreContratto = v.contratti.OreSettimanali };
+                foreach (var x in query.ToList())
+                {
+                    // One row an employment: the latest variant of the month.
+                    if (lista.Any(z => z.Id == x.r.Id))
+                        continue;
+                    var dati = new RichiestaCIGO
+                    {
+                        CodiceFiscale = x.a.CodiceFiscale,
+                        Cognome = x.a.Cognome,
+                        Nome = x.a.Nome,
+                        Sesso = x.a.Sesso,
+                        DataNascita = x.a.DataNascita ?? DateTime.MinValue,
+                        DataAssunzione = x.r.DataAssunzione,
+                        ComuneResidenza = x.a.ComuneLegale,
+                        ComuneDomicilio = string.IsNullOrEmpty(x.a.ComuneDomicilio) ? x.a.ComuneLegale : x.a.ComuneDomicilio,
+                        CapDomicilio = x.a.CapDomicilio != null ? x.a.CapDomicilio.Value.ToString("00000") : x.a.CapLegale,
+                        IndirizzoDomicilio = string.IsNullOrEmpty(x.a.IndirizzoDomicilio) ? (x.a.IndirizzoLegale + " " + x.a.NumeroCivicoLegale).Trim() : x.a.IndirizzoDomicilio,
+                        Telefono = x.a.NumeroTelefono1,
+                        Qualifica = x.q?.QualificaAssicurativa,
+                        DescrizioneQualifica = x.q?.Descrizione,
+                        Mansioni = x.v.Mansioni,
+                        TipoOrario = Libreria.FunzioniNumeriche.IsNullOrZero(x.v.OrePartTime) ? "F" : "P",
+                        OrarioContrattuale = (int)Math.Round(Libreria.FunzioniNumeriche.ToDecimal(Libreria.FunzioniNumeriche.IsNullOrZero(x.v.OreSettimanali) ? x.OreContratto : x.v.OreSettimanali)),
+                    };
+                    dati.PercentualePartime = PercentualePartTime(x.v.OrePartTime, dati.OrarioContrattuale);
+                    lista.Add(new RichiestaCig { Id = x.r.Id, Dipendente = x.a.RagionprineVane, DatiCIGO = dati });
+                }
+            }
+            return lista;
+        }
+
+        // Part-time hours as a share of the full weekly hours, 100 for a full-time worker.
+        internal static int PercentualePartTime(decimal? oreparttime, decimal oresettimanali)
+        {
+            if (Libreria.FunzioniNumeriche.IsNullOrZero(oreparttime) || oresettimanali == 0 || oreparttime >= oresettimanali)
+                return 100;
+            return (int)Math.Round(oreparttime.Value * 100 / oresettimanali);
+        }
+
+        /// <summary>
+        /// The employees of the request with the data of the half year before the month: the months
+        /// with a payslip, their average part-time percentage and whether a CIG event fell in it.
+        /// </summary>
+        internal ObservableCollection<RichiestaCig> GetDipendentiCigSemestre(int idaziendaente, Tabelle attivita, int anno, int mese)
+        {
+            var lista = GetDipendentiCig(idaziendaente, attivita, anno, mese);
+            int fine = anno * 100 + mese;
+            DateTime primo = new DateTime(anno, mese, 1).AddMonths(-6);
+            int inizio = primo.Year * 100 + primo.Month;
+            var ids = lista.Select(x => x.Id).ToList();
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var cedolini = (from c in DNROC.cedolini
+                                where ids.Contains(c.rapportilavorovarianti.IdRapportoLavoro) && c.cedolinitipi.Tipo == "O"
+                                   && c.cedolinitipi.MeseCompetenza >= inizio && c.cedolinitipi.MeseCompetenza < fine
+                                select new
+                                {
+                                    c.rapportilavorovarianti.IdRapportoLavoro,
+                                    c.cedolinitipi.MeseCompetenza,
+                                    c.PercentualePartTime,
+                                    Cig = c.cedolinieventicalcoli.Where(e => e.Tipo == "C").Min(e => e.DataInizio)
+                                }).ToList();
+                foreach (var item in lista)
+                {
+                    var mesi = cedolini.Where(x => x.IdRapportoLavoro == item.Id).ToList();
+                    item.DatiCIGO.NumeroMesiSemestre = mesi.Select(x => x.MeseCompetenza).Distinct().Count();
+                    item.DatiCIGO.PercentualePartimeSemestre = MediaPartTime(mesi.Select(x => x.PercentualePartTime));
+                    var evento = mesi.Where(x => x.Cig != null).Min(x => x.Cig);
+                    item.DatiCIGO.EventoSeiMesi = evento != null ? "S" : "N";
+                    if (evento != null)
+                        item.DatiCIGO.DataEvento = evento.Value;
+                }
+            }
+            return lista;
+        }
+
+        // The average part-time percentage of the months, a month with none counting 100.
+        internal static int MediaPartTime(IEnumerable<decimal?> percentuali)
+        {
+            var lista = percentuali.Select(x => Libreria.FunzioniNumeriche.IsNullOrZero(x) ? 100m : x.Value).ToList();
+            return lista.Count == 0 ? 100 : (int)Math.Round(lista.Average());
+        }
+
+        // The ticket details whose event falls in the period, with their event.
+        private static IQueryable<Libreria.Model.autorizzazionecigdettaglio> DettagliTicket(LibreriaDBContext DNROC, int idaziendaente, DateTime datainizio, DateTime datafine)
+        {
+            return DNROC.autorizzazionecigdettaglio.Where(d => d.autorizzazionicig.IdAziendeEnti == idaziendaente && d.autorizzazionicig.Tipo == "T"
+                && (d.cedolinieventicalcoli.DataInizio ?? d.cedolinieventicalcoli.cedolinieventi.DataInizio) <= datafine
+                && (d.cedolinieventicalcoli.DataFine ?? d.cedolinieventicalcoli.cedolinieventi.DataFine ?? datafine) >= datainizio);
+        }
+
+        /// <summary>
+        /// For each ticket of the period: the events' hours, the ticket's hours, and the hours that
+        /// the authorizations of the same events granted and refused.
+        /// </summary>
+        internal ObservableCollection<ControlloCIG> CaricaDatiPerTicket(int idaziendaente, DateTime datainizio, DateTime datafine)
+        {
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var righe = (from d in DettagliTicket(DNROC, idaziendaente, datainizio, datafine)
+                             select new
+                             {
+                                 Ticket = d.autorizzazionicig.NumeroAutorizzazione,
+                                 Ore = d.cedolinieventicalcoli.AssenzaLavoro ?? d.cedolinieventicalcoli.cedolinieventi.OreIndennita ?? 0,
+                                 OreTicket = d.Ore,
+                                 Autorizzazioni = d.cedolinieventicalcoli.autorizzazionecigdettaglio.Where(a => a.autorizzazionicig.Tipo == "A")
+                                     .Select(a => new { a.autorizzazionicig.NumeroAutorizzazione, a.Ore, a.OreNonAutorizzate }).ToList()
+                             }).ToList();
+                return ControllaTicket(righe.Select(x => (x.Ticket, x.Ore, x.OreTicket, x.Autorizzazioni.Select(a => (a.NumeroAutorizzazione, a.Ore, a.OreNonAutorizzate ?? 0)).ToList())));
+            }
+        }
+
+        // Sums the ticket rows by ticket and authorization; an event with no authorization counts
+        // under an empty one.
+        internal static ObservableCollection<ControlloCIG> ControllaTicket(IEnumerable<(string Ticket, decimal Ore, decimal OreTicket, List<(string Numero, decimal Ore, decimal OreNonAutorizzate)> Autorizzazioni)> righe)
+        {
+            var lista = new ObservableCollection<ControlloCIG>();
+            foreach (var riga in righe)
+            {
+                var autorizzazioni = riga.Autorizzazioni.Count > 0 ? riga.Autorizzazioni : new List<(string Numero, decimal Ore, decimal OreNonAutorizzate)> { (string.Empty, 0m, 0m) };
+                bool prima = true;
+                foreach (var a in autorizzazioni)
+                {
+                    var record = lista.FirstOrDefault(x => x.Ticket == riga.Ticket && x.Autorizzazione == (a.Numero ?? string.Empty));
+                    if (record == null)
+                        lista.Add(record = new ControlloCIG { Ticket = riga.Ticket, Autorizzazione = a.Numero ?? string.Empty });
+                    // An event under several authorizations counts its hours once.
+                    if (prima)
+                    {
+                        record.Ore += riga.Ore;
+                        record.OreTicket += riga.OreTicket;
+                        prima = false;
+                    }
+                    record.OreAutorizzate += a.Ore;
+                    record.OreNonAutorizzate += a.OreNonAutorizzate;
+                }
+            }
+            return lista;
+        }
+
+        // The days of hourly CIG in the period, for each employee of the position.
+        internal ObservableCollection<ControlloGG> CaricaDatiControlloGiorni(int idaziendaente, DateTime datainizio, DateTime datafine)
+        {
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var query = from p in DNROC.presenze
+                            where p.Data >= datainizio && p.Data <= datafine && p.presenzecodici.Tipo == (int)Libreria.InfoGlobali.TipoPresenze.CIGOrarie
+                               && p.rapportilavoro.rapportilavorovarianti.Any(v => v.aziendeattivita.aziendeattivitaenti.Any(e => e.IdAziendeEnti == idaziendaente))
+                            group p by new { p.rapportilavoro.anagrafica.CodiceFiscale, p.rapportilavoro.anagrafica.RagionprineVane } into g
+                            orderby g.Key.RagionprineVane
+                            select new ControlloGG { CodiceFiscale = g.Key.CodiceFiscale, Nominativo = g.Key.RagionprineVane, Giorni = g.Select(x => x.Data).Distinct().Count() };
+                return new ObservableCollection<ControlloGG>(query.ToList());
+            }
+        }
+
+        // Each ticket's events in the period, one row an employee's event.
+        internal ObservableCollection<ControlloCIGAnalitico> CaricaTicket(int idaziendaente, DateTime datainizio, DateTime datafine)
+        {
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var query = from d in DettagliTicket(DNROC, idaziendaente, datainizio, datafine)
+                            let c = d.cedolinieventicalcoli
+                            let r = c.cedolini.rapportilavorovarianti.rapportilavoro
+                            orderby d.autorizzazionicig.NumeroAutorizzazione, r.anagrafica.RagionprineVane, c.DataInizio
+                            select new ControlloCIGAnalitico
+                            {
+                                Ticket = d.autorizzazionicig.NumeroAutorizzazione,
+                                Matricola = r.ProgressivoAssunzione,
+                                Dipendente = r.anagrafica.RagionprineVane,
+                                DataInizio = c.DataInizio ?? c.cedolinieventi.DataInizio,
+                                DataFine = c.DataFine ?? c.cedolinieventi.DataFine ?? c.cedolinieventi.DataInizio,
+                                Ore = c.AssenzaLavoro ?? c.cedolinieventi.OreIndennita ?? 0,
+                                OreTicket = d.Ore
+                            };
+                return new ObservableCollection<ControlloCIGAnalitico>(query.ToList());
+            }
+        }
+
+        // Every CIG event of the position's employees in the period, with its ticket where it has
+        // one: the events that no ticket holds show with no ticket and no ticket hours.
+        internal ObservableCollection<ControlloCIGAnalitico> CaricaTicketDipendenti(int idaziendaente, DateTime datainizio, DateTime datafine)
+        {
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var query = from c in EventiCIGEnte(DNROC, idaziendaente)
+                            where (c.DataInizio ?? c.cedolinieventi.DataInizio) <= datafine && (c.DataFine ?? c.cedolinieventi.DataFine ?? datafine) >= datainizio
+                            let r = c.cedolini.rapportilavorovarianti.rapportilavoro
+                            let d = c.autorizzazionecigdettaglio.FirstOrDefault(x => x.autorizzazionicig.Tipo == "T")
+                            orderby r.anagrafica.RagionprineVane, c.DataInizio
+                            select new ControlloCIGAnalitico
+                            {
+                                Ticket = d != null ? d.autorizzazionicig.NumeroAutorizzazione : string.Empty,
+                                Matricola = r.ProgressivoAssunzione,
+                                Dipendente = r.anagrafica.RagionprineVane,
+                                DataInizio = c.DataInizio ?? c.cedolinieventi.DataInizio,
+                                DataFine = c.DataFine ?? c.cedolinieventi.DataFine ?? c.cedolinieventi.DataInizio,
+                                Ore = c.AssenzaLavoro ?? c.cedolinieventi.OreIndennita ?? 0,
+                                OreTicket = d != null ? d.Ore : 0
+                            };
+                return new ObservableCollection<ControlloCIGAnalitico>(query.ToList());
+            }
+        }
+
+        /// <summary>
+        /// For the relief of contributions over the CIG hours of the period (by the relief's law),
+        /// each authorized event: its hours, their pay at the payslip's hourly rate, twice that pay,
+        /// the company's contribution rate of the payslip and the relief on the double pay.
+        /// </summary>
+        internal ObservableCollection<SgravioCig> CaricaDatiPerSgravio(int idaziendaente, DateTime datainizio, DateTime datafine, int tiposgravio)
+        {
+            using (var DNROC = new LibreriaDBContext())
+            {
+                var query = from d in DNROC.autorizzazionecigdettaglio
+                            where d.autorizzazionicig.IdAziendeEnti == idaziendaente && d.autorizzazionicig.Tipo == "A"
+                               && (d.cedolinieventicalcoli.DataInizio ?? d.cedolinieventicalcoli.cedolinieventi.DataInizio) <= datafine
+                               && (d.cedolinieventicalcoli.DataFine ?? d.cedolinieventicalcoli.cedolinieventi.DataFine ?? datafine) >= datainizio
+                            let c = d.cedolinieventicalcoli
+                            let r = c.cedolini.rapportilavorovarianti.rapportilavoro
+                            orderby r.anagrafica.RagionprineVane, c.DataInizio
+                            select new
+                            {
+                                r.ProgressivoAssunzione,
+                                r.anagrafica.RagionprineVane,
+                                DataInizio = c.DataInizio ?? c.cedolinieventi.DataInizio,
+                                DataFine = c.DataFine ?? c.cedolinieventi.DataFine ?? c.cedolinieventi.DataInizio,
+                                d.Ore,
+                                c.cedolini.RetribuzioneOraria,
+                                Contributi = c.cedolini.cedolinienti.Sum(e => e.ContributoAzienda1),
+                                Imponibile = c.cedolini.cedolinienti.Sum(e => e.Imponibile1)
+                            };
+                var lista = new ObservableCollection<SgravioCig>();
+                foreach (var x in query.ToList())
+                {
+                    lista.Add(CalcolaSgravio(new SgravioCig
+                    {
+                        ProgressivoAssunzione = x.ProgressivoAssunzione,
+                        Nominativo = x.RagionprineVane,
+                        DataInizio = x.DataInizio,
+                        DataFine = x.DataFine,
+                        Ore = x.Ore
+                    }, Libreria.FunzioniNumeriche.ToDecimal(x.RetribuzioneOraria), Libreria.FunzioniNumeriche.ToDecimal(x.Contributi), Libreria.FunzioniNumeriche.ToDecimal(x.Imponibile)));
+                }
+                return lista;
+            }
+        }
+
+        // The pay of the hours, twice that pay, the rate of the company's contributions on their
+        // base (in hundredths) and the relief: the rate on the double pay.
+        internal static SgravioCig CalcolaSgravio(SgravioCig record, decimal retribuzioneoraria, decimal contributi, decimal imponibile)
+        {
+            record.Retribuzione = Math.Round(record.Ore * retribuzioneoraria, 2);
+            record.RetribuzioneDoppia = record.Retribuzione * 2;
+            record.Aliquota = imponibile == 0 ? 0 : Math.Round(contributi * 100 / imponibile, 2);
+            record.Importo = Math.Round(record.RetribuzioneDoppia * record.Aliquota / 100, 2);
+            return record;
+        }
     }
 }

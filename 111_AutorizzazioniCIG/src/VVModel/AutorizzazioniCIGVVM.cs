@@ -493,7 +493,7 @@ namespace AutorizzazioniCIG.VVModel
             int mese = 0;
             int anno = 0;
             // Both the main period and the event period start at the current month and year.
-            InfoGlobali.MeseAnnoCorrente(ref mese, ref anno, true);
+            InfoGlobali.MeseAnnoCorrente(out mese, out anno, true);
             MeseCorrente = mese;
             AnnoCorrente = anno;
             MeseEventiCorrente = mese;
@@ -1056,7 +1056,7 @@ namespace AutorizzazioniCIG.VVModel
                 }
                 // The prompt accepts one character. "V" is also handled and runs the 2015
                 // spreadsheet. Any other input does nothing.
-                Controlli.InputBox wfimp = new InputBox("Tipo file C=CIGO, F=FIS, D=DEROGA, X=XML", TipoTexbox.Textbox, 1);
+                Controlli.InputBox wfimp = new InputBox("Tipo file C=CIGO, F=FIS, D=DEROGA, X=XML", TipoTexbox.Standard, 1);
                 wfimp.ShowDialog();
                 if (string.IsNullOrWhiteSpace(wfimp.ValoreStringa))
                     return;
