@@ -9,6 +9,7 @@ using Utenti.VVModel;
 using Utenti.Model;
 using Utenti.DataAccess;
 using Main;
+using Libreria;
 
 namespace Utenti
 {
@@ -78,7 +79,7 @@ namespace Utenti
                     }
                     FlowDocument fd = (FlowDocument)System.Windows.Markup.XamlReader.Parse(fdfilename);
                     fd.DataContext = model;
-                    ElsatixFD flowElsatix = new ElsatixFD(fd);
+                    ElsatixXPS flowElsatix = new ElsatixXPS(fd);
                     flowElsatix.ShowDialog();
                     break;
                 case "btnFix":

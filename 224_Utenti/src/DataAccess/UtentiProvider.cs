@@ -1,4 +1,5 @@
 using Libreria;
+using Microsoft.EntityFrameworkCore;
 using Microsoft.SqlServer.Management.Common;
 using Microsoft.SqlServer.Management.Smo;
 using System;
@@ -171,7 +172,7 @@ namespace Utenti.DataAccess
                 {
                     bool continuo = true;
 
-                    string codicedb = dbrif.Name.Substring(4);
+                    string codicedb = dbrif.Name.Substring("ZENRELOR_".Length);
 
                     if (codicedb.ToUpper() == "SYSTEM" || codicedb.ToUpper() == "FILES")
                         continuo = false;
