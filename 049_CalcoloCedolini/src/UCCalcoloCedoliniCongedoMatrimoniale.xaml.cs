@@ -1,6 +1,5 @@
 using System.Windows;
 using System.Windows.Controls;
-using CalcoloCedolini.lorlaDex.LibrerieDiClassi.UserControl.Model;
 using CalcoloCedolini.VVModel;
 
 namespace CalcoloCedolini

@@ -3,7 +3,6 @@ using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Documents;
-using CalcoloCedolini.lorlaDex.LibrerieDiClassi.UserControl.Model;
 using CalcoloCedolini.VVModel;
 
 namespace CalcoloCedolini

@@ -6,12 +6,9 @@ using CalcoloCedolini.Model;
 using VVModel = CalcoloCedolini.VVModel;
 using Controlli;
 using Presenze;
-using DaoOrm;
 using GestioneAnagrafica;
 using Microsoft.VisualBasic;
 using CalcoloCedolini.VVModel;
-using GestioneFile;
-using Amministrazione.Classi;
 
 
 namespace CalcoloCedolini

@@ -11,8 +11,6 @@ using Presenze;
 using GestioneAnagrafica;
 using Microsoft.VisualBasic;
 using CalcoloCedolini.VVModel;
-using GestioneFile;
-using DaoOrm;
 
 namespace CalcoloCedolini
 {

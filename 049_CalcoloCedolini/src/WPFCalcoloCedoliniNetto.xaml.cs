@@ -1,4 +1,3 @@
-using DaoOrm;
 using Model = CalcoloCedolini.Model;
 using System.Windows;
 using System.Windows.Controls;

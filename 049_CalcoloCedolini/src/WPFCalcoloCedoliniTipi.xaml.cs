@@ -7,7 +7,6 @@ using Controlli;
 using System.Windows.Threading;
 using Libreria;
 using System.ComponentModel;
-using DaoOrm;
 using CalcoloCedolini.Model;
 
 namespace CalcoloCedolini

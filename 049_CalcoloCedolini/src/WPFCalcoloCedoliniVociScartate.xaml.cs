@@ -8,7 +8,6 @@ using VVModel = CalcoloCedolini.VVModel;
 using Controlli;
 using System.Windows.Threading;
 using Libreria;
-using DaoOrm;
 using Model = CalcoloCedolini.Model;
 
 namespace CalcoloCedolini

@@ -1,11 +1,7 @@
-using CalcoloCedolini.Model.Entrate;
 using CalcoloCedolini.VVModel;
 using Libreria;
 using LibreriaPaghe;
-using LibreriaPaghe.Calcoli.Previdenza;
-using LibreriaPaghe.Models.Collection;
 using Presenze;
-using STL;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
 using System.Windows;

@@ -1,8 +1,6 @@
 using CalcoloCedolini.VVModel;
 using Libreria;
 using LibreriaPaghe;
-using PresenzeCed.DB;
-using STL;
 using System.Collections.ObjectModel;
 using System.Windows;
 

@@ -1,6 +1,5 @@
 using CalcoloCedolini.VVModel;
 using Libreria;
-using STL;
 
 namespace CalcoloCedolini.Model
 {
