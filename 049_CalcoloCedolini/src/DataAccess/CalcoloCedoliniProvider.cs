@@ -294,6 +294,7 @@ namespace CalcoloCedolini.DataAccess
     using StampaMalattie.Model;
     using CalcoloCedolini.Model;
     using StampaMalattieEdili.Model;
+    using Dipendenti = CalcoloCedolini.Model.Dipendenti;
     public partial class CalcoloCedoliniProvider
     {
         /// <summary>
@@ -1193,7 +1194,7 @@ namespace CalcoloCedolini.DataAccess
         /// current in-memory data. Returns false as soon as a delete or save fails, so later steps
         /// are not run.
         /// </summary>
-        internal bool SalvaDati(CalcoloCedolini.Model.Dipendenti dipendentecorrente, CalcoloCedolini.Model.Cedolini cedolinocorrente,ObservableCollection<Presenze.Model.Presenze> listapresenze)
+        internal bool SalvaDati(CalcoloCedolini.Model.Dipendenti dipendentecorrente, CalcoloCedolini.Model.Cedolini cedolinocorrente,ObservableCollection<global::Presenze.Model.Presenze> listapresenze)
         {
             //Questa procedura salva un nuovo cedolino o salva le modifiche di un cedolino esistente
             //Se in caso di modifica di cedolino ci sono variazioni nella struttura delle voci occorre

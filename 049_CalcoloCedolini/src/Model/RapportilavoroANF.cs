@@ -52,7 +52,7 @@ namespace CalcoloCedolini.Model
             }
         }
 
-        [LunghezzaMaxAttribute(16)]
+        [LunghezzaMax(16)]
         public string CodiceFiscaleRichiedente
         {
             get { return codicefiscalerichiedente; }
@@ -93,7 +93,7 @@ namespace CalcoloCedolini.Model
         /// Four integer digits and two decimals, so the largest amount is 9999.99.
         /// </summary>
         [CifreIntere(4)]
-        [CifreDecimaliAttribute(2)]
+        [CifreDecimali(2)]
         public decimal Importo
         {
             get { return importo; }
@@ -142,7 +142,7 @@ namespace CalcoloCedolini.Model
         }
 
         [CifreIntere(4)]
-        [CifreDecimaliAttribute(2)]
+        [CifreDecimali(2)]
         public decimal? ImportoDL79
         {
             get { return importodl79; }

@@ -5854,14 +5854,6 @@ namespace CalcoloCedolini.VVModel
     using System.Linq;
     public partial class CalcoloCedoliniVVM : INotifyPropertyChanged
     {
-        public Dipendenti DipendenteCorrente { get; set; }
-        public Cedolinicorpo VocecorpoCorrente { get; set; }
-        public Boolean NuovaVocecorpo { get; set; }
-        public UCCalcoloCedoliniVociAggiuntive UCccva { get; set; }
-        public Boolean CodiceVocecorpoModificabile { get; set; }
-        public Boolean DescrizioneVocecorpoModificabile { get; set; }
-        public Boolean DatoBaseVocecorpoModificabile { get; set; }
-        public Boolean MoltiplicatoreVocecorpoModificabile { get; set; }
 
         internal void AggiungiVocecorpo()
         {

@@ -19,6 +19,12 @@ namespace Libreria.Model
         public decimal? CoefficienteCarenza { get; set; }
         public int IdProvincia { get; set; }
         public string Descrizione { get; set; }
+        public bool? swEsclusioneAccantMalattia { get; set; }
+        public bool? swEsclusioneIntegrazioneRiposi { get; set; }
+        public bool? swEdrInclusoPol { get; set; }
+        public bool? swMoltiplicatore40x6 { get; set; }
+        public int? GiorniMinimiCarenza { get; set; }
+        public string TipoAutomatismoAssenze { get; set; }
         public virtual List<casseediliminimi>? casseediliminimi { get; set; }
         public virtual List<casseedilicontributi>? casseedilicontributi { get; set; }
         public virtual List<aziendeenti>? aziendeenti { get; set; }

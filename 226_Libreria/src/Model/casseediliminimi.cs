@@ -13,6 +13,7 @@ namespace Libreria.Model
         public int? IdCassaEdile { get; set; }
         public decimal? MinimoConvenzionale { get; set; }
         public decimal? ContributoPrevedi { get; set; }
+        public string CodiceLivello { get; set; }
         public virtual casseedili casseedili { get; set; }
     }
 }

@@ -24,6 +24,17 @@ namespace Libreria.Model
         public decimal? RitenuteFiscali { get; set; }
         public decimal? RitenuteSindacali { get; set; }
         public decimal? Netto { get; set; }
+        public decimal? Competenze { get; set; }
+        public decimal? Trattenute { get; set; }
+        public decimal? ConguaglioCredito { get; set; }
+        public decimal? ImpostaNetta { get; set; }
+        public decimal? RecuperoFringeBenefits { get; set; }
+        public decimal? ResiduoTfrAzienda { get; set; }
+        public decimal? ValoreTredicesimaMese { get; set; }
+        public int? GiorniBonusCovid19 { get; set; }
+        public int? GiorniDetrazioniAnno { get; set; }
+        public bool? swDecontribuzione { get; set; }
+        public bool? swMancatoRispettoMinimale { get; set; }
         public decimal? AmmontarePremi { get; set; }
         public decimal? ContributiPremi { get; set; }
         public decimal? ImponibilePremi { get; set; }
