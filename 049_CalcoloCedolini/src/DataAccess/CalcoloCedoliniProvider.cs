@@ -1561,7 +1561,7 @@ namespace CalcoloCedolini.DataAccess
 
                     //Se ho dei dati di gestione codici dei singoli record allora li devo sostituire sulla base
 
-                    foreach (Presenze.Model.PresenzeGestioneCodici recordpgc in record.PresenzeGestioneCodici)
+                    foreach (global::Presenze.Model.PresenzeGestioneCodici recordpgc in record.PresenzeGestioneCodici)
                     {
                         //seè già stato medificato la cancellazione ha rilasciato il collegamento a cedolini
                         //quindi devo reimpostarlo
@@ -2021,6 +2021,33 @@ namespace CalcoloCedolini.DataAccess
 
         private void CorreggiDato730(string campo)
         {
+        }
+
+        /// <summary>
+        /// Scales one 730 credit field of the footer row idpiede by the ratio, saves it and records
+        /// the change (employee, field, old and new value) in listacorrezioni730.
+        /// </summary>
+        private void CorreggiDato730(int idpiede, string campo, decimal percentuale, ref ObservableCollection<Correzioni730> listacorrezioni730)
+        {
+            using (LibreriaDBContext ctx = new LibreriaDBContext())
+            {
+                Libreria.Model.cedolinipiede piede = ctx.cedolinipiede.Include(x => x.cedolini.rapportilavorovarianti.rapportilavoro.anagrafica).FirstOrDefault(x => x.Id == idpiede);
+                if (piede == null) return;
+                var proprieta = piede.GetType().GetProperty(campo);
+                decimal? precedente = (decimal?)proprieta.GetValue(piede);
+                decimal? attuale = CorreggiValore730(precedente, percentuale);
+                if ((precedente ?? 0) == attuale) return;
+                proprieta.SetValue(piede, attuale);
+                ctx.SaveChanges();
+                var anagrafica = piede.cedolini?.rapportilavorovarianti?.rapportilavoro?.anagrafica;
+                listacorrezioni730.Add(new Correzioni730
+                {
+                    Dipendente = anagrafica == null ? "" : (anagrafica.Cognome + " " + anagrafica.Nome).Trim(),
+                    Tipo = campo,
+                    ValorePrecedente = precedente ?? 0,
+                    ValoreAttuale = attuale ?? 0,
+                });
+            }
         }
 
         /// <summary>

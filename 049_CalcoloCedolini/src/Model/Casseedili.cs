@@ -55,6 +55,19 @@ namespace CalcoloCedolini.Model
         public decimal? ValoreOrarioMensaSoggetto { get; set; }
         public decimal? ContributoMinimoApe { get; set; }
         public DateTime Decorrenza { get; set; }
+        public string CtrCassaEdileImponibile { get; set; }
+        public string CtrQuoteProvincialiImponibile { get; set; }
+        public string CtrQuoteNazionaliImponibile { get; set; }
+        public string CtrApeImponibile { get; set; }
+        public string CtrApesImponibile { get; set; }
+        public string CtrFormazioneImponibile { get; set; }
+        public string CtrCptImponibile { get; set; }
+        public string CtrAltro1Imponibile { get; set; }
+        public string CtrAltro2Imponibile { get; set; }
+        public string CtrAltro3Imponibile { get; set; }
+        public string CtrAssociativiImponibile { get; set; }
+        public decimal? CtrAziendaCtrTot { get; set; }
+        public decimal? CtrDipendenteCtrTot { get; set; }
     }
 
     /// <summary>

@@ -93,7 +93,7 @@ namespace CalcoloCedolini.VVModel
 							// scheduled hours are non-zero.
 							for (; datascorre <= datafineE;)
 							{
-								decimal ore = Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, datascorre);
+								decimal ore = LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, datascorre);
 								if (ore != 0) giorni++;
 								datascorre = datascorre.AddDays(1);
 							}
@@ -225,7 +225,7 @@ namespace CalcoloCedolini.VVModel
 							// giorniNonApplicazione is the number of days from hiring to the event
 							// start. Indemnified days after that point are counted separately as
 							// GiorniIndennizzatiINPS.
-							if ((!FunzioniNumeriche.IsNullOrZero(DipendenteCorrente.RapportoLavoro.DataTerminePrevista) || (!string.IsNullOrEmpty(DipendenteCorrente.Rapportolavorovarianti.TipologiaUnilav) && DipendenteCorrente.Rapportolavorovarianti.TipologiaUnilav != "A.01.00")) && (Varie.swApprendista(DipendenteCorrente.Qualifica.QualificaAssicurativa) == false)) giorniNonApplicazione = (EventoCorrente.DataInizio - DipendenteCorrente.DataAssunzione).Days;
+							if ((!FunzioniNumeriche.IsNullOrZero(DipendenteCorrente.RapportoLavoro.DataTerminePrevista) || (!string.IsNullOrEmpty(DipendenteCorrente.Rapportolavorovarianti.TipologiaUnilav) && DipendenteCorrente.Rapportolavorovarianti.TipologiaUnilav != "A.01.00")) && (LibreriaPaghe.Varie.swApprendista(DipendenteCorrente.Qualifica.QualificaAssicurativa) == false)) giorniNonApplicazione = (EventoCorrente.DataInizio - DipendenteCorrente.DataAssunzione).Days;
 							if (giorniNonApplicazione != 0 && DipendenteCorrente.Qualifica.TipoMalattia == "O")
 							{
 								// Hourly-sickness qualifications ("O") ask whether the limit
@@ -281,9 +281,9 @@ namespace CalcoloCedolini.VVModel
 							// DataFine moves forward each day, so when the band changes it holds
 							// the last day of that band.
 							cecEvento.DataFine = dataLoop;
-							decimal ore = Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop);
+							decimal ore = LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop);
 							decimal mancatoLavoro = 0;
-							bool festivo = Varie.GiornoFestivo(dataLoop, AttivitaCorrente.GiornoPatrono);
+							bool festivo = LibreriaPaghe.Varie.GiornoFestivo(dataLoop, AttivitaCorrente.GiornoPatrono);
 							// Only scheduled days count as absence. Hourly pay adds hours. Other
 							// pay types add one day, and monthly pay also counts holidays.
 							if(ore != 0)
@@ -353,7 +353,7 @@ namespace CalcoloCedolini.VVModel
 											dNonIndennizzato = true;
 										else
 										{
-											if (DipendenteCorrente.swPercentualeParttimeVerticaleMisto) dNonIndennizzato = (Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop) == 0);
+											if (DipendenteCorrente.swPercentualeParttimeVerticaleMisto) dNonIndennizzato = (LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop) == 0);
 											else dNonIndennizzato = false;
 										}
 										if (dNonIndennizzato)
@@ -528,7 +528,7 @@ namespace CalcoloCedolini.VVModel
 
 							for (; datascorre <= datafineE;)
 							{
-								decimal ore = Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, datascorre);
+								decimal ore = LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, datascorre);
 								if (ore != 0) giorni++;
 								datascorre = datascorre.AddDays(1);
 							}
@@ -576,9 +576,9 @@ namespace CalcoloCedolini.VVModel
 							cecEvento.DataFine = dataLoop;
 
 							//ore lavorate nel giorno del dipendente
-							decimal ore = Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop);
+							decimal ore = LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop);
 							decimal mancatoLavoro = 0;
-							bool festivo = Varie.GiornoFestivo(dataLoop, AttivitaCorrente.GiornoPatrono);
+							bool festivo = LibreriaPaghe.Varie.GiornoFestivo(dataLoop, AttivitaCorrente.GiornoPatrono);
 							//aggiornamento giornate lavorate con contatore
 							if (ore != 0)
 							{
@@ -905,7 +905,7 @@ namespace CalcoloCedolini.VVModel
 						cecEvento.GiorniIndennizzati = 0;
 						for (var dataLoop = d1; dataLoop <= d2; dataLoop = dataLoop.AddDays(1))
 						{
-							decimal ore = Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop);
+							decimal ore = LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop);
 
 							if (ore != 0)
 							{
@@ -913,7 +913,7 @@ namespace CalcoloCedolini.VVModel
 								// hours, and none on a holiday.
 								if (EventoCorrente.SottoTipo == "1" && ore >= 6)
 								{
-									if (!Varie.GiornoFestivo(dataLoop))
+									if (!LibreriaPaghe.Varie.GiornoFestivo(dataLoop))
 									{
 										cecEvento.AssenzaLavoro += due;
 									}
@@ -929,8 +929,8 @@ namespace CalcoloCedolini.VVModel
 								case "11":
 								case "12":
 								case "13":
-									var dindennizzato = Varie.GiornoFestivo(dataLoop, AttivitaCorrente.GiornoPatrono);
-									if ((dindennizzato || dataLoop.DayOfWeek == DayOfWeek.Sunday) || (DipendenteCorrente.swPercentualeParttimeVerticaleMisto && Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop) == 0))
+									var dindennizzato = LibreriaPaghe.Varie.GiornoFestivo(dataLoop, AttivitaCorrente.GiornoPatrono);
+									if ((dindennizzato || dataLoop.DayOfWeek == DayOfWeek.Sunday) || (DipendenteCorrente.swPercentualeParttimeVerticaleMisto && LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop) == 0))
 									{
 										cecEvento.GiorniNonIndennizzati++;
 									}
@@ -944,11 +944,11 @@ namespace CalcoloCedolini.VVModel
 								case "25":
 								case "27":
 								case "29":
-									dindennizzato = Varie.GiornoFestivo(dataLoop, AttivitaCorrente.GiornoPatrono);
+									dindennizzato = LibreriaPaghe.Varie.GiornoFestivo(dataLoop, AttivitaCorrente.GiornoPatrono);
 									switch (DipendenteCorrente.Qualifica.TipoMalattia)
 									{
 										case "I":
-											if ((dindennizzato && dataLoop.DayOfWeek == DayOfWeek.Sunday) || (DipendenteCorrente.swPercentualeParttimeVerticaleMisto && Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop) == 0))
+											if ((dindennizzato && dataLoop.DayOfWeek == DayOfWeek.Sunday) || (DipendenteCorrente.swPercentualeParttimeVerticaleMisto && LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop) == 0))
 											{
 												cecEvento.GiorniNonIndennizzati++;
 											}
@@ -958,7 +958,7 @@ namespace CalcoloCedolini.VVModel
 											}
 											break;
 										case "M":
-											if ((dindennizzato && dataLoop.DayOfWeek == DayOfWeek.Sunday) || (DipendenteCorrente.swPercentualeParttimeVerticaleMisto && Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop) == 0))
+											if ((dindennizzato && dataLoop.DayOfWeek == DayOfWeek.Sunday) || (DipendenteCorrente.swPercentualeParttimeVerticaleMisto && LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop) == 0))
 											{
 												cecEvento.GiorniNonIndennizzati++;
 											}
@@ -976,7 +976,7 @@ namespace CalcoloCedolini.VVModel
                                             {
                                                 if (DipendenteCorrente.swPercentualeParttimeVerticaleMisto)
                                                 {
-													dindennizzato = (Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop) == 0);
+													dindennizzato = (LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop) == 0);
 												}
                                                 else
                                                 {
@@ -1267,7 +1267,7 @@ namespace CalcoloCedolini.VVModel
 					decimal avCalcoTot = 0;
 					for (var dataLoop = d1; dataLoop <= d2; dataLoop = dataLoop.AddDays(1))
 					{
-						decimal ore = Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop);
+						decimal ore = LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop);
 						if (ore != 0)
 						{
 							// Each working day adds the entered hours, or 1 when no hours were
@@ -1506,7 +1506,7 @@ namespace CalcoloCedolini.VVModel
 					decimal retribuzioneGiornaliera = Math.Round(DipendenteCorrente.Minimi.RetribuzioneMensile / 26, 2);
 					for (var dataLoop = d1; dataLoop <= d2; dataLoop = dataLoop.AddDays(1))
 					{
-						decimal ore = Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop);
+						decimal ore = LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop);
 						// Only the first 7 calendar days of the event are charged to the body, and
 						// only when the qualification allows it. Those days count as paid whether
 						// scheduled or not.
@@ -1559,8 +1559,8 @@ namespace CalcoloCedolini.VVModel
 					cecEvento.CodiceIndennita = 135;
 					for (var dataLoop = d1; dataLoop <= d2; dataLoop = dataLoop.AddDays(1))
 					{
-						decimal ore = Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop);
-						bool festivo = Varie.GiornoFestivo(dataLoop, AttivitaCorrente.GiornoPatrono);
+						decimal ore = LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, dataLoop);
+						bool festivo = LibreriaPaghe.Varie.GiornoFestivo(dataLoop, AttivitaCorrente.GiornoPatrono);
 						// Holidays and unscheduled days count as unpaid.
 						if (ore != 0 && !festivo)
 						{

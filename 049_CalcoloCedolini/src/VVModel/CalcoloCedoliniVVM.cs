@@ -174,7 +174,7 @@ namespace CalcoloCedolini.VVModel
             if (AnnoCorrente != 0 && MeseCorrente != 0)
             {
                 // A null result counts as not active.
-                bool? esito = Varie.controlloattivazionemodulo(4, new DateTime(AnnoCorrente, MeseCorrente, 1));
+                bool? esito = Libreria.Varie.controlloattivazionemodulo(4, new DateTime(AnnoCorrente, MeseCorrente, 1));
                 if (esito == null || esito == false) swModuloAttivo = false;
                 else
                 {
@@ -847,7 +847,7 @@ namespace CalcoloCedolini.VVModel
       }
       ListaVocicorpoManuali = new ObservableCollection<Cedolinicorpo>(CedolinoCorrente.Vocicorpo.Where(x => x.Tipo == "M").OrderBy(o => o.Ordine));
       ListaVocicorpoCollegate = new ObservableCollection<Cedolinicorpo>(CedolinoCorrente.Vocicorpo.Where(x => x.Tipo == "C").OrderBy(o => o.Id));
-      ListaPresenzeCedolino = new ObservableCollection<Presenze.Model.Presenze>();
+      ListaPresenzeCedolino = new ObservableCollection<global::Presenze.Model.Presenze>();
       // The orders button is removed only when the activity has no building fund entity and the
       // company has no orders.
       if (AttivitaCorrente.ListaEnti.Where(x => x.IdCasseEdili != null).Count() == 0 && provider.GetCommesseCoobbligato(AziendaCorrente.Id).Count() == 0 && Pannello !=null)
@@ -2586,10 +2586,10 @@ namespace CalcoloCedolini.VVModel
                     // km = 91, rimborso spese = 92, vengono caricati da database solo in caso di corretto
                     ok = false;
                     if (voce.Codice == 91 && DipendenteCorrente.RimborsoKm != 0)
-                        AggiungiVocecorpoCollegata(voce, null, DipendenteCorrente.RimborsoKm);
+                        AggiungiVocecorpoCollegata(voce, null, DipendenteCorrente.RimborsoKm, false);
                     else ok = true;
                     if (voce.Codice == 92 && DipendenteCorrente.RimborsoSpese != 0)
-                        AggiungiVocecorpoCollegata(voce, DipendenteCorrente.RimborsoSpese, null);
+                        AggiungiVocecorpoCollegata(voce, DipendenteCorrente.RimborsoSpese, null, false);
                     else ok = true;
                 }
                 // voce calcolata
@@ -2619,7 +2619,7 @@ namespace CalcoloCedolini.VVModel
                     decimal quantipres = 0;
                     // The count is the number of attendance days whose value reaches the item's
                     // daily-hours threshold.
-                    foreach (Presenze.Model.Presenze pr in ListaPresenzeCedolino)
+                    foreach (global::Presenze.Model.Presenze pr in ListaPresenzeCedolino)
                     {
                         if (pr.Valore >= voce.CollegamentoOreGiornaliere) quantipres++;
                     }
@@ -3540,7 +3540,7 @@ namespace CalcoloCedolini.VVModel
         bool incrementoAnf = true;
 
         decimal orePresenza = 0;
-        Presenze.Model.Presenze presenzaPresenza;
+        global::Presenze.Model.Presenze presenzaPresenza;
         presenzaPresenza = ListaPresenzeCedolino.FirstOrDefault(x => x.Data == giorno);
 
         if(DipendenteCorrente.TipoPresenze == 2)
@@ -3617,7 +3617,7 @@ namespace CalcoloCedolini.VVModel
               {
                 if (codicePresenza.swEsclusioneGGRetribuiti == true || 
                     (codicePresenza.swEsclusioneGGRetribuiti == true && 
-                     codiceInserito.Valore.ToDecimal() == Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, presenzaPresenza.Data)))
+                     codiceInserito.Valore.ToDecimal() == LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, presenzaPresenza.Data)))
                 {
 
                   // The paid day is removed only if this iteration added it, so a code on an
@@ -3777,7 +3777,7 @@ namespace CalcoloCedolini.VVModel
         giorno = DipendenteCorrente.datainizio;
         while (giorno <= DipendenteCorrente.datafine)
         {
-          Presenze.Model.Presenze presenza = ListaPresenzeCedolino.FirstOrDefault(x => x.Data == giorno);
+          global::Presenze.Model.Presenze presenza = ListaPresenzeCedolino.FirstOrDefault(x => x.Data == giorno);
           if (presenza != null)
           {
             if (giorno.DayOfWeek != DayOfWeek.Sunday && giorno.DayOfWeek != DayOfWeek.Saturday) conteggioNormale++; //Computo dei giorni feriali
@@ -3823,7 +3823,7 @@ namespace CalcoloCedolini.VVModel
         giorno = DipendenteCorrente.datainizio;
         while (giorno <= DipendenteCorrente.datafine)
         {
-          Presenze.Model.Presenze presenza = ListaPresenzeCedolino.FirstOrDefault(x => x.Data == giorno);
+          global::Presenze.Model.Presenze presenza = ListaPresenzeCedolino.FirstOrDefault(x => x.Data == giorno);
           if (presenza != null)
           {
             if (giorno.DayOfWeek != DayOfWeek.Sunday && giorno.DayOfWeek != DayOfWeek.Saturday) conteggioNormale++; //Computo dei giorni feriali
@@ -3872,10 +3872,10 @@ namespace CalcoloCedolini.VVModel
         giorno = DipendenteCorrente.datainizio;
         while (giorno <= DipendenteCorrente.datafine)
         {
-          Presenze.Model.Presenze presenza = ListaPresenzeCedolino.FirstOrDefault(x => x.Data == giorno);
+          global::Presenze.Model.Presenze presenza = ListaPresenzeCedolino.FirstOrDefault(x => x.Data == giorno);
           if (presenza != null)
           {
-            decimal oreGG = Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, giorno);
+            decimal oreGG = LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, giorno);
             // A zero-hour day other than Sunday arms the week check. The week is evaluated only
             // after that day has been seen and a Sunday or the end date is reached.
             if (oreGG != 0) conteggioNormale++; else { if (giorno.DayOfWeek != DayOfWeek.Sunday) domenicaCheResetta = true; } //Computo dei giorni feriali
@@ -3916,11 +3916,11 @@ namespace CalcoloCedolini.VVModel
       int counterMancatoRispettoMinimale = 0;
       for (giorno = DipendenteCorrente.datainizio; giorno <= DipendenteCorrente.datafine; giorno = giorno.AddDays(1))
       {
-        Presenze.Model.Presenze presenzaPresenza = ListaPresenzeCedolino.FirstOrDefault(x => x.Data == giorno);
+        global::Presenze.Model.Presenze presenzaPresenza = ListaPresenzeCedolino.FirstOrDefault(x => x.Data == giorno);
 
         if (presenzaPresenza != null)
         {
-          decimal oreGG = Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, giorno);
+          decimal oreGG = LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, giorno);
 
           foreach (PresenzeGestioneCodici codiceInserito in presenzaPresenza.PresenzeGestioneCodici) //Valutazione sul numero di codici inseriti
           {
@@ -3959,7 +3959,7 @@ namespace CalcoloCedolini.VVModel
           for (giorno = extraRapporto.DataInizio; giorno <= extraRapporto.DataFine; giorno = giorno.AddDays(1))
           {
             decimal Ore = 0;
-            Presenze.Model.Presenze presenzaPresenza = ListaPresenzeCedolino.FirstOrDefault(x => x.Data == giorno);
+            global::Presenze.Model.Presenze presenzaPresenza = ListaPresenzeCedolino.FirstOrDefault(x => x.Data == giorno);
             if (presenzaPresenza != null)
             {
               if(!presenzaPresenza.Valore.IsNullOrZero()) Ore = presenzaPresenza.Valore;
@@ -4062,7 +4062,7 @@ namespace CalcoloCedolini.VVModel
             InfoGlobali.DateMese(MeseCalendario, AnnoCalendario, out var inizio, out var fine);
             for (DateTime currentDate = inizio; currentDate <= fine; currentDate = currentDate.AddDays(1))
             {
-              var mansioneOre = Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, currentDate);
+              var mansioneOre = LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, currentDate);
               if (mansioneOre != 0M && (currentDate < DipendenteCorrente.datainizio || currentDate > DipendenteCorrente.datafine))
               {
                 CedolinoCorrente.MancatoLavoro++;
@@ -4157,6 +4157,11 @@ namespace CalcoloCedolini.VVModel
             }
             return dato;
         }
+
+        /// <summary>
+        /// The same sum over every body of the type, by default of the first taxable column.
+        /// </summary>
+        private decimal DatoStoricoEnti(string tipo, string colonna = "Imponibile1") => DatoStoricoEnti(tipo, 0, colonna);
 
         /// <summary>
         /// Sums a field across the body entries of every pay slip in the history, filtered by type.
@@ -4490,7 +4495,7 @@ namespace CalcoloCedolini.VVModel
             DateTime finecalcolo = finerapporto.HasValue && finerapporto < fine ? finerapporto.Value : fine;
             for (DateTime datacalcolo = iniziocalcolo; datacalcolo <= finecalcolo; datacalcolo = datacalcolo.AddDays(1))
             {
-                decimal oregiorno = Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, datacalcolo);
+                decimal oregiorno = LibreriaPaghe.Varie.OreGiornaliere(DipendenteCorrente.Rapportolavorovarianti, datacalcolo);
                 // Only days with scheduled hours count as workable days.
                 if (oregiorno != 0)
                 {
@@ -4677,8 +4682,8 @@ namespace CalcoloCedolini.VVModel
             const int CONST_COEFFICIENTE_CIG_INTERVALLO_2 = 25;
             const int CONST_COEFFICIENTE_CIG_INTERVALLO_3 = 30;
 
-            ObservableCollection<StampaMalattie.Model.StampaMalattie> listastampeevento = new ObservableCollection<StampaMalattie.Model.StampaMalattie>();
-            StampaMalattie.Model.StampaMalattie recordstampa = new StampaMalattie.Model.StampaMalattie();
+            ObservableCollection<global::StampaMalattie.Model.StampaMalattie> listastampeevento = new ObservableCollection<global::StampaMalattie.Model.StampaMalattie>();
+            global::StampaMalattie.Model.StampaMalattie recordstampa = new global::StampaMalattie.Model.StampaMalattie();
 
             recordstampa.Dipendente = DipendenteCorrente.Anagrafica.RagionprineVane;
             recordstampa.Ditta = AziendaCorrente.RagionprineVane;
@@ -4794,7 +4799,7 @@ namespace CalcoloCedolini.VVModel
             recordstampa.Perc6 = "al 30%";
             listastampeevento.Add(recordstampa);
 
-            ElsatixXPS frmdiasta = new ElsatixXPS(listastampeevento, new StampaMalattie.UCStampaMalattie());
+            ElsatixXPS frmdiasta = new ElsatixXPS(listastampeevento, new global::StampaMalattie.UCStampaMalattie());
             frmdiasta.ShowDialog();
         }
 
@@ -4812,8 +4817,8 @@ namespace CalcoloCedolini.VVModel
 
         private void StampaEventoMalattiaEdile()
         {
-            ObservableCollection<StampaMalattieEdili.Model.StampaMalattieEdili> listastampeevento = new ObservableCollection<StampaMalattieEdili.Model.StampaMalattieEdili>();
-            StampaMalattieEdili.Model.StampaMalattieEdili recordstampa = new StampaMalattieEdili.Model.StampaMalattieEdili();
+            ObservableCollection<global::StampaMalattieEdili.Model.StampaMalattieEdili> listastampeevento = new ObservableCollection<global::StampaMalattieEdili.Model.StampaMalattieEdili>();
+            global::StampaMalattieEdili.Model.StampaMalattieEdili recordstampa = new global::StampaMalattieEdili.Model.StampaMalattieEdili();
 
             recordstampa.Ditta = DipendenteCorrente.Anagrafica.RagionprineVane;
             recordstampa.Indirizzo = DipendenteCorrente.Anagrafica.TipologiaIndirizzoLegale.HasValue ? GestoreTabelle.GetDescrizione(DipendenteCorrente.Anagrafica.TipologiaIndirizzoLegale.Value) : string.Empty;
@@ -4891,7 +4896,7 @@ namespace CalcoloCedolini.VVModel
             recordstampa.GiorniDaDetrarre = calcedil.GiorniNonIndennizzati;
             listastampeevento.Add(recordstampa);
 
-            ElsatixXPS frmdiasta = new ElsatixXPS(listastampeevento, new StampaMalattieEdili.UCStampaMalattieEdili());
+            ElsatixXPS frmdiasta = new ElsatixXPS(listastampeevento, new global::StampaMalattieEdili.UCStampaMalattieEdili());
             frmdiasta.ShowDialog();
         }
 
@@ -8815,7 +8820,7 @@ public partial class CalcoloCedoliniVVM : INotifyPropertyChanged
         nf.TipoCalcoloDetrazioni = TipoCalcoloDetrazioni.Semplificata;
         nf.stringaStatoCivile = DipendenteCorrente.Anagrafica.StatoCivile;
         if (!DipendenteCorrente.RapportoLavoro.DataTerminePrevista.IsNullOrZero()) nf.TipoAssunzione = "D";
-        if (Varie.swApprendista(DipendenteCorrente.Qualifica.QualificaAssicurativa) && string.IsNullOrEmpty(DipendenteCorrente.RapportoLavoro.TipoStagionali))
+        if (LibreriaPaghe.Varie.swApprendista(DipendenteCorrente.Qualifica.QualificaAssicurativa) && string.IsNullOrEmpty(DipendenteCorrente.RapportoLavoro.TipoStagionali))
             nf.TipoAssunzione = "I";
         if (nf.swDetrazioniAnnualiMesiLavorati) nf.TipoCalcoloDetrazioni = TipoCalcoloDetrazioni.AltroContribuente;
         nf.NumeroGiorni = giorniRapporto;
@@ -9022,7 +9027,7 @@ public partial class CalcoloCedoliniVVM : INotifyPropertyChanged
         nf.TipoCalcoloDetrazioni = TipoCalcoloDetrazioni.Semplificata;
         nf.stringaStatoCivile = DipendenteCorrente.Anagrafica.StatoCivile;
         if (!DipendenteCorrente.RapportoLavoro.DataTerminePrevista.IsNullOrZero()) nf.TipoAssunzione = "D";
-        if (Varie.swApprendista(DipendenteCorrente.Qualifica.QualificaAssicurativa) && string.IsNullOrEmpty(DipendenteCorrente.RapportoLavoro.TipoStagionali))
+        if (LibreriaPaghe.Varie.swApprendista(DipendenteCorrente.Qualifica.QualificaAssicurativa) && string.IsNullOrEmpty(DipendenteCorrente.RapportoLavoro.TipoStagionali))
             nf.TipoAssunzione = "I";
         if (nf.swDetrazioniAnnualiMesiLavorati) nf.TipoCalcoloDetrazioni = TipoCalcoloDetrazioni.AltroContribuente;
         nf.NumeroGiorni = giorniRapporto;
@@ -11205,13 +11210,13 @@ namespace CalcoloCedolini.VVModel
         private bool DipendenteInTRIE()
         {
             bool TRIE = false;
-            if (Varie.IncentivoCompreso(DipendenteCorrente.RapportoLavoro.IncentivoTipo))
+            if (LibreriaPaghe.Varie.IncentivoCompreso(DipendenteCorrente.RapportoLavoro.IncentivoTipo))
                 TRIE = DipendenteInTRIEMese(DipendenteCorrente.RapportoLavoro.IncentivoDecorrenza, DipendenteCorrente.RapportoLavoro.IncentivoScadenza);
             // The second incentive slot is checked only when the first did not already make the
             // month count.
             if (!TRIE)
             {
-                if (Varie.IncentivoCompreso(DipendenteCorrente.RapportoLavoro.IncentivoTipo2))
+                if (LibreriaPaghe.Varie.IncentivoCompreso(DipendenteCorrente.RapportoLavoro.IncentivoTipo2))
                     TRIE = DipendenteInTRIEMese(DipendenteCorrente.RapportoLavoro.IncentivoDecorrenza2, DipendenteCorrente.RapportoLavoro.IncentivoScadenza2);
             }
             if (TRIE)
@@ -11274,7 +11279,7 @@ namespace CalcoloCedolini.VVModel
                 }
                 // Runs even when the first block set inaca to true: an active no-south incentive
                 // in the month switches the relief back off.
-                if (Varie.IncentivoNoSud(DipendenteCorrente.RapportoLavoro.IncentivoTipo))
+                if (LibreriaPaghe.Varie.IncentivoNoSud(DipendenteCorrente.RapportoLavoro.IncentivoTipo))
                 {
                     if (FunzioniNumeriche.IsNullOrZero<DateTime?>(DipendenteCorrente.RapportoLavoro.DataTrasformazioneTI) // decorrenza ADI successiva a quella di Trasformazione
                         || (!FunzioniNumeriche.IsNullOrZero<DateTime?>(DipendenteCorrente.RapportoLavoro.DataTrasformazioneTI)
@@ -11284,7 +11289,7 @@ namespace CalcoloCedolini.VVModel
                             inaca = false; // se mai ADI trasformato in TIND nel mese non vale sgravio CDS
                     }
                 }
-                if (Varie.IncentivoNoSud(DipendenteCorrente.RapportoLavoro.IncentivoTipo2))
+                if (LibreriaPaghe.Varie.IncentivoNoSud(DipendenteCorrente.RapportoLavoro.IncentivoTipo2))
                 {
                     if (FunzioniNumeriche.IsNullOrZero<DateTime?>(DipendenteCorrente.RapportoLavoro.DataTrasformazioneTI) // decorrenza ADI successiva a quella di Trasformazione
                         || (!FunzioniNumeriche.IsNullOrZero<DateTime?>(DipendenteCorrente.RapportoLavoro.DataTrasformazioneTI)
@@ -11328,6 +11333,11 @@ namespace CalcoloCedolini.VVModel
                 TRIE = true;
 
             return TRIE;
+        }
+
+        private void AggiungiVoceCorpoAutomatica(string tipo, int? codice, decimal? datobase)
+        {
+            AggiungiVoceCorpoAutomatica(VoceAutomatica(tipo, codice), datobase, null, null, null);
         }
 
         private void AggiungiVoceCorpoAutomatica(string tipo, int? codice, decimal? datobase, decimal? moltiplicatore)
@@ -11550,7 +11560,7 @@ namespace CalcoloCedolini.VVModel
             // The social-security entity is always the one of type 1215 from the activity list, or
             // null when none exists.
             DipendenteCorrente.EntePrevidenziale = AttivitaCorrente.ListaEnti.FirstOrDefault(z => z.TipoEnte == 1215); // Inserito per sviluppo A.02.08 - Per adesso imposto l'ente previdenziale fisso perchè se seleziono il Contratto non so quale ente selezionare visto che non conosco il dettaglio ente gestione.
-            ListaPresenzeCedolino = new System.Collections.ObjectModel.ObservableCollection<Presenze.Model.Presenze>();
+            ListaPresenzeCedolino = new System.Collections.ObjectModel.ObservableCollection<global::Presenze.Model.Presenze>();
             bool elabpresenze = true;
             if (AttivitaCorrente.TipoPaghe == "P") // Fortemente temporanea - caso col.co
                 elabpresenze = false;
@@ -11735,7 +11745,7 @@ namespace CalcoloCedolini.VVModel
                     }
                     else
                         datitampone.TipoAssunzione = "TEMPO INDET.";
-                    if (Varie.swApprendista(DipendenteCorrente.Qualifica.QualificaAssicurativa) && string.IsNullOrEmpty(DipendenteCorrente.RapportoLavoro.TipoStagionali))
+                    if (LibreriaPaghe.Varie.swApprendista(DipendenteCorrente.Qualifica.QualificaAssicurativa) && string.IsNullOrEmpty(DipendenteCorrente.RapportoLavoro.TipoStagionali))
                         datitampone.TipoAssunzione = "TEMPO INDET.";
                     if (!string.IsNullOrEmpty(DipendenteCorrente.RapportoLavoro.TipoStagionali))
                     {
@@ -12451,7 +12461,7 @@ namespace CalcoloCedolini.VVModel
         {
             if (CedolinitipiCorrente.Tipo != "O")
                 return;
-            PresenzeVVM.ListaTotali = new ObservableCollection<Presenze.Model.PresenzeTotali>();
+            PresenzeVVM.ListaTotali = new ObservableCollection<global::Presenze.Model.PresenzeTotali>();
             CalcolaVociCollegate();
 
         }

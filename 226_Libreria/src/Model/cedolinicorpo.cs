@@ -20,6 +20,8 @@ namespace Libreria.Model
         public DateTime? PreavvisoAl { get; set; }
         public int? PreavvisoSettimane { get; set; }
         public int? PreavvisoSettimaneUtili { get; set; }
+        public int? Ordine { get; set; }
+        public string Descrizione { get; set; }
         public virtual cedolini cedolini { get; set; }
         public virtual vocipaga vocipaga { get; set; }
     }

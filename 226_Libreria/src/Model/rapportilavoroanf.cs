@@ -17,6 +17,7 @@ namespace Libreria.Model
         public decimal? ImportoDL79 { get; set; }
         public int MeseInizio { get; set; }
         public int MeseFine { get; set; }
+        public bool? swAnfAlRichiedente { get; set; }
         public virtual rapportilavoro rapportilavoro { get; set; }
         public virtual aziendeenti aziendeenti { get; set; }
         public virtual anagrafica anagrafica { get; set; }
