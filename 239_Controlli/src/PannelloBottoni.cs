@@ -64,6 +64,15 @@ namespace Controlli
             }
         }
 
+        /// <summary>
+        /// Removes the button with this caption.
+        /// </summary>
+        public void EliminaBottone(string testo)
+        {
+            foreach (var bottone in Children.OfType<BottonePannello>().Where(b => b.Content as string == testo).ToList())
+                Children.Remove(bottone);
+        }
+
         private BottonePannello crea(string testo, Action evento)
         {
             var bottone = new BottonePannello();

@@ -14,6 +14,10 @@ namespace LibreriaPaghe.CalcolaMinimi
     public enum TipoCalcolo
     {
         Attivita,
-        Livello
+        Livello,
+        // The payslip's lookups: all by the employment variant's Id, as Attivita.
+        Minimi = Attivita,
+        Cedolino = Attivita,
+        RetribuzioneCassaEdile = Attivita
     }
 }

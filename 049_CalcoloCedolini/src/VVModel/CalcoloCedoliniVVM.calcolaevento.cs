@@ -83,7 +83,7 @@ namespace CalcoloCedolini.VVModel
 							if (DipendenteCorrente.EnteEdile != null && DipendenteCorrente.EnteEdile.CassaEdile != null) provcassa = DipendenteCorrente.EnteEdile.CassaEdile.IdProvincia;
 							int? idvar = provider.CercaIdVarianteDipendenteMP(DipendenteCorrente.IdRapportoLavoro, meseP, annoP);
 							// idvar.Value throws if no employment variant exists for that month.
-							minimi = CalcolaMinimi.Calcola(idvar.Value, TipoCalcolo.RetribuzioneCassaEdile, annoP, meseP, provcassa);
+							minimi = CalcolaMinimi.Calcola(idvar.Value, LibreriaPaghe.CalcolaMinimi.TipoCalcolo.RetribuzioneCassaEdile, annoP, meseP, provcassa);
 							DateTime datainizioE = new DateTime(annoP, meseP, 1);
 							DateTime datafineE = datainizioE.AddMonths(1).AddDays(-1);
 							DateTime datascorre = datainizioE;
@@ -520,7 +520,7 @@ namespace CalcoloCedolini.VVModel
 							int? provcassa = AttivitaCorrente.ProvinciaSede;
 							if (DipendenteCorrente.EnteEdile != null && DipendenteCorrente.EnteEdile.CassaEdile != null) provcassa = DipendenteCorrente.EnteEdile.CassaEdile.IdProvincia;
 							int? idvar = provider.CercaIdVarianteDipendenteMP(DipendenteCorrente.IdRapportoLavoro, meseP, annoP);
-							minimi = CalcolaMinimi.Calcola(idvar.Value, TipoCalcolo.RetribuzioneCassaEdile, annoP, meseP, provcassa);
+							minimi = CalcolaMinimi.Calcola(idvar.Value, LibreriaPaghe.CalcolaMinimi.TipoCalcolo.RetribuzioneCassaEdile, annoP, meseP, provcassa);
 							DateTime datainizioE = new DateTime(annoP, meseP, 1);
 							DateTime datafineE = datainizioE.AddMonths(1).AddDays(-1);
 							DateTime datascorre = datainizioE;

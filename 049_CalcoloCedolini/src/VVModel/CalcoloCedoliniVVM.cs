@@ -697,6 +697,7 @@ namespace CalcoloCedolini.VVModel
     using Libreria.GestioneTabelle;
     using Microsoft.EntityFrameworkCore;
     using Presenze.Model;
+    using Dipendenti = CalcoloCedolini.Model.Dipendenti;
 	public partial class CalcoloCedoliniVVM : INotifyPropertyChanged
 	{
     /// <summary>
@@ -2158,7 +2159,7 @@ namespace CalcoloCedolini.VVModel
                         DipendenteCorrente.Rapportolavorovarianti.OreSettimanali = DipendenteCorrente.Contratto.OreSettimanali;
                     // Minimums are recomputed after the variant changes, so later calculations see
                     // the reduced extra pay.
-                    DipendenteCorrente.Minimi = CalcolaMinimi.Calcola(DipendenteCorrente.IdRapportolavoroVarianti, TipoCalcolo.Cedolino, AnnoCorrente, MeseCorrente, idprovincia);
+                    DipendenteCorrente.Minimi = CalcolaMinimi.Calcola(DipendenteCorrente.IdRapportolavoroVarianti, LibreriaPaghe.CalcolaMinimi.TipoCalcolo.Cedolino, AnnoCorrente, MeseCorrente, idprovincia);
                     CedolinoCorrente.IdRapportoLavoroVarianti = DipendenteCorrente.IdRapportolavoroVarianti;
                 }
             }
@@ -11200,6 +11201,7 @@ namespace CalcoloCedolini.VVModel
     using CalcoloCedolini.DataAccess;
     using System.Security.Cryptography;
     using Main;
+    using Dipendenti = CalcoloCedolini.Model.Dipendenti;
     #pragma warning disable CS8602
     #pragma warning disable CS8321
     public partial class CalcoloCedoliniVVM : INotifyPropertyChanged
