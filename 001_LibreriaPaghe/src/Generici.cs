@@ -13,7 +13,19 @@ namespace LibreriaPaghe
         Quadrimestrale = 3,
         Trimestrale = 4,
         Bimestrale = 6,
-        Mensile = 12
+        Mensile = 12,
+        // The payslip's own tax: its taxable amount is the month's.
+        Ordinario = Mensile,
+        // Taxed on a yearly amount: the prior years' average (arrears), the reference income of
+        // severance pay, the year's income at the adjustment, and the collaborators' fees of
+        // payroll type P (an administrator's fee covers the year, see its compensation dates).
+        Amministratore = Annuale,
+        Conguaglio = Annuale,
+        TFR = Annuale,
+        ProfessionistaPensionato = Annuale,
+        ProfessionistaCassaDiscrezionale = Annuale,
+        ProfessionistaParasubordinato = Annuale,
+        ProfessionistaNormale = Annuale
     }
     public enum TipoCalcoloDetrazioni
     {
@@ -22,7 +34,11 @@ namespace LibreriaPaghe
         MensileDodicesimi,
         AnnualeFamiliari,
         AnnualeMesilavorati,
-        Annuale
+        Annuale,
+        // The bonus checks: the personal deduction over the days of the relationship, or over the
+        // months worked where the employee asks for yearly deductions by months worked.
+        Semplificata = Annuale,
+        AltroContribuente = AnnualeMesilavorati
     }
     public enum StatoCivile
     {

@@ -100,7 +100,7 @@ namespace CalcoloCedolini.DataAccess
                     }
                     if (item.datisedi != null && item.datisedi.anagrafica.ComuneLegale != null)
                     {
-                        var Comune = ComuniNascita.FirstOrDefault(a => a.Id == item.datisedi.anagrafica.ComuneLegale);
+                        var Comune = ComuniNascita.FirstOrDefault(a => a.CodiceCatastale == item.datisedi.anagrafica.ComuneLegale);
                         if (Comune != null)
                         {
                             aa.ProvinciaSede = Comune.IdProvincia;
@@ -121,7 +121,7 @@ namespace CalcoloCedolini.DataAccess
                         if (!item.datisedi.anagrafica.TipologiaIndirizzoLegale.IsNullOrZero())
                         {
                             var tabelledenomurban = GestoreTabelle.GetTabelle("DENOMURBAN");
-                            var Prefisso = tabelledenomurban.FirstOrDefault(a => a.Codice == item.datisedi.anagrafica.TipologiaIndirizzoLegale);
+                            var Prefisso = tabelledenomurban.FirstOrDefault(a => a.Codice == item.datisedi.anagrafica.TipologiaIndirizzoLegale.ToString());
                             // If the code is not found in the DENOMURBAN table, the prefix is
                             // skipped but the street is still appended. The field already holds
                             // the street from the step above, so it ends up written twice.
@@ -2161,7 +2161,7 @@ namespace CalcoloCedolini.DataAccess
                         Commessa = item.descrizionecommessa,
                         AccantonamentoGNF = item.cedocommesse.AccantonamentoGNF,
                         IdCedolini = item.cedocommesse.IdCedolini,
-                        IdCommessa = item.cedocommesse.IdCommessa,
+                        IdCommessa = item.cedocommesse.IdCommessa ?? 0,
                         ImponibileContributivo = item.cedocommesse.ImponibileContributivo,
                         ImponibileGNF = item.cedocommesse.ImponibileGNF,
                         OreFestivita = item.cedocommesse.OreFestivita,

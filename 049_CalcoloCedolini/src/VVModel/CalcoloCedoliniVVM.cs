@@ -7408,7 +7408,7 @@ namespace CalcoloCedolini.VVModel
                             decimal val = Libreria.FunzioniNumeriche.ToDecimal(CedolinoCorrente.OreLavorate) +
                                                 Libreria.FunzioniNumeriche.ToDecimal(CedolinoCorrente.OreFestivita) +
                                                 Libreria.FunzioniNumeriche.ToDecimal(CedolinoCorrente.OreAssenzaEdiliSoggette);
-                            appoggio.imponibilisociali[7, 1] = Math.Round(val * cassaedilimin.MinimoConvenzionale, 2);
+                            appoggio.imponibilisociali[7, 1] = Math.Round(val * cassaedilimin.MinimoConvenzionale.Value, 2);
                         }
 
                         // Subject absence hours are also added at the plain hourly rate, on top of
@@ -8704,7 +8704,7 @@ namespace CalcoloCedolini.VVModel
             wDaCalcolo = wDaCalcolo.AggiungiValore(CedolinoCorrente.Piede.AccontiTfr);
             // The treasury severance computation runs only when advances plus down-payments are
             // non-zero.
-            if (!wDaCalcolo.IsNullOrZero()) CalcoloTfrTesoreria("A", wDaCalcolo, CedolinoCorrente.Piede.ResiduoTfrAzienda);
+            if (!wDaCalcolo.IsNullOrZero()) CalcoloTfrTesoreria("A", wDaCalcolo, Libreria.FunzioniNumeriche.ToDecimal(CedolinoCorrente.Piede.ResiduoTfrAzienda));
         }
 
 

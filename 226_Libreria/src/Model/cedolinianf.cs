@@ -10,7 +10,7 @@ namespace Libreria.Model
     public class cedolinianf
     {
         public int Id { get; set; }
-        public int IdCedolini { get; set; }
+        public int? IdCedolini { get; set; }
         public int? IdRapportilavoroanf { get; set; }
         public decimal? Importo { get; set; }
         public decimal? ImportoDL79 { get; set; }
