@@ -49,7 +49,7 @@ namespace CalcoloCedolini
 
         private void btnIxtera_Click(object sender, RoutedEventArgs e)
         {
-            model.RicalcoloIxtera(this,ucGestione);
+            model.RicalcoloNewgam(this,ucGestione);
         }
     }
 }

@@ -1758,7 +1758,7 @@ namespace CalcoloCedolini.DataAccess
     /// Returns the other payslips of the employee's employment relationship for the given year up
     /// to and including the given month, excluding the payslip idcedolino.
     /// </summary>
-    public System.Collections.ObjectModel.ObservableCollection<Model.Cedolini> CaricaStoricoCedolini(int anno, int mese, Model.Dipendenti dipendentecorrente, int idcedolino)
+    public System.Collections.ObjectModel.ObservableCollection<Model.Cedolini> CaricaStoricoCedolini(int anno, int mese, Model.Dipendenti dipendentecorrente, int idcedolino, bool fiscale = false)
     {
       System.Collections.ObjectModel.ObservableCollection<Model.Cedolini> risultato = new System.Collections.ObjectModel.ObservableCollection<Model.Cedolini>();
       using (Libreria.DataContext.LibreriaDBContext ctx = new Libreria.DataContext.LibreriaDBContext())
@@ -1775,6 +1775,7 @@ namespace CalcoloCedolini.DataAccess
           {
             x.cedolini,
             x.cedolini.cedolinitipi.MeseCompetenza,
+            x.cedolini.cedolinitipi.MeseCertificazione,
             x.cedolini.rapportilavorovarianti.IdRapportoLavoro,
             MeseFiscale = (int)x.cedolini.cedolinitipi.MeseFiscale,
             x.cedolini.cedolinipiede,
@@ -1790,8 +1791,10 @@ namespace CalcoloCedolini.DataAccess
         {
           // MeseCompetenza packs year and month as year*100+month; for 202403 this gives year
           // 2024, and the modulo below gives month 3.
-          int annoCompetenza = (int)Math.Truncate((decimal)c.MeseCompetenza / 100);
-          int meseCompetenza = c.MeseCompetenza % 100;
+          // The fiscal history (fiscale) goes by the certification month instead.
+          int periodo = fiscale ? c.MeseCertificazione : c.MeseCompetenza;
+          int annoCompetenza = (int)Math.Truncate((decimal)periodo / 100);
+          int meseCompetenza = periodo % 100;
           // Year and month are filtered here in memory, after the query, so every other payslip of
           // the employment relationship is loaded first, including other years and later months of
           // this year.

@@ -12843,7 +12843,7 @@ namespace CalcoloCedolini.VVModel
 
             while (ultimo_sabato.AddDays(7).Month == MeseCorrente)
                 ultimo_sabato = ultimo_sabato.AddDays(7);
-            provider.GetPresenzeNewgam(DipendenteCorrente.Rapportolavorovarianti, primo_giorno_settimana, ultimo_sabato);
+            provider.GetPresenzeIxtera(DipendenteCorrente.Rapportolavorovarianti, primo_giorno_settimana, ultimo_sabato);
 
             // Attendance is reloaded only after the import so that the grid shows the new data.
             CaricaPresenze();
@@ -12996,6 +12996,8 @@ namespace CalcoloCedolini.VVModel
 
         private sealed partial class fb
         {
+            public int prggiornoevento;
+
             #region Methods
 
             /// <summary>
