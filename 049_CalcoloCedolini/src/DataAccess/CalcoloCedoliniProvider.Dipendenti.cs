@@ -265,7 +265,7 @@ namespace CalcoloCedolini.DataAccess
         /// <summary>
         /// The totals and the check of Verifica730, on footers already read.
         /// </summary>
-        internal static ObservableCollection<Cedolinipiede> Verifica730(ObservableCollection<Cedolinipiede> concrediti, decimal ritenute)
+        public static ObservableCollection<Cedolinipiede> Verifica730(ObservableCollection<Cedolinipiede> concrediti, decimal ritenute)
         {
             decimal crediti = concrediti.Sum(CreditiPiede);
             if (concrediti.Count == 0 || crediti <= ritenute) return new ObservableCollection<Cedolinipiede>();
