@@ -34,7 +34,6 @@ namespace Libreria.Model
         public int? GiorniBonusCovid19 { get; set; }
         public int? GiorniDetrazioniAnno { get; set; }
         public bool? swDecontribuzione { get; set; }
-        public bool? swMancatoRispettoMinimale { get; set; }
         public decimal? AmmontarePremi { get; set; }
         public decimal? ContributiPremi { get; set; }
         public decimal? ImponibilePremi { get; set; }
