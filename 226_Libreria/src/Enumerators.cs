@@ -33,6 +33,15 @@ namespace Libreria
     }
 
     /// <summary>
+    /// Tipi degli enti dell'azienda (aziendeenti.TipoEnte): 9336 è la cassa edile, lo stesso numero
+    /// che il calcolo mensile dei cedolini usa per l'ente edile.
+    /// </summary>
+    public enum TipiEnti
+    {
+        Casse = 9336
+    }
+
+    /// <summary>
     /// Moduli dell'utente (InfoGlobali.ModuloUtente): 13 è il modulo semplificato, contabilità con
     /// magazzino in un modulo solo.
     /// </summary>

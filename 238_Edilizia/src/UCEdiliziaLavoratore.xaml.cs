@@ -2,7 +2,6 @@ using System.Linq;
 using Controlli;
 using Edilizia.Model;
 using Edilizia.VVModel;
-using GestioneAnagrafica.AnagraficheVociSql;
 using System.Windows;
 using System.Windows.Controls;
 

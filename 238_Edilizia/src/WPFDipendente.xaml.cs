@@ -1,7 +1,6 @@
 using System.Windows;
 using Controlli;
 using Edilizia.VVModel;
-using GestioneAnagrafica.WPFAnagrafica;
 
 namespace Edilizia
 {

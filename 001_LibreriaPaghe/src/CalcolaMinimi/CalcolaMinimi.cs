@@ -94,6 +94,7 @@ namespace LibreriaPaghe.CalcolaMinimi
                 // When computing for an employment record, the TipoValori argument is overridden
                 // by the one stored on the record, so callers cannot choose the unit in this mode.
                 case TipoCalcolo.Attivita:
+                case TipoCalcolo.PerEdiliziaPagato:
                      vrt = dataacces.GetVariante(Id, new DateTime(annominimi, meseminimi, 1), provincia, out idaziendaminimi);
                     tipovalori = vrt.TipoValori;
                     if (vrt.OrePartTime > 0)

@@ -14,6 +14,8 @@ namespace LibreriaPaghe.CalcolaMinimi
     public enum TipoCalcolo
     {
         Attivita,
-        Livello
+        Livello,
+        // Come Attivita (dalla variante del rapporto): la paga che l'edilizia denuncia alla cassa.
+        PerEdiliziaPagato
     }
 }

@@ -19,6 +19,8 @@ namespace Libreria.Model
         public decimal? CoefficienteCarenza { get; set; }
         public int IdProvincia { get; set; }
         public string Descrizione { get; set; }
+        public string CodiceCassa { get; set; }
+        public string TipoVersamentoTFR { get; set; }
         public virtual List<casseediliminimi>? casseediliminimi { get; set; }
         public virtual List<casseedilicontributi>? casseedilicontributi { get; set; }
         public virtual List<aziendeenti>? aziendeenti { get; set; }

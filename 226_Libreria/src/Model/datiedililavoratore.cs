@@ -14,6 +14,8 @@ namespace Libreria.Model
         public int? IdEnte { get; set; }
         public int? IdRapportoLavoroVariante { get; set; }
         public short IdAzienda { get; set; }
+        public int Anno { get; set; }
+        public int Mese { get; set; }
         public decimal? ImportoRimborsoCIG { get; set; }
         public decimal? ImponibileGNF { get; set; }
         public decimal? ImponibileContributivo { get; set; }
@@ -21,6 +23,7 @@ namespace Libreria.Model
         public decimal? ImponibileTFR { get; set; }
         public decimal? ImponibileINPS { get; set; }
         public decimal? OreMalattia { get; set; }
+        public decimal? OreInfortunio { get; set; }
         public decimal? OreCarenza { get; set; }
         public decimal? OreFerie { get; set; }
         public decimal? OreCig { get; set; }

@@ -12,6 +12,7 @@ namespace Libreria.Model
         public int Id { get; set; }
         public int? IdDatiEdiliLavoratore { get; set; }
         public int? IdCommessa { get; set; }
+        public int? NumeroCantiere { get; set; }
         public decimal? OreOrdinarie { get; set; }
         public decimal? OreFestivita { get; set; }
         public decimal? ImponibileGNF { get; set; }

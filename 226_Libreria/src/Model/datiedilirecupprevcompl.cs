@@ -11,6 +11,8 @@ namespace Libreria.Model
     {
         public int Id { get; set; }
         public int? IdDatiEdiliLavoratore { get; set; }
+        public int? Anno { get; set; }
+        public int? Mese { get; set; }
         public decimal? ContributoLavoratore { get; set; }
         public decimal? ContributoVolontario { get; set; }
         public decimal? ContributoDitta { get; set; }

@@ -698,4 +698,22 @@ namespace Edilizia.Model {
             }
         }
     }
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "4.8.3928.0")]
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="http://mut.cnce.it/schemas/denunce/denuncia")]
+    public enum CNCE_DenunciaCCNLApplicato {
+        
+        [System.Xml.Serialization.XmlEnumAttribute("01")]
+        Item01,
+        
+        [System.Xml.Serialization.XmlEnumAttribute("02")]
+        Item02,
+        
+        [System.Xml.Serialization.XmlEnumAttribute("03")]
+        Item03,
+        
+        [System.Xml.Serialization.XmlEnumAttribute("04")]
+        Item04,
+    }
 }

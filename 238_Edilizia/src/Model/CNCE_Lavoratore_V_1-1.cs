@@ -2571,4 +2571,24 @@ namespace Edilizia.Model {
             }
         }
     }
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "4.8.3928.0")]
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="http://mut.cnce.it/schemas/denunce/lavoratore")]
+    public enum CNCE_LavoratoreLV_Sesso {
+        
+        M,
+        
+        F,
+    }
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "4.8.3928.0")]
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="http://mut.cnce.it/schemas/denunce/lavoratore")]
+    public enum CNCE_LavoratoreLV_TipoOccupazione {
+        
+        F,
+        
+        P,
+    }
 }

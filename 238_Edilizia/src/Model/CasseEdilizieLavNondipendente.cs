@@ -164,4 +164,10 @@ namespace Edilizia.Model {
             }
         }
     }
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "4.8.3928.0")]
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="http://mut.cnce.it/schemas/denunce/lavoratorenondipendente")]
+    public enum CNCE_LavoratoreNonDipendenteND_TipoLavoratore {
+    }
 }
