@@ -15,6 +15,8 @@ namespace LibreriaPaghe.CalcolaMinimi
     {
         Attivita,
         Livello,
+        // Come Attivita (dalla variante del rapporto): la paga che l'edilizia denuncia alla cassa.
+        PerEdiliziaPagato,
         // The payslip's lookups: all by the employment variant's Id, as Attivita.
         Minimi = Attivita,
         Cedolino = Attivita,

@@ -25,6 +25,8 @@ namespace Libreria.Model
         public bool? swMoltiplicatore40x6 { get; set; }
         public int? GiorniMinimiCarenza { get; set; }
         public string TipoAutomatismoAssenze { get; set; }
+        public string CodiceCassa { get; set; }
+        public string TipoVersamentoTFR { get; set; }
         public virtual List<casseediliminimi>? casseediliminimi { get; set; }
         public virtual List<casseedilicontributi>? casseedilicontributi { get; set; }
         public virtual List<aziendeenti>? aziendeenti { get; set; }
