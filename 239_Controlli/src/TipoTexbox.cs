@@ -69,6 +69,8 @@ namespace Controlli
         /// <summary>Text in capitals (a tax code), taken as plain text, the same as Standard.</summary>
         StringaMaiuscola = Standard,
         /// <summary>A date, the same as Data.</summary>
-        date = Data
+        date = Data,
+        /// <summary>A whole number (a short code), the same as Intero.</summary>
+        Int = Intero
     }
 }
