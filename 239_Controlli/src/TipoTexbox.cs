@@ -69,6 +69,10 @@ namespace Controlli
         /// <summary>Text in capitals (a tax code), taken as plain text, the same as Standard.</summary>
         StringaMaiuscola = Standard,
         /// <summary>A date, the same as Data.</summary>
-        date = Data
+        date = Data,
+        /// <summary>A whole number, the same as Intero.</summary>
+        Numerica = Intero,
+        /// <summary>A decimal number (a credit difference), the same as Decimale.</summary>
+        DecimaleSEIvalore = Decimale
     }
 }

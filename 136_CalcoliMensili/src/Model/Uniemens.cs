@@ -608,12 +608,21 @@ namespace CalcoliMensili.Model
             }
         }
         #endregion
+        /// <summary>The entity's CIDA code, read from its aziendeenti row (Uniemens shows and writes it).</summary>
+        public int? Cida { get => cida; set { cida = value; OnPropertyChanged("Cida"); } }
+        private int? cida;
+        /// <summary>TipoManodopera shown as OTD or OTI.</summary>
+        public string TipoManodoperaEstesa { get => tipomanodoperaestesa; set { tipomanodoperaestesa = value; OnPropertyChanged("TipoManodoperaEstesa"); } }
+        private string tipomanodoperaestesa;
     }
     /// <summary>
     /// One worker inside a public-employer return, linked to it through IdUniemenspaposizione.
     /// </summary>
     public class Uniemenspadipendenti : ZENRELORModel
     {
+        /// <summary>The worker's surname and name, from the registry by tax code (Uniemens shows and writes them).</summary>
+        public string Cognome { get; set; }
+        public string Nome { get; set; }
         #region Id
         private int id;
         public int Id
@@ -1269,6 +1278,12 @@ namespace CalcoliMensili.Model
     /// </summary>
     public class Uniemenspadipendentiretribuzioneeventi : ZENRELORModel
     {
+        /// <summary>The CISOA data of the linked payslip event (Uniemens writes them).</summary>
+        public string CISOANumProt { get; set; }
+        public string CISOANumAut { get; set; }
+        public decimal? CISOARetrGiornMP { get; set; }
+        public int? CISOANumGiornLavMP { get; set; }
+        public string CISOATipoRetrLav { get; set; }
         #region Id
         private int id;
         public int Id

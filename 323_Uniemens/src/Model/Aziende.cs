@@ -1,15 +1,9 @@
-using Uniemens.ViewModel.Events;
 using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
 using System.Data.SqlClient;
 using System.Windows;
 using System.Windows.Controls;
-using GestioneAnagrafica.WindowResidenza;
-using GestioneAnagrafica.WindowResidenza.VVModel;
-using GestioneAnagrafica.AnagraficaCollaboratoreWindow.ViewModel.Events;
-using GestioneAnagrafica.Pagine.Permessi.ViewModel;
-using LibreriaPaghe.Events;
 
 namespace Uniemens.Model
 {

@@ -1,6 +1,5 @@
 using Controlli;
 using Libreria;
-using Model;
 using System.Data.SqlTypes;
 using System.Reflection.Metadata;
 

@@ -1,6 +1,5 @@
 using Controlli;
 using Libreria;
-using Model;
 using System;
 using System.Data.SqlTypes;
 
