@@ -1,7 +1,12 @@
+using System.Collections.ObjectModel;
 using System.Reflection;
 using System.Runtime.CompilerServices;
 using Uniemens.Model;
 using Uniemens.VVModel;
+using Uniemenspaposizione = CalcoliMensili.Model.Uniemenspaposizione;
+using Uniemenspadipendenti = CalcoliMensili.Model.Uniemenspadipendenti;
+using Uniemenspadipendentiretribuzione = CalcoliMensili.Model.Uniemenspadipendentiretribuzione;
+using Uniemenspadipendentiretribuzioneeventi = CalcoliMensili.Model.Uniemenspadipendentiretribuzioneeventi;
 
 namespace Paghe.Tests;
 
@@ -83,5 +88,54 @@ public class UniemensTests : IDisposable
             "   <CodiceAttivita></CodiceAttivita>",
             "   <DataInizio Tipo=\"DATA\">2024-01-31</DataInizio>",
         }, File.ReadAllLines(file));
+    }
+
+    private static Uniemenspadipendentiretribuzione Retribuzione(string codice, string contratto) => new()
+    {
+        CodiceRetribuzione = codice, CodiceContratto = contratto, ZonaTariffaria = 3, NumeroGiornate = 22,
+        CodiceIstatFondo = "H501", DataAssunzione = new DateTime(2020, 3, 2), CategoriaContrattuale = 1, Area = 2, Livello = "B",
+        ListaUniemenspadipendentiretribuzioneeventi = new ObservableCollection<Uniemenspadipendentiretribuzioneeventi>(),
+    };
+
+    [Fact]
+    public void Operaio_agricolo_con_evento_CISOA_e_retribuzione_particolare()
+    {
+        vm.AnnoCorrente = 2024;
+        vm.ListaUniemensErrori = new ObservableCollection<UniemensErrori>();
+        Uniemenspadipendentiretribuzione ordinaria = Retribuzione("O", "113");
+        ordinaria.ListaUniemenspadipendentiretribuzioneeventi.Add(new Uniemenspadipendentiretribuzioneeventi
+        {
+            DataInizio = new DateTime(2024, 5, 6), DataFine = new DateTime(2024, 5, 10), Giorni = 5, Importo = 300,
+            CISOANumProt = "P123", CISOANumAut = "A9", CISOARetrGiornMP = 61m, CISOANumGiornLavMP = 20, CISOATipoRetrLav = "G",
+        });
+        Uniemenspaposizione posizione = new()
+        {
+            TipoManodopera = "1",
+            ListaUniemenspadipendenti = new ObservableCollection<Uniemenspadipendenti>
+            {
+                new()
+                {
+                    CodiceFiscale = "RSSMRA80A01H501U", Cognome = "Rossi", Nome = "Mario",
+                    ListaUniemenspadipendentiretribuzione = new ObservableCollection<Uniemenspadipendentiretribuzione> { ordinaria, Retribuzione("7", null) },
+                },
+            },
+        };
+
+        Esegui("CorpoFileUniemensDipendentiPosAgri", posizione);
+
+        string[] righe = File.ReadAllLines(file).Select(r => r.Trim()).ToArray();
+        Assert.Equal("<DenunciaAgriIndividuale>", righe[0]);
+        Assert.Contains("<Cognome>ROSSI</Cognome>", righe);
+        Assert.Contains("<DichApprLiv23>S</DichApprLiv23>", righe);
+        Assert.Equal(new[] { "<GestioneCISOA>", "<NumProtCisoa>P123</NumProtCisoa>", "<NumAutCisoa>A9</NumAutCisoa>",
+            "<RetrGiornMP>61</RetrGiornMP>", "<NumGiornLavMP>20</NumGiornLavMP>", "<TipoRetrLav>G</TipoRetrLav>", "</GestioneCISOA>" },
+            righe.SkipWhile(r => r != "<GestioneCISOA>").Take(7));
+        // The code 7 line is written as an ordinary one with its particular pay type, and its
+        // missing contract is listed among the errors.
+        Assert.Contains("<TipoRetribParticolare>7</TipoRetribParticolare>", righe);
+        Assert.Equal(2, righe.Count(r => r == "<CodiceRetribuzione>O</CodiceRetribuzione>"));
+        Assert.Equal("Manca CodiceContratto", Assert.Single(vm.ListaUniemensErrori).Errore);
+        Assert.Equal("</DenunciaAgriIndividuale>", righe[^1]);
+        Assert.Equal(2, vm.SpaziFileUniemens);
     }
 }
