@@ -71,6 +71,10 @@ namespace Controlli
         /// <summary>A date, the same as Data.</summary>
         date = Data,
         /// <summary>A whole number (a short code), the same as Intero.</summary>
-        Int = Intero
+        Int = Intero,
+        /// <summary>A whole number, the same as Intero.</summary>
+        Numerica = Intero,
+        /// <summary>A decimal number (a credit difference), the same as Decimale.</summary>
+        DecimaleSEIvalore = Decimale
     }
 }
