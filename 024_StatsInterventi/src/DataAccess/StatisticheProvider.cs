@@ -42,7 +42,7 @@ namespace StatsInterventi.DataAccess
                     ListaClienti.Add(cliente);
                 }
 
-                var listap = db.prodottiinterno.Include(x => x.articoli1);
+                var listap = db.prodottiinterno.Include(x => x.articoli);
                 foreach (var item in listap)
                 {
                     var prodotto = new Model.Prodotto()
