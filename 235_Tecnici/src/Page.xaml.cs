@@ -3,11 +3,7 @@ using GestioneAnagrafica;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using Libreria;
-using Libreria.ExcelTools;
-using Libreria.GestioneOggetti;
 using Libreria.GestioneTabelle;
-using Libreria.WebServices;
-using Libreria.WebServices.Model;
 using Microsoft.Win32;
 using System.Collections;
 using System.Collections.Generic;
@@ -21,7 +17,6 @@ using Microsoft.EntityFrameworkCore;
 using Tecnici.DataAccess;
 using Tecnici.Model;
 using Tecnici.VVModel;
-using Tecnici.WssHospitality;
 
 namespace Tecnici
 {

@@ -1,5 +1,4 @@
 using Controlli;
-using Libreria.GestioneOggetti;
 using Libreria.GestioneTabelle;
 using System.Windows;
 using System.Windows.Controls;

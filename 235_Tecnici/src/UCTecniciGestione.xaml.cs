@@ -10,14 +10,9 @@ using System.Windows.Media.Effects;
 using Tecnici.Model;
 using Tecnici.VVModel;
 using Tecnici.DataAccess;
-using Tecnici.WssHospitality;
 using Libreria;
-using Tecnici.WssCassa;
-using Libreria.WebServices.Model;
 using GestioneAnagrafica.DataAccess;
 using Libreria.GestioneTabelle;
-using Libreria.Controlli;
-using Libreria.WebServices;
 using System.ComponentModel;
 
 namespace Tecnici

@@ -1,6 +1,5 @@
 using Controlli;
 using Libreria;
-using Libreria.AnteprimaStampa;
 using Libreria.GestioneTabelle;
 using System.Windows;
 using System.Windows.Controls;
