@@ -121,6 +121,21 @@ namespace Rubrica.DataAccess
 			return listaTmp;
 		}
 
+		/// <summary>
+		/// The companies where the person has employment relationships, one line each
+		/// ("code - name"); empty when there are none.
+		/// </summary>
+		internal string RicercaAziende(Anagrafica anagrafica)
+		{
+			using (var dc = new LibreriaDBContext())
+			{
+				var aziende = dc.rapportilavoro.Where(x => x.IdAnagrafica == anagrafica.Id)
+					.Select(x => new { x.aziende.Codice, x.aziende.anagrafica.RagionprineVane })
+					.Distinct().OrderBy(x => x.Codice).ToList();
+				return string.Join(Environment.NewLine, aziende.Select(x => x.Codice + " - " + x.RagionprineVane));
+			}
+		}
+
 		internal Anagrafica? GetAnagrafica(int itemanagrafica)
 		{
 			return GestioneAnagraficaProvider.GetAnagrafica(itemanagrafica);
