@@ -1,4 +1,5 @@
 using Attivazione.Model;
+using Moduli = Attivazione.Model.Moduli;
 using Libreria;
 using Libreria.DataContext;
 using Libreria.Model;
