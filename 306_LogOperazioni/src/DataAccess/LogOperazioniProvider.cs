@@ -155,11 +155,11 @@ namespace LogOperazioni.DataAccess
                                 break;
                         }
                         elem.Descrizione = item.IdAccessi; //la id della postazione
-                        // The program description is read only when IdProgramma is set; without a
+                        // The program (its assembly name) is read only when IdProgramma is set; without a
                         // program the Funzione column stays empty.
                         if (item.IdProgramma.HasValue)
                         {
-                            elem.Funzione = item.programmi.Descrizione;
+                            elem.Funzione = item.programmi.NomeAssembly;
                         }
                         ListLogs.Add(elem);
                     }
