@@ -3,7 +3,8 @@
 // the runtime needs Visibility to lay the class out, and copying an entry (GestioneDB.CopiaProprieta)
 // reads its colour properties (Brushes.Red, Brushes.White) and its image; the balance sheet's rows
 // (BilancioCEE.Model.BilancioSezione) carry a FontWeight and a Black brush; a print's checks
-// (SituazioneAccontiVVM.Stampa) stand in a method that sets the mouse cursor. Only these types are here,
+// (SituazioneAccontiVVM.Stampa) stand in a method that sets the mouse cursor; the activation screen's
+// save (AttivazioneVVM.Attiva) names the clipboard, which keeps the text. Only these types are here,
 // with WPF's names and values; a brush only knows its colour's name and draws nothing. Only the
 // tests reference it; the program itself uses the real WPF.
 namespace System.Windows
@@ -17,6 +18,16 @@ namespace System.Windows
 
     public struct FontWeight
     {
+    }
+
+    public static class Clipboard
+    {
+        public static string Text;
+
+        public static void SetText(string text)
+        {
+            Text = text;
+        }
     }
 }
 
