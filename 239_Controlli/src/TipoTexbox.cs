@@ -75,6 +75,8 @@ namespace Controlli
         /// <summary>A whole number, the same as Intero.</summary>
         Numerica = Intero,
         /// <summary>A decimal number (a credit difference), the same as Decimale.</summary>
-        DecimaleSEIvalore = Decimale
+        DecimaleSEIvalore = Decimale,
+        /// <summary>Variable-length text (its length is the box's maximum), the same as Standard.</summary>
+        TY_VarChar = Standard
     }
 }
