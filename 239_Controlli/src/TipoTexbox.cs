@@ -75,6 +75,8 @@ namespace Controlli
         /// <summary>A whole number, the same as Intero.</summary>
         Numerica = Intero,
         /// <summary>A decimal number (a credit difference), the same as Decimale.</summary>
-        DecimaleSEIvalore = Decimale
+        DecimaleSEIvalore = Decimale,
+        /// <summary>A whole number (a licence number), the same as Intero.</summary>
+        IntegerBox = Intero
     }
 }

@@ -5,7 +5,6 @@ using System.Windows.Controls;
 using System.Windows.Ink;
 using System.Windows.Input;
 using AbilitazioneSoftware.VVModel;
-using AbilitazioneSoftware.Interface;
 using AbilitazioneSoftware.Model;
 using Controlli;
 using Libreria;

@@ -12,6 +12,7 @@ using System.Collections.Generic;
 using System;
 using System.Linq;
 using Libreria.Model;
+using Moduli = AbilitazioneSoftware.Model.Moduli;
 
 namespace AbilitazioneSoftware.DataAccess
 {
@@ -337,7 +338,7 @@ namespace AbilitazioneSoftware.DataAccess
             using (var Context = new LibreriaSystemContext())
             {
                 foreach (var gruppo in Context.gruppilicenza.Where(x => x.LicenzaUso == licenzauso && x.Utente == null))
-                    l.Add(new Gruppo { Nome = gruppo.NomeGruppo.Substring(4) });
+                    l.Add(new Gruppo { Nome = gruppo.NomeGruppo.Substring("ZENRELOR_".Length) });
             }
             return l;
         }
@@ -351,7 +352,7 @@ namespace AbilitazioneSoftware.DataAccess
                 if (dt.Name.IndexOf("ZENRELOR_") != -1)
                 {
                     bool aggiungi = true;
-                    string nome = dt.Name.Substring(4);
+                    string nome = dt.Name.Substring("ZENRELOR_".Length);
                     if (nome.ToUpper() == "SYSTEM" || nome.ToUpper() == "FILES")
                         aggiungi = false;
                     if (aggiungi == true)
@@ -398,7 +399,7 @@ namespace AbilitazioneSoftware.DataAccess
             using (var Context = new LibreriaSystemContext())
             {
                 foreach (var gruppo in Context.gruppilicenza.Where(x => x.LicenzaUso == licenzauso && x.Utente == utenteCorrente))
-                    l.Add(new Gruppo { Nome = gruppo.NomeGruppo.Substring(4) });
+                    l.Add(new Gruppo { Nome = gruppo.NomeGruppo.Substring("ZENRELOR_".Length) });
             }
             return l;
         }
