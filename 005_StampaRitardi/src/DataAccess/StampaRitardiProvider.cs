@@ -42,6 +42,21 @@ namespace StampaRitardi.DataAccess
             return taLista;
         }
 
+        /// <summary>
+        /// The current company's activities.
+        /// </summary>
+        internal ObservableCollection<Aziendeattivita> CaricaAttivita()
+        {
+            ObservableCollection<Aziendeattivita> lista = new ObservableCollection<Aziendeattivita>();
+            using (LibreriaDBContext context = new LibreriaDBContext())
+            {
+                // The activity's registry entry is its seat's.
+                foreach (aziendeattivita item in context.aziendeattivita.Include(x => x.aziendesedi).Where(x => x.IdAziende == InfoGlobali.IdAziendaCorrente))
+                    lista.Add(new Aziendeattivita { Id = item.Id, IdAnagrafica = item.aziendesedi.IdAnagrafica, Codice = item.Codice, Descrizione = item.Descrizione });
+            }
+            return lista;
+        }
+
         internal ObservableCollection<Conticorrenti> GetContiCorrente(int idanagrafica)
         {
             ObservableCollection<Conticorrenti> clisfors = new ObservableCollection<Conticorrenti>();
@@ -209,7 +224,7 @@ namespace StampaRitardi.DataAccess
                         cli.swRaggruppamentoEffetti=item.swRaggruppamentoEffetti;
                         cli.Zona=item.Zona;
                         cli.IdSettoreAttivita=item.IdSettoreAttivita;
-                        cli.IndirizzoEmail = item.IndirizzoEmail;
+                        cli.Email = item.IndirizzoEmail;
                         comune = new Comuni();
 
                         // Without a town code, comune is a new object holding only the free-text

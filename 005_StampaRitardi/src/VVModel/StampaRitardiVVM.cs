@@ -11,12 +11,13 @@ using Libreria;
 using System.Windows;
 using System.Windows.Controls;
 using System.ComponentModel;
-using Libreria.PartiteAperte;
+using static Libreria.PartiteAperte;
 using System.Xml.Linq;
 using Main;
 using System.IO;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica;
+using Varie = GestioneAnagrafica.Varie;
 
 namespace StampaRitardi.VVModel
 {
@@ -1669,13 +1670,13 @@ namespace StampaRitardi.VVModel
                         repo.StampaDirettaPDF(nomefile);
 
                         ClientiFornitori clifor = ListaClientiFornitori.First(x => x.Id == itemp.IdClifor);
-                        if (!string.IsNullOrEmpty(clifor.IndirizzoEmail))
+                        if (!string.IsNullOrEmpty(clifor.Email))
                         {
                             Libreria.Comunicazioni.Memorandum memo = new Libreria.Comunicazioni.Memorandum();
                             // First throws if IdAccountFiltro is not in ListaAccount. Null or zero
                             // is rejected at 1332.
                             memo.IdTecnico = ListaAccount.First(x => x.Id == IdAccountFiltro).IdTecnico;
-                            memo.ListaDestinatari.Add(new Libreria.Comunicazioni.Memorandumdestinatari { IndirizzoEmail = clifor.IndirizzoEmail });
+                            memo.ListaDestinatari.Add(new Libreria.Comunicazioni.Memorandumdestinatari { IndirizzoEmail = clifor.Email });
                             memo.Oggetto = OggettoEmail;
                             if (CorpoEmailxml == null)
                             {
@@ -1693,7 +1694,7 @@ namespace StampaRitardi.VVModel
                             memo.DataOraRegistrazione = DateTime.Now;
 
                             DatiEmail.listadestinatari = new string[1];
-                            DatiEmail.listadestinatari[0] = clifor.IndirizzoEmail;
+                            DatiEmail.listadestinatari[0] = clifor.Email;
                             DatiEmail.IdTecnico = (int)memo.IdTecnico;
                             DatiEmail.oggetto = memo.Oggetto;
                             DatiEmail.corpomessaggio = memo.Corpo;
