@@ -77,6 +77,8 @@ namespace Controlli
         /// <summary>A decimal number (a credit difference), the same as Decimale.</summary>
         DecimaleSEIvalore = Decimale,
         /// <summary>Variable-length text (its length is the box's maximum), the same as Standard.</summary>
-        TY_VarChar = Standard
+        TY_VarChar = Standard,
+        /// <summary>A whole number (a licence number), the same as Intero.</summary>
+        IntegerBox = Intero
     }
 }
