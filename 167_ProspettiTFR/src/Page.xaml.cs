@@ -1,8 +1,6 @@
 using System.Windows;
 using System.Windows.Controls;
 using Controlli;
-using Controlli.EventArgsClasses;
-using Controlli.MessageBoxCustom;
 using ProspettiTFR.VVModel;
 using Libreria;
 

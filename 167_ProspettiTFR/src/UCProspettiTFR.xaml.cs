@@ -1,4 +1,3 @@
-using Controlli.EventArgsClasses;
 using Libreria;
 using ProspettiTFR.VVModel;
 using System.ComponentModel.Design;

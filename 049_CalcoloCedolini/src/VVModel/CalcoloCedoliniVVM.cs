@@ -12476,8 +12476,16 @@ namespace CalcoloCedolini.VVModel
         {
             if (CedolinoCorrente.DatiTfr == null)
                 return;
-            ProspettoTFRCorrente = new Prospettitfr();
-            ProspettoTFRCorrente.RagionprineVaneAzienda = AziendaCorrente.RagionprineVane;
+            ProspettoTFRCorrente = CreaProspettoTFR(AziendaCorrente.RagionprineVane, DipendenteCorrente, CedolinoCorrente);
+        }
+
+        /// <summary>
+        /// The severance statement of a slip whose DatiTfr is loaded; 167_ProspettiTFR prints it too.
+        /// </summary>
+        public static Prospettitfr CreaProspettoTFR(string ragionesocialeazienda, Dipendenti DipendenteCorrente, Cedolini CedolinoCorrente)
+        {
+            var ProspettoTFRCorrente = new Prospettitfr();
+            ProspettoTFRCorrente.RagionprineVaneAzienda = ragionesocialeazienda;
             ProspettoTFRCorrente.RagionprineVaneDipendente = DipendenteCorrente.Anagrafica.RagionprineVane;
             ProspettoTFRCorrente.DataAssunzione = DipendenteCorrente.DataAssunzione;
             ProspettoTFRCorrente.DataLicenziamento = DipendenteCorrente.DataLicenziamento;
@@ -12540,6 +12548,7 @@ namespace CalcoloCedolini.VVModel
             ProspettoTFRCorrente.TfrNetto = ProspettoTFRCorrente.TfrNetto.SottraiValore(ProspettoTFRCorrente.AnticipiAnnoCorrente);
             ProspettoTFRCorrente.TfrNetto = ProspettoTFRCorrente.TfrNetto.SottraiValore(ProspettoTFRCorrente.AccantonamentoFondiTotale);
 
+            return ProspettoTFRCorrente;
         }
 
         private void StampaProspettoTFR()

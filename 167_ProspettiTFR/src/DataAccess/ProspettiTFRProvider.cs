@@ -5,6 +5,11 @@ using ProspettiTFR.Model;
 using Libreria;
 using System.Linq;
 using Microsoft.EntityFrameworkCore;
+using CalcoloCedolini.DataAccess;
+using CalcoloCedolini.Model;
+using Aziendeattivita = ProspettiTFR.Model.Aziendeattivita;
+using Dipendenti = CalcoloCedolini.Model.Dipendenti;
+using CalcoloCedolini.VVModel;
 
 namespace ProspettiTFR.DataAccess
 {
@@ -53,6 +58,42 @@ namespace ProspettiTFR.DataAccess
         public ObservableCollection<Aziendeattivita> GetAttivita(int idazienda)
         {
             return CaricaAttivita(idazienda);
+        }
+
+        /// <summary>
+        /// The severance statements of the period (yyyymm) of a company, of one activity or of all
+        /// (idattivita 0): "L" the slips of employees dismissed in that month, any other code the
+        /// slips that pay an advance.
+        /// </summary>
+        public ObservableCollection<Prospettitfr> CaricaProspettiTFR(int idazienda, int idattivita, int meseanno, string tipo)
+        {
+            var result = new ObservableCollection<Prospettitfr>();
+            int anno = meseanno / 100, mese = meseanno % 100;
+            List<int> idcedolini;
+            string ragionesociale;
+            using (var ctx = new LibreriaDBContext())
+            {
+                ragionesociale = ctx.aziende.Where(c => c.Id == idazienda).Select(c => c.anagrafica.RagionprineVane).FirstOrDefault();
+                var righe = ctx.cedolinitfr.Where(c => c.cedolini.cedolinitipi.MeseCompetenza == meseanno
+                    && c.cedolini.rapportilavorovarianti.aziendeattivita.IdAziende == idazienda
+                    && (idattivita == 0 || c.cedolini.rapportilavorovarianti.IdAziendeAttivita == idattivita));
+                if (tipo == "L")
+                    righe = righe.Where(c => c.cedolini.rapportilavorovarianti.rapportilavoro.DataLicenziamento.Value.Year == anno
+                        && c.cedolini.rapportilavorovarianti.rapportilavoro.DataLicenziamento.Value.Month == mese);
+                else
+                    righe = righe.Where(c => c.Anticipazioni != null && c.Anticipazioni != 0);
+                idcedolini = righe.OrderBy(c => c.cedolini.rapportilavorovarianti.rapportilavoro.ProgressivoAssunzione)
+                    .Select(c => c.IdCedolini.Value).Distinct().ToList();
+            }
+            var cedoliniprovider = new CalcoloCedoliniProvider();
+            foreach (var idcedolino in idcedolini)
+            {
+                Dipendenti dipendente = null;
+                var cedolino = cedoliniprovider.CaricaAnteprimaCedolino(idcedolino, ref dipendente);
+                if (cedolino.DatiTfr != null)
+                    result.Add(CalcoloCedoliniVVM.CreaProspettoTFR(ragionesociale, dipendente, cedolino));
+            }
+            return result;
         }
     }
 }

@@ -1,13 +1,12 @@
 using System;
 using Controlli.Command;
-using Controlli.EventArgsClasses;
-using Controlli.MessageBoxCustom;
 using ProspettiTFR.Model;
 using Libreria;
 using System.Linq;
 using System.Windows.Controls;
 using Main;
 using CalcoloCedolini.Model;
+using Aziendeattivita = ProspettiTFR.Model.Aziendeattivita;
 using CalcoloCedolini;
 using ProspettiTFR.DataAccess;
 using Libreria.GestioneTabelle;
