@@ -119,4 +119,12 @@ namespace Libreria
             return "Dati in uso dall'utente " + ultimolock.NomeUtente + " sul terminale " + ultimolock.NomeTerminale + " dal " + ultimolock.DataBlocco.ToString("dd/MM/yyyy HH:mm");
         }
     }
+
+    /// <summary>
+    /// Blocchi di un'area intera anziché di un record: il valore è l'id del blocco sulla sua tabella.
+    /// </summary>
+    public enum AreaLock
+    {
+        LIBROUNICO = 1,
+    }
 }

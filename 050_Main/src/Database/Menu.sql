@@ -497,6 +497,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1164, N'Condomini'); -- 1
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (135, N'GestioneTabelle'); -- 166_GestioneTabelle
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (136, N'ProspettiTFR'); -- 167_ProspettiTFR
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (137, N'AccontiCedolini'); -- 168_AccontiCedolini
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1171, N'LibroUnico'); -- 171_LibroUnico
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (138, N'TerminaliBarCode'); -- 172_TerminaliBarCode
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (139, N'Vettori'); -- 173_Vettori
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1174, N'Tributi'); -- 174_Tributi
@@ -816,6 +817,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (137, 100, 83, 135, 54, N'GestioneTabelle'); -- 166_GestioneTabelle
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (138, 100, 83, 136, 55, N'ProspettiTFR'); -- 167_ProspettiTFR
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (139, 100, 83, 137, 56, N'AccontiCedolini'); -- 168_AccontiCedolini
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1171, 100, 83, 1171, 56, N'LibroUnico'); -- 171_LibroUnico
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (140, 100, 83, 138, 57, N'TerminaliBarCode'); -- 172_TerminaliBarCode
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (141, 100, 83, 139, 58, N'Vettori'); -- 173_Vettori
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1174, 100, 83, 1174, 58, N'Tributi'); -- 174_Tributi

@@ -12,8 +12,10 @@ using System;
 using System.Collections.Generic;
 using System.Collections.ObjectModel;
 using System.Linq;
+using Microsoft.EntityFrameworkCore;
 
 using Anagrafica = Libreria.Model.anagrafica;
+using Dipendenti = CalcoloCedolini.Model.Dipendenti;
 
 #endregion
 
@@ -342,7 +344,7 @@ namespace LibroUnico.DataAccess
                         // Rows with an item id keep only items found among the manual pay items
                         // loaded in the constructor; automatic items are added by the next loop
                         // instead.
-                        if (recordcedolinicorpo.IdVoce.HasValue)
+                        if (recordcedolinicorpo.IdVoce != 0)
                         {
                             cedolinicorpo.Voce =
                                 ListaVociPaga.FirstOrDefault(z => z.Id == recordcedolinicorpo.IdVoce);
@@ -366,7 +368,7 @@ namespace LibroUnico.DataAccess
                         Cedolinicorpo cedolinicorpo = new Cedolinicorpo();
                         GestioneDB.CopiaProprieta(recordcedolinicorpo, cedolinicorpo);
 
-                        if (recordcedolinicorpo.IdVoce.HasValue)
+                        if (recordcedolinicorpo.IdVoce != 0)
                             cedolinicorpo.Voce =
                                 ListaVociPagaAutomatiche.FirstOrDefault(x => x.Id == recordcedolinicorpo.IdVoce);
 
@@ -520,6 +522,25 @@ namespace LibroUnico.DataAccess
         /// Lock, UnLock and IsLocked share the same table name and area, so they refer to one
         /// ledger-wide lock.
         /// </summary>
+        /// <summary>
+        /// The employees of the activity in the month that starts at competenza: their variant
+        /// open in that month, not dismissed before it, by hiring number.
+        /// </summary>
+        public ObservableCollection<LibroUnico.Model.Dipendenti> CaricaDipendenti(int idattivita, DateTime competenza)
+        {
+            DateTime finemese = competenza.AddMonths(1).AddDays(-1);
+            using (LibreriaDBContext ctx = new LibreriaDBContext())
+            {
+                var righe = ctx.rapportilavorovarianti.Where(x => x.IdAziendeAttivita == idattivita && x.Decorrenza <= finemese && (x.DataFine == null || x.DataFine >= competenza)
+                        && (x.rapportilavoro.DataLicenziamento == null || x.rapportilavoro.DataLicenziamento >= competenza))
+                    .Select(x => new { x.Id, x.IdRapportoLavoro, x.Decorrenza, x.rapportilavoro.ProgressivoAssunzione, x.rapportilavoro.anagrafica.RagionprineVane })
+                    .ToList();
+                return new ObservableCollection<LibroUnico.Model.Dipendenti>(righe.GroupBy(g => g.IdRapportoLavoro).Select(g => g.OrderByDescending(o => o.Decorrenza).First())
+                    .OrderBy(o => o.ProgressivoAssunzione)
+                    .Select(r => new LibroUnico.Model.Dipendenti { IdRapportoLavoroVarianti = r.Id, Progressivo = r.ProgressivoAssunzione, Nominativo = r.RagionprineVane }));
+            }
+        }
+
         public void Lock()
         {
             Libreria.Lock.LockTable("librounico", (int)AreaLock.LIBROUNICO);

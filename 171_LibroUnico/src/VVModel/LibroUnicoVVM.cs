@@ -1441,7 +1441,7 @@ namespace LibroUnico.VVModel
             // Debug mode allows 9999 companies; otherwise the allowance of module 71 for the year
             // applies, and zero means the service is off.
             if (InfoGlobali.ModalitaDebug) qta = 9999;
-            else qta = Varie.LeggiQuantitaModulo(71, AnnoCorrente);
+            else qta = Libreria.Varie.LeggiQuantitaModulo(71, AnnoCorrente);
 
             if (qta == 0)
             {
