@@ -1,23 +1,10 @@
 using Controlli;
-using GestioneAnagrafica.AbstractClasses;
-using GestioneAnagrafica.BusinessObject;
-using GestioneAnagrafica.Class;
-using GestioneAnagrafica.Collections;
-using GestioneAnagrafica.Database;
-using GestioneAnagrafica.DBManager;
-using GestioneAnagrafica.DBManager.CentroRaccolta;
-using GestioneAnagrafica.DBManager.Database;
-using GestioneAnagrafica.Logger;
-using GestioneAnagrafica.Logger.Logger;
-using GestoreStampe.ClassiAusiliarie;
 using GestoreStampe.DataAccess;
 using GestoreStampe.VVModel;
 using Microsoft.Win32;
 using System.Collections.Generic;
 using System.Windows;
 using System.Windows.Controls;
-using Controlli.Servizi;
-using static GestioneAnagrafica.Class.Enumeratori;
 
 namespace GestoreStampe
 {

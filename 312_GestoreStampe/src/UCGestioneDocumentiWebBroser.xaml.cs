@@ -1,14 +1,7 @@
 using Controlli;
-using Controlli.Class;
-using Controlli.Dati;
-using Controlli.Eventi;
-using Controlli.Servizi;
 using GestoreStampe.VVModel;
 using System.Windows;
 using System.Windows.Controls;
-using Controlli.ClassiDati;
-using Controlli.ClassiDati.GestioneDizionario;
-using Controlli.ClassiDati.GestioneStampe;
 
 namespace GestoreStampe
 {

@@ -77,6 +77,7 @@ namespace GestoreStampe.DataAccess
                                 Codice = item.Codice,
                                 RagionprineVane = item.anagrafica.RagionprineVane,
                                 Email = item.anagrafica.IndirizzoEmail,
+                                EmailFiscalista = item.EmailFiscalista,
                                 DataInizio = item.StudioInizioRapporto,
                                 DataFine = item.StudioFineRapporto,
                                 Contratti = new System.Collections.Generic.List<int>()

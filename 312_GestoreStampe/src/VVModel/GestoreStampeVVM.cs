@@ -1,9 +1,7 @@
-using Controlli.Messaggi;
 using GestioneAnagrafica.DataAccess;
 using GestioneAnagrafica.Model;
 using GestoreStampe.DataAccess;
 using Libreria;
-using Libreria.UserControls;
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
