@@ -4,6 +4,7 @@ using Libreria.DataContext;
 using Libreria.GestioneTabelle;
 using Libreria.Model;
 using LibreriaWS;
+using WSAttivazioni = LibreriaWS.WSAttivazioni;
 using Microsoft.EntityFrameworkCore;
 using RegistratoreCassa.Model;
 using System;
