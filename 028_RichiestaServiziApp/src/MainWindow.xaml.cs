@@ -129,7 +129,11 @@ namespace RichiestaServiziApp
 			string jsonOut = JsonConvert.SerializeObject(parameters);
 
 			var data = System.Text.Encoding.UTF8.GetBytes(jsonOut);
-			var req = (WebRequest.Create("http://hotel-app.example/api/updateRequest") as HttpWebRequest);
+			// The app's server: the registry value IndirizzoRichiesteApp under the program's key, else the address given.
+			string indirizzo = (Regedit.LeggiChiave(Regedit.TipoRegistro.CurrentUser, Regedit.ChiaveRegistro(), "IndirizzoRichiesteApp")
+				?? Regedit.LeggiChiave(Regedit.TipoRegistro.LocalMachine, Regedit.ChiaveRegistro(), "IndirizzoRichiesteApp")
+				?? "http://hotel-app.example").ToString().TrimEnd('/');
+			var req = (WebRequest.Create(indirizzo + "/api/updateRequest") as HttpWebRequest);
 			req.Method = "POST";
 			req.ContentType = "application/json";
 			// ContentLength is the UTF-8 byte count, not the string length, so accented text in

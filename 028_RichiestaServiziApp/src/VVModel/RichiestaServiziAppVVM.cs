@@ -141,7 +141,8 @@ namespace RichiestaServiziApp.VVModel
 		}
 		public void CaricaDatiRichieste()
 		{ 
-			ListaRichieste = provider.GetRichieste(DallaDataFiltro, AllaDataFiltro, StatoFiltro);
+			// The list shows Richieste, so the reload after an answer fills that one.
+			Richieste = provider.GetRichieste(DallaDataFiltro, AllaDataFiltro, StatoFiltro);
 		}
 
         internal void CambiaStatoRichiesta(InfoRichiesta richiesta)
