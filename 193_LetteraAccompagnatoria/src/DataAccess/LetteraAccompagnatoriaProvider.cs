@@ -8,6 +8,7 @@ using GestioneAnagrafica.Model;
 using Libreria;
 using GestioneAnagrafica.DataAccess;
 using Microsoft.EntityFrameworkCore;
+using Varie = GestioneAnagrafica.Varie;
 
 namespace LetteraAccompagnatoria.DataAccess
 {
@@ -204,6 +205,31 @@ namespace LetteraAccompagnatoria.DataAccess
 
             }
 
+        }
+
+        /// <summary>
+        /// The letter's rows: the given documents, or, when none are given, every document that
+        /// GetDocumenti finds for the filters; each with its booking's voucher and description.
+        /// </summary>
+        public ObservableCollection<DatoLettera> GetDati(int idstruttura, DateTime dalladata, DateTime alladata, int idclifor, ObservableCollection<DatoFattura> documenti, bool swcaricamentodacassa, bool swescludisaldati)
+        {
+            if (documenti == null) documenti = GetDocumenti(idstruttura, dalladata, alladata, idclifor, swcaricamentodacassa, swescludisaldati);
+            ObservableCollection<DatoLettera> dati = new ObservableCollection<DatoLettera>();
+            using (LibreriaDBContext ZENRELORContext = new LibreriaDBContext())
+            {
+                foreach (DatoFattura doc in documenti)
+                {
+                    var cas = ZENRELORContext.cassa.Include(x => x.prenotazioni).FirstOrDefault(x => x.Id == doc.Id);
+                    dati.Add(new DatoLettera
+                    {
+                        Riferimento = doc.Numero + " del " + doc.Data.ToString("dd/MM/yyyy"),
+                        Voucher = cas?.prenotazioni?.Voucher,
+                        Descrizione = cas?.prenotazioni?.Descrizione ?? cas?.Descrizione,
+                        Importo = doc.Importo
+                    });
+                }
+            }
+            return dati;
         }
 
         internal ObservableCollection<Conticorrenti> GetContiCorrente(int idanagrafica)
