@@ -10,7 +10,6 @@ using System.Windows.Media.Imaging;
 using Agenda.Model;
 using Agenda.View;
 using Agenda.VVModel;
-using GestioneAnagrafica.Model.Comunicazione;
 using Libreria;
 using Main;
 namespace Agenda

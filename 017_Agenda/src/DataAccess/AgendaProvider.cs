@@ -12,7 +12,6 @@ using GestioneAnagrafica.Model;
 using Agenda.Model;
 using Microsoft.EntityFrameworkCore;
 using System.Windows.Controls;
-using Libreria.GestioneMail;
 using LibreriaWS.WSAppuntamenti;
 
 namespace Agenda.DataAccess
@@ -586,8 +585,8 @@ namespace Agenda.DataAccess
                 lista.Add(new Tabelle());
 
                 var anagrafica = (from studio in BRIRAFEN.studio
-                                  join anagrafica in BRIRAFEN.anagrafica on studio.IdAnagrafica equals anagrafica.Id
-                                  select new { studio.Id, anagrafica.RagionprineVane }
+                                  join anag in BRIRAFEN.anagrafica on studio.IdAnagrafica equals anag.Id
+                                  select new { studio.Id, anag.RagionprineVane }
                     ).ToList();
 
                 foreach (var item in anagrafica)
@@ -1187,6 +1186,56 @@ namespace Agenda.DataAccess
             var appuntamentovm = AggiungiAgenda(appuntamento);
 
             return appuntamentovm;
+        }
+
+        /// <summary>
+        /// The month's payroll deadlines: its payroll-linked events are deleted and written again,
+        /// whole-day events ("T") of the technician, one for each payroll event of the employments
+        /// of the studio's companies and, with altre, each company's payroll at the month's end.
+        /// The company code is the subject and the payroll reference; with escludiExtra the
+        /// employments paid as extras are left out.
+        /// </summary>
+        public void CreaScadenzePaghe(int anno, int mese, bool assunti, bool licenziati, bool varianti, bool apprendisti, bool altre, bool escludiExtra, int idtecnico, int idstudio)
+        {
+            DateTime inizio = new DateTime(anno, mese, 1), fine = inizio.AddMonths(1).AddDays(-1);
+            eliminascadenzepaghe(inizio, fine);
+            using (var BRIRAFEN = new LibreriaDBContext())
+            {
+                foreach (var azienda in BRIRAFEN.aziende.Include("anagrafica").Where(x => x.Studio == idstudio && (x.DataFineAttivita == null || x.DataFineAttivita >= inizio)).ToList())
+                {
+                    var eventi = new List<(DateTime Data, string Descrizione)>();
+                    var rapporti = BRIRAFEN.rapportilavoro.Include("anagrafica").Include("rapportilavorovarianti")
+                        .Where(x => x.IdAzienda == azienda.Id && x.DataAssunzione <= fine && (x.DataLicenziamento == null || x.DataLicenziamento >= inizio)).ToList();
+                    foreach (var rapporto in rapporti.Where(x => !escludiExtra || (x.ImportoExtra ?? 0) == 0))
+                        eventi.AddRange(EventiPaghe(rapporto, inizio, fine, assunti, licenziati, varianti, apprendisti));
+                    if (altre) eventi.Add((fine, "Elaborazione paghe " + mese.ToString("00") + "/" + anno));
+                    foreach (var evento in eventi)
+                        BRIRAFEN.agenda.Add(new Libreria.Model.agenda { IdTecnico = idtecnico, Oggetto = azienda.Codice.ToString(), Luogo = azienda.anagrafica?.RagionprineVane, DataInizio = evento.Data, DataFine = evento.Data, ScadenzaRicorrenze = evento.Data, FlagGiornoIntero = true, TipoAgenda = "T", RiferimentoPaghe = azienda.Codice.ToString(), DescrizioneIntervento = evento.Descrizione });
+                }
+                GestioneDB.Salvadati(BRIRAFEN);
+            }
+        }
+
+        /// <summary>
+        /// The payroll events of one employment between inizio and fine: its hiring, its dismissal,
+        /// the contract changes that start then (not the first, which is the hiring) and, for an
+        /// apprentice (a change with an apprenticeship in force), the month's check at its end.
+        /// </summary>
+        public static List<(DateTime Data, string Descrizione)> EventiPaghe(rapportilavoro rapporto, DateTime inizio, DateTime fine, bool assunti, bool licenziati, bool varianti, bool apprendisti)
+        {
+            var eventi = new List<(DateTime Data, string Descrizione)>();
+            string nome = rapporto.anagrafica?.RagionprineVane;
+            var lvarianti = rapporto.rapportilavorovarianti ?? new List<rapportilavorovarianti>();
+            if (assunti && rapporto.DataAssunzione >= inizio && rapporto.DataAssunzione <= fine)
+                eventi.Add((rapporto.DataAssunzione, "Assunzione " + nome));
+            if (licenziati && rapporto.DataLicenziamento >= inizio && rapporto.DataLicenziamento <= fine)
+                eventi.Add((rapporto.DataLicenziamento.Value, "Cessazione " + nome));
+            if (varianti)
+                foreach (var variante in lvarianti.Where(x => x.Decorrenza > rapporto.DataAssunzione && x.Decorrenza >= inizio && x.Decorrenza <= fine))
+                    eventi.Add((variante.Decorrenza, "Variazione " + nome));
+            if (apprendisti && lvarianti.Any(x => x.IdApprendistato != null && x.Decorrenza <= fine && (x.DataFine == null || x.DataFine >= inizio)))
+                eventi.Add((fine, "Apprendista " + nome));
+            return eventi;
         }
 
         /// <summary>

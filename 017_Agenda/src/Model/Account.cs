@@ -1,6 +1,5 @@
 using Libreria;
 using Main;
-using static GestioneAnagrafica.ReposityGenerico;
 
 namespace Agenda.Model
 {

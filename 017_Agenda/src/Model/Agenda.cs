@@ -3,7 +3,6 @@ using Libreria.GestioneTabelle;
 using System;
 using System.Collections.ObjectModel;
 using System.ComponentModel;
-using static GestioneAnagrafica.ReposityGenerico;
 
 namespace Agenda.Model
 {

@@ -2,7 +2,6 @@ using Libreria;
 using System;
 using System.ComponentModel;
 using System.Windows;
-using static GestioneAnagrafica.ReposityGenerico;
 
 namespace Agenda.Model
 {

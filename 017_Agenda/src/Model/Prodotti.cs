@@ -1,6 +1,5 @@
 using Libreria;
 using System.Windows;
-using static GestioneAnagrafica.ReposityGenerico;
 
 namespace Agenda.Model
 {

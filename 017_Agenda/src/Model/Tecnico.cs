@@ -1,7 +1,6 @@
 using Libreria;
 using System;
 using System.Windows;
-using static GestioneAnagrafica.ReposityGenerico;
 
 namespace Agenda.Model
 {

@@ -4,7 +4,6 @@ using Agenda.View;
 using Controlli.Command;
 using Libreria;
 using Libreria.GestioneTabelle;
-using Main.Util;
 using Microsoft.EntityFrameworkCore.Storage;
 using System;
 using System.Collections.Generic;

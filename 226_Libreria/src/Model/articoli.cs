@@ -59,6 +59,7 @@ namespace Libreria.Model
         public string TipoServizioParcellazione { get; set; }
         public bool? swUtfAlcol { get; set; }
         public bool swMatricole { get; set; }
+        public bool swMetel { get; set; }
         public bool? htlswGPAMenuPrezzoFisso { get; set; }
         public int? IdChannelManager { get; set; }
         public string CodiceChannelManager { get; set; }
