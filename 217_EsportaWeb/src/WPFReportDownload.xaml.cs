@@ -1,4 +1,5 @@
 using Controlli;
+using Libreria;
 using EsportaWeb.Model;
 using EsportaWeb.VVModel;
 using LibreriaWS;
@@ -47,7 +48,7 @@ namespace EsportaWeb
                         : null
             };
             var json = JsonConvert.SerializeObject(richiesta);
-            var endpoint = "https://www.elvetra.com/api/getdatidownloads";
+            var endpoint = EsportaWebVVM.IndirizzoElveTra + "api/getdatidownloads";
             // With a debugger attached the request goes to a local endpoint instead.
             if (System.Diagnostics.Debugger.IsAttached)
                 endpoint = "https://localhost:7131//api/getdatidownloads";

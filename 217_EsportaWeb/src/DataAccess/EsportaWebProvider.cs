@@ -697,4 +697,108 @@ public partial class EsportaWebProvider
             }
         }
     }
+
+    /// <summary>
+    /// The company's employment of the person with this fiscal code in force in the period (hired by
+    /// its end, not dismissed before its start), the latest hire first; throws when there is none.
+    /// </summary>
+    private int getidrapporto(int idazienda, string codicefiscale, DateTime datini, DateTime datfin)
+    {
+        using (var ctx = new LibreriaDBContext())
+        {
+            return ctx.rapportilavoro.Where(x => x.IdAzienda == idazienda && x.anagrafica.CodiceFiscale == codicefiscale &&
+                                                 x.DataAssunzione <= datfin && (x.DataLicenziamento == null || x.DataLicenziamento >= datini))
+                .OrderByDescending(x => x.DataAssunzione).Select(x => x.Id).First();
+        }
+    }
+
+    /// <summary>
+    /// The standard hours of the weekday in the employment's latest variant: the day's own hours,
+    /// else the weekly hours over 5 (Monday to Friday) or 6 (type "6", Monday to Saturday).
+    /// giorno is 2 for a working day, 1 for a day with no hours, null when there is no variant.
+    /// </summary>
+    private decimal? getorestandard(int idrapporto, DayOfWeek giornosettimana, out byte? giorno)
+    {
+        giorno = null;
+        using (var ctx = new LibreriaDBContext())
+        {
+            var v = ctx.rapportilavorovarianti.Include(x => x.contratti).Where(x => x.IdRapportoLavoro == idrapporto).OrderByDescending(x => x.Decorrenza).FirstOrDefault();
+            if (v == null) return null;
+            decimal?[] giornaliere = { v.OreDomenica, v.OreLunedi, v.OreMartedi, v.OreMercoledi, v.OreGiovedi, v.OreVenerdi, v.OreSabato };
+            decimal? ore = giornaliere[(int)giornosettimana];
+            if (ore == null && giornaliere.All(x => x == null))
+            {
+                int giorni = v.TipoOrarioSettimanale == "6" ? 6 : 5;
+                bool lavorativo = giornosettimana != DayOfWeek.Sunday && (giorni == 6 || giornosettimana != DayOfWeek.Saturday);
+                ore = lavorativo ? (v.OrePartTime ?? v.OreSettimanali ?? v.contratti?.OreSettimanali) / giorni : 0;
+            }
+            giorno = (byte)(ore.GetValueOrDefault() > 0 ? 2 : 1);
+            return ore;
+        }
+    }
+
+    /// <summary>
+    /// The company's activities, each with the employments (Stato "F" or "S") whose latest variant
+    /// is at that activity and all of their variants, for the attendance portal.
+    /// </summary>
+    internal DatoUpload GetDatoUpload(int idazienda)
+    {
+        using (var ctx = new LibreriaDBContext())
+        {
+            var ret = new DatoUpload
+            {
+                CodiceFiscaleAzienda = ctx.aziende.Where(x => x.Id == idazienda).Select(x => x.anagrafica.CodiceFiscale).FirstOrDefault(),
+                AttivitaAziendali = new List<AziendeAttivita>()
+            };
+            var rapporti = ctx.rapportilavoro.Where(x => x.IdAzienda == idazienda && (x.Stato == "F" || x.Stato == "S"))
+                .Select(x => new { Rapporto = x, x.anagrafica.CodiceFiscale, x.anagrafica.RagionprineVane, Varianti = x.rapportilavorovarianti.OrderBy(v => v.Decorrenza).ToList() })
+                .ToList();
+            foreach (var attivita in ctx.aziendeattivita.Where(x => x.IdAziende == idazienda).Select(x => new { x.Id, x.Codice, x.Descrizione, x.aziendesedi.GiornoPatrono }).ToList())
+            {
+                var a = new AziendeAttivita { IdAttivita = attivita.Id, Codice = attivita.Codice, Descrizione = attivita.Descrizione, RapportiLavoro = new List<Rapportilavoro>() };
+                if (attivita.GiornoPatrono.HasValue)
+                {
+                    string d = attivita.GiornoPatrono.Value.ToString("0000");
+                    a.GiornoPatrono = Convert.ToInt32(d.Substring(0, 2));
+                    a.MesePatrono = Convert.ToInt32(d.Substring(2, 2));
+                }
+                foreach (var r in rapporti.Where(x => x.Varianti.Count > 0 && x.Varianti.Last().IdAziendeAttivita == attivita.Id))
+                {
+                    a.RapportiLavoro.Add(new Rapportilavoro
+                    {
+                        CodiceFiscaleDipendente = r.CodiceFiscale, IdRapportolavoro = r.Rapporto.Id, DataAssunzione = r.Rapporto.DataAssunzione,
+                        DataLicenziamento = r.Rapporto.DataLicenziamento, RagionprineVane = r.RagionprineVane, TipoPresenze = r.Rapporto.TipoPresenze,
+                        Varianti = r.Varianti.Select(v => new RapportiLavoroVarianti
+                        {
+                            IdrapportoLavoroVarianti = v.Id, Decorrenza = v.Decorrenza, DataFine = v.DataFine, OreLunedi = v.OreLunedi, OreMartedi = v.OreMartedi,
+                            OreMercoledi = v.OreMercoledi, OreGiovedi = v.OreGiovedi, OreVenerdi = v.OreVenerdi, OreSabato = v.OreSabato, OreDomenica = v.OreDomenica,
+                            swFestivitaLavorative = v.swFestivitaLavorative, GiornoRiposo = v.GiornoRiposo
+                        }).ToList()
+                    });
+                }
+                ret.AttivitaAziendali.Add(a);
+            }
+            return ret;
+        }
+    }
+
+    /// <summary>
+    /// The accounts of the company's employees in force (Stato "F"), one per fiscal code, for the
+    /// portal's registration: role "Dipendente", under the company and its consultant.
+    /// </summary>
+    internal List<RegisterModel> GetDatiDipendenti(int idazienda)
+    {
+        using (var ctx = new LibreriaDBContext())
+        {
+            var azienda = ctx.aziende.Where(x => x.Id == idazienda).Select(x => new { x.anagrafica.CodiceFiscale, Studio = x.studio.anagrafica.CodiceFiscale }).FirstOrDefault();
+            return ctx.rapportilavoro.Where(x => x.IdAzienda == idazienda && x.Stato == "F")
+                .Select(x => new { x.anagrafica.CodiceFiscale, x.anagrafica.RagionprineVane, x.anagrafica.IndirizzoEmail })
+                .Distinct().ToList()
+                .Select(x => new RegisterModel
+                {
+                    username = x.CodiceFiscale, email = x.IndirizzoEmail, ragionprinevane = x.RagionprineVane, role = "Dipendente",
+                    azienda = azienda?.CodiceFiscale, consulente = azienda?.Studio
+                }).ToList();
+        }
+    }
 }

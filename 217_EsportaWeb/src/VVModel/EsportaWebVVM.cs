@@ -388,9 +388,23 @@ namespace EsportaWeb.VVModel
             return ListaAziende.Count(x => x.DaEsportare) > 0;
         }
 
+        private static string indirizzoelvetra;
+
+        /// <summary>
+        /// Address of the ElveTra portal, ending with "/": the registry value IndirizzoElveTra under
+        /// the program's key (current user, then local machine), else the portal's own address.
+        /// </summary>
+        public static string IndirizzoElveTra
+        {
+            get => indirizzoelvetra ??= (Regedit.LeggiChiave(Regedit.TipoRegistro.CurrentUser, Regedit.ChiaveRegistro(), "IndirizzoElveTra")
+                ?? Regedit.LeggiChiave(Regedit.TipoRegistro.LocalMachine, Regedit.ChiaveRegistro(), "IndirizzoElveTra")
+                ?? "https://www.elvetra.com").ToString().TrimEnd('/') + "/";
+            set => indirizzoelvetra = value;
+        }
+
         private string sendtoelvetra(String metodo, String json)
         {
-            string endpoint = "https://www.elvetra.com/";
+            string endpoint = IndirizzoElveTra;
             endpoint += metodo;
             // .Result blocks the calling UI thread until the portal answers.
             return LibreriaWS.Sender.ElveTraSendRequest(json, endpoint).Result;
