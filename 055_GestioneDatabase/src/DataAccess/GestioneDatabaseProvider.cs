@@ -138,6 +138,43 @@ namespace GestioneDatabase.DataAccess
         }
 
 
+        internal ObservableCollection<Campi> GetCampi(TabelleDB tabella)
+        {
+            ObservableCollection<Campi> lista = new ObservableCollection<Campi>();
+            using (LibreriaCreaTabelleContext db = new LibreriaCreaTabelleContext())
+            {
+                var righe = from Tcampi in db.campi
+                            join Ttipo in db.tipicampo on Tcampi.IdTipiCampo equals Ttipo.Id
+                            where Tcampi.IdTabelle == tabella.Id
+                            orderby Tcampi.Progressivo
+                            select new { campo = Tcampi, tipo = Ttipo.Tipo };
+                foreach (var item in righe)
+                {
+                    lista.Add(new Campi
+                    {
+                        Id = item.campo.Id,
+                        IdTabella = item.campo.IdTabelle,
+                        DescrizTabella = tabella.Nome,
+                        Progressivo = item.campo.Progressivo,
+                        Nome = item.campo.Nome,
+                        IdTipiCampi = item.campo.IdTipiCampo,
+                        DescrizTipiCampi = item.tipo,
+                        Lunghezza = item.campo.Lunghezza,
+                        Isnull = item.campo.Isnull,
+                        PK = item.campo.Pk,
+                        Auto = item.campo.Auto,
+                        FK = item.campo.Fk,
+                        Annotazioni = item.campo.Annotazioni,
+                        ToUpper = item.campo.ToUpper,
+                        RiempiConZeri = item.campo.RiempiConZeri,
+                        NomeFk = item.campo.NomeFk,
+                        swObsoleto = item.campo.swObsoleto
+                    });
+                }
+            }
+            return lista;
+        }
+
         internal ObservableCollection<Campi> GetCampiFiltrati(TabelleDB tabellacorrente, string filtrocampi)
         {
             ObservableCollection<Campi> lista = GetCampi(tabellacorrente);

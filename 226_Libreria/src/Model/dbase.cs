@@ -10,5 +10,6 @@ namespace Libreria.Model
     public class dbase
     {
         public int Id { get; set; }
+        public string NomeDbase { get; set; }
     }
 }
