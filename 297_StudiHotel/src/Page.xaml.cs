@@ -1,13 +1,11 @@
 using Controlli;
 using LibreriaHotel;
 using LibreriaHotel.Model;
-using LibreriaHotel.ViewModel;
 using StudiHotel.DataAccess;
 using StudiHotel.VVModel;
 using System.Collections.Generic;
 using System.Windows;
 using System.Windows.Controls;
-using static Controlli.MessageBoxWindow;
 
 namespace StudiHotel
 {

@@ -1,9 +1,9 @@
 using LibreriaHotel;
 using LibreriaHotel.Model;
-using LibreriaHotel.ViewModel;
 using Main;
 using StudiHotel.DataAccess;
 using StudiHotel.Model;
+using Strutturericettive = StudiHotel.Model.Strutturericettive;
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -11,7 +11,6 @@ using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Input;
-using static LibreriaHotel.EnumExtensions;
 
 namespace StudiHotel.VVModel
 {
