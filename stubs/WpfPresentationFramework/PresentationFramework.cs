@@ -49,6 +49,11 @@ namespace System.Windows
             return Show(messageBoxText, caption, MessageBoxButton.OK, MessageBoxImage.None);
         }
 
+        public static MessageBoxResult Show(string messageBoxText, string caption, MessageBoxButton button)
+        {
+            return Show(messageBoxText, caption, button, MessageBoxImage.None);
+        }
+
         public static MessageBoxResult Show(string messageBoxText, string caption, MessageBoxButton button, MessageBoxImage icon)
         {
             lock (Shown) Shown.Add(messageBoxText);
