@@ -1,7 +1,6 @@
 using System.ComponentModel;
 using System.Windows;
 using System.Windows.Controls;
-using static Libreria.QueryCatalogo;
 using Libreria;
 using GestioneCopie.VVModel;
 

@@ -18,6 +18,7 @@ using Libreria;
 using Libreria.Model;
 using Microsoft.SqlServer.Management.Smo;
 using Zip = Libreria.Zip;
+using Varie = Libreria.Varie;
 using Database = GestioneCopie.Model.Database;
 using System.Windows.Forms;
 using LibreriaWS;
