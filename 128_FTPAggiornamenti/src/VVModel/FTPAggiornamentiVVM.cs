@@ -24,6 +24,7 @@ using Libreria.GestioneTabelle;
 using LibreriaWS;
 using LibreriaWS.WSAttivazioni;
 using Main;
+using Aggiornamenti = Libreria.Aggiornamenti;
 
 namespace FTPAggiornamenti.VVModel
 {
@@ -509,7 +510,7 @@ namespace FTPAggiornamenti.VVModel
                 bool swaggiorna = false;
                 // controllo se aggiungere il record per addetto 
                 SqlConnection connection = new SqlConnection();
-                connection.ConnectionString = "Server=203.0.113.10\\ZENRELOR;Database=ZENRELOR_System;User ID=utente_db;Password=<password>;Trusted_Connection=False;";
+                connection.ConnectionString = "Server=" + (Regedit.LeggiChiave(Regedit.TipoRegistro.CurrentUser, Regedit.ChiaveRegistro(), "IndirizzoServerAggiornamenti") ?? Regedit.LeggiChiave(Regedit.TipoRegistro.LocalMachine, Regedit.ChiaveRegistro(), "IndirizzoServerAggiornamenti") ?? InfoGlobali.NomeServer) + "\\ZENRELOR;Database=ZENRELOR_System;User ID=utente_db;Password=<password>;Trusted_Connection=False;";
                 connection.Open();
 
                 SqlCommand sqlcmd = new SqlCommand();
@@ -553,7 +554,7 @@ namespace FTPAggiornamenti.VVModel
                 {
                     // eseguo query scaricabili 
                     gf = new Libreria.GestioneFtp();
-                    string filestart = "http://www.aggiornamenti-server.example/areaclienti/query/" + FTPAggiornamentoCorrente.Release + ".system.txt";
+                    string filestart = InfoGlobali.IndirizzoHttp + "/areaclienti/query/" + FTPAggiornamentoCorrente.Release + ".system.txt";
                     if (gf.VerificaEsistenzaFileRemote(filestart))
                     {
                         Stream ms = gf.ScaricoStreamHttp("areaclienti/query", FTPAggiornamentoCorrente.Release + ".system.txt");
@@ -751,6 +752,16 @@ namespace FTPAggiornamenti.VVModel
             AggiungiBottonePannello("Aggiornamenti");
             AggiungiBottonePannello("Notifiche");
             AggiungiBottonePannello("Newsletters");
+        }
+
+        private void AggiungiBottonePannello(string testo)
+        {
+            Controlli.Button btn = new Controlli.Button();
+            btn.Content = testo;
+            btn.HorizontalAlignment = HorizontalAlignment.Stretch;
+            btn.Click += btn_Click;
+            btn.Command = PannelloCommand;
+            Pannello.Children.Add(btn);
         }
 
         private void AbilitaDisabilitaBottoniPannello(bool valore)
