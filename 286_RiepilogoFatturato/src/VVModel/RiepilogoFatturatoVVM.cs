@@ -11,9 +11,10 @@ using Libreria.GestioneTabelle;
 using Main;
 using System.Windows.Controls;
 using System.Collections.Generic;
-using Libreria.ZENRELORUtils;
 using Controlli;
 using System.IO;
+using Clifor = RiepilogoFatturato.Model.Clifor;
+using Strutturericettive = RiepilogoFatturato.Model.Strutturericettive;
 
 namespace RiepilogoFatturato.VVModel
 {
