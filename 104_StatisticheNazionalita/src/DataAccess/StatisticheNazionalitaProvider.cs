@@ -1,4 +1,3 @@
-using GestioneAnagrafica.BL;
 using GestioneAnagrafica.Model;
 
 using Libreria;
@@ -6,19 +5,14 @@ using Libreria.Model;
 
 using Libreria.DataContext;
 
-using Main.SupportClasses;
-using StatisticheNazionalita.ViewModels;
 using System.Windows;
 
-using SystemResources;
 using System.Collections.ObjectModel;
 
 using System.Data;
 using Microsoft.VisualBasic;
 using System.Linq;
 using StatisticheNazionalita.Model;
-using StatisticheNazionalita.ViewModel;
-using StatisticheNazionalita.BL;
 using System.Linq.Expressions;
 using Microsoft.EntityFrameworkCore;
 
@@ -29,7 +23,7 @@ namespace StatisticheNazionalita.DataAccess
 	/// customers are read once, in the constructor; facilities, payment types and the filtered
 	/// customer list are re-read from the database on every call.
 	/// </summary>
-	public class StatisticheNazionalitaProvider
+	public partial class StatisticheNazionalitaProvider
 	{
 		ObservableCollection<StatisticheNazionalita.Model.Reparti> listareparti;
 		ObservableCollection<StatisticheNazionalita.Model.Servizi> listaservizi;
