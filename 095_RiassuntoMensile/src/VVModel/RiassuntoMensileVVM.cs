@@ -13,6 +13,9 @@ using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Input;
+using Addebiti = RiassuntoMensile.Model.Addebiti;
+using Reparti = RiassuntoMensile.Model.Reparti;
+using Servizi = RiassuntoMensile.Model.Servizi;
 
 namespace RiassuntoMensile.VVModel
 {
