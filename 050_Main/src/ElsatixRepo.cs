@@ -160,6 +160,32 @@ namespace Main
             return null;
         }
 
+        /// <summary>
+        /// A list above the preview: choosing an entry sets the report parameter FiltroReport to
+        /// its value (whole numbers as two digits, as "01") and refreshes the report.
+        /// </summary>
+        public void MostraFiltri(List<string> elencofiltroreport, List<object> elencofiltro)
+        {
+            var scelta = new System.Windows.Controls.ComboBox { ItemsSource = elencofiltroreport, SelectedIndex = 0 };
+            scelta.SelectionChanged += (s, e) =>
+            {
+                object valore = elencofiltro[scelta.SelectedIndex];
+                string testo = valore is int intero ? intero.ToString("00") : Convert.ToString(valore);
+                parametri.RemoveAll(x => x.Nome == "FiltroReport");
+                parametri.Add(new ParametriReport { Nome = "FiltroReport", Valore = testo });
+                if (!caricato) return;
+                reportViewer.LocalReport.SetParameters(MappaParametri(parametri));
+                reportViewer.RefreshReport();
+            };
+            var pannello = new System.Windows.Controls.DockPanel();
+            System.Windows.Controls.DockPanel.SetDock(scelta, System.Windows.Controls.Dock.Top);
+            var host = Content as UIElement;
+            Content = null;
+            pannello.Children.Add(scelta);
+            pannello.Children.Add(host);
+            Content = pannello;
+        }
+
         /// <summary>Modal preview; pagine gets the pages of the report.</summary>
         public bool? ShowDialog(ref int pagine)
         {

@@ -426,6 +426,7 @@ INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (68, N'StudiSettore'); -- 
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (69, N'Confrontoprezzi'); -- 082_Confrontoprezzi
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (70, N'AutoliquidazioneInail'); -- 083_AutoliquidazioneInail
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (295, N'AccontoIva'); -- 084_AccontoIva
+INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1085, N'StatisticheOccupazione.VVModel'); -- 085_StatisticheOccupazioneVVModel
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (1086, N'DettaglioPresenze'); -- 086_DettaglioPresenze
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (71, N'FatturazioneElettronica'); -- 087_FatturazioneElettronica
 INSERT INTO [programmi] ([Id], [NomeAssembly]) VALUES (72, N'PartenzeArrivi'); -- 088_PartenzeArrivi
@@ -745,6 +746,7 @@ INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [D
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (70, 100, 1, 69, 69, N'Confrontoprezzi'); -- 082_Confrontoprezzi
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (71, 100, 1, 70, 70, N'AutoliquidazioneInail'); -- 083_AutoliquidazioneInail
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (291, 100, 1, 295, 70, N'AccontoIva'); -- 084_AccontoIva
+INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1085, 100, 1, 1085, 70, N'StatisticheOccupazione'); -- 085_StatisticheOccupazioneVVModel
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (1086, 100, 1, 1086, 70, N'DettaglioPresenze'); -- 086_DettaglioPresenze
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (72, 100, 1, 71, 71, N'FatturazioneElettronica'); -- 087_FatturazioneElettronica
 INSERT INTO [tabmenu] ([Id], [IdModulo], [IdParent], [IdProgramma], [Ordine], [Descrizione]) VALUES (73, 100, 1, 72, 72, N'PartenzeArrivi'); -- 088_PartenzeArrivi
