@@ -1,5 +1,4 @@
 using Libreria;
-using LibreriaHotel.Servizi;
 using RiassuntoGiornaliero.VVModel;
 using System.Windows;
 using System.Windows.Controls;

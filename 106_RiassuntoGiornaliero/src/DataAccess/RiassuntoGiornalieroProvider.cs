@@ -1,5 +1,4 @@
 using Libreria;
-using Libreria.CommonSource.Extensions;
 using Libreria.DataContext;
 using Libreria.GestioneTabelle;
 using Libreria.Model;
@@ -12,7 +11,7 @@ using System.Windows;
 
 namespace RiassuntoGiornaliero.DataAccess
 {
-    public class RiassuntoGiornalieroProvider
+    public partial class RiassuntoGiornalieroProvider
     {
         ObservableCollection<Reparti> listareparti;
         ObservableCollection<Servizi> listaservizi;

@@ -11,6 +11,7 @@ namespace Libreria.Model
     {
         public int Id { get; set; }
         public decimal? ImportoBollo { get; set; }
+        public string? CodiceAutoFattura { get; set; }
         public virtual List<cassa>? cassa { get; set; }
         public virtual List<movimentimagazzino>? movimentimagazzino { get; set; }
         public virtual List<datifedocumenti>? datifedocumenti { get; set; }
