@@ -13,6 +13,10 @@ using LibreriaHotel.Model;
 using Main;
 using RiepilogoPeriodo.DataAccess;
 using RiepilogoPeriodo.Model;
+using Addebiti = RiepilogoPeriodo.Model.Addebiti;
+using Reparti = RiepilogoPeriodo.Model.Reparti;
+using Servizi = RiepilogoPeriodo.Model.Servizi;
+using Strutturericettive = RiepilogoPeriodo.Model.Strutturericettive;
 
 namespace RiepilogoPeriodo.VVModel
 {
