@@ -14,6 +14,11 @@ using System.Linq;
 using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Input;
+using Clifor = AnalisiProduzione.Model.Clifor;
+using Reparti = AnalisiProduzione.Model.Reparti;
+using Servizi = AnalisiProduzione.Model.Servizi;
+using Strutturericettive = AnalisiProduzione.Model.Strutturericettive;
+using Addebiti = AnalisiProduzione.Model.Addebiti;
 
 namespace AnalisiProduzione.VVModel
 {
