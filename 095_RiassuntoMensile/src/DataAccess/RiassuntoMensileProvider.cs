@@ -278,33 +278,7 @@ namespace RiassuntoMensile.DataAccess
         /// </summary>
         internal Model.DatiOccupazione CaricaOccupazione(int idstruttura, DateTime datainizio, DateTime datafine)
         {
-            Model.DatiOccupazione occ = new Model.DatiOccupazione();
-            using (Libreria.DataContext.LibreriaDBContext dbLocal = new Libreria.DataContext.LibreriaDBContext())
-            {
-                var camere = dbLocal.risorse.Where(x => x.IdReparto == idsoggiorno && (idstruttura == 0 || x.IdStrutturaRicettiva == idstruttura))
-                    .Select(x => new { x.DataInizio, x.DataFine }).ToList();
-                var risorsepren = dbLocal.prenotazionirisorse.Where(x => x.risorse.IdReparto == idsoggiorno && x.prenotazionidettaglio.DataArrivo <= datafine
-                        && x.prenotazionidettaglio.DataPartenza > datainizio && (idstruttura == 0 || x.prenotazionidettaglio.prenotazioni.IdStrutturaRicettiva == idstruttura)
-                        && x.prenotazionidettaglio.prenotazioni.Stato != "CA" && x.prenotazionidettaglio.prenotazioni.Stato != "EA")
-                    .Select(x => new { Inizio = x.DataInizio ?? x.prenotazionidettaglio.DataArrivo, Fine = x.DataFine ?? x.prenotazionidettaglio.DataPartenza,
-                        Chiusa = x.prenotazionidettaglio.prenotazioni.Stato == "CC", x.prenotazionidettaglio.prenotazioni.IdStrutturaRicettiva }).ToList();
-                var ospiti = dbLocal.prenotazionicomponenti.Where(x => x.prenotazionidettaglio.DataArrivo <= datafine && x.prenotazionidettaglio.DataPartenza > datainizio
-                        && (idstruttura == 0 || x.prenotazionidettaglio.prenotazioni.IdStrutturaRicettiva == idstruttura) && x.swPresente != null
-                        && x.prenotazionidettaglio.prenotazioni.Stato != "CA" && x.prenotazionidettaglio.prenotazioni.Stato != "CC" && x.prenotazionidettaglio.prenotazioni.Stato != "EA")
-                    .Select(x => new { x.prenotazionidettaglio.DataArrivo, x.prenotazionidettaglio.DataPartenza }).ToList();
-                for (DateTime giorno = datainizio.Date; giorno <= datafine; giorno = giorno.AddDays(1))
-                {
-                    if (idstruttura != 0 && GiornoChiuso(idstruttura, giorno)) continue;
-                    occ.TotaleCamere += camere.Count(x => (x.DataInizio == null || x.DataInizio <= giorno) && (x.DataFine == null || x.DataFine >= giorno));
-                    // A room is held from its first night to the night before it is freed.
-                    var notte = risorsepren.Where(x => x.Inizio <= giorno && (x.Fine > giorno || (x.Chiusa && x.Fine == giorno)));
-                    occ.CamereChiuse += notte.Count(x => x.Chiusa);
-                    occ.CamereOccupate += notte.Count(x => !x.Chiusa);
-                    occ.Presenze += ospiti.Count(x => x.DataArrivo <= giorno && x.DataPartenza > giorno);
-                    occ.Arrivi += ospiti.Count(x => x.DataArrivo == giorno);
-                }
-            };
-            return occ;
+            return LibreriaHotel.Model.Occupazione.Carica<Model.DatiOccupazione>(idsoggiorno, idstruttura, datainizio, datafine, GiornoChiuso);
         }
 
         internal ObservableCollection<Model.ScorporoArrangiamenti> ScorporoArrangiamenti(int idstruttura, DateTime datainizio, DateTime datafine)

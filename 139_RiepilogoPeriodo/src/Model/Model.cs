@@ -227,12 +227,7 @@ namespace RiepilogoPeriodo.Model
     /// <summary>
     /// Room-nights (total, closed, occupied), guest nights and arrivals of a period.
     /// </summary>
-    public class DatiOccupazione
+    public class DatiOccupazione : LibreriaHotel.Model.Occupazione
     {
-        public int TotaleCamere { get; set; }
-        public int CamereChiuse { get; set; }
-        public int CamereOccupate { get; set; }
-        public int Presenze { get; set; }
-        public int Arrivi { get; set; }
     }
 }
